@@ -942,6 +942,23 @@ namespace WellaRio
         }
         
         /// <summary>
+        /// The events of _DLGUBaseOpenApiEvents_Event, each handing its handler to the add_ and
+        /// remove_ methods above.
+        /// </summary>
+        event _DLGUBaseOpenApiEvents_ReadyStateChangeEventHandler _DLGUBaseOpenApiEvents_Event.ReadyStateChange { add { this.add_ReadyStateChange(value); } remove { this.remove_ReadyStateChange(value); } }
+        event _DLGUBaseOpenApiEvents_SendRingEventEventHandler _DLGUBaseOpenApiEvents_Event.SendRingEvent { add { this.add_SendRingEvent(value); } remove { this.remove_SendRingEvent(value); } }
+        event _DLGUBaseOpenApiEvents_SendChannelListEventEventHandler _DLGUBaseOpenApiEvents_Event.SendChannelListEvent { add { this.add_SendChannelListEvent(value); } remove { this.remove_SendChannelListEvent(value); } }
+        event _DLGUBaseOpenApiEvents_SendChannelOutEventEventHandler _DLGUBaseOpenApiEvents_Event.SendChannelOutEvent { add { this.add_SendChannelOutEvent(value); } remove { this.remove_SendChannelOutEvent(value); } }
+        event _DLGUBaseOpenApiEvents_SendNetworkErrorEventEventHandler _DLGUBaseOpenApiEvents_Event.SendNetworkErrorEvent { add { this.add_SendNetworkErrorEvent(value); } remove { this.remove_SendNetworkErrorEvent(value); } }
+        event _DLGUBaseOpenApiEvents_SendLoginResultEventEventHandler _DLGUBaseOpenApiEvents_Event.SendLoginResultEvent { add { this.add_SendLoginResultEvent(value); } remove { this.remove_SendLoginResultEvent(value); } }
+        event _DLGUBaseOpenApiEvents_SendCommandResultEventEventHandler _DLGUBaseOpenApiEvents_Event.SendCommandResultEvent { add { this.add_SendCommandResultEvent(value); } remove { this.remove_SendCommandResultEvent(value); } }
+        event _DLGUBaseOpenApiEvents_SendEtcEventEventHandler _DLGUBaseOpenApiEvents_Event.SendEtcEvent { add { this.add_SendEtcEvent(value); } remove { this.remove_SendEtcEvent(value); } }
+        event _DLGUBaseOpenApiEvents_SendSMSEventEventHandler _DLGUBaseOpenApiEvents_Event.SendSMSEvent { add { this.add_SendSMSEvent(value); } remove { this.remove_SendSMSEvent(value); } }
+        event _DLGUBaseOpenApiEvents_SendPeerMsgEventEventHandler _DLGUBaseOpenApiEvents_Event.SendPeerMsgEvent { add { this.add_SendPeerMsgEvent(value); } remove { this.remove_SendPeerMsgEvent(value); } }
+        event _DLGUBaseOpenApiEvents_SendDtmfEventEventHandler _DLGUBaseOpenApiEvents_Event.SendDtmfEvent { add { this.add_SendDtmfEvent(value); } remove { this.remove_SendDtmfEvent(value); } }
+        event _DLGUBaseOpenApiEvents_SendCmdErrorEventEventHandler _DLGUBaseOpenApiEvents_Event.SendCmdErrorEvent { add { this.add_SendCmdErrorEvent(value); } remove { this.remove_SendCmdErrorEvent(value); } }
+        
+        /// <summary>
         /// The cast throws InvalidCastException if container does not implement
         /// IConnectionPointContainer. No connection point is looked up here; that waits until the
         /// first add.

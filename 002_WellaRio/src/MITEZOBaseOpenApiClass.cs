@@ -380,5 +380,22 @@ namespace WellaRio
         [global::System.Runtime.InteropServices.DispId(-552)]
         [global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         public virtual extern void AboutBox();
+        /// <summary>
+        /// The control's events. The runtime routes each add and remove through
+        /// _DLGUBaseOpenApiEvents_EventProvider (named by ComEventInterface on
+        /// _DLGUBaseOpenApiEvents_Event).
+        /// </summary>
+        public virtual extern event WellaRio._DLGUBaseOpenApiEvents_ReadyStateChangeEventHandler ReadyStateChange;
+        public virtual extern event WellaRio._DLGUBaseOpenApiEvents_SendRingEventEventHandler SendRingEvent;
+        public virtual extern event WellaRio._DLGUBaseOpenApiEvents_SendChannelListEventEventHandler SendChannelListEvent;
+        public virtual extern event WellaRio._DLGUBaseOpenApiEvents_SendChannelOutEventEventHandler SendChannelOutEvent;
+        public virtual extern event WellaRio._DLGUBaseOpenApiEvents_SendNetworkErrorEventEventHandler SendNetworkErrorEvent;
+        public virtual extern event WellaRio._DLGUBaseOpenApiEvents_SendLoginResultEventEventHandler SendLoginResultEvent;
+        public virtual extern event WellaRio._DLGUBaseOpenApiEvents_SendCommandResultEventEventHandler SendCommandResultEvent;
+        public virtual extern event WellaRio._DLGUBaseOpenApiEvents_SendEtcEventEventHandler SendEtcEvent;
+        public virtual extern event WellaRio._DLGUBaseOpenApiEvents_SendSMSEventEventHandler SendSMSEvent;
+        public virtual extern event WellaRio._DLGUBaseOpenApiEvents_SendPeerMsgEventEventHandler SendPeerMsgEvent;
+        public virtual extern event WellaRio._DLGUBaseOpenApiEvents_SendDtmfEventEventHandler SendDtmfEvent;
+        public virtual extern event WellaRio._DLGUBaseOpenApiEvents_SendCmdErrorEventEventHandler SendCmdErrorEvent;
     }
 }

@@ -286,7 +286,7 @@ Partial Public Class DF
     End Function
 
     'ADO 방식으로 엑셀 출력
-    Public Shared Function fnExcelOutputNonCSV(ByVal dtTable As DataTable, ByVal strFileName As String, ByVal blnDirectTF As Boolean _
+    Public Overloads Shared Function fnExcelOutputNonCSV(ByVal dtTable As DataTable, ByVal strFileName As String, ByVal blnDirectTF As Boolean _
                                                , Optional blnExitsDelTF As Boolean = True, Optional ByRef blnOldVerExcelTF As Boolean = True, Optional blnRunExcelTF As Boolean = True) As Boolean
         ' Never set False; False comes only from an existing file that may not be deleted or a
         ' cancelled dialog, and other failures surface as exceptions.

@@ -433,6 +433,11 @@ Partial Public Class DF
 
     End Function
 
+    ''' <summary>
+    ''' Head of an auth code: EeP + company key + program code (mdCommonFunction.fnAuthCode_Encrypt).
+    ''' </summary>
+    Public Const EeP_Encrypt As String = "EeP"
+
     Public Enum DateFormat As Integer
         yyMMdd = 1
         yyMMddtthhmm = 2
@@ -453,6 +458,21 @@ Partial Public Class DF
         MMdd_dw = 16
         dd_dw = 19
         History = 18
+        ' Names the other parts use; each carries the format its callers show.
+        yyyy_MM_dd_dot = 20
+        YYYYMMDDahmmss = 21
+        YYYYMMddHm02 = yyyyMMddHHmm
+        DateWeek_YY_MM_DD = yyyyMMdd_dw
+        f2 = yyyyMMddHHmm
+        fmLongDateTime = yyyyMMddHHmmss
+        MMMddEd = MMdd_dw
+        YYMMDD_HHMM = yyMMddHHmm
+        YYYY_01 = yyyyMMdd_dw
+        yyyy_MM_dd = yyyyMMdd
+        yyyy_MM_dd_D = yyyyMMdd_dw
+        yyyy_MM_dd_Short = yyyyMMdd
+        YYYYMMDD_24Time = yyyyMMddHHmm
+        YYYYMMDDHHNNSSshort = yyyyMMddHHmmss
     End Enum
     Public Enum FormatWeek As Integer
         Kor = 1
@@ -471,6 +491,41 @@ Partial Public Class DF
         MsgModify = 2
         MsgRemove = 3
         MsgElse = 10
+        ' Names the other parts use; each shows the message of what it reports.
+        Insert = MsgNewAdd
+        INSERT_OK = MsgNewAdd
+        InfoInsert = MsgNewAdd
+        msgInsert = MsgNewAdd
+        NewDataOK = MsgNewAdd
+        Save = MsgSave
+        Save_Ok = MsgSave
+        Save_Success = MsgSave
+        SaveMsg = MsgSave
+        SaveSuccess = MsgSave
+        msgSaveSuccess = MsgSave
+        ssIsSave = MsgSave
+        Success = MsgSave
+        STD_MSG_110 = MsgSave
+        DoEditYes = MsgModify
+        Edit_Success = MsgModify
+        EditMsg = MsgModify
+        InfoUpdateComplete = MsgModify
+        ModifyDataOK = MsgModify
+        msgUpdate = MsgModify
+        msgUpdateSuccess = MsgModify
+        ssIsUPDATE = MsgModify
+        Update = MsgModify
+        UPDATE_OK = MsgModify
+        DoDeleteYes = MsgRemove
+        Del = MsgRemove
+        Delete = MsgRemove
+        DELETE_OK = MsgRemove
+        Delete_Success = MsgRemove
+        DeleteDataOK = MsgRemove
+        DeleteMsg = MsgRemove
+        InfoDelete = MsgRemove
+        Finish = MsgRemove
+        STD_MSG_120 = MsgRemove
     End Enum
     Public Enum MessageType As Integer
         MsgQuestionDelete = 0
@@ -487,10 +542,83 @@ Partial Public Class DF
         MsgEtcExclamation = 11
         MsgEtcQuestion = 12
         MsgZDemoError = 13
+        ' Names the other parts use; each asks or tells the way its callers expect.
+        ' Yes/no questions showing the caller's text:
+        Msg_YesNo_Quesion = MsgEtcQuestion
+        confirm = MsgEtcQuestion
+        Empty2 = MsgEtcQuestion
+        fnqSave = MsgEtcQuestion
+        Message = MsgEtcQuestion
+        Modify = MsgEtcQuestion
+        MsgQuestion = MsgEtcQuestion
+        Notice_Yn = MsgEtcQuestion
+        OKCancel = MsgEtcQuestion
+        Q = MsgEtcQuestion
+        Question = MsgEtcQuestion
+        Question_YesNo = MsgEtcQuestion
+        SAVE_MSG = MsgEtcQuestion
+        YesNo = MsgEtcQuestion
+        ' Delete, save and close questions without a text of their own:
+        AskDelete = MsgQuestionDelete
+        Delete = MsgQuestionDelete
+        Delete_Confirm = MsgQuestionDelete
+        fnqDelete = MsgQuestionDelete
+        MSG_MATCHING_DELETE = MsgQuestionDelete
+        TYPE2 = MsgQuestionDelete
+        Save = MsgQuestionInsert
+        ProgramEnd = MsgClose
+        ' Notices:
+        Info = MsgEtcInformation
+        Info_OK_10 = MsgEtcInformation
+        InfomationClose = MsgEtcInformation
+        Information = MsgEtcInformation
+        Information_Default = MsgEtcInformation
+        MsgInformation = MsgEtcInformation
+        mtInfo_Ok = MsgEtcInformation
+        notice = MsgEtcInformation
+        Notice_Ok = MsgEtcInformation
+        OK = MsgEtcInformation
+        OkOnly = MsgEtcInformation
+        OperationNotice = MsgEtcInformation
+        S = MsgEtcInformation
+        SimpleMSG = MsgEtcInformation
+        ' Warnings and errors:
+        Err = MsgEtcExclamation
+        Exclamation = MsgEtcExclamation
+        Alert = MsgEtcExclamation
+        Attention = MsgEtcExclamation
+        Critical = MsgEtcExclamation
+        Critical_Important = MsgEtcExclamation
+        [Error] = MsgEtcExclamation
+        Error_OK_11 = MsgEtcExclamation
+        ErrorToClose = MsgEtcExclamation
+        ExecProcError = MsgEtcExclamation
+        fnCheckList = MsgEtcExclamation
+        IP_Penguin_Sleep_Icon = MsgEtcExclamation
+        MSG_SELECT_GOODS_DELETE = MsgEtcExclamation
+        msgNeedSelectItem = MsgEtcExclamation
+        msgNotEdit = MsgEtcExclamation
+        MsgWhithheld = MsgEtcExclamation
+        NoSelectPrint = MsgEtcExclamation
+        NotCheckedListItem = MsgEtcExclamation
+        Run = MsgEtcExclamation
+        [Stop] = MsgEtcExclamation
+        TYPE4 = MsgEtcExclamation
+        Warning = MsgEtcExclamation
+        ' A guest (demo) user is told the function is not for the demo:
+        Warning_OK_13 = MsgZDemoError
     End Enum
     Public Enum ValidListItem As Integer
         SelectedItemsCount = 0
         CheckedItemsCount = 1
+        ' Names the other parts use; their lists are read by the selected row.
+        [DEFAULT] = SelectedItemsCount
+        CheckTheSameItem = SelectedItemsCount
+        OneOrMoreSelect = SelectedItemsCount
+        OneSelectOnly = SelectedItemsCount
+        selectOne = SelectedItemsCount
+        [Single] = SelectedItemsCount
+        선택 = SelectedItemsCount
     End Enum
     Public Enum enExcelOutput As Integer
         All = 1

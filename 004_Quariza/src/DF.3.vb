@@ -89,6 +89,12 @@ Partial Public Class DF
                         End If
                 End Select
 
+            Case DateFormat.yyyy_MM_dd_dot
+                strReturn = dtDate.ToString("yyyy.MM.dd")
+
+            Case DateFormat.YYYYMMDDahmmss
+                strReturn = dtDate.ToString("yyyy-MM-dd tt hh:mm:ss")
+
         End Select
         ' An enum value with no case returns "".
         Return strReturn

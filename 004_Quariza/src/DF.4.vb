@@ -492,7 +492,7 @@ Partial Public Class DF
 
         ' Builds a single row from the current parameter values. They go to fnCodeAdd in pa order
         ' because the other overload reads row.Rcodes by that same index.
-        aryDatarRow.Add(New MyCode("0", ""))
+        aryDatarRow.Add(New MyCode("0"))
 
         For Each p As SqlParameter In pa
             If p.Value Is Nothing Then p.Value = DBNull.Value

@@ -10,7 +10,7 @@ Partial Public Class DF
     '******************************************************
     'Desc : MyCode 리턴함수
     '******************************************************
-    Public Shared Function fnGetExecProcScalar(ByVal blnDedugTF As Boolean, ByVal ConnectionString As String, ByVal strMeText As String, ByVal strProc As String, ByVal aryParameter As ArrayList, Optional ByVal aryDatarRow As ArrayList = Nothing) As Object
+    Public Overloads Shared Function fnGetExecProcScalar(ByVal blnDedugTF As Boolean, ByVal ConnectionString As String, ByVal strMeText As String, ByVal strProc As String, ByVal aryParameter As ArrayList, Optional ByVal aryDatarRow As ArrayList = Nothing) As Object
 
         '*** Debug ***
         Dim strDBG As String = ""

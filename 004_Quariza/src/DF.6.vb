@@ -258,10 +258,6 @@ Partial Public Class DF
         End If
     End Function
 
-    Public Enum ValidListItem
-        SelectedItemsCount
-        CheckedItemsCount
-    End Enum
     Public Shared Function fnValidListSelect(ByVal lvReserve As ListView, ByVal CheckType As ValidListItem) As Boolean
         Return fnValidListSelect(lvReserve, CheckType, "")
     End Function
@@ -442,11 +438,6 @@ Partial Public Class DF
         End Select
     End Sub
 
-    Public Enum LogisCompany
-        SamsungHTH
-        Hanjin
-        Logen
-    End Enum
     Public Shared Sub fnViewLogisInfo(ByVal enLogis As LogisCompany, ByVal strLogiseNumber As String)
         Dim strViewURL As String = ""
 

@@ -243,7 +243,7 @@ Public Class DF_DM_Label
                     sngSectionWidth += strMycode.fnText.Split(":")(j).Split(",")(0)
                 Next
 
-                For k = 0 To strMycode.fnCode.Count - 1
+                For k = 0 To strMycode.fnCodeTable.Count - 1
                     strText = strMycode(k)
                     ' Each line gets a share of the label height in proportion to its weight.
                     ' Weights 2 and 1 on a 30 mm label give 20 mm and 10 mm.
@@ -253,9 +253,9 @@ Public Class DF_DM_Label
 
                     ' Bold is used only when the third field is exactly "B".
                     If strMycode.fnText.Split(":")(k).Split(",")(2) = "B" Then
-                        fontBody = New Font("굴림", strMycode.fnText.Split(":")(k).Split(",")(3), FontStyle.Bold)
+                        fontBody = New Font("굴림", CSng(strMycode.fnText.Split(":")(k).Split(",")(3)), FontStyle.Bold)
                     Else
-                        fontBody = New Font("굴림", strMycode.fnText.Split(":")(k).Split(",")(3), FontStyle.Regular)
+                        fontBody = New Font("굴림", CSng(strMycode.fnText.Split(":")(k).Split(",")(3)), FontStyle.Regular)
                     End If
 
                     ' "L" aligns left and "R" aligns right; anything else is centred.

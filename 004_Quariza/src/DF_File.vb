@@ -11,7 +11,7 @@ Partial Public Class DF
     ''' <param name="blnDirectTF">true:바로 엑셀저장 , false:파일저장창 출력</param>
     ''' <param name="strSheetName">시트명</param>
     ''' <remarks>2015년 11월 30일</remarks>
-    Public Shared Function fnExcelOutput(ByVal dgvList As DataGridView, _
+    Public Overloads Shared Function fnExcelOutput(ByVal dgvList As DataGridView, _
                                          ByVal strFileName As String, _
                                          ByVal blnDirectTF As Boolean, _
                                          ByVal strSheetName As String) As Boolean
@@ -445,7 +445,7 @@ Partial Public Class DF
     ''' <param name="dsDataSet">dataset</param>
     ''' <param name="strFileName">파일명</param>
     ''' <param name="blnDirectTF">true:바로 엑셀저장 , false:파일저장창 출력</param>
-    Public Shared Function fnExcelOutput(ByVal dsDataSet As DataSet, _
+    Public Overloads Shared Function fnExcelOutput(ByVal dsDataSet As DataSet, _
                                          ByVal strFileName As String, _
                                          ByVal blnDirectTF As Boolean, _
                                          Optional ByVal blnExitsDelTF As Boolean = True, _

@@ -110,7 +110,7 @@ Public Class MyCode
         End Set
     End Property
 
-    Public ReadOnly Property fnCode() As Hashtable
+    Public ReadOnly Property fnCodeTable() As Hashtable
         Get
             Return aryItem
         End Get
@@ -212,6 +212,27 @@ Public Class MyCode
         End Set
     End Property
 
+    ''' <summary>
+    ''' The codes read by name or position under the names the SMS and notice forms use (fnCode).
+    ''' </summary>
+    Public ReadOnly Property Item(ByVal strKey As String) As Object
+        Get
+            Return fnCode(strKey)
+        End Get
+    End Property
+
+    Public ReadOnly Property Item(ByVal intIndex As Integer) As Object
+        Get
+            Return fnCode(intIndex)
+        End Get
+    End Property
+
+    Public ReadOnly Property Rcodes(ByVal intIndex As Integer) As Object
+        Get
+            Return fnCode(intIndex)
+        End Get
+    End Property
+
     Public Overrides Function ToString() As String
         Return strText
     End Function
@@ -297,7 +318,7 @@ Public Class MyCode
             ' The first match wins. With no match the current selection stays unchanged.
             For intIndex = 0 To cboTarget.Items.Count - 1
                 mcCode = MyCode.fnCtype(cboTarget.Items(intIndex))
-                If blnIsNumeric And IsNumeric(mcCode.fnCode) Then
+                If blnIsNumeric And IsNumeric(mcCode.fnCodeTable) Then
                     If strColumnName.Length = 0 Then
                         If CType(mcCode(0), Integer) = CType(strKey, Integer) Then
                             cboTarget.SelectedIndex = intIndex

@@ -34,6 +34,63 @@ Partial Public Class PriviNixButtonMini
         TypeTermMonth = 21
         TypeOption = 22
         TypeTermDay = 23
+        ' Names the designers of the other parts write; each carries the image its button shows
+        ' (the designers write ButtonType and ButtonType2 from the one Buttons field).
+        None = TypeSearch
+        Search = TypeSearch
+        조회 = TypeSearch
+        검색 = TypeSearch
+        돋보기 = TypeSearch
+        Zip = TypeSearch
+        Check = TypeSearch
+        Map = TypeMap
+        [New] = TypeClose
+        ButtonTypeGreen = TypeSearch
+        ButtonTypeBlue = TypeSearch
+        ButtonTypeCotton = TypeRemove
+        ButtonTypeBrown = TypeMap
+    End Enum
+
+    ''' <summary>
+    ''' Older names of the button images, written by designers into ButtonType. Each equals the
+    ''' ButonTypeText value the same designer line pair writes into ButtonType2.
+    ''' </summary>
+    Enum ButonType
+        APPEND = ButonTypeText.TypeSearch
+        calPrev = ButonTypeText.TypePrev
+        calNext = ButonTypeText.TypeNext
+        [DATE] = ButonTypeText.TypeToday
+        UPDATE = ButonTypeText.TypeModify
+        SendMoneyDelete = ButonTypeText.TypeRemove
+        SetAutoSizeColumn = ButonTypeText.TypeMap
+        PositionX10 = ButonTypeText.Type10Milion
+        PositionX100 = ButonTypeText.Type1Milion
+        PositionX1000 = ButonTypeText.Type1Thousand
+        SendMoneyReset = ButonTypeText.TypeReset
+        SendMoneyThanks = ButonTypeText.TypePhoto
+        SendMoneyDiscount = ButonTypeText.TypeDiscount
+        SendWeek = ButonTypeText.TypeWeek
+        SendMoneyMonth = ButonTypeText.TypeMonth
+        BaseUse = ButonTypeText.TypeOK
+        SendMoneyAdd = ButonTypeText.TypeAdd
+        SelAll = ButonTypeText.TypeAll
+        SendMoneyWeeks = ButonTypeText.TypeOpen
+        CLOSE = ButonTypeText.TypeClose
+        KeepSelected = ButonTypeText.TypeTerm
+        SendMoneyTermMonth = ButonTypeText.TypeTermMonth
+        SendMoneyOption = ButonTypeText.TypeOption
+        Search = ButonTypeText.Search
+        ButtonTypeGreen = ButonTypeText.ButtonTypeGreen
+        ButtonTypeBlue = ButonTypeText.ButtonTypeBlue
+        ButtonTypeCotton = ButonTypeText.ButtonTypeCotton
+        ButtonTypeBrown = ButonTypeText.ButtonTypeBrown
+    End Enum
+
+    ''' <summary>
+    ''' Picture names written into ButtonType; 개인 (a person) is the search image its pair shows.
+    ''' </summary>
+    Enum ButonTypeImage
+        개인 = ButonTypeText.None
     End Enum
 
     Dim Buttons As Integer = 0

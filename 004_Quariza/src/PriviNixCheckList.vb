@@ -66,7 +66,7 @@ Public Class PriviNixCheckList
             If MyCode.fnCtype(objFrm.Tag)(0).ToString = strCode0.ToString Then
                 blnFind = True
                 For i As Integer = 0 To strCodeEtc.Length - 1
-                    If MyCode.fnCtype(objFrm.Tag).fnCode.Count < i + 1 Then
+                    If MyCode.fnCtype(objFrm.Tag).fnCodeTable.Count < i + 1 Then
                         blnFind = False
                         Exit Sub
                     Else

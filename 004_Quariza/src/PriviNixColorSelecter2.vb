@@ -84,6 +84,8 @@ Public Class PriviNixColorSelecter2
     Public Enum ColorType
         BackColor = 1
         ForeColor = 2
+        ' The designers' name for the text colour a division is shown in.
+        xmlColor = ForeColor
     End Enum
     Private clrType As ColorType = ColorType.ForeColor
     Public Property fnSetColorType() As ColorType

@@ -38,6 +38,18 @@ Public Class PriviNixDateTermPicker
         ''' </summary>
         Term = 1
 
+        ' Names the other parts' designers use, each on the term it pages by.
+        PreNextDay = TermOneDay
+        TermDay = TermOneDay
+        Month = TermOneMonth
+        Bulan = TermOneMonth
+        DayMonth = TermOneMonth
+        DiffOutMonth = TermOneMonth
+        Monthly_Plus = TermOneMonth
+        MonthlyMiddleMonth = TermOneMonth
+        YM_AddSubtract = TermOneMonth
+        YEAR = TermOneYear
+
     End Enum
 
     Public Event evDateValueChanged(sender As Object, e As System.EventArgs)

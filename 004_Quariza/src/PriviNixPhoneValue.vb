@@ -18,6 +18,15 @@ Public Class PriviNixPhoneValue
         Mobile = 1
         Telephone = 2
         All = 3
+        ' Names the other parts' designers use, by the number their field takes.
+        CellPhoneMobileNumber = Mobile
+        Number = Mobile
+        숫자 = Mobile
+        Tel = Telephone
+        Fax = Telephone
+        NumberType2 = Telephone
+        NumberType1 = All
+        OnlyNumberSp = All
     End Enum
 
 

@@ -105,7 +105,7 @@ Public Class PriviNixRadioList
                 blnFinded = True
 
                 For intStep As Integer = 0 To strCodeEtc.Length - 1
-                    If MyCode.fnCtype(rdoRadio.Tag).fnCode.Count < intStep + 1 Then
+                    If MyCode.fnCtype(rdoRadio.Tag).fnCodeTable.Count < intStep + 1 Then
                         blnFinded = False
                         Exit Sub
                     ElseIf MyCode.fnCtype(rdoRadio.Tag)(intStep + 1) <> strCodeEtc(intStep) Then

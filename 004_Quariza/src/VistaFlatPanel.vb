@@ -25,6 +25,29 @@ Public Class VistaFlatPanel
         Yellow = 2
         SearchPanel = 3
         SearchLeftBox = 4
+        ' Names the other parts' designers use, each on the nearest of the four colour sets.
+        [Default] = Blue
+        표준 = Blue
+        AnyColor = Blue
+        JellyBeans = Blue
+        标车13 = Blue
+        ETCCLR1 = Blue
+        Green = Blue
+        GreenColor = Blue
+        LightGreenColor = Blue
+        LightBlue = Blue
+        SkyBlue = Blue
+        Ctype02 = Yellow
+        Mustard = Yellow
+        Orange = Yellow
+        LightMode = SearchPanel
+        Light = SearchPanel
+        LightBackColor = SearchPanel
+        Background = SearchPanel
+        Text = SearchPanel
+        Line = SearchPanel
+        Command = SearchPanel
+        VistaBootstrapLavender = SearchPanel
     End Enum
     Public Property fnColorType() As ColorType
         Get

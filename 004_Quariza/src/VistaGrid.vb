@@ -1867,6 +1867,9 @@ Public Class VistaGrid
         NUM_INTPOINT = 20
         STR_TEL = 18
         STR_TEL_Hide = 19
+        ' Names the other parts use for a column shown as it is.
+        NONE = Nomal
+        _TEXT = Nomal
     End Enum
 #End Region
 

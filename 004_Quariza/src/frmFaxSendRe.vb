@@ -177,7 +177,7 @@ Public Class frmFaxSendRe
             '-----------------------------------------------------------------------
             'TR_SEND 에 INSERT
             '-----------------------------------------------------------------------
-            _Result = CInt(fnGetExecProcScalar(False, _
+            _Result = CInt(DF.fnGetExecProcScalar(False, _
                       strConnectionString, _
                       Me.Text, _
                       "CO_SMS_FAX..USP_Fax_Send_FOR_REAL_RESEND", _

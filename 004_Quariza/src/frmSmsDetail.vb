@@ -65,7 +65,7 @@ Public Class frmSmsDetail
             ' strSendDate is sent as a string, exactly as the caller passed it.
             sqlParam(3) = New SqlParameter("@SendDate", strSendDate)
 
-            dt = fnGetExecProcSELECT(False, strConn, Me.Text, "PJ_PublicServiceDB..USP_SMS_SELECT", sqlParam)
+            dt = DF.fnGetExecProcSELECT(False, strConn, Me.Text, "PJ_PublicServiceDB..USP_SMS_SELECT", sqlParam)
 
             ' Zero rows leave every field blank, with no message to the user.
             If dt.Rows.Count > 0 Then

@@ -781,7 +781,7 @@ Public Class frmSmsSend
             Me.Cursor = Cursors.WaitCursor
 
             Dim intMessageIdx As Integer = 0
-            intMessageIdx = CType(fnGetExecProcScalar(False, strConnectionString, Me.Text, "PJ_PublicServiceDB..USP_Company_FavorMessage_INSERT" _
+            intMessageIdx = CType(DF.fnGetExecProcScalar(False, strConnectionString, Me.Text, "PJ_PublicServiceDB..USP_Company_FavorMessage_INSERT" _
                                                       , New SqlClient.SqlParameter("@CompanyKey", strCompanyKey) _
                                                       , New SqlClient.SqlParameter("@MessageIdx", 0) _
                                                       , New SqlClient.SqlParameter("@MessageText", txtContents.Text)), Integer)
@@ -811,7 +811,7 @@ Public Class frmSmsSend
             Dim intMessageIdx As Integer = CType(MyCode.fnCtype(lvMessage.SelectedItems(0).Tag)("MessageIdx"), Integer)
 
             Dim intMessageIdxDelete As Integer = 0
-            intMessageIdxDelete = CType(fnGetExecProcScalar(False, strConnectionString, Me.Text, "PJ_PublicServiceDB..USP_Company_FavorMessage_DELETE" _
+            intMessageIdxDelete = CType(DF.fnGetExecProcScalar(False, strConnectionString, Me.Text, "PJ_PublicServiceDB..USP_Company_FavorMessage_DELETE" _
                                                       , New SqlClient.SqlParameter("@CompanyKey", strCompanyKey) _
                                                       , New SqlClient.SqlParameter("@MessageIdx", intMessageIdx)), Integer)
 

@@ -24,7 +24,7 @@ Public Class frmZalsanixBankView
         Try
             Cursor = Cursors.WaitCursor
 
-            dtDataTable = fnGetExecProcSELECT(False, strConnectionString, Me.Text, "PJ_PublicServiceDB..USP_Brinetec_Bank_SELECT")
+            dtDataTable = DF.fnGetExecProcSELECT(False, strConnectionString, Me.Text, "PJ_PublicServiceDB..USP_Brinetec_Bank_SELECT")
 
             If dtDataTable.Rows.Count > 0 Then
                 ' Each row overwrites the labels, so the last row wins; with no rows the designer

@@ -15,7 +15,7 @@ Public Class frmZalsanixPaymentAlarm
     Private Sub UpdateInfo_Info()
         Try
             Me.Cursor = Cursors.WaitCursor
-            Me.dtDataTable = Me.DF.fnGetExecProcSELECT(False, Me.strConnectionString, Me.Text, "PJ_PublicServiceDB..USP_Brinetec_Bank_SELECT")
+            Me.dtDataTable = DF.fnGetExecProcSELECT(False, Me.strConnectionString, Me.Text, "PJ_PublicServiceDB..USP_Brinetec_Bank_SELECT")
             If Me.dtDataTable.Rows.Count > 0 Then
                 For Each Row As DataRow In Me.dtDataTable.Rows
                     ' If several rows come back, the last row's values are the ones shown.
@@ -23,21 +23,21 @@ Public Class frmZalsanixPaymentAlarm
                 Next
             End If
 
-            Me.dtDataTable = Me.DF.fnGetExecProcSELECT(False, Me.strConnectionString, Me.Text, "PJ_PublicServiceDB..USP_Company_Info_SELECT", New SqlClient.SqlParameter("@CompanyKey", Me.strCompanyKey))
+            Me.dtDataTable = DF.fnGetExecProcSELECT(False, Me.strConnectionString, Me.Text, "PJ_PublicServiceDB..USP_Company_Info_SELECT", New SqlClient.SqlParameter("@CompanyKey", Me.strCompanyKey))
             If Me.dtDataTable.Rows.Count > 0 Then
                 For Each Row As DataRow In Me.dtDataTable.Rows
                     Me.txtCompanyTitle.Text = Row("CompanyTitle").ToString
                 Next
             End If
-            Me.dtDataTable = Me.DF.fnGetExecProcSELECT(False, Me.strConnectionString, Me.Text, "PJ_PublicServiceDB..USP_Company_SELECT_FOR_RemindSms", New SqlClient.SqlParameter("@CompanyKey", Me.strCompanyKey))
+            Me.dtDataTable = DF.fnGetExecProcSELECT(False, Me.strConnectionString, Me.Text, "PJ_PublicServiceDB..USP_Company_SELECT_FOR_RemindSms", New SqlClient.SqlParameter("@CompanyKey", Me.strCompanyKey))
             If Me.dtDataTable.Rows.Count > 0 Then
                 For Each dr As DataRow In Me.dtDataTable.Rows
-                    Me.txtLimitDate.Text = "~" + Me.DF.fnFormatDate(CDate(dr.Item("LimitDate")))
+                    Me.txtLimitDate.Text = "~" + DF.fnFormatDate(CDate(dr.Item("LimitDate")))
                     ' Owed amount is PriceService times the number of months past LimitDate plus
                     ' one. DateDiff counts month boundaries crossed, not elapsed days. For
                     ' example, LimitDate Jan 31 and Now Mar 1 give 2 + 1 = 3 months, so a fee of
                     ' 10,000 shows 30,000.
-                    Me.txtPayPrice.Text = Me.DF.fnFormatComma(CStr(dr("PriceService") * (DateDiff(DateInterval.Month, CDate(dr.Item("LimitDate")), Now) + 1)), 2, False, False)
+                    Me.txtPayPrice.Text = DF.fnFormatComma(CStr(dr("PriceService") * (DateDiff(DateInterval.Month, CDate(dr.Item("LimitDate")), Now) + 1)), 2, False, False)
                     ' Dates are compared as yyyyMMdd numbers. The countdown starts only when
                     ' LimitDate is more than 30 days before the row's NowDate rather than the
                     ' local clock.
@@ -50,7 +50,7 @@ Public Class frmZalsanixPaymentAlarm
             End If
         Catch ex As Exception
             ' Any labels filled before the failure keep their text.
-            Call Me.DF.fnErrorReportQuariZa(Me.Text, ex, "")
+            Call DF.fnErrorReportQuariZa(Me.Text, ex, "")
         Finally
             Me.Cursor = Cursors.Default
         End Try
@@ -59,7 +59,7 @@ Public Class frmZalsanixPaymentAlarm
         Try
             Dim strMd5 As String = ""
             Dim strUrl As String = ""
-            strMd5 = Me.DF.fnReturnWebMD5("BRINETEC" + strCompanyKey + "YOUR_HASH_SALT")
+            strMd5 = DF.fnReturnWebMD5("BRINETEC" + strCompanyKey + "YOUR_HASH_SALT")
             strUrl = "http://www.payment-service.example/Service/PG/PayReq.asp?ProgramDiv=ERP&PayDiv=CISOSVC&Hash=" + strMd5 + "&CompanyKey=" + strCompanyKey
             Dim fm As New frmWebView("두손ERP 전자결제", strUrl, Me.Icon, True)
             Dim dlg = fm.ShowDialog

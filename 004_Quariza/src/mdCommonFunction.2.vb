@@ -34,7 +34,7 @@ Partial Public Module mdCommonFunction
             Else
                 strTitle = frmTarget.Text
             End If
-            fnMessageBox(MessageType.MsgWhithheld, "해당 문자[" & strNotUseText & "]는 입력할수 없습니다.", strTitle)
+            DF.fnMessageBox(MessageType.MsgWhithheld, "해당 문자[" & strNotUseText & "]는 입력할수 없습니다.", strTitle)
         End If
     End Sub
 #End Region
@@ -231,11 +231,6 @@ Partial Public Module mdCommonFunction
     End Function
 #End Region
 #Region "▷ Common Execution Procedure"
-    '▩▩▩ SQL Select Execution ▩▩▩
-    Public Function fnGetExecProcSELECT(ByVal isErrorMsg As Boolean, ByVal isAppendPK As Boolean, ByVal strTargetPK As String, ByVal strTitle As String, ByVal strConnectionString As String, ByVal strProcedureName As String, ByVal paramList() As SqlParameter) As DataTable
-        ' The ninth argument is where the other fnUPDATE_Execute overload passes intQueryTimeOut.
-        Return fnGetExecuteNonQuery(isAppendPK, strTargetPK, isErrorMsg, strTitle, strConnectionString, strProcedureName, paramList, True, 1, "", "")
-    End Function
     '▩▩▩ SQL Update/Insert/Delete Execution ▩▩▩
     Public Sub fnUPDATE_Execute(ByVal isAppendPK As Boolean, ByVal strTargetPK As String, ByVal strTitle As String, ByVal strConnectionString As String, ByVal strProcedureName As String, ByVal paramList() As SqlParameter)
         ' No result is returned and isErrorMsg is always False here.

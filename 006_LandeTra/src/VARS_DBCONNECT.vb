@@ -1,5 +1,5 @@
 Imports Quariza
-Module VARS_DBCONNECT
+Public Module VARS_DBCONNECT
     Dim dbconnID As String = "b^ZX_W[UUZQRVPOMSKPHIJEFGKB"
     Dim dbconnPWD As String = "ooiklfmicjg`g]]d[Z\XWZYTZVQSTNSOKMMHOEFCBC"
     Dim dbconnNameFood As String = "_`][bZ\XXU\TSSRPVNLLLQPHINEHEB"
@@ -9,6 +9,8 @@ Module VARS_DBCONNECT
     ''' with fnReturnDecrypt.
     ''' </summary>
     Public Function ConnectionStringFood() As String
+        ' A connection string "Food" in the program's .config replaces the built-in one as a whole.
+        If System.Configuration.ConfigurationManager.ConnectionStrings("Food") IsNot Nothing Then Return System.Configuration.ConfigurationManager.ConnectionStrings("Food").ConnectionString
         Return "User ID=" & DF.fnReturnDecrypt(dbconnID, "<FOOD_ID_KEY>") & "; " & _
           "Password=" & DF.fnReturnDecrypt(dbconnPWD, "<FOOD_PWD_KEY>") & "; " & _
           "Initial Catalog=" & DF.fnReturnDecrypt(dbconnNameFood, "<FOOD_DB_KEY>") & "; " & _
@@ -24,6 +26,8 @@ Module VARS_DBCONNECT
     ''' fnGetDecryptAES, so the stored values must be in that format.
     ''' </summary>
     Public Function ConnectionStringVitamin() As String
+        ' A connection string "Vitamin" in the program's .config replaces the built-in one as a whole.
+        If System.Configuration.ConfigurationManager.ConnectionStrings("Vitamin") IsNot Nothing Then Return System.Configuration.ConfigurationManager.ConnectionStrings("Vitamin").ConnectionString
         Return "User ID=" & DF.fnGetDecryptAES(dbconnVitaID, "<VITAMIN_AES_KEY>") & "; " & _
           "Password=" & DF.fnGetDecryptAES(dbconnVitaPWD, "<VITAMIN_AES_KEY>") & "; " & _
           "Initial Catalog=" & DF.fnGetDecryptAES(dbconnVita, "<VITAMIN_AES_KEY>") & "; " & _
@@ -33,8 +37,12 @@ Module VARS_DBCONNECT
     Public ftpUserNameVitamin As String = "vitamin_ftpuser"
     Public ftpPasswordVitamin As String = "<FTP_VITAMIN_PASSWORD>"
     Public ftpPortVitamin As Integer = 21
-    Public ftpHostNameWEB As String = "files.example"
+    Public ftpHostNameWEB As String = If(System.Configuration.ConfigurationManager.AppSettings("ftpHostNameWEB"), "files.example")
     Public ftpUserNameWEB As String = "webuser"
     Public ftpPasswordWEB As String = "<FTP_WEB_PASSWORD>"
-    Public ftpPortWEB As Integer = 21
+    Public ftpPortWEB As Integer = CInt(If(System.Configuration.ConfigurationManager.AppSettings("ftpPortWEB"), "21"))
+    ''' <summary>
+    ''' Web address of the note attachments that go up by FTP to /service/weldero/msg/ on the WEB host.
+    ''' </summary>
+    Public webFileUrlNoteMsg As String = If(System.Configuration.ConfigurationManager.AppSettings("webFileUrlNoteMsg"), "http://files.example/service/weldero/msg/")
 End Module

@@ -1,6 +1,6 @@
 Imports Quariza
 
-Module mdGlobalVars
+Public Module mdGlobalVars
     Public VAR_PROGRAM_CODE As String = ""
     Public VAR_PROGRAM_TITLE As String = ""
     ''' <summary>
@@ -14,6 +14,7 @@ Module mdGlobalVars
     Public VAR_USER_Idx As Integer = 0
     Public VAR_USER_ID As String = ""
     Public VAR_USER_NAME As String = ""
+    Public VAR_MEMBER_Idx As Integer = 0
 
     Public VAR_MemberTF As Boolean = False
   

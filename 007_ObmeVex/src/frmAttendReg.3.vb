@@ -7,7 +7,7 @@ Imports Quariza.mdText
 Imports LandeTra.FUNC_REPORT
 
 Partial Public Class frmAttendReg
-    Inherits LandeTra.frm1MdiChildParentNew
+    Inherits frm1MdiChildParentNew
 
     ''' <summary>
     ''' 로그인 중인 계정정보로 신규 자료를 등록함
@@ -439,6 +439,64 @@ Partial Public Class frmAttendReg
             ' Errors are reported and not rethrown, so the calling edit handler carries on.
             FUNC_REPORT.fnErrorReport(Me.Text, ex)
         Finally
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Recomputes the pay cells of every staff row: each hour column times the hourly rate
+    ''' (GoodsPriceShow) gives its pay, GoodsPrice adds those with 교통비 and 기타수당, the four
+    ''' company-share columns are GoodsPrice times the row's AttRate (the rate panel's when the row
+    ''' has none) in percent, and PriceSum is GoodsPrice plus them. Subtotal rows are skipped.
+    ''' blnSaveTF also sets empty or non-numeric hour and amount cells to 0.
+    ''' </summary>
+    Private Sub fnUpdateMoney(ByVal blnSaveTF As Boolean)
+        Dim dblRate As Double = 0
+        Dim dblGoodsPrice As Double = 0
+        Dim dblPriceSum As Double = 0
+        Dim dblAttRate As Double = 0
+        Try
+            For Each dgvItem As DataGridViewRow In Me.dgvList.Rows
+                With dgvItem
+                    ' Subtotal rows from fnGridViewSum carry no PhoneBookIdx.
+                    If .Cells(PhoneBookIdx.Index).Value Is Nothing OrElse .Cells(PhoneBookIdx.Index).Value.ToString.Length = 0 Then Continue For
+
+                    If blnSaveTF Then
+                        For Each intIndex As Integer In New Integer() {GoodsPriceShow.Index, TimeBasic.Index, TimeOT.Index, TimeNight.Index, TimeEtc.Index, TimeWeek.Index, PriceCar.Index, PriceEtc.Index}
+                            If .Cells(intIndex).Value Is Nothing OrElse IsNumeric(fnGetNumber(.Cells(intIndex).Value.ToString)) = False Then .Cells(intIndex).Value = 0
+                        Next
+                    End If
+
+                    dblRate = fnFormatInteger(.Cells(GoodsPriceShow.Index).Value)
+                    dblGoodsPrice = 0
+                    For Each aryPair As Integer() In New Integer()() {New Integer() {TimeBasic.Index, TimeBasicPrice.Index},
+                                                                      New Integer() {TimeOT.Index, TimeOTPrice.Index},
+                                                                      New Integer() {TimeNight.Index, TimeNightPrice.Index},
+                                                                      New Integer() {TimeEtc.Index, TimeEtcPrice.Index},
+                                                                      New Integer() {TimeWeek.Index, TimeWeekPrice.Index}}
+                        .Cells(aryPair(1)).Value = fnFormatComma(fnFormatInteger(.Cells(aryPair(0)).Value) * dblRate, 0, False, True)
+                        dblGoodsPrice += fnFormatInteger(.Cells(aryPair(1)).Value)
+                    Next
+                    dblGoodsPrice += fnFormatInteger(.Cells(PriceCar.Index).Value) + fnFormatInteger(.Cells(PriceEtc.Index).Value)
+                    .Cells(GoodsPrice.Index).Value = fnFormatComma(dblGoodsPrice, 0, False, True)
+
+                    dblPriceSum = dblGoodsPrice
+                    For Each aryRate As Object() In New Object()() {New Object() {AttRate1.Index, txtAttRate1, PriceRate1.Index},
+                                                                    New Object() {AttRate2.Index, txtAttRate2, PriceRate2.Index},
+                                                                    New Object() {AttRate5.Index, txtAttRate5, PriceRate5.Index},
+                                                                    New Object() {AttRate6.Index, txtAttRate6, PriceRate6.Index}}
+                        If .Cells(aryRate(0)).Value Is Nothing OrElse .Cells(aryRate(0)).Value.ToString.Length = 0 Then
+                            dblAttRate = CType(aryRate(1), Quariza.VistaBox).fnMoneyValue
+                        Else
+                            dblAttRate = fnFormatInteger(.Cells(aryRate(0)).Value)
+                        End If
+                        .Cells(aryRate(2)).Value = fnFormatComma(dblGoodsPrice * dblAttRate / 100, 0, False, True)
+                        dblPriceSum += fnFormatInteger(.Cells(aryRate(2)).Value)
+                    Next
+                    .Cells(PriceSum.Index).Value = fnFormatComma(dblPriceSum, 0, False, True)
+                End With
+            Next
+        Catch ex As Exception
+            FUNC_REPORT.fnErrorReport(Me.Text, ex)
         End Try
     End Sub
 

@@ -7,7 +7,7 @@ Partial Public Class frmAttendReg
 
 
     Private Sub btnParentDelete_Click(sender As Object, e As EventArgs) Handles btnParentDelete.Click
-        If Not fnMessageBox(MessageType.TYPE2, ) Then Exit Sub
+        If Not fnMessageBox(MessageType.TYPE2, "") Then Exit Sub
         Dim dr As DataRow
         Dim irow As Integer = Me.dgvList.CurrentCell.RowIndex
         Dim PhoneBookName As String = ""
@@ -136,7 +136,7 @@ Partial Public Class frmAttendReg
             ' Steps back from the range end to the nearest day whose weekday text is "일", the
             ' range end itself if it already is. A Wednesday end takes three steps.
             While True
-                If fnFormatDateWeekday(EndDate) = "일" Then
+                If fnFormatDateWeekday(EndDate, DF.FormatWeek.Kor) = "일" Then
                     Exit While
                 End If
                 EndDate = EndDate.AddDays(-1)

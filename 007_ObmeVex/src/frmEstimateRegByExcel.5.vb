@@ -198,7 +198,7 @@ Partial Public Class frmEstimateRegByExcel
                 For intI As Integer = 0 To dgvExcel.Columns.Count - 1
                     strCountingValue3 = dgvExcel.Rows(intHeaderRowFrom).Cells(intI).Value.ToString
                     strCountingValue3 = strCountingValue3.Replace("/", "-").Replace("년", "-").Replace("월", "-").Replace("일", "-").Replace(".", "-")
-                    If IsNumeric(fnGetSplit(strCountingValue3, "-")) Then
+                    If IsNumeric(fnGetSplit(strCountingValue3, "-", 0)) Then
                         intColIndex += 1
                     End If
                 Next
@@ -213,7 +213,7 @@ Partial Public Class frmEstimateRegByExcel
                         strCountingValue3 = dgvExcel.Rows(intHeaderRowFrom).Cells(intI).Value.ToString()
                         strCountingValue3 = strCountingValue3.Replace("/", "-").Replace("년", "-").Replace("월", "-").Replace("일", "-").Replace(".", "-")
                         ' AndAlso keeps CInt from running on a value that is not numeric.
-                        If IsNumeric(fnGetSplit(strCountingValue3, "-")) AndAlso (CInt(fnGetSplit(strCountingValue3, "-")) > 0 And CInt(fnGetSplit(strCountingValue3, "-")) < 32) Then
+                        If IsNumeric(fnGetSplit(strCountingValue3, "-", 0)) AndAlso (CInt(fnGetSplit(strCountingValue3, "-", 0)) > 0 And CInt(fnGetSplit(strCountingValue3, "-", 0)) < 32) Then
                             If intColIndex2 < 0 Then intColIndex2 = intI
                             intColIndex = intI
                         Else

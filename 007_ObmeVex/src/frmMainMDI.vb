@@ -381,6 +381,17 @@ Public Class frmMainMDI
         Member      '로그인 멤버 변경 업데이트
         Sms         '수신된 SMS 
         PhoneCall   '전화 수신 업데이트
+        ' The names each child form's fnFormUpdate reloads on; each is a whole-form update.
+        AllFormUpdate = All
+        DataAll = All
+        frmItemUpdate = All
+        Information = All
+        Left = All
+        LeftList = All
+        List = All
+        ListUpdate = All
+        Update = All
+        UpdateMst = All
     End Enum
 
     Public Sub fnUpdateAllForm(ByVal intFlag As UpdateFlage)

@@ -409,7 +409,7 @@ Public Class frmMenuManager
                         If strTemp = "" Then
                             If Not dgvDetail.Rows(e.RowIndex).IsNewRow Then
 
-                                If mdCommonFunction.fnMessageBox(DF.MessageType.AskDelete) Then
+                                If mdCommonFunction.fnMessageBox(DF.MessageType.AskDelete, "") Then
                                     dgvDetail.Rows.RemoveAt(e.RowIndex)
                                 Else
                                     .Cells(e.ColumnIndex).Value = strBeginText

@@ -414,7 +414,7 @@ Partial Public Class frmMenuManager2
             Dim dtDoDate As String = dtpSearchDoDate.fnGetStartDate
             If fnSave() Then
                 '메세지 출력 및 로그
-                DF.fnShowMsg()
+                DF.fnShowMsg(DF.MessageList.MsgSave)
                 ' The work log is written only when the save succeeds.
                 FUNC_REPORT.fnAddWorking(Me.Text, FUNC_REPORT.WorkingLogDiv.Insert, dtDoDate & "")
                 ' The list is reloaded after a successful save so it shows the stored data.

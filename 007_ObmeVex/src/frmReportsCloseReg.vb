@@ -605,7 +605,7 @@ Public Class frmReportsCloseReg
                 ' selected amount must be current.
                 logWhere = dtpDate.fnGetStartDate & "/" & dtpDate.fnGetEndDate & "/" & VAR_COMPANY_TITLE & "/" & lblSum.Text
 
-                fnShowMsg()
+                fnShowMsg(MessageList.MsgSave)
                 fnAddWorking(Me.Text, WorkingLogDiv.Insert, logWhere + "")
                 Me.DialogResult = Windows.Forms.DialogResult.OK
                 Me.Close()

@@ -1108,6 +1108,26 @@ Module mdCommonFunction
     Public Function fnMessageBox(ByVal MsgType As DF.MessageType, ByVal strAddMessage As String) As Boolean
         Return DF.fnMessageBox(MsgType, strAddMessage, VAR_PROGRAM_TITLE)
     End Function
+
+    ' FUNC_REPORT lives in LandeTra; without these the project-wide Imports Quariza.DF would hand the
+    ' unqualified fnErrorReport calls of this program to DF's own fnErrorReport.
+    Public Sub fnErrorReport(ByVal ex As Exception)
+        FUNC_REPORT.fnErrorReport(ex)
+    End Sub
+    Public Sub fnErrorReport(ByVal strSender As String, ByVal ex As Exception)
+        FUNC_REPORT.fnErrorReport(strSender, ex)
+    End Sub
+    Public Sub fnErrorReport(ByVal strSender As String, ByVal ex As Exception, ByVal strEtcMemo As String)
+        FUNC_REPORT.fnErrorReport(strSender, ex, strEtcMemo)
+    End Sub
+    Public Sub fnErrorReport(ByVal strSender As String, ByVal strExMessage As String, ByVal strExTrann As String, ByVal strEtcMemo As String)
+        FUNC_REPORT.fnErrorReport(strSender, strExMessage, strExTrann, strEtcMemo)
+    End Sub
+
+    ''' <summary>The message kinds frmEstimateRegByExcel names; each carries DF.MessageType's value.</summary>
+    Public Enum gsMessageType
+        Exclamation = DF.MessageType.MsgEtcExclamation
+    End Enum
 #End Region
 
 #Region " List Size "

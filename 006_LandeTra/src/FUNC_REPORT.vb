@@ -6,7 +6,7 @@ Imports LandeTra
 ''' <summary>
 ''' Error reporting and user activity logging. Both go to the central database.
 ''' </summary>
-Module FUNC_REPORT
+Public Module FUNC_REPORT
     ''' <summary>
     '''  에러리포트 전송
     ''' </summary>

@@ -1,0 +1,22 @@
+Imports Xunit
+
+''' <summary>
+''' DF's formatting of business numbers and allergen codes, as the order and label screens show them.
+''' </summary>
+Public Class FormattingTests
+
+    <Fact>
+    Public Sub BusinessNumberAndAllergenCodesAreFormatted()
+        ' A business number is grouped 3-2-5 whatever it is typed with; a 13-digit number 6-7.
+        Assert.Equal("123-45-67890", DF.fnFormatCompanyNO("123 45 67890"))
+        Assert.Equal("123-45", DF.fnFormatCompanyNO("12345"))
+        Assert.Equal("123456-1234567", DF.fnFormatCompanyNO("1234561234567"))
+        Assert.Equal("", DF.fnFormatCompanyNO("없음"))
+
+        ' Allergen codes come out once each, in table order, and code 1 is not read inside 10.
+        Assert.Equal("1.난류,10.돼지고기", DF.fnFormatAlg("10, 1,1"))
+        Assert.Equal("5.대두,6.밀", DF.fnFormatAlg(".6.5."))
+        Assert.Equal("", DF.fnFormatAlg("99"))
+    End Sub
+
+End Class
