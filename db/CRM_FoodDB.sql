@@ -167,3 +167,32 @@ END//
 
 DELIMITER ;
 -- ================================================================ end of note box
+
+-- ================================================================ list column sizes (004_Quariza frmVistaListSize: issue 14)
+USE CRM_FoodDB;
+DELIMITER //
+
+-- One column of a saved layout (frmVistaListSize OK), replacing the one saved before; returns 1.
+CREATE OR REPLACE PROCEDURE USP_Cfg_ListSize_SAVE(IN CompanyKey VARCHAR(36), IN Key1 VARCHAR(50), IN Key2 VARCHAR(50),
+  IN Key3 VARCHAR(50), IN FormName VARCHAR(100), IN ListName VARCHAR(100), IN ColumnName VARCHAR(100), IN ColumnWidth INT,
+  IN DisplayIndex INT, IN ShowTF TINYINT(1), IN FrozenTF TINYINT(1))
+BEGIN
+  REPLACE INTO TB_Cfg_ListSize (CompanyKey, Key1, Key2, Key3, FormName, ListName, ColumnName, ColumnWidth, DisplayIndex, ShowTF, FrozenTF)
+  VALUES (CompanyKey, IFNULL(Key1, ''), IFNULL(Key2, ''), IFNULL(Key3, ''), FormName, IFNULL(ListName, ''), ColumnName,
+          IFNULL(ColumnWidth, 0), IFNULL(DisplayIndex, 0), IFNULL(ShowTF, 1), IFNULL(FrozenTF, 0));
+  SELECT 1 AS Result;
+END//
+
+-- The saved layout of one list of a form (frmVistaListSize reset); ListName NULL removes every list of the form.
+CREATE OR REPLACE PROCEDURE USP_Cfg_ListSize_DELETE(IN CompanyKey VARCHAR(36), IN Key1 VARCHAR(50), IN Key2 VARCHAR(50),
+  IN Key3 VARCHAR(50), IN FormName VARCHAR(100), IN ListName VARCHAR(100))
+BEGIN
+  DELETE FROM TB_Cfg_ListSize
+   WHERE TB_Cfg_ListSize.CompanyKey = CompanyKey AND TB_Cfg_ListSize.Key1 = IFNULL(Key1, '')
+     AND TB_Cfg_ListSize.Key2 = IFNULL(Key2, '') AND TB_Cfg_ListSize.Key3 = IFNULL(Key3, '')
+     AND TB_Cfg_ListSize.FormName = FormName AND (ListName IS NULL OR TB_Cfg_ListSize.ListName = ListName);
+  SELECT ROW_COUNT() AS Result;
+END//
+
+DELIMITER ;
+-- ================================================================ end of list column sizes

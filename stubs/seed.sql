@@ -24,3 +24,15 @@ VALUES (2, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 2, 'demo2', MD5('demo1234'), 
 USE CRM_FoodAdDB;
 REPLACE INTO TB_CisoCfg (CisoCfgIdx, CisoPSKey, CisoMSIP, CisoMSPort) VALUES (1, 'NotePushKey2026', '127.0.0.1', 14350);
 -- ================================================================ end of note box
+
+-- ================================================================ SMS, top-up and service-fee dialogs (Quariza: issue 15)
+-- The seed company's account with the vendor's services: no identity check on record, no sender number, no SMS
+-- balance, the service fee paid up to the end of 2026. The vendor's bank account for transfers, and one notice.
+USE PJ_PublicServiceDB;
+REPLACE INTO TB_Company_Service (CompanyKey, CompanyTitle, EmpName, EmpMobile, ProgramCodeMain, SmsCharge, PriceService, LimitDate)
+VALUES ('0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', '두탑 샘플급식', '홍길동', '01012345678', 'ObmeVex', 0, 30000, '2026-12-31');
+REPLACE INTO TB_Brinetec_Bank (BankIdx, BankTitle, BankNumber, BankName) VALUES (1, '예시은행', '000-000000-00-000', '예시상사');
+USE CO_CALROFEN;
+REPLACE INTO CS_NOTICE (NoticeKey, ProgramCode, NoticeTF, NoticeTitle, NoticeContents, RegDate)
+VALUES (1, 'ObmeVex', 1, '문자 발송 안내', '문자를 보내려면 발신번호 관리에서 본인 확인과 발신번호 등록을 먼저 하여 주세요.', '2026-12-01');
+-- ================================================================ end of SMS, top-up and service-fee dialogs

@@ -6,8 +6,8 @@ namespace AxWellaRio.Tests
     public class AxMITEZOBaseOpenApiTests
     {
         /// <summary>
-        /// The wrapper on a shown form, as a caller places it: without Windows COM the control is
-        /// never created, so ocx stays null and a call throws InvalidActiveXStateException.
+        /// The wrapper placed on a form as a caller does: without Windows COM the control is never
+        /// created, so ocx stays null and a call throws InvalidActiveXStateException.
         /// </summary>
         [Fact]
         public void CallsThrowWhileNoControlIsAttached()
@@ -18,7 +18,6 @@ namespace AxWellaRio.Tests
                 ((System.ComponentModel.ISupportInitialize)ax).BeginInit();
                 form.Controls.Add(ax);
                 ((System.ComponentModel.ISupportInitialize)ax).EndInit();
-                form.Show();
                 Assert.Throws<AxHost.InvalidActiveXStateException>(() => ax.ConnectServer("127.0.0.1", "5038", "user", "password"));
             }
         }

@@ -385,17 +385,29 @@ namespace WellaRio
         /// _DLGUBaseOpenApiEvents_EventProvider (named by ComEventInterface on
         /// _DLGUBaseOpenApiEvents_Event).
         /// </summary>
+        [method: global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType = global::System.Runtime.CompilerServices.MethodCodeType.Runtime)]
         public virtual extern event WellaRio._DLGUBaseOpenApiEvents_ReadyStateChangeEventHandler ReadyStateChange;
+        [method: global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType = global::System.Runtime.CompilerServices.MethodCodeType.Runtime)]
         public virtual extern event WellaRio._DLGUBaseOpenApiEvents_SendRingEventEventHandler SendRingEvent;
+        [method: global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType = global::System.Runtime.CompilerServices.MethodCodeType.Runtime)]
         public virtual extern event WellaRio._DLGUBaseOpenApiEvents_SendChannelListEventEventHandler SendChannelListEvent;
+        [method: global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType = global::System.Runtime.CompilerServices.MethodCodeType.Runtime)]
         public virtual extern event WellaRio._DLGUBaseOpenApiEvents_SendChannelOutEventEventHandler SendChannelOutEvent;
+        [method: global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType = global::System.Runtime.CompilerServices.MethodCodeType.Runtime)]
         public virtual extern event WellaRio._DLGUBaseOpenApiEvents_SendNetworkErrorEventEventHandler SendNetworkErrorEvent;
+        [method: global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType = global::System.Runtime.CompilerServices.MethodCodeType.Runtime)]
         public virtual extern event WellaRio._DLGUBaseOpenApiEvents_SendLoginResultEventEventHandler SendLoginResultEvent;
+        [method: global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType = global::System.Runtime.CompilerServices.MethodCodeType.Runtime)]
         public virtual extern event WellaRio._DLGUBaseOpenApiEvents_SendCommandResultEventEventHandler SendCommandResultEvent;
+        [method: global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType = global::System.Runtime.CompilerServices.MethodCodeType.Runtime)]
         public virtual extern event WellaRio._DLGUBaseOpenApiEvents_SendEtcEventEventHandler SendEtcEvent;
+        [method: global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType = global::System.Runtime.CompilerServices.MethodCodeType.Runtime)]
         public virtual extern event WellaRio._DLGUBaseOpenApiEvents_SendSMSEventEventHandler SendSMSEvent;
+        [method: global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType = global::System.Runtime.CompilerServices.MethodCodeType.Runtime)]
         public virtual extern event WellaRio._DLGUBaseOpenApiEvents_SendPeerMsgEventEventHandler SendPeerMsgEvent;
+        [method: global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType = global::System.Runtime.CompilerServices.MethodCodeType.Runtime)]
         public virtual extern event WellaRio._DLGUBaseOpenApiEvents_SendDtmfEventEventHandler SendDtmfEvent;
+        [method: global::System.Runtime.CompilerServices.MethodImpl(global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType = global::System.Runtime.CompilerServices.MethodCodeType.Runtime)]
         public virtual extern event WellaRio._DLGUBaseOpenApiEvents_SendCmdErrorEventEventHandler SendCmdErrorEvent;
     }
 }

@@ -393,7 +393,7 @@ Partial Public Class DF
         Dim strResult As String = ""
 
         Try
-            Dim shortUrlRequest As HttpWebRequest = WebRequest.Create("https://openapi.naver.com/v1/util/shorturl")
+            Dim shortUrlRequest As HttpWebRequest = WebRequest.Create(If(System.Configuration.ConfigurationManager.AppSettings("ShortUrlApi"), "https://openapi.naver.com/v1/util/shorturl"))
             shortUrlRequest.Headers.Add("X-Naver-Client-Id", "YOUR_CLIENT_ID")
             shortUrlRequest.Headers.Add("X-Naver-Client-Secret", "YOUR_CLIENT_SECRET")
             shortUrlRequest.Method = "POST"

@@ -24,6 +24,13 @@ Public Class DF_EMAIL
                                                 Optional ByVal strToAdd As String = "",
                                                 Optional ByVal blnEnableSsl As Boolean = True) As String
         Dim strResult As String = "성공"
+        ' A setting points the mail server at this machine (appSettings SmtpHost, SmtpPort, SmtpEnableSsl: a local
+        ' SMTP sink); without it the caller's server is used.
+        If System.Configuration.ConfigurationManager.AppSettings("SmtpHost") IsNot Nothing Then
+            strPopServerURL = System.Configuration.ConfigurationManager.AppSettings("SmtpHost")
+            intPort = CInt(If(System.Configuration.ConfigurationManager.AppSettings("SmtpPort"), intPort.ToString))
+            blnEnableSsl = CBool(If(System.Configuration.ConfigurationManager.AppSettings("SmtpEnableSsl"), blnEnableSsl.ToString))
+        End If
         Try
             ' The CDO route gets every argument unchanged, including blnEnableSsl.
             If intPort = 465 Then   ' CDO 이용

@@ -114,7 +114,7 @@ Public Class DF_SMS
             Dim strBuffer As String = ""
             Dim strHash As String = ""
             strHash = DF.fnReturnWebMD5("CISO" & strCompanyKey & "HASH_SALT_PLACEHOLDER")
-            strBuffer = "http://203.0.113.10/Service/OkName/OkNameReq.asp?ProgramDiv=CISO" _
+            strBuffer = "http://" & If(System.Configuration.ConfigurationManager.AppSettings("SmsServiceHost"), "203.0.113.10") & "/Service/OkName/OkNameReq.asp?ProgramDiv=CISO" _
                         & "&CompanyKey=" & strCompanyKey _
                         & "&hash=" & strHash
             If strProgramTitle.Length = 0 Then strProgramTitle = "시소이드"
@@ -159,7 +159,7 @@ Public Class DF_SMS
         fnSmsArs = False
         Try
             Dim myclient As New System.Net.WebClient
-            Dim val As String = myclient.DownloadString("http://203.0.113.10/Service/ARS/ArsRequest.aspx?AuthPhone=" & strPhoneNumber & "&AuthNum=" & strAuthNum)
+            Dim val As String = myclient.DownloadString("http://" & If(System.Configuration.ConfigurationManager.AppSettings("SmsServiceHost"), "203.0.113.10") & "/Service/ARS/ArsRequest.aspx?AuthPhone=" & strPhoneNumber & "&AuthNum=" & strAuthNum)
             If InStr(val, "FWD_OK") > 0 Then
                 Return True
             End If

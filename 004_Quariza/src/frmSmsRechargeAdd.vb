@@ -126,9 +126,9 @@ Public Class frmSmsRechargeAdd
                 ' The hash covers the company key and the new pay key, and the same hash and
                 ' PayKey go into both the pay and cancel URLs, so both refer to this one request.
                 strHash = fnReturnWebMD5("CISO" + strCompanyKey + intPayKey.ToString + "HASH_SALT_PLACEHOLDER")
-                strRedirect_PayUrl = "http://pay.example/Service/PG/PayReq.asp?ProgramDiv=CISO&PayDiv=CISO&Hash=" + strHash + _
+                strRedirect_PayUrl = "http://" + If(System.Configuration.ConfigurationManager.AppSettings("PayHost"), "pay.example") + "/Service/PG/PayReq.asp?ProgramDiv=CISO&PayDiv=CISO&Hash=" + strHash + _
                     "&PayKey=" + intPayKey.ToString
-                strCancel_PayUrl = "http://paycancel.example/Service/PG/PayReq.asp?ProgramDiv=CISO&PayDiv=CISO&Hash=" + strHash + _
+                strCancel_PayUrl = "http://" + If(System.Configuration.ConfigurationManager.AppSettings("PayCancelHost"), "paycancel.example") + "/Service/PG/PayReq.asp?ProgramDiv=CISO&PayDiv=CISO&Hash=" + strHash + _
                     "&PayKey=" + intPayKey.ToString
 
                 ' This title is used only in the payment window caption.

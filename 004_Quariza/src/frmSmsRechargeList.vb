@@ -172,7 +172,7 @@ Public Class frmSmsRechargeList
 
             strHash = DF.fnReturnWebMD5("BRINETEC" & strCompanyKey & intPayIdx & "PAY_HASH_SALT")
 
-            strPayUrl = "http://www.payment.example/Service/PG/PayReq.asp?ProgramDiv=BRINETEC&PayDiv=BRINETEC&Hash=" & strHash & "&PayKey=" & intPayIdx
+            strPayUrl = "http://" & If(System.Configuration.ConfigurationManager.AppSettings("PaymentHost"), "www.payment.example") & "/Service/PG/PayReq.asp?ProgramDiv=BRINETEC&PayDiv=BRINETEC&Hash=" & strHash & "&PayKey=" & intPayIdx
 
             If strProgramTitle.Length = 0 Then strProgramTitle = "예제프로그램"
 
@@ -201,10 +201,10 @@ Public Class frmSmsRechargeList
 
             If strTid.Length > 0 Then
                 If dtPayDate < "2016-11-18" Then ' 이전 데이터를 이행하는 영수증 파일의 경우
-                    strReceiptUrl = "http://pgweb.dacom.net/pg/wmp/etc/jsp/Receipt_Link.jsp?mertid=OLD_MERCHANT_ID&tid=" & _
+                    strReceiptUrl = "http://" & If(System.Configuration.ConfigurationManager.AppSettings("PgReceiptHost"), "pgweb.dacom.net") & "/pg/wmp/etc/jsp/Receipt_Link.jsp?mertid=OLD_MERCHANT_ID&tid=" & _
                                         strTid & "&authdata=" & DF.fnReturnWebMD5("OLD_MERCHANT_ID" & strTid & "OLD_MERCHANT_KEY")
                 Else ' 이후 날짜의 영수증 파일의 경우
-                    strReceiptUrl = "http://pgweb.dacom.net/pg/wmp/etc/jsp/Receipt_Link.jsp?mertid=MERCHANT_ID&tid=" & _
+                    strReceiptUrl = "http://" & If(System.Configuration.ConfigurationManager.AppSettings("PgReceiptHost"), "pgweb.dacom.net") & "/pg/wmp/etc/jsp/Receipt_Link.jsp?mertid=MERCHANT_ID&tid=" & _
                                         strTid & "&authdata=" & DF.fnReturnWebMD5("MERCHANT_ID" & strTid & "MERCHANT_KEY")
                 End If
 

@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 
 ''' <summary>
-''' Column layout of a VistaGrid or VistaList, saved in the database per company, keys and form
+''' Column layout of a VistaGrid or VistaList, saved in the database per company, keys, form and list
 ''' (the rows USP_Cfg_ListSize_Select reads back: ColumnName, ColumnWidth, DisplayIndex, ShowTF,
 ''' FrozenTF). OK: the edited layout is saved and the caller reloads it. Yes: the saved layout is
 ''' removed, so the designer's layout applies again from the next load.
@@ -14,10 +14,12 @@ Public Class frmVistaListSize
     Private strKey1 As String = ""
     Private strKey2 As String = ""
     Private strKey3 As String = ""
+    Private strListName As String = ""
     Private dtColumns As New DataTable
 
     Public Sub New(ByVal dgvOwner As VistaGrid, ByVal FindForm As String, ByVal ConnectionString As String, ByVal CompanyKey As String, ByVal Key1 As String, ByVal Key2 As String, ByVal Key3 As String)
         Me.New(FindForm, ConnectionString, CompanyKey, Key1, Key2, Key3)
+        strListName = dgvOwner.Name
         For Each col As DataGridViewColumn In dgvOwner.Columns
             ' Columns without a header of their own are not laid out by the grid (see
             ' VistaGrid.fnInitListViewColumnSizeDB).
@@ -30,6 +32,7 @@ Public Class frmVistaListSize
 
     Public Sub New(ByVal lvOwner As VistaList, ByVal FindForm As String, ByVal ConnectionString As String, ByVal CompanyKey As String, ByVal Key1 As String, ByVal Key2 As String, ByVal Key3 As String)
         Me.New(FindForm, ConnectionString, CompanyKey, Key1, Key2, Key3)
+        strListName = lvOwner.Name
         For Each col As ColumnHeader In lvOwner.Columns
             ' A list column is hidden by width 0.
             dtColumns.Rows.Add(col.Name, col.Text, col.Width > 0, col.Width, col.DisplayIndex, False)
@@ -71,6 +74,7 @@ Public Class frmVistaListSize
                                        New SqlParameter("@Key2", strKey2),
                                        New SqlParameter("@Key3", strKey3),
                                        New SqlParameter("@FormName", strFindForm),
+                                       New SqlParameter("@ListName", strListName),
                                        New SqlParameter("@ColumnName", dr("ColumnName")),
                                        New SqlParameter("@ColumnWidth", dr("ColumnWidth")),
                                        New SqlParameter("@DisplayIndex", dr("DisplayIndex")),
@@ -91,7 +95,8 @@ Public Class frmVistaListSize
                                    New SqlParameter("@Key1", strKey1),
                                    New SqlParameter("@Key2", strKey2),
                                    New SqlParameter("@Key3", strKey3),
-                                   New SqlParameter("@FormName", strFindForm))
+                                   New SqlParameter("@FormName", strFindForm),
+                                   New SqlParameter("@ListName", strListName))
             Me.DialogResult = DialogResult.Yes
             Me.Close()
         Catch ex As Exception

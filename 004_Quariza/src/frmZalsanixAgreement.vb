@@ -32,18 +32,18 @@ Public Class frmZalsanixAgreement
     End Sub
 
     Private Sub btnViewAgree_Click(sender As System.Object, e As System.EventArgs) Handles btnViewAgree.Click
-        Dim fm As New frmWebView("이용약관", "http://www.terms-host.example/Service/Agreement/agree.html", Me.Icon, False)
+        Dim fm As New frmWebView("이용약관", "http://" & If(System.Configuration.ConfigurationManager.AppSettings("TermsHost"), "www.terms-host.example") & "/Service/Agreement/agree.html", Me.Icon, False)
         ' Shown modally, so this form waits until the viewer closes.
         fm.ShowDialog()
     End Sub
 
     Private Sub btnViewPolicy_Click(sender As System.Object, e As System.EventArgs) Handles btnViewPolicy.Click
-        Dim fm As New frmWebView("개인정보취급방침", "http://www.terms-host.example/Service/Agreement/policy.html", Me.Icon, False)
+        Dim fm As New frmWebView("개인정보취급방침", "http://" & If(System.Configuration.ConfigurationManager.AppSettings("TermsHost"), "www.terms-host.example") & "/Service/Agreement/policy.html", Me.Icon, False)
         fm.ShowDialog()
     End Sub
 
     Private Sub btnViewSpamDeny_Click(sender As System.Object, e As System.EventArgs) Handles btnViewSpamDeny.Click
-        Dim fm As New frmWebView("불법스팸방지안내", "http://www.terms-host.example/Service/Agreement/spamdeny.html", Me.Icon, False)
+        Dim fm As New frmWebView("불법스팸방지안내", "http://" & If(System.Configuration.ConfigurationManager.AppSettings("TermsHost"), "www.terms-host.example") & "/Service/Agreement/spamdeny.html", Me.Icon, False)
         fm.ShowDialog()
     End Sub
 

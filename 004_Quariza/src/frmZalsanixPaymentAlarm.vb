@@ -60,7 +60,7 @@ Public Class frmZalsanixPaymentAlarm
             Dim strMd5 As String = ""
             Dim strUrl As String = ""
             strMd5 = DF.fnReturnWebMD5("BRINETEC" + strCompanyKey + "YOUR_HASH_SALT")
-            strUrl = "http://www.payment-service.example/Service/PG/PayReq.asp?ProgramDiv=ERP&PayDiv=CISOSVC&Hash=" + strMd5 + "&CompanyKey=" + strCompanyKey
+            strUrl = "http://" + If(System.Configuration.ConfigurationManager.AppSettings("PaymentServiceHost"), "www.payment-service.example") + "/Service/PG/PayReq.asp?ProgramDiv=ERP&PayDiv=CISOSVC&Hash=" + strMd5 + "&CompanyKey=" + strCompanyKey
             Dim fm As New frmWebView("두손ERP 전자결제", strUrl, Me.Icon, True)
             Dim dlg = fm.ShowDialog
             If dlg = Windows.Forms.DialogResult.Cancel Then

@@ -60,7 +60,7 @@ Module MAIN
                 Dim ds As DataSet
                 ds = New DataSet("UpdateList")
                 Dim ProjectCode As String = ""
-                ds.ReadXml("http://updates.example/Service/UpdateList/ProgramList.xml")
+                ds.ReadXml(PROGRAM_LIST_ADDRESS)
                 For Each row As DataRow In ds.Tables("Project").Rows
                     ProjectCode = row("ProgramCode").ToString
                     If ProjectCode = "VitaminCrm2" Then ProjectCode = "VitaminCrm"

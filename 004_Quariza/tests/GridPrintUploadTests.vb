@@ -1,0 +1,228 @@
+Imports System.Drawing.Printing
+Imports System.IO
+Imports System.Net
+Imports System.Windows.Forms
+Imports LandeTra
+Imports Xunit
+
+''' <summary>
+''' Quariza's grid dialogs, column layout, list printing and upload, driven as 007's screens drive them, on the
+''' Xvfb display against the stand-ins (stubs/start.sh, stubs/file-server/start.sh, stubs/printer/setup.sh).
+''' </summary>
+Public Class GridPrintUploadTests
+
+    Private Const CompanyKey As String = "0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01"
+
+    ''' <summary>
+    ''' A VistaGrid whose keys and header clicks the test makes, as the user does.
+    ''' </summary>
+    Private Class UserGrid
+        Inherits Quariza.VistaGrid
+
+        Public Sub PressKeys(ByVal keyData As Keys)
+            OnKeyDown(New KeyEventArgs(keyData))
+        End Sub
+
+        Public Sub ClickHeader(ByVal intColumnIndex As Integer)
+            OnColumnHeaderMouseClick(New DataGridViewCellMouseEventArgs(intColumnIndex, -1, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)))
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' Answers the windows a job opens: every 100 ms each visible form not yet answered is offered to the
+    ''' handler, which gives back what to do with it (Nothing: not its form).
+    ''' </summary>
+    Private NotInheritable Class DialogAnswerer
+        Implements IDisposable
+
+        Private WithEvents tmrWatch As New Timer With {.Interval = 100}
+        Private ReadOnly fnAnswer As Func(Of Form, Action)
+        Private ReadOnly lstAnswered As New List(Of Form)
+
+        Public Sub New(ByVal answer As Func(Of Form, Action))
+            fnAnswer = answer
+            tmrWatch.Start()
+        End Sub
+
+        Private Sub tmrWatch_Tick(sender As Object, e As EventArgs) Handles tmrWatch.Tick
+            For Each frm As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                If frm.Visible AndAlso Not lstAnswered.Contains(frm) Then
+                    Dim actAnswer As Action = fnAnswer(frm)
+                    If actAnswer IsNot Nothing Then
+                        lstAnswered.Add(frm)
+                        actAnswer()
+                    End If
+                End If
+            Next
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            tmrWatch.Dispose()
+        End Sub
+    End Class
+
+    Private Shared Function fnControl(Of T As Control)(ByVal frm As Form, ByVal strName As String) As T
+        Return CType(frm.Controls.Find(strName, True)(0), T)
+    End Function
+
+    Private Shared Function fnGoodsGrid(ByVal frmHost As Form) As UserGrid
+        Dim dgv As New UserGrid With {.Name = "dgvGoods", .Dock = DockStyle.Fill, .AutoGenerateColumns = False}
+        frmHost.Controls.Add(dgv)
+        dgv.fnSetColumnSizeSaveXMLTF = False
+        dgv.fnColumnsAddCheckBox("SelectTF", "선택")
+        dgv.fnColumnsAddTextBox("GoodsName", "품명", 150, pReadOnly:=False)
+        dgv.fnColumnsAddTextBox("Unit", "단위", 80, pReadOnly:=False)
+        dgv.fnColumnsAddTextBox("Price", "단가", 100)
+        Return dgv
+    End Function
+
+    Private Shared Function fnGoods(ByVal intCount As Integer) As DataTable
+        Dim dt As New DataTable
+        dt.Columns.Add("SelectTF", GetType(Boolean))
+        dt.Columns.Add("GoodsName")
+        dt.Columns.Add("Unit")
+        dt.Columns.Add("Price")
+        Dim aryNames As String() = {"배추", "무", "양파", "배추김치"}
+        For i As Integer = 0 To intCount - 1
+            dt.Rows.Add(False, aryNames(i Mod 4) & If(i < 4, "", " " & i.ToString), If(i Mod 2 = 0, "kg", "box"), ((i + 1) * 100).ToString)
+        Next
+        Return dt
+    End Function
+
+    Private Shared Function fnNames(ByVal dgv As DataGridView, ByVal blnVisibleOnly As Boolean) As String()
+        Return dgv.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow AndAlso (r.Visible OrElse Not blnVisibleOnly)).Select(Function(r) r.Cells("GoodsName").Value.ToString).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub GridIsSearchedFilteredAndReplacedThroughItsDialogs()
+        Using frmHost As New Form With {.Name = "frmGoodsSearch", .Size = New Size(600, 300)}
+            Dim dgv As UserGrid = fnGoodsGrid(frmHost)
+            dgv.fnUseFilterTF = True
+            dgv.DataSource = fnGoods(4)
+            frmHost.Show()
+
+            ' Ctrl+F: "다음" moves the cursor to the next cell holding the keyword.
+            dgv.PressKeys(Keys.Control Or Keys.F)
+            fnControl(Of TextBox)(dgv.frmFind, "txtKeyword").Text = "양파"
+            fnControl(Of Button)(dgv.frmFind, "btnNext").PerformClick()
+            Assert.Equal(2, dgv.CurrentCell.RowIndex)
+            Assert.Equal(dgv.Columns("GoodsName").Index, dgv.CurrentCell.ColumnIndex)
+            dgv.frmFind.Close()
+
+            ' A click on the unit header opens its value filter: "box" unticked leaves the kg rows.
+            dgv.ClickHeader(dgv.Columns("Unit").Index)
+            Dim frmFilter As Quariza.frmVistaGridFilter = Application.OpenForms.OfType(Of Quariza.frmVistaGridFilter)().Single()
+            fnControl(Of ListView)(frmFilter, "lvList").Items.Cast(Of ListViewItem)().Single(Function(item) item.Text = "box").Checked = False
+            fnControl(Of Button)(frmFilter, "btnOK").PerformClick()
+            Assert.Equal({"배추", "양파"}, fnNames(dgv, True))
+
+            ' Ctrl+H: "배추" becomes "알배추" in the ticked name column, hidden rows too; the count is told in a box.
+            Using New DialogAnswerer(Function(frm) If(TypeOf frm Is Quariza.frmVistaGridReplace, Nothing, Sub() frm.DialogResult = DialogResult.OK))
+                dgv.PressKeys(Keys.Control Or Keys.H)
+                Dim dgvColumns As DataGridView = fnControl(Of DataGridView)(dgv.frmReplace, "dgvSize")
+                dgvColumns.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells("ColumnName").Value = "GoodsName").Cells("SelectTF").Value = True
+                fnControl(Of TextBox)(dgv.frmReplace, "txtFrom").Text = "배추"
+                fnControl(Of TextBox)(dgv.frmReplace, "txtTo").Text = "알배추"
+                fnControl(Of Button)(dgv.frmReplace, "btnReplace").PerformClick()
+            End Using
+            Assert.Equal({"알배추", "무", "양파", "알배추김치"}, fnNames(dgv, False))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ColumnLayoutSavedInItsDialogIsRestoredOnTheNextLoad()
+        ' 007's fnListSizeLoad: the layout of the company, user and member keys for this form and grid.
+        Dim strConnection As String = VARS_DBCONNECT.ConnectionStringFood()
+        Using frmHost As New Form With {.Name = "frmQuarizaLayoutTest"}
+            Dim dgv As UserGrid = fnGoodsGrid(frmHost)
+            frmHost.Show()
+            dgv.fnInitListViewColumnSizeDB(frmHost.Name, strConnection, CompanyKey, "1", "1", "")
+
+            ' The menu's "컬럼설정" opens frmVistaListSize; the user widens the name, hides the unit, saves.
+            Using New DialogAnswerer(Function(frm) If(TypeOf frm IsNot Quariza.frmVistaListSize, Nothing,
+                Sub()
+                    Dim dgvColumns As DataGridView = fnControl(Of DataGridView)(frm, "dgvColumns")
+                    For Each dgvRow As DataGridViewRow In dgvColumns.Rows
+                        If dgvRow.Cells("colHeaderText").Value = "품명" Then dgvRow.Cells("colColumnWidth").Value = 222
+                        dgvRow.Cells("colShowTF").Value = dgvRow.Cells("colHeaderText").Value <> "단위"
+                    Next
+                    fnControl(Of Button)(frm, "btnSave").PerformClick()
+                End Sub))
+                dgv.ContextMenuStrip.Items.Cast(Of ToolStripItem)().Single(Function(item) item.Text = "컬럼설정").PerformClick()
+            End Using
+        End Using
+
+        Using frmHost As New Form With {.Name = "frmQuarizaLayoutTest"}
+            Dim dgv As UserGrid = fnGoodsGrid(frmHost)
+            frmHost.Show()
+            dgv.fnInitListViewColumnSizeDB(frmHost.Name, strConnection, CompanyKey, "1", "1", "")
+            Assert.Equal(222, dgv.Columns("GoodsName").Width)
+            Assert.False(dgv.Columns("Unit").Visible)
+            Assert.True(dgv.Columns("Price").Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GridPrintedThroughItsSettingsDialogPreviewsEveryPage()
+        Using frmHost As New Form With {.Name = "frmPayment"}
+            Dim dgv As UserGrid = fnGoodsGrid(frmHost)
+            dgv.DataSource = fnGoods(120)
+            frmHost.Show()
+
+            ' As 007's list screens print: the settings dialog (all rows, not only the ticked ones), then the preview, whose pages are
+            ' counted by printing its document once more through a preview controller.
+            Dim prnGrid As New Quariza.DF_DATAGRID_PRINT2(frmHost.Name, dgv, "식자재 목록", "기준일 : 2026년12월1일~2026년12월15일", "", "", "", True, "", "", "출력일:2026년 12월 15일", 6.0F, 7.0F, True, "", 1, 0, "-1", "", "")
+            Dim intPages As Integer = 0
+            Using New DialogAnswerer(Function(frm)
+                                         If TypeOf frm Is Quariza.frmPrintConfig Then
+                                             Return Sub()
+                                                        fnControl(Of RadioButton)(frm, "rdoAll").Checked = True
+                                                        fnControl(Of Button)(frm, "btnOk").PerformClick()
+                                                    End Sub
+                                         End If
+                                         If TypeOf frm IsNot PrintPreviewDialog Then Return Nothing
+                                         Return Sub()
+                                                    Dim pd As PrintDocument = CType(frm, PrintPreviewDialog).Document
+                                                    Dim ppc As New PreviewPrintController
+                                                    pd.PrintController = ppc
+                                                    pd.Print()
+                                                    intPages = ppc.GetPreviewPageInfo().Length
+                                                    frm.Close()
+                                                End Sub
+                                     End Function)
+                prnGrid.fnPrintDocument(True)
+            End Using
+
+            ' 120 rows of 6 mm on landscape A4 under a title block: five pages, each numbered "n / 5".
+            Assert.Equal(5, intPages)
+            Assert.Equal(intPages, prnGrid.fnGetPageCount)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PictureUploadedThroughTheUploadDialogIsListedAndServed()
+        Dim strLocal As String = Path.Combine(Path.GetTempPath(), "Goods_" & Guid.NewGuid.ToString("N") & ".jpg")
+        Dim bytPicture As Byte() = Enumerable.Range(0, 50000).Select(Function(i) CByte(i Mod 251)).ToArray()
+        File.WriteAllBytes(strLocal, bytPicture)
+        Dim strRemote As String = CompanyKey & "/4/" & Path.GetFileName(strLocal)
+
+        ' As frmGoodsSearch saves a product picture: the list of (local file, {server path, done}).
+        Dim aryFiles As New ArrayList From {New Quariza.MyCode(strLocal, {strRemote, False, ""})}
+        Dim frmUpload As New Quariza.frmUploadFile(aryFiles, VARS_DBCONNECT.ftpHostNameWEB, VARS_DBCONNECT.ftpUserNameWEB, VARS_DBCONNECT.ftpPasswordWEB, VARS_DBCONNECT.ftpPortWEB, "/service/weldero/goods/", "A")
+        Assert.Equal(DialogResult.OK, frmUpload.ShowDialog())
+        Assert.True(CBool(Quariza.MyCode.fnCtype(aryFiles(0))(1)))
+
+        Dim ftpList As FtpWebRequest = CType(WebRequest.Create("ftp://" & VARS_DBCONNECT.ftpHostNameWEB & ":" & VARS_DBCONNECT.ftpPortWEB & "/service/weldero/goods/" & CompanyKey & "/4/"), FtpWebRequest)
+        ftpList.Method = WebRequestMethods.Ftp.ListDirectory
+        ftpList.Credentials = New NetworkCredential(VARS_DBCONNECT.ftpUserNameWEB, VARS_DBCONNECT.ftpPasswordWEB)
+        Using rdrList As New StreamReader(ftpList.GetResponse().GetResponseStream())
+            Assert.Contains(Path.GetFileName(strLocal), rdrList.ReadToEnd())
+        End Using
+
+        ' The web host serves the same folder; the screens read pictures back through DF_WEB_DOWNLOADER.
+        Dim strBack As String = strLocal & ".back"
+        Call New Quariza.DF_WEB_DOWNLOADER().fnDownLoad(strBack, "http://127.0.0.1:14380/service/weldero/goods/" & strRemote)
+        Assert.Equal(bytPicture, File.ReadAllBytes(strBack))
+    End Sub
+
+End Class
