@@ -70,7 +70,7 @@ Partial Public Class DF
         Dim data_chck As DataSet
         Try
             data_chck = New DataSet
-            data_chck.ReadXml("http://update-server.example/traffic_check.xml")
+            data_chck.ReadXml(If(System.Configuration.ConfigurationManager.AppSettings("TrafficCheckAddress"), "http://update-server.example/traffic_check.xml"))
 
             If data_chck.Tables("TrafficCheck").Rows(0).Item("value").ToString <> "OK" Then
                 intInit = -4

@@ -11,7 +11,7 @@ Imports System.Net.Security
 
 Partial Public Class DF
     Private Shared strKeyAdd As String = "ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz0123456789ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz0123456789ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz0123456789ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz0123456789ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz0123456789"
-    Private Shared strProgramInfo As String = "http://updates.example/Service/UpdateList/BrinetecProgramList.xml"
+    Private Shared strProgramInfo As String = If(System.Configuration.ConfigurationManager.AppSettings("ProgramInfoAddress"), "http://updates.example/Service/UpdateList/BrinetecProgramList.xml")
 
 #Region " Application Message Controler "
     Public Shared MessageBox As New Quariza.frmMessageBox

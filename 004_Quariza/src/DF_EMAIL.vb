@@ -40,7 +40,9 @@ Public Class DF_EMAIL
             Dim wwwMail As New MailMessage
             With New SmtpClient(strPopServerURL, intPort)
                 .DeliveryMethod = SmtpDeliveryMethod.Network
-                .UseDefaultCredentials = True
+                ' The Credentials set below replace default credentials in any case; Mono refuses True here
+                ' ("Default credentials are not supported"), so False.
+                .UseDefaultCredentials = False
                 .EnableSsl = blnEnableSsl
                 .Credentials = New NetworkCredential(strUserID, strUserPWD)
                 .Port = intPort

@@ -32,7 +32,8 @@ Public Class DF_SMS
         End If
         If blnValidationTF = True Then
             Dim strMmsDiv As String = "S"
-            If CInt(System.Text.Encoding.Default.GetByteCount(strMsgText).ToString) > 80 Then strMmsDiv = "M"
+            ' Bytes in the Korean code page (949), the system default on a Korean Windows; Mono's default is UTF-8.
+            If CInt(System.Text.Encoding.GetEncoding(949).GetByteCount(strMsgText).ToString) > 80 Then strMmsDiv = "M"
             If strMmsFile.Length > 0 Then strMmsDiv = "M"
             Try
                 intReturnValue = DF.fnGetExecProcScalar(False, ConnectString, strMeText, "PJ_PublicServiceDB..USP_SMS_SEND" _

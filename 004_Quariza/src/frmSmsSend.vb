@@ -855,10 +855,11 @@ Public Class frmSmsSend
 
     Private Sub sbContentsLengthCal()
         Try
-            intSmsByteCount = [Default].GetByteCount(txtContents.Text)
+            ' Bytes in the Korean code page (949), the system default on a Korean Windows; Mono's default is UTF-8.
+            intSmsByteCount = GetEncoding(949).GetByteCount(txtContents.Text)
 
             If chkAdverTF.Checked Then
-                ' Under the Korean system code page, which Encoding.Default uses here, the text
+                ' Under the Korean code page, the text
                 ' fnGetAdverFormat adds counts 6 + 2 + 12 + 2 + 12 = 34 bytes: the marker, CRLF,
                 ' the opt-out words, CRLF and the number. Change this constant whenever that
                 ' wording changes.

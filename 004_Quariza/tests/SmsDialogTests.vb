@@ -3,6 +3,10 @@ Imports System.Text.RegularExpressions
 Imports System.Windows.Forms
 Imports Xunit
 
+' Test classes of this assembly answer modal windows by looking at every open form of the process, so they run
+' one after another.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Quariza's SMS, top-up and service-fee dialogs opened as a caller opens them (constructor arguments, then Show),
 ''' against the SQL Server stand-in (stubs/start.sh), each test with a company of its own whose service account
@@ -151,6 +155,18 @@ Public Class SmsDialogTests
 
         Assert.NotEqual(DialogResult.OK, frm.DialogResult)
         Assert.Equal(0, Queued(Now).Rows.Count)
+    End Sub
+
+    ' 80 bytes in the Korean code page (two a Hangul letter) still go as one SMS; more go as a long message.
+    <Theory>
+    <InlineData(40, "S", 20)>
+    <InlineData(41, "M", 50)>
+    Public Sub TextOver80BytesIsQueuedAsLongMessage(intLetters As Integer, strSendDiv As String, intPrice As Integer)
+        SetCompany("홍길동", 1000, Today.AddMonths(1))
+        Assert.True(DF_SMS.fnSmsSend(ConnectionString, ProgramCode, strCompanyKey, "test", 0, "김영희", "010-1234-5679", New String("가"c, intLetters), "0212345678", Now) > 0)
+
+        Assert.Equal(strSendDiv, Queued(Now).Rows(0)("SendDiv"))
+        Assert.Equal(1000 - intPrice, Balance())
     End Sub
 
     <Fact>

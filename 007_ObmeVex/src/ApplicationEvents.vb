@@ -12,6 +12,13 @@ Namespace My
             VAR_PROGRAM_TITLE = "두탑Order"
             VAR_PROGRAM_CENTER_TEL = "15000000"
             VAR_MEMO_TERM = 60
+
+            ' Mono's settings provider saves a setting still at its default as an empty value, so the
+            ' first My.Settings.Save would wipe SET_START_MENU and the others; each is set to the
+            ' value it holds, which Mono then saves as it is.
+            For Each prop As System.Configuration.SettingsProperty In My.Settings.Properties
+                My.Settings(prop.Name) = My.Settings(prop.Name)
+            Next
         End Sub
     End Class
 End Namespace
