@@ -162,21 +162,22 @@ Public Class GridPrintUploadTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub GridPrintedThroughItsSettingsDialogPreviewsEveryPage()
+    ''' <summary>
+    ''' Prints 120 goods as 007's list screens do: the settings dialog, answered by fnSettings and accepted, then the
+    ''' preview, whose pages are counted by printing its document once more through a preview controller.
+    ''' </summary>
+    Private Shared Function fnPreviewPages(ByVal fnSettings As Action(Of Form), ByRef intPageCount As Integer) As Integer
         Using frmHost As New Form With {.Name = "frmPayment"}
             Dim dgv As UserGrid = fnGoodsGrid(frmHost)
             dgv.DataSource = fnGoods(120)
             frmHost.Show()
 
-            ' As 007's list screens print: the settings dialog (all rows, not only the ticked ones), then the preview, whose pages are
-            ' counted by printing its document once more through a preview controller.
             Dim prnGrid As New Quariza.DF_DATAGRID_PRINT2(frmHost.Name, dgv, "식자재 목록", "기준일 : 2026년12월1일~2026년12월15일", "", "", "", True, "", "", "출력일:2026년 12월 15일", 6.0F, 7.0F, True, "", 1, 0, "-1", "", "")
             Dim intPages As Integer = 0
             Using New DialogAnswerer(Function(frm)
                                          If TypeOf frm Is Quariza.frmPrintConfig Then
                                              Return Sub()
-                                                        fnControl(Of RadioButton)(frm, "rdoAll").Checked = True
+                                                        fnSettings(frm)
                                                         fnControl(Of Button)(frm, "btnOk").PerformClick()
                                                     End Sub
                                          End If
@@ -192,11 +193,33 @@ Public Class GridPrintUploadTests
                                      End Function)
                 prnGrid.fnPrintDocument(True)
             End Using
-
-            ' 120 rows of 6 mm on landscape A4 under a title block: five pages, each numbered "n / 5".
-            Assert.Equal(5, intPages)
-            Assert.Equal(intPages, prnGrid.fnGetPageCount)
+            intPageCount = prnGrid.fnGetPageCount
+            Return intPages
         End Using
+    End Function
+
+    <Fact>
+    Public Sub GridPrintedThroughItsSettingsDialogPreviewsEveryPage()
+        ' All rows, not only the ticked ones: 120 rows of 6 mm on landscape A4 under a title block make five
+        ' pages, each numbered "n / 5".
+        Dim intPageCount As Integer
+        Dim intPages As Integer = fnPreviewPages(Sub(frm) fnControl(Of RadioButton)(frm, "rdoAll").Checked = True, intPageCount)
+        Assert.Equal(5, intPages)
+        Assert.Equal(5, intPageCount)
+    End Sub
+
+    <Fact>
+    Public Sub PageRangeChosenInTheSettingsDialogPrintsOnlyThosePages()
+        ' Pages 2 to 3 of the five: the pages before are laid out and dropped, the printing stops after page 3.
+        Dim intPageCount As Integer
+        Dim intPages As Integer = fnPreviewPages(Sub(frm)
+                                                     fnControl(Of RadioButton)(frm, "rdoAll").Checked = True
+                                                     fnControl(Of RadioButton)(frm, "rdoPageSome").Checked = True
+                                                     fnControl(Of NumericUpDown)(frm, "nudPageTo").Value = 3
+                                                     fnControl(Of NumericUpDown)(frm, "nudPageFrom").Value = 2
+                                                 End Sub, intPageCount)
+        Assert.Equal(2, intPages)
+        Assert.Equal(5, intPageCount)
     End Sub
 
     <Fact>
