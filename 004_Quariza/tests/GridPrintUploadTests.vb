@@ -117,7 +117,7 @@ Public Class GridPrintUploadTests
             Assert.Equal({"배추", "양파"}, fnNames(dgv, True))
 
             ' Ctrl+H: "배추" becomes "알배추" in the ticked name column, hidden rows too; the count is told in a box.
-            Using New DialogAnswerer(Function(frm) If(TypeOf frm Is Quariza.frmVistaGridReplace, Nothing, Sub() frm.DialogResult = DialogResult.OK))
+            Using New DialogAnswerer(Function(frm) If(frm.Modal AndAlso frm.GetType().Name = "MessageBoxForm", Sub() frm.DialogResult = DialogResult.OK, Nothing))
                 dgv.PressKeys(Keys.Control Or Keys.H)
                 Dim dgvColumns As DataGridView = fnControl(Of DataGridView)(dgv.frmReplace, "dgvSize")
                 dgvColumns.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells("ColumnName").Value = "GoodsName").Cells("SelectTF").Value = True

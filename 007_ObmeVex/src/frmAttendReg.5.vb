@@ -201,4 +201,43 @@ Partial Public Class frmAttendReg
         FUNC_REPORT.fnAddWorking(Me.Text, FUNC_REPORT.WorkingLogDiv.Print, "엑셀출력")
 
     End Sub
+
+    Private Sub btnSearch_Click(sender As Object, e As EventArgs) Handles btnSearch.Click, btnParentRefresh.Click, txtKeyword.evKeyEnter, dtpSearchDoDate.evDateValueChanged, chkAllDateTF.CheckedChanged, cboSumDiv.SelectedIndexChanged
+        If blnFormLoadComplete = False Then Exit Sub
+        fnUpdateRate()
+        fnUpdateListLeft()
+    End Sub
+
+    Private Sub btnParentSave_Click(sender As Object, e As EventArgs) Handles btnParentSave.Click
+        With btnParentSave
+            .Enabled = False
+            If fnSave() Then
+                fnShowMsg(MessageList.STD_MSG_110)
+                FUNC_REPORT.fnAddWorking(Me.Text, FUNC_REPORT.WorkingLogDiv.Insert, fnFormatDate(dtpSearchDoDate.fnGetStartDate) & "")
+                fnUpdateListLeft()
+            End If
+            .Enabled = True
+        End With
+    End Sub
+
+    Private Sub btnParentInit_Click(sender As Object, e As EventArgs) Handles btnParentInit.Click
+        Dim frm As New frmPhoneBookRegPopup(0)
+        If frm.ShowDialog = Windows.Forms.DialogResult.OK Then fnUpdateListLeft()
+    End Sub
+
+    Private Sub btnMemberModify_Click(sender As Object, e As EventArgs) Handles btnMemberModify.Click
+        If dgvList.CurrentCell Is Nothing OrElse IsNumeric(dgvList.Rows(dgvList.CurrentCell.RowIndex).Cells(PhoneBookIdx.Index).Value) = False Then
+            fnMessageBox(MessageType.Information, "직원을 선택하세요.")
+            Exit Sub
+        End If
+        Dim frm As New frmPhoneBookRegPopup(dgvList.Rows(dgvList.CurrentCell.RowIndex).Cells(PhoneBookIdx.Index).Value)
+        If frm.ShowDialog = Windows.Forms.DialogResult.OK Then fnUpdateListLeft()
+    End Sub
+
+    Private Sub btnOption1_Click(sender As Object, e As EventArgs) Handles btnOption1.Click
+        Me.pnlOptionDetail1.Visible = Not Me.pnlOptionDetail1.Visible
+        If Me.pnlOptionDetail1.Visible = True Then
+            Me.pnlOptionDetail1.BringToFront()
+        End If
+    End Sub
 End Class

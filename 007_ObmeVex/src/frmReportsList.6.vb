@@ -9,7 +9,7 @@ Partial Public Class frmReportsList
 
 #Region "디자인 처리"
 
-    Private Sub frmLoad_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmLoad_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'CFG 설정
         Dim strCfg = fnGetFormCfg(Me.Name)
         ' The index must match the item's position in the string built in FormClosing: 0 etc rate,
@@ -60,7 +60,7 @@ Partial Public Class frmReportsList
             fnErrorReport(Me.Text, ex)
         End Try
     End Sub
-    Private Sub frmDoInputReg_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frmDoInputReg_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' If the form closes before load finished, nothing is saved, so stored config and splitter
         ' are not overwritten with unloaded values.
         If blnFormLoadComplete = False Then Exit Sub

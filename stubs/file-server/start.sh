@@ -8,7 +8,7 @@ set -euo pipefail
 ftp_port="${FTP_PORT:-14321}"
 http_port="${HTTP_PORT:-14380}"
 root="${FILE_ROOT:-${TMPDIR:-/tmp}/file-server}"
-mkdir -p "$root/service/weldero/msg"
+mkdir -p "$root/service/weldero/msg" "$root/service/weldero/goods" "$root/service/weldero/claim"
 
 up() { (exec 3<>"/dev/tcp/127.0.0.1/$1") 2>/dev/null; }
 
