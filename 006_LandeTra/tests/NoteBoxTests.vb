@@ -197,7 +197,8 @@ Public Class NoteBoxTests
     Public Sub ReceiverIsPickedByNameAmongTheOtherUsers()
         Dim frmUser = Open(New frmNoteUser(""))
         Find(Of TextBox)(frmUser, "txtKeyword").Text = "영희"
-        Find(Of Button)(frmUser, "btnSearch").PerformClick()
+        ' btnSearch is a PriviNixButtonMini (a UserControl); its inner button raises its Click.
+        Find(Of Button)(frmUser, "btnHiddenButton").PerformClick()
         Dim lvList = Find(Of ListView)(frmUser, "lvList")
         Assert.Equal("dem*****", lvList.Items.Cast(Of ListViewItem).Single().Text)
         lvList.Items(0).Selected = True

@@ -1,3 +1,6 @@
+' The tests answer modal windows with timers over Application.OpenForms: one test at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' What every 007 test starts from: the program constants the start sets (ApplicationEvents) and a login
 ''' through the program's own frmMainLogin as a seeded user; and answers for the modal dialogs a job opens.
