@@ -21,6 +21,10 @@ fi
 mariadb -e "CREATE USER IF NOT EXISTS 'standin'@'localhost' IDENTIFIED BY 'standin';
             GRANT ALL PRIVILEGES ON *.* TO 'standin'@'localhost'; FLUSH PRIVILEGES;"
 
+# STANDIN_FRESH=1 (CI) drops the databases first, so tables are made as db/ has them now.
+if [ -n "${STANDIN_FRESH:-}" ]; then
+  for f in "$root"/db/*.sql; do mariadb -e "DROP DATABASE IF EXISTS \`$(basename "$f" .sql)\`"; done
+fi
 for f in "$root"/db/*.sql "$here/seed.sql"; do
   [ -f "$f" ] || continue
   mariadb --default-character-set=utf8mb4 < "$f" || { echo "start.sh: loading $f failed" >&2; exit 1; }
