@@ -246,3 +246,164 @@ END//
 
 DELIMITER ;
 -- ================================================================ end of note box
+
+-- ================================================================ community board (007_ObmeVex: issue 13)
+-- Boards, their articles and comments, and reports of articles (frmArticleView, frmArticleWrite; the list,
+-- frmCommunityList, reads the same tables through CRM_BradeZoDB). A writer may hide the author on a board that
+-- allows it (AuthorHideTF): readers then see 익명. Deleting marks the row (DeleteTF).
+USE CRM_FoodAdDB;
+CREATE TABLE IF NOT EXISTS TB_Def_Board (
+  BoardCode VARCHAR(20) NOT NULL PRIMARY KEY,
+  BoardName VARCHAR(100) NOT NULL,
+  ErpVisibleTF TINYINT(1) NOT NULL DEFAULT 1,
+  MarketWriteTF TINYINT(1) NOT NULL DEFAULT 1,
+  AuthorHideTF TINYINT(1) NOT NULL DEFAULT 0,
+  CommentTF TINYINT(1) NOT NULL DEFAULT 1,
+  SortNo INT NOT NULL DEFAULT 0
+);
+
+CREATE TABLE IF NOT EXISTS TB_Board_Article (
+  ArticleIdx INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  BoardCode VARCHAR(20) NOT NULL,
+  ArticleTitle VARCHAR(200) NOT NULL,
+  ArticleContents TEXT NOT NULL,
+  AuthorHideTF TINYINT(1) NOT NULL DEFAULT 0,
+  CommentTF TINYINT(1) NOT NULL DEFAULT 1,
+  AuthorName VARCHAR(50) NOT NULL DEFAULT '',
+  AuthorCompany VARCHAR(100) NOT NULL DEFAULT '',
+  AuthorMobile VARCHAR(20) NOT NULL DEFAULT '',
+  CompanyKey VARCHAR(36) NOT NULL DEFAULT '',
+  UserIdx INT NOT NULL DEFAULT 0,
+  ReadCount INT NOT NULL DEFAULT 0,
+  DeleteTF TINYINT(1) NOT NULL DEFAULT 0,
+  RegDate DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  ModifyDate DATETIME NULL,
+  KEY (BoardCode, RegDate),
+  KEY (CompanyKey, UserIdx, RegDate)
+);
+
+CREATE TABLE IF NOT EXISTS TB_Board_Comment (
+  CommentIdx INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  ArticleIdx INT NOT NULL,
+  CommentContents VARCHAR(1000) NOT NULL,
+  AuthorName VARCHAR(50) NOT NULL DEFAULT '',
+  AuthorCompany VARCHAR(100) NOT NULL DEFAULT '',
+  AuthorMobile VARCHAR(20) NOT NULL DEFAULT '',
+  CompanyKey VARCHAR(36) NOT NULL DEFAULT '',
+  UserIdx INT NOT NULL DEFAULT 0,
+  DeleteTF TINYINT(1) NOT NULL DEFAULT 0,
+  RegDate DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  KEY (ArticleIdx)
+);
+
+CREATE TABLE IF NOT EXISTS TB_Board_Article_Police (
+  ArticleIdx INT NOT NULL,
+  CompanyKey VARCHAR(36) NOT NULL,
+  UserIdx INT NOT NULL,
+  RegDate DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  PRIMARY KEY (ArticleIdx, CompanyKey, UserIdx)
+);
+
+DELIMITER //
+
+-- Boards one may write on (MarketWriteTF 1; NULL = every board): col 0 BoardCode, col 1 BoardName.
+CREATE OR REPLACE PROCEDURE USP_Def_Board_SELECT(IN MarketWriteTF TINYINT)
+BEGIN
+  SELECT b.BoardCode, b.BoardName, b.AuthorHideTF, b.CommentTF FROM TB_Def_Board b
+   WHERE MarketWriteTF IS NULL OR b.MarketWriteTF = MarketWriteTF
+   ORDER BY b.SortNo, b.BoardCode;
+END//
+
+-- One article for reading; counts the read. A hidden author reads 익명.
+CREATE OR REPLACE PROCEDURE USP_Board_Article_SELECT_For_View(IN ArticleIdx INT, IN UserIdx INT)
+BEGIN
+  UPDATE TB_Board_Article a SET a.ReadCount = a.ReadCount + 1 WHERE a.ArticleIdx = ArticleIdx AND a.DeleteTF = 0;
+  SELECT b.BoardName, a.ArticleTitle, IF(a.AuthorHideTF = 1, '익명', a.AuthorName) AS AuthorName, a.ReadCount, a.RegDate,
+         a.ArticleContents, a.CompanyKey, a.UserIdx, a.AuthorHideTF, a.CommentTF
+    FROM TB_Board_Article a JOIN TB_Def_Board b ON b.BoardCode = a.BoardCode
+   WHERE a.ArticleIdx = ArticleIdx AND a.DeleteTF = 0;
+END//
+
+CREATE OR REPLACE PROCEDURE USP_Board_Comment_SELECT(IN ArticleIdx INT)
+BEGIN
+  SELECT c.CommentIdx, c.AuthorName, c.CommentContents, c.RegDate, c.CompanyKey, c.UserIdx
+    FROM TB_Board_Comment c WHERE c.ArticleIdx = ArticleIdx AND c.DeleteTF = 0 ORDER BY c.CommentIdx;
+END//
+
+-- A comment; -1 when the user wrote 3 in the last 5 minutes.
+CREATE OR REPLACE PROCEDURE USP_Board_Comment_INSERT(IN ArticleIdx INT, IN CommentContents VARCHAR(1000), IN AuthorName VARCHAR(50),
+  IN AuthorCompany VARCHAR(100), IN AuthorMobile VARCHAR(20), IN CompanyKey VARCHAR(36), IN UserIdx INT)
+BEGIN
+  IF (SELECT COUNT(*) FROM TB_Board_Comment c WHERE c.CompanyKey = CompanyKey AND c.UserIdx = UserIdx
+         AND c.RegDate > NOW() - INTERVAL 5 MINUTE) >= 3 THEN
+    SELECT -1 AS Result;
+  ELSEIF NOT EXISTS (SELECT 1 FROM TB_Board_Article a WHERE a.ArticleIdx = ArticleIdx AND a.DeleteTF = 0 AND a.CommentTF = 1) THEN
+    SELECT 0 AS Result;
+  ELSE
+    INSERT INTO TB_Board_Comment (ArticleIdx, CommentContents, AuthorName, AuthorCompany, AuthorMobile, CompanyKey, UserIdx)
+    VALUES (ArticleIdx, CommentContents, IFNULL(AuthorName, ''), IFNULL(AuthorCompany, ''), IFNULL(AuthorMobile, ''),
+            IFNULL(CompanyKey, ''), IFNULL(UserIdx, 0));
+    SELECT LAST_INSERT_ID() AS Result;
+  END IF;
+END//
+
+-- Deletes one's own comment; the number deleted.
+CREATE OR REPLACE PROCEDURE USP_Board_Comment_DELETE(IN ArticleIdx INT, IN CommentIdx INT, IN CompanyKey VARCHAR(36), IN UserIdx INT)
+BEGIN
+  UPDATE TB_Board_Comment c SET c.DeleteTF = 1
+   WHERE c.ArticleIdx = ArticleIdx AND c.CommentIdx = CommentIdx AND c.CompanyKey = CompanyKey AND c.UserIdx = UserIdx AND c.DeleteTF = 0;
+  SELECT ROW_COUNT() AS Result;
+END//
+
+-- Deletes one's own article; the number deleted.
+CREATE OR REPLACE PROCEDURE USP_Board_Article_DELETE(IN ArticleIdx INT, IN CompanyKey VARCHAR(36), IN UserIdx INT)
+BEGIN
+  UPDATE TB_Board_Article a SET a.DeleteTF = 1
+   WHERE a.ArticleIdx = ArticleIdx AND a.CompanyKey = CompanyKey AND a.UserIdx = UserIdx AND a.DeleteTF = 0;
+  SELECT ROW_COUNT() AS Result;
+END//
+
+-- Reports another's article as illegal or spam (once per user); 1 when recorded.
+CREATE OR REPLACE PROCEDURE USP_Board_Article_POLICE(IN ArticleIdx INT, IN CompanyKey VARCHAR(36), IN UserIdx INT)
+BEGIN
+  INSERT IGNORE INTO TB_Board_Article_Police (ArticleIdx, CompanyKey, UserIdx)
+  SELECT a.ArticleIdx, CompanyKey, UserIdx FROM TB_Board_Article a
+   WHERE a.ArticleIdx = ArticleIdx AND a.DeleteTF = 0 AND NOT (a.CompanyKey = CompanyKey AND a.UserIdx = UserIdx);
+  SELECT ROW_COUNT() AS Result;
+END//
+
+CREATE OR REPLACE PROCEDURE USP_Board_Article_SELECT_For_Modify(IN ArticleIdx INT)
+BEGIN
+  SELECT a.BoardCode, a.ArticleTitle, a.ArticleContents, a.AuthorName, a.AuthorHideTF, a.CommentTF
+    FROM TB_Board_Article a WHERE a.ArticleIdx = ArticleIdx AND a.DeleteTF = 0;
+END//
+
+-- Writes a new article (ArticleIdx 0) or edits one's own; the article's index, -1 when the user wrote 2 new
+-- ones in the last 5 minutes, 0 when the article is not one's own or the board takes no writing.
+CREATE OR REPLACE PROCEDURE USP_Board_Article_INSERT(IN ArticleIdx INT, IN BoardCode VARCHAR(20), IN ArticleTitle VARCHAR(200),
+  IN ArticleContents TEXT, IN AuthorHideTF TINYINT, IN AuthorName VARCHAR(50), IN AuthorCompany VARCHAR(100),
+  IN AuthorMobile VARCHAR(20), IN CompanyKey VARCHAR(36), IN UserIdx INT, IN CommentTF TINYINT)
+BEGIN
+  IF NOT EXISTS (SELECT 1 FROM TB_Def_Board b WHERE b.BoardCode = BoardCode AND b.MarketWriteTF = 1) THEN
+    SELECT 0 AS Result;
+  ELSEIF IFNULL(ArticleIdx, 0) > 0 THEN
+    UPDATE TB_Board_Article a
+       SET a.BoardCode = BoardCode, a.ArticleTitle = ArticleTitle, a.ArticleContents = ArticleContents,
+           a.AuthorHideTF = IFNULL(AuthorHideTF, 0), a.CommentTF = IFNULL(CommentTF, 1), a.AuthorName = IFNULL(AuthorName, ''),
+           a.AuthorCompany = IFNULL(AuthorCompany, ''), a.AuthorMobile = IFNULL(AuthorMobile, ''), a.ModifyDate = NOW()
+     WHERE a.ArticleIdx = ArticleIdx AND a.CompanyKey = CompanyKey AND a.UserIdx = UserIdx AND a.DeleteTF = 0;
+    SELECT IF(ROW_COUNT() > 0, ArticleIdx, 0) AS Result;
+  ELSEIF (SELECT COUNT(*) FROM TB_Board_Article a WHERE a.CompanyKey = CompanyKey AND a.UserIdx = UserIdx
+             AND a.RegDate > NOW() - INTERVAL 5 MINUTE) >= 2 THEN
+    SELECT -1 AS Result;
+  ELSE
+    INSERT INTO TB_Board_Article (BoardCode, ArticleTitle, ArticleContents, AuthorHideTF, CommentTF, AuthorName, AuthorCompany,
+                                  AuthorMobile, CompanyKey, UserIdx)
+    VALUES (BoardCode, ArticleTitle, ArticleContents, IFNULL(AuthorHideTF, 0), IFNULL(CommentTF, 1), IFNULL(AuthorName, ''),
+            IFNULL(AuthorCompany, ''), IFNULL(AuthorMobile, ''), IFNULL(CompanyKey, ''), IFNULL(UserIdx, 0));
+    SELECT LAST_INSERT_ID() AS Result;
+  END IF;
+END//
+
+DELIMITER ;
+-- ================================================================ end of community board

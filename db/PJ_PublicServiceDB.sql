@@ -420,3 +420,95 @@ END//
 
 DELIMITER ;
 -- ================================================================ end of SMS, top-up and service-fee dialogs
+
+-- ================================================================ sign-up (007_ObmeVex frmMainUserReg: issue 6)
+-- The register of signed-up customer companies; each new company also gets its service account
+-- (TB_Company_Service, whose fee is paid up to the day of sign-up). The schools: see "program start".
+USE PJ_PublicServiceDB;
+
+CREATE TABLE IF NOT EXISTS TB_Company_Reg (
+  CompanyKey CHAR(36) NOT NULL PRIMARY KEY,
+  ProgramCode VARCHAR(50) NOT NULL DEFAULT '',
+  CompanyTitle VARCHAR(100) NOT NULL DEFAULT '',
+  CompanyName VARCHAR(100) NOT NULL DEFAULT '',
+  CompanyDiv CHAR(1) NOT NULL DEFAULT 'C',
+  CompanyNumber VARCHAR(20) NOT NULL DEFAULT '',
+  Tel VARCHAR(20) NOT NULL DEFAULT '',
+  Fax VARCHAR(20) NOT NULL DEFAULT '',
+  ZipCode VARCHAR(10) NOT NULL DEFAULT '',
+  Address1 VARCHAR(200) NOT NULL DEFAULT '',
+  Address2 VARCHAR(200) NOT NULL DEFAULT '',
+  `Condition` VARCHAR(100) NOT NULL DEFAULT '',
+  Item VARCHAR(100) NOT NULL DEFAULT '',
+  HomepageURL VARCHAR(200) NOT NULL DEFAULT '',
+  EtcMemo VARCHAR(1000) NOT NULL DEFAULT '',
+  UserID VARCHAR(50) NOT NULL DEFAULT '',
+  RegDate DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP
+);
+
+DELIMITER //
+
+-- Registers a customer company (ModifyTF 0: a new key; 1: updates the given key) and returns its key.
+CREATE OR REPLACE PROCEDURE USP_Company_INSERT_FOR_REG(IN ProgramCode VARCHAR(50), IN CompanyKey VARCHAR(36),
+  IN CompanyTitle VARCHAR(100), IN CompanyName VARCHAR(100), IN CompanyDiv VARCHAR(1), IN CompanyNumber VARCHAR(20),
+  IN Tel VARCHAR(20), IN Fax VARCHAR(20), IN ZipCode VARCHAR(10), IN Address1 VARCHAR(200), IN Address2 VARCHAR(200),
+  IN `Condition` VARCHAR(100), IN Item VARCHAR(100), IN HomepageURL VARCHAR(200), IN EtcMemo VARCHAR(1000),
+  IN UserID VARCHAR(50), IN ModifyTF TINYINT)
+BEGIN
+  DECLARE vKey CHAR(36);
+  IF IFNULL(ModifyTF, 0) = 1 AND EXISTS (SELECT 1 FROM TB_Company_Reg r WHERE r.CompanyKey = CompanyKey) THEN
+    SET vKey = CompanyKey;
+    UPDATE TB_Company_Reg r SET r.CompanyTitle = IFNULL(CompanyTitle, ''), r.Address1 = IFNULL(Address1, ''),
+           r.Address2 = IFNULL(Address2, '') WHERE r.CompanyKey = vKey;
+  ELSE
+    SET vKey = UUID();
+    INSERT INTO TB_Company_Reg (CompanyKey, ProgramCode, CompanyTitle, CompanyName, CompanyDiv, CompanyNumber, Tel, Fax, ZipCode,
+                                Address1, Address2, `Condition`, Item, HomepageURL, EtcMemo, UserID)
+    VALUES (vKey, IFNULL(ProgramCode, ''), IFNULL(CompanyTitle, ''), IFNULL(CompanyName, ''), IFNULL(CompanyDiv, 'C'),
+            IFNULL(CompanyNumber, ''), IFNULL(Tel, ''), IFNULL(Fax, ''), IFNULL(ZipCode, ''), IFNULL(Address1, ''),
+            IFNULL(Address2, ''), IFNULL(`Condition`, ''), IFNULL(Item, ''), IFNULL(HomepageURL, ''), IFNULL(EtcMemo, ''),
+            IFNULL(UserID, ''));
+    INSERT INTO TB_Company_Service (CompanyKey, CompanyTitle, ProgramCodeMain) VALUES (vKey, IFNULL(CompanyTitle, ''), IFNULL(ProgramCode, ''));
+  END IF;
+  SELECT vKey AS CompanyKey;
+END//
+
+DELIMITER ;
+-- ================================================================ end of sign-up
+
+-- ================================================================ program start: error reports, school search (007_ObmeVex: issue 5)
+USE PJ_PublicServiceDB;
+-- The sender the program builds is the form name plus the last frame of the stack trace, cut at .NET's
+-- "   at "; Mono writes "  at ", so the whole trace comes as the sender: the column and parameter take text.
+ALTER TABLE TB_Program_ErrorReports MODIFY Sender TEXT NOT NULL;
+
+-- Schools a new customer can pick at sign-up (frmSchoolSearch), with their address.
+CREATE TABLE IF NOT EXISTS TB_School (
+  SchoolIdx INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  SchoolTitle VARCHAR(100) NOT NULL,
+  AddressIdx INT NOT NULL DEFAULT 0,
+  Address VARCHAR(200) NOT NULL DEFAULT ''
+);
+
+DELIMITER //
+
+CREATE OR REPLACE PROCEDURE USP_Program_ErrorReports_INSERT(IN ProgramTitle VARCHAR(200), IN ComputerIP VARCHAR(100),
+  IN Sender TEXT, IN ErrorMessage TEXT, IN Trace TEXT, IN Version VARCHAR(50), IN UserIdx INT, IN EtcMemo TEXT,
+  IN CompanyKey VARCHAR(36))
+BEGIN
+  INSERT INTO TB_Program_ErrorReports (ProgramTitle, ComputerIP, Sender, ErrorMessage, Trace, Version, UserIdx, EtcMemo, CompanyKey)
+  VALUES (IFNULL(ProgramTitle, ''), IFNULL(ComputerIP, ''), IFNULL(Sender, ''), IFNULL(ErrorMessage, ''), IFNULL(Trace, ''),
+          IFNULL(Version, ''), IFNULL(UserIdx, 0), IFNULL(EtcMemo, ''), IFNULL(CompanyKey, ''));
+END//
+
+-- Schools whose name holds the keyword (all for an empty keyword).
+CREATE OR REPLACE PROCEDURE USP_School_SELECT_FOR_Search(IN Keyword VARCHAR(100))
+BEGIN
+  SELECT s.SchoolTitle, s.Address, s.SchoolIdx, s.AddressIdx
+    FROM TB_School s
+   WHERE IFNULL(Keyword, '') = '' OR s.SchoolTitle LIKE CONCAT('%', TRIM(Keyword), '%')
+   ORDER BY s.SchoolTitle, s.SchoolIdx;
+END//
+
+DELIMITER ;
+-- ================================================================ end of program start: error reports, school search

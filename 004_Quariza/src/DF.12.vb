@@ -81,7 +81,12 @@ Partial Public Class DF
     ''' </summary>
     Public Shared Function fnRunFile(ByVal strPath As String, Optional ByVal strArg As String = "") As Boolean
         If System.IO.File.Exists(strPath) Then
-            Process.Start(strPath, strArg)
+            ' Where no program is set to open the file (Mono without a desktop), the start throws
+            ' after the file was written; the file stays, as when the start fails below.
+            Try
+                Process.Start(strPath, strArg)
+            Catch ex As Exception
+            End Try
             Return True
         End If
         Try

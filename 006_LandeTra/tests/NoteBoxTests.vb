@@ -218,9 +218,11 @@ Public Class NoteBoxTests
         itmOrder = lvList.Items.Cast(Of ListViewItem).Single(Function(i) MyCode.fnCtype(i.Tag)("MsgDiv").ToString = "C1")
         Assert.Equal("거부", itmOrder.SubItems(1).Text)
 
+        ' To the whole company (other parts' seed users too): every other user gets both kinds but demo2.
         LogIn(1)
-        Assert.StartsWith("0" & vbTab, FUNC_INIT.fnSendMsg("C1", "웹발주 등록:점심", CompanyKey, 0, "", False, "1/1", "", ""))
-        Assert.StartsWith("1" & vbTab, FUNC_INIT.fnSendMsg("C3", "클레임 등록:점심", CompanyKey, 0, "", False, "1/1", "", ""))
+        Dim intOrderSent = CInt(FUNC_INIT.fnSendMsg("C1", "웹발주 등록:점심", CompanyKey, 0, "", False, "1/1", "", "").Split(vbTab)(0))
+        Dim intClaimSent = CInt(FUNC_INIT.fnSendMsg("C3", "클레임 등록:점심", CompanyKey, 0, "", False, "1/1", "", "").Split(vbTab)(0))
+        Assert.Equal(intClaimSent - 1, intOrderSent)
     End Sub
 
     <Fact>

@@ -15,10 +15,14 @@ Namespace My
 
             ' Mono's settings provider saves a setting still at its default as an empty value, so the
             ' first My.Settings.Save would wipe SET_START_MENU and the others; each is set to the
-            ' value it holds, which Mono then saves as it is.
-            For Each prop As System.Configuration.SettingsProperty In My.Settings.Properties
-                My.Settings(prop.Name) = My.Settings(prop.Name)
-            Next
+            ' value it holds, which Mono then saves as it is. A settings file that cannot be read is
+            ' left to frmMainMDI_Load's settings check, which resets it.
+            Try
+                For Each prop As System.Configuration.SettingsProperty In My.Settings.Properties
+                    My.Settings(prop.Name) = My.Settings(prop.Name)
+                Next
+            Catch ex As System.Configuration.ConfigurationException
+            End Try
         End Sub
     End Class
 End Namespace

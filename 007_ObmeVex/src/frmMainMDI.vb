@@ -836,10 +836,11 @@ Public Class frmMainMDI
         End If
     End Sub
 
+    '커뮤니티 (쪽지함: mnuNoteMsgList and the board's own button)
     Private Sub mnuCfgLabelPrint_Click(sender As Object, e As EventArgs) Handles mnuCommunityList.Click
         Try
-            Dim newForm As New frmNoteMsgList
-            newForm.Show()
+            Dim newForm As New frmCommunityList
+            fnAddUniqueForm(Me, newForm, "", False)
         Catch ex As Exception
             fnErrorReport(Me.Text, ex)
         End Try

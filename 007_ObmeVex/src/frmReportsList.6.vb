@@ -453,7 +453,7 @@ Partial Public Class frmReportsList
             If blnTaxSend Then
                 If mdCommonFunction.fnMessageBox(MessageType.confirm, "계산서 전송이 완료된 계산서 입니다. 취소 계산서를 발행후 삭제 하시겠습니까?" & vbCrLf & "선택되지 않은 마감중 함께 마감된 정보는 함께 삭제 됩니다.") = False Then Exit Sub
             Else
-                If mdCommonFunction.fnMessageBox(MessageType.warning, "선택되지 않은 마감중 함께 마감된 정보는 함께 삭제 됩니다.") = False Then Exit Sub
+                If mdCommonFunction.fnMessageBox(MessageType.confirm, "선택되지 않은 마감중 함께 마감된 정보는 함께 삭제 됩니다.") = False Then Exit Sub
             End If
         End If
 

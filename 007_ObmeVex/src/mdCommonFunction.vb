@@ -837,13 +837,13 @@ Module mdCommonFunction
                 For Each clCode As Quariza.MyCode In aryList
                     For intR As Integer = intAddCount To lvList.Rows.Count - 1
                         If clCode.fnText <> lvList.Rows(intR).Cells(intBaseIndex).Value.ToString Then
-                            lvList.Rows.Insert(intR, clCode.fnCode(0))
+                            lvList.Rows.Insert(intR, CType(clCode.fnCode(0), DataGridViewRow))
                             intAddCount = intR + 1
                             Exit For
                         End If
                     Next
                 Next
-                If aryList.Count > 0 Then lvList.Rows.Add(aryList(aryList.Count - 1).fnCode(0))
+                If aryList.Count > 0 Then lvList.Rows.Add(CType(aryList(aryList.Count - 1).fnCode(0), DataGridViewRow))
                 'Total
                 For intSumInx As Integer = 0 To intSumIndex.Length - 1
                     dblSum(intSumInx) = 0

@@ -1,0 +1,263 @@
+Imports System.Reflection
+Imports System.Data.SqlClient
+
+''' <summary>
+''' 매출관리 (frmPayment) and 마감 입력 (frmReportsCloseReg) as a user runs them. Each test enters its own sale on
+''' a day of April 2026 for a seeded customer and deletes it at the end.
+''' </summary>
+Public Class AccountingTests
+
+    Private Shared Sub Edit(frm As Form, row As DataGridViewRow, strColumn As String, value As Object)
+        row.Cells(strColumn).Value = value
+        frm.GetType.GetMethods(BindingFlags.NonPublic Or BindingFlags.Instance).Single(Function(m) m.Name.EndsWith("_CellEndEdit")).Invoke(frm,
+            New Object() {row.DataGridView, New DataGridViewCellEventArgs(row.Cells(strColumn).ColumnIndex, row.Index)})
+    End Sub
+
+    Private Shared Function OpenSales() As frmPayment
+        Dim frm As New frmPayment
+        frm.Show()
+        Dim dtp = Find(Of PriviNixDateTermPicker)(frm, "dtpSearchDoDate")
+        dtp.fnSetStartDate = #2026-04-01#
+        dtp.fnSetEndDate = #2026-04-01#
+        Find(Of VistaBox)(frm, "txtKeyword").Text = "샘플초교"
+        Find(Of RadioButton)(frm, "rdoTax_A").Checked = True
+        Find(Of Button)(frm, "btnParentRefresh").PerformClick()
+        Return frm
+    End Function
+
+    Private Shared Function RowOf(dgv As DataGridView, strDate As String, blnSaved As Boolean) As DataGridViewRow
+        Return dgv.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) CStr(r.Cells("DoDate").Value) = strDate AndAlso (CInt(r.Cells("OutputIdx").Value) > 0) = blnSaved)
+    End Function
+
+    ''' <summary>Enters 100 meals at 3,300 (tax included) on the day and saves; returns the saved row.</summary>
+    Private Shared Function Sell(frm As frmPayment, strDate As String) As DataGridViewRow
+        Dim dgv = Find(Of DataGridView)(frm, "dgvList")
+        Dim row = RowOf(dgv, strDate, False)
+        row.Cells("TargetName").Value = "학생"
+        Edit(frm, row, "GoodsCount", "100")
+        Edit(frm, row, "GoodsPriceShow", "3300")
+        For Each r As DataGridViewRow In dgv.Rows
+            r.Cells("SelectTF").Value = (r Is row)
+        Next
+        Find(Of Button)(frm, "btnParentSave").PerformClick()
+        Return RowOf(dgv, strDate, True)
+    End Function
+
+    Private Shared Sub DeleteSale(frm As frmPayment, strDate As String)
+        Dim dgv = Find(Of DataGridView)(frm, "dgvList")
+        For Each r As DataGridViewRow In dgv.Rows
+            r.Cells("SelectTF").Value = (CStr(r.Cells("DoDate").Value) = strDate AndAlso CInt(r.Cells("OutputIdx").Value) > 0)
+        Next
+        Answer(DialogResult.Yes)
+        Find(Of Button)(frm, "btnParentDelete").PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub SaleWithTaxSavedListedAndDeleted()
+        Assert.True(LogIn())
+        Dim frm = OpenSales()
+        Dim row = Sell(frm, "2026-04-06")
+        Assert.NotNull(row)
+        Assert.Equal("330,000", row.Cells("GoodsPrice").Value)
+        Assert.Equal("30,000", row.Cells("GoodsTax").Value)
+        Assert.Equal("포함", row.Cells("TaxDiv").Value)
+
+        DeleteSale(frm, "2026-04-06")
+        Find(Of Button)(frm, "btnParentRefresh").PerformClick()
+        Assert.Null(RowOf(Find(Of DataGridView)(frm, "dgvList"), "2026-04-06", True))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ClosingOfASiteWithoutBusinessEntityIsRefusedWithTheCodesMessage()
+        Assert.True(LogIn("nostore"))
+        Dim frmSales = OpenSales()
+        Assert.NotNull(Sell(frmSales, "2026-04-07"))
+
+        Dim frm As New frmReportsCloseReg(#2026-04-07#, #2026-04-07#)
+        frm.Show()
+        For Each r As DataGridViewRow In Find(Of DataGridView)(frm, "dgvList").Rows
+            r.Cells("SelectTF").Value = True
+        Next
+        Dim lstSeen = Answer(DialogResult.OK)
+        Find(Of Button)(frm, "btnOK").PerformClick()
+        Assert.Contains(lstSeen, Function(s) s.Contains("사업자가 설정되지 않았습니다"))
+        frm.Close()
+
+        DeleteSale(frmSales, "2026-04-07")
+        frmSales.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SalesClosedShownInTheProfitAndLossAndTheClosingDeleted()
+        Assert.True(LogIn())
+        Dim frmSales = OpenSales()
+        Assert.NotNull(Sell(frmSales, "2026-04-08"))
+
+        Dim frm As New frmReportsCloseReg(#2026-04-08#, #2026-04-08#)
+        frm.Show()
+        Find(Of DateTimePicker)(frm, "dtpDoDate").Value = #2026-04-08#
+        For Each r As DataGridViewRow In Find(Of DataGridView)(frm, "dgvList").Rows
+            r.Cells("SelectTF").Value = CStr(r.Cells("CompanyNickName").Value) = "샘플초교"
+        Next
+        Answer(DialogResult.Yes)
+        Find(Of Button)(frm, "btnOK").PerformClick()
+        Assert.Equal(DialogResult.OK, frm.DialogResult)
+
+        Dim frmPL As New frmReportsList
+        frmPL.Show()
+        Dim dtp = Find(Of PriviNixDateTermPicker)(frmPL, "dtpSearchDoDate")
+        dtp.fnSetStartDate = #2026-04-01#
+        dtp.fnSetEndDate = #2026-04-01#
+        Find(Of Button)(frmPL, "btnParentRefresh").PerformClick()
+        Dim dgvList = Find(Of DataGridView)(frmPL, "dgvList")
+        Dim rowDay = dgvList.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("chADoDate").Value) = "2026-04-08")
+        Assert.Equal("330,000", rowDay.Cells("chAPriceSell").Value)
+        Dim dgvClose = Find(Of DataGridView)(frmPL, "dgvClose")
+        Dim lstClose = dgvClose.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow AndAlso r.Cells("FDoDate").Value IsNot Nothing AndAlso CStr(r.Cells("FDoDate").Value).StartsWith("2026-04-08")).ToList
+        Assert.NotEmpty(lstClose)
+        For Each r As DataGridViewRow In dgvClose.Rows
+            r.Cells("FSelectTF").Value = lstClose.Contains(r)
+        Next
+        ' The 마감 tab, where the close list and its 삭제 are.
+        Dim btnDelete = Find(Of Button)(frmPL, "btnDeleteF")
+        Dim ctl As Control = btnDelete
+        While Not TypeOf ctl Is TabPage
+            ctl = ctl.Parent
+        End While
+        Find(Of TabControl)(frmPL, "TabControl1").SelectedTab = DirectCast(ctl, TabPage)
+        Answer(DialogResult.Yes)
+        btnDelete.PerformClick()
+        Assert.DoesNotContain(dgvClose.Rows.Cast(Of DataGridViewRow), Function(r) r.Cells("FDoDate").Value IsNot Nothing AndAlso CStr(r.Cells("FDoDate").Value).StartsWith("2026-04-08"))
+        frmPL.Close()
+
+        Find(Of Button)(frmSales, "btnParentRefresh").PerformClick()
+        DeleteSale(frmSales, "2026-04-08")
+        frmSales.Close()
+    End Sub
+
+    ''' <summary>Picks the first line of a search or list dialog and presses its OK.</summary>
+    Private Shared Sub PickFirst(f As Form)
+        Dim dgv = Find(Of DataGridView)(f, "dgvList")
+        dgv.CurrentCell = dgv.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+        Find(Of Button)(f, "btnOK").PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub ExpenseWithAccountSearchAndReceiptTypeSavedAutoFilledAndDeleted()
+        Assert.True(LogIn())
+        Dim strPayee = "상회" & Now.ToString("HHmmssfff")
+        Dim frm As New frmPayReg
+        frm.Show()
+        Dim dtp = Find(Of PriviNixDateTermPicker)(frm, "dtpDate")
+        dtp.fnSetStartDate = #2026-05-01#
+        dtp.fnSetEndDate = #2026-05-01#
+        Find(Of VistaBox)(frm, "txtKeyword").Text = strPayee
+        Find(Of Button)(frm, "btnParentRefresh").PerformClick()
+        Dim dgv = Find(Of DataGridView)(frm, "dgvList")
+
+        Find(Of Button)(frm, "btnParentInit").PerformClick()
+        Dim row = dgv.Rows(dgv.Rows.Count - 1)
+        row.Cells("DoDate").Value = "2026-05-11"
+        Edit(frm, row, "PayCompany", strPayee)
+        Answer(DialogResult.OK, AddressOf PickFirst)
+        Edit(frm, row, "AccountName", "소모품")
+        Assert.Equal("소모품비", row.Cells("AccountName").Value)
+        ' One entry of the type list matches, so the list answers by itself.
+        Edit(frm, row, "ReceiptDivText", "세금계산서")
+        Assert.Equal("E", row.Cells("ReceiptDiv").Value)
+        Edit(frm, row, "GoodsPrice", "11000")
+        Assert.Equal("1,000", row.Cells("GoodsTax").Value)
+        Dim lstSeen = Answer(DialogResult.Yes, Nothing, 2)
+        Find(Of Button)(frm, "btnParentSave").PerformClick()
+        Assert.Contains(lstSeen, Function(s) s.Contains("1건의 정보가 입력되었습니다"))
+        row = dgv.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("PayCompany").Value) = strPayee)
+        Assert.Equal("세금계산서", row.Cells("ReceiptDivText").Value)
+        Assert.Equal("소모품비", row.Cells("AccountName").Value)
+
+        ' The same payee again takes the account last used for it.
+        Find(Of Button)(frm, "btnParentInit").PerformClick()
+        Dim rowNew = dgv.Rows(dgv.Rows.Count - 1)
+        Edit(frm, rowNew, "PayCompany", strPayee)
+        Assert.Equal("소모품비", rowNew.Cells("AccountName").Value)
+        dgv.Rows.Remove(rowNew)
+
+        For Each r As DataGridViewRow In dgv.Rows
+            r.Cells("SelectTF").Value = CStr(r.Cells("PayCompany").Value) = strPayee
+        Next
+        Answer(DialogResult.Yes, Nothing, 2)
+        Find(Of Button)(frm, "btnParentDelete").PerformClick()
+        Assert.DoesNotContain(dgv.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("PayCompany").Value) = strPayee)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub BudgetMonthSavedAndReloadedWithItsGroupAndFormulaRows()
+        Assert.True(LogIn())
+        Dim frm As New frmBudgetReg
+        frm.Show()
+        Dim dtp = Find(Of PriviNixDateTermPicker)(frm, "dtpSearchDoDate")
+        dtp.fnSetStartDate = #2026-06-01#
+        dtp.fnSetEndDate = #2026-07-01#
+        Find(Of Button)(frm, "btnParentRefresh").PerformClick()
+        Dim dgv = Find(Of DataGridView)(frm, "dgvGoods")
+        Dim rowOf = Function(strName As String) dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("AccountName").Value) = strName)
+        Assert.True(dgv.Columns.Contains("dt_20260601") AndAlso dgv.Columns.Contains("dt_20260701"))
+
+        Edit(frm, rowOf("소모품비"), "dt_20260601", "50000")
+        Edit(frm, rowOf("수도광열비"), "dt_20260601", "20000")
+        Dim lstSeen = Answer(DialogResult.Yes, Nothing, 2)
+        Find(Of Button)(frm, "btnParentSave").PerformClick()
+        Assert.Contains(lstSeen, Function(s) s.Contains("저장되었습니다"))
+
+        Find(Of Button)(frm, "btnParentRefresh").PerformClick()
+        Assert.Equal("50,000", rowOf("소모품비").Cells("dt_20260601").Value)
+        Assert.Equal("70,000", rowOf("경비합계").Cells("dt_20260601").Value)
+
+        Edit(frm, rowOf("소모품비"), "dt_20260601", "0")
+        Edit(frm, rowOf("수도광열비"), "dt_20260601", "0")
+        Answer(DialogResult.Yes, Nothing, 2)
+        Find(Of Button)(frm, "btnParentSave").PerformClick()
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub StockCountEnteredThroughTheGoodsSearchAndSaved()
+        Assert.True(LogIn())
+        Dim frm As New frmRealStockReg
+        frm.Show()
+        Dim dtp = Find(Of PriviNixDateTermPicker)(frm, "dtpDate")
+        dtp.fnSetStartDate = #2026-07-01#
+        dtp.fnSetEndDate = #2026-07-01#
+        Find(Of Button)(frm, "btnParentRefresh").PerformClick()
+        Dim dgv = Find(Of DataGridView)(frm, "dgvList")
+        Answer(DialogResult.OK, Sub(f)
+                                    Find(Of VistaBox)(f, "txtKeyword").Text = "쌀"
+                                    f.GetType.GetMethod("btnSearch_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {f, EventArgs.Empty})
+                                    Dim dgvGoods = Find(Of DataGridView)(f, "dgvGoods")
+                                    Dim dtEnd = Now.AddSeconds(10)
+                                    While Not dgvGoods.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells("GoodsName").Value) = "쌀") AndAlso Now < dtEnd
+                                        Application.DoEvents()
+                                    End While
+                                    dgvGoods.CurrentCell = dgvGoods.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("GoodsName").Value) = "쌀").Cells("GoodsName")
+                                    Find(Of Button)(f, "btnOK").PerformClick()
+                                End Sub)
+        Find(Of Button)(frm, "btnParentInit").PerformClick()
+        Dim row = dgv.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("GoodsName").Value) = "쌀")
+        Edit(frm, row, "GoodsCount", "3")
+        Edit(frm, row, "GoodsPriceShow", "52000")
+        row.Cells("SelectTF").Value = True
+        Answer(DialogResult.Yes)
+        Find(Of Button)(frm, "btnParentSave").PerformClick()
+        row = dgv.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("GoodsName").Value) = "쌀")
+        Assert.Equal("156,000", row.Cells("GoodsPrice").Value)
+        Assert.True(CInt(row.Cells("StockIdx").Value) > 0)
+
+        row.Cells("SelectTF").Value = True
+        Answer(DialogResult.Yes)
+        Find(Of Button)(frm, "btnParentDelete").PerformClick()
+        Assert.DoesNotContain(dgv.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("GoodsName").Value) = "쌀")
+        frm.Close()
+    End Sub
+
+End Class

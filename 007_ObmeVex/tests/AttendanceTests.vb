@@ -1,0 +1,106 @@
+Imports System.Reflection
+Imports System.Data.SqlClient
+
+''' <summary>
+''' 근태관리 (frmAttendReg) and the staff card (frmPhoneBookRegPopup) as a user runs them: each test adds its own
+''' staff member through the card, so the shared database keeps other tests' rows.
+''' </summary>
+Public Class AttendanceTests
+
+    ''' <summary>Adds a staff member through 직원 추가 with an hourly rate; the sheet reloads.</summary>
+    Private Shared Sub AddStaff(frm As frmAttendReg, strName As String, dblHourly As Double)
+        Answer(DialogResult.OK, Sub(f)
+                                    Find(Of VistaBox)(f, "txtMemberName").Text = strName
+                                    Find(Of VistaBox)(f, "txtWorkHour").fnSetMoneyValue = 8
+                                    Find(Of VistaBox)(f, "txtDefaultPriceWeek").fnSetMoneyValue = dblHourly
+                                    Find(Of DateTimePicker)(f, "dtpHealthLicEnd").Value = Today.AddYears(1)
+                                    Find(Of Button)(f, "btnOK").PerformClick()
+                                End Sub)
+        Find(Of Button)(frm, "btnParentInit").PerformClick()
+    End Sub
+
+    Private Shared Function OpenSheet(strName As String, dtStart As Date, dtEnd As Date) As frmAttendReg
+        Assert.True(LogIn())
+        Dim frm As New frmAttendReg
+        frm.Show()
+        Dim dtp = Find(Of PriviNixDateTermPicker)(frm, "dtpSearchDoDate")
+        dtp.fnSetStartDate = dtStart
+        dtp.fnSetEndDate = dtEnd
+        Find(Of VistaBox)(frm, "txtKeyword").Text = strName
+        Return frm
+    End Function
+
+    ''' <summary>Types a value into a cell as the user does: the value, then the grid's own end-of-edit.</summary>
+    Private Shared Sub Edit(frm As frmAttendReg, row As DataGridViewRow, strColumn As String, value As Object)
+        row.Cells(strColumn).Value = value
+        GetType(frmAttendReg).GetMethod("dgvList_CellEndEdit", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm,
+            New Object() {row.DataGridView, New DataGridViewCellEventArgs(row.Cells(strColumn).ColumnIndex, row.Index)})
+    End Sub
+
+    Private Shared Function RowOf(dgv As DataGridView, strDate As String) As DataGridViewRow
+        Return dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("DoDate").Value) = strDate AndAlso IsNumeric(r.Cells("PhoneBookIdx").Value))
+    End Function
+
+    <Fact>
+    Public Sub StaffCardAddedShownOnTheSheetAndEdited()
+        Dim strName = "카드" & Now.ToString("HHmmssfff")
+        Dim frm = OpenSheet(strName, #2026-02-02#, #2026-02-02#)
+        Dim dgv = Find(Of DataGridView)(frm, "dgvList")
+        Dim lstNone = Answer(DialogResult.OK)
+        dgv.CurrentCell = Nothing
+        Find(Of Button)(frm, "btnMemberModify").PerformClick()
+        Assert.Contains(lstNone, Function(s) s.Contains("직원을 선택하세요"))
+
+        AddStaff(frm, strName, 9860)
+        Dim row = RowOf(dgv, "2026-02-02")
+        Assert.Equal(strName, row.Cells("MemberName").Value)
+        Assert.Equal("9,860", row.Cells("GoodsPriceShow").Value)
+
+        dgv.CurrentCell = row.Cells("MemberName")
+        Answer(DialogResult.OK, Sub(f)
+                                    Assert.Equal(strName, Find(Of VistaBox)(f, "txtMemberName").Text)
+                                    Find(Of VistaBox)(f, "txtDefaultPriceWeek").fnSetMoneyValue = 10030
+                                    Find(Of Button)(f, "btnOK").PerformClick()
+                                End Sub)
+        Find(Of Button)(frm, "btnMemberModify").PerformClick()
+        Assert.Equal("10,030", RowOf(dgv, "2026-02-02").Cells("GoodsPriceShow").Value)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub HoursForTwoDaysSavedAndTheMonthReloadsWithTheSameTotals()
+        Dim strName = "근태" & Now.ToString("HHmmssfff")
+        Dim frm = OpenSheet(strName, #2026-03-02#, #2026-03-03#)
+        Dim dgv = Find(Of DataGridView)(frm, "dgvList")
+        AddStaff(frm, strName, 10000)
+        Find(Of CheckBox)(frm, "chkAllDateTF").Checked = True
+
+        Edit(frm, RowOf(dgv, "2026-03-02"), "StartTime", "9")
+        Edit(frm, RowOf(dgv, "2026-03-02"), "EndTime", "18")
+        Edit(frm, RowOf(dgv, "2026-03-03"), "StartTime", "8")
+        Edit(frm, RowOf(dgv, "2026-03-03"), "EndTime", "20")
+        ' 9 to 18 less the hour's break is 8 basic hours; 8 to 20 is 8 basic and 3 over.
+        Assert.Equal("80,000", RowOf(dgv, "2026-03-02").Cells("GoodsPrice").Value)
+        Assert.Equal("3", RowOf(dgv, "2026-03-03").Cells("TimeOT").Value)
+        Assert.Equal("110,000", RowOf(dgv, "2026-03-03").Cells("GoodsPrice").Value)
+        Dim strSum1 = RowOf(dgv, "2026-03-02").Cells("PriceSum").Value
+        Dim strSum2 = RowOf(dgv, "2026-03-03").Cells("PriceSum").Value
+        ' The month's rates (seed): 9.4 + 1.003 + 4.03 + 8.3 percent on top of the pay.
+        Assert.Equal("98,186", strSum1)
+
+        Find(Of Button)(frm, "btnParentSave").PerformClick()
+
+        Find(Of Button)(frm, "btnParentRefresh").PerformClick()
+        Assert.Equal("80,000", RowOf(dgv, "2026-03-02").Cells("GoodsPrice").Value)
+        Assert.Equal("09:00:00", RowOf(dgv, "2026-03-02").Cells("StartTime").Value)
+        Assert.Equal(strSum1, RowOf(dgv, "2026-03-02").Cells("PriceSum").Value)
+        Assert.Equal(strSum2, RowOf(dgv, "2026-03-03").Cells("PriceSum").Value)
+        Dim dt = DF.fnGetExecProcSELECT(False, VARS_DBCONNECT.ConnectionStringFood(), "test", "USP_PhoneBook_Attend_SELECT_FOR_Reg",
+                                        New SqlParameter("@CompanyKey", VAR_COMPANY_KEY), New SqlParameter("@MemberIdx", VAR_MEMBER_Idx),
+                                        New SqlParameter("@StartDate", #2026-03-01#), New SqlParameter("@EndDate", #2026-04-01#),
+                                        New SqlParameter("@Keyword", strName))
+        Assert.Equal(190000.0, dt.Rows.Cast(Of DataRow).Sum(Function(r) CDbl(r("GoodsPrice"))))
+        frm.Close()
+    End Sub
+
+End Class

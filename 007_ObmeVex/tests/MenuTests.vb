@@ -1,0 +1,388 @@
+Imports System.Data.SqlClient
+Imports Quariza
+
+''' <summary>
+''' The menu and recipe jobs (issue 10) through the program's own forms as the seeded user demo (site 1),
+''' against the SQL Server stand-in. Seed (stubs/seed.sql, menus and recipes): meal times 조식/중식/석식, food
+''' types 밥/국/반찬, site 1's recipes 흰밥 (백미) and 두부조림 (두부), site 2's public recipe 소불고기.
+''' Each test plans its own day and names its own recipes, and clears them first.
+''' </summary>
+Public Class MenuTests
+    Implements IDisposable
+
+    Private Const CompanyKey As String = "0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01"
+    Private ReadOnly lstForms As New List(Of Form)
+
+    Public Sub New()
+        Assert.True(LogIn())
+        ' The synonym dictionary the goods search reads, loaded as frmMainMDI loads it after login.
+        DT_SYNONYM = DF.fnGetExecProcSELECT(False, VARS_DBCONNECT.ConnectionStringFood, "test", "USP_Cfg_Synonym_SELECT", New SqlParameter("@CompanyKey", VAR_COMPANY_KEY))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        lstForms.ForEach(Sub(f) f.Dispose())
+    End Sub
+
+    Private Function Open(Of T As Form)(frm As T) As T
+        lstForms.Add(frm)
+        frm.Show()
+        Application.DoEvents()
+        Return frm
+    End Function
+
+    Private Shared Function Query(strSql As String) As DataTable
+        Dim dt As New DataTable
+        Using cn As New SqlConnection(VARS_DBCONNECT.ConnectionStringFood)
+            cn.Open()
+            Using ad As New SqlDataAdapter(strSql, cn)
+                ad.Fill(dt)
+            End Using
+        End Using
+        Return dt
+    End Function
+
+    Private Shared Function Scalar(strSql As String) As Object
+        Return Query(strSql).Rows(0)(0)
+    End Function
+
+    ''' <summary>Site 1's menus of that day go, with the orders made from them (test days only).</summary>
+    Private Shared Sub ClearDay(dtDay As Date)
+        Dim strWhere = "FROM CRM_FoodDB.TB_Do_Menu m WHERE m.MemberIdx = 1 AND m.DoDate = '" & dtDay.ToString("yyyy-MM-dd") & "'"
+        Query("DELETE o FROM CRM_FoodDB.TB_Obtain_Detail o JOIN CRM_FoodDB.TB_Estimate_Detail d ON d.CompanyKey = o.CompanyKey AND d.DateIdx = o.EstimateDateIdx AND d.EstimateIdx = o.EstimateIdx WHERE d.MenuIdx IN (SELECT m.MenuIdx " & strWhere & ")")
+        Query("DELETE FROM CRM_FoodDB.TB_Estimate_Detail WHERE MenuIdx IN (SELECT m.MenuIdx " & strWhere & ")")
+        Query("DELETE FROM CRM_FoodDB.TB_Do_Menu_DetailRecipe WHERE MenuIdx IN (SELECT m.MenuIdx " & strWhere & ")")
+        Query("DELETE FROM CRM_FoodDB.TB_Do_Menu_Detail WHERE MenuIdx IN (SELECT m.MenuIdx " & strWhere & ")")
+        Query("DELETE m " & strWhere)
+    End Sub
+
+    ''' <summary>Types into a grid cell as a user does: the cell gets focus and the text, and the edit ends.</summary>
+    Private Shared Sub Type(dgv As DataGridView, intRow As Integer, strColumn As String, strText As String)
+        dgv.CurrentCell = dgv.Rows(intRow).Cells(strColumn)
+        dgv.BeginEdit(True)
+        dgv.EditingControl.Text = strText
+        dgv.EndEdit()
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Sub ClickOK(frm As Form)
+        Find(Of Button)(frm, "btnOK").PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' A day's lunch with 흰밥 and 두부조림 planned in 메뉴관리 from the recipes (their ingredient rows come in with
+    ''' the goods matched), returned as the open screen.
+    ''' </summary>
+    Private Function PlanDay(dtDay As Date) As frmMenuManager2
+        ClearDay(dtDay)
+        Dim frm = Open(New frmMenuManager2)
+        Find(Of PriviNixDateTermPicker)(frm, "dtpSearchDoDate").fnSetStartDate = dtDay
+        Find(Of PriviNixDateTermPicker)(frm, "dtpSearchDoDate").fnSetEndDate = dtDay
+        Dim dgv = Find(Of DataGridView)(frm, "dgvList")
+        Find(Of Button)(frm, "btnParentInit").PerformClick()
+        Type(dgv, 0, "DoDate", dtDay.ToString("yyyy-MM-dd"))
+        Answer(DialogResult.OK, AddressOf ClickOK)
+        Type(dgv, 0, "TimeDIvName", "중식")
+        Answer(DialogResult.OK, AddressOf ClickOK)
+        Type(dgv, 0, "RecipeName", "흰밥")
+        Type(dgv, 0, "ServingCount", "100")
+        Find(Of Button)(frm, "btnParentInit").PerformClick()
+        Answer(DialogResult.OK, AddressOf ClickOK)
+        Type(dgv, 1, "RecipeName", "두부조림")
+        Return frm
+    End Function
+
+    <Fact>
+    Public Sub DayMenuWithTwoDishesIsSavedReopenedAndALineDeleted()
+        Dim dtDay = Today.AddDays(20)
+        Dim frm = PlanDay(dtDay)
+        Assert.Equal("쌀", Find(Of DataGridView)(frm, "dgvList").Rows(0).Cells("BidGoodsName").Value)
+        Assert.Equal("두부", Find(Of DataGridView)(frm, "dgvList").Rows(1).Cells("BidGoodsName").Value)
+        Find(Of Button)(frm, "btnParentSave").PerformClick()
+
+        Dim strDay = dtDay.ToString("yyyy-MM-dd")
+        Dim dtSaved = Query("SELECT t.TimeDivName, r.RecipeName, x.BidGoodsName, x.GoodsIdx, md.ServingCount FROM CRM_FoodDB.TB_Do_Menu m JOIN CRM_FoodDB.TB_Do_Menu_Detail md ON md.MenuIdx = m.MenuIdx JOIN CRM_FoodDB.TB_Do_Menu_DetailRecipe x ON x.DetailIdx = md.DetailIdx JOIN CRM_FoodDB.TB_Do_Recipe r ON r.RecipeIdx = md.RecipeIdx JOIN CRM_FoodDB.TB_Do_Recipe_TimeDiv t ON t.TimeDivIdx = m.TimeDivIdx WHERE m.MemberIdx = 1 AND m.DoDate = '" & strDay & "' ORDER BY x.RecipeDetailIdx")
+        Assert.Equal(2, dtSaved.Rows.Count)
+        Assert.Equal("중식", dtSaved.Rows(0)("TimeDivName"))
+        Assert.Equal("흰밥", dtSaved.Rows(0)("RecipeName"))
+        Assert.Equal("두부조림", dtSaved.Rows(1)("RecipeName"))
+        Assert.Equal(9103, CInt(dtSaved.Rows(1)("GoodsIdx")))
+        Assert.Equal(100D, CDec(dtSaved.Rows(1)("ServingCount")))
+
+        ' Reopened: the day comes back from the database; the second dish is deleted, the first stays.
+        Dim frmAgain = Open(New frmMenuManager2)
+        Find(Of PriviNixDateTermPicker)(frmAgain, "dtpSearchDoDate").fnSetStartDate = dtDay
+        Find(Of PriviNixDateTermPicker)(frmAgain, "dtpSearchDoDate").fnSetEndDate = dtDay
+        Find(Of Button)(frmAgain, "btnParentRefresh").PerformClick()
+        Assert.Equal(2, Find(Of DataGridView)(frmAgain, "dgvList").Rows.Count)
+        Find(Of DataGridView)(frmAgain, "dgvList").Rows(0).Cells("SelectTF").Value = False
+        Answer(DialogResult.Yes)
+        Find(Of Button)(frmAgain, "btnParentDelete").PerformClick()
+        Assert.Equal(1, Find(Of DataGridView)(frmAgain, "dgvList").Rows.Count)
+        Assert.Equal("흰밥", Scalar("SELECT GROUP_CONCAT(r.RecipeName) FROM CRM_FoodDB.TB_Do_Menu m JOIN CRM_FoodDB.TB_Do_Menu_Detail md ON md.MenuIdx = m.MenuIdx JOIN CRM_FoodDB.TB_Do_Recipe r ON r.RecipeIdx = md.RecipeIdx WHERE m.MemberIdx = 1 AND m.DoDate = '" & strDay & "'"))
+    End Sub
+
+    <Fact>
+    Public Sub OrderFromTheMenuMakesTheOrderWithItsLinesAndAcceptsIt()
+        Dim dtDay = Today.AddDays(6)
+        Dim frm = PlanDay(dtDay)
+        Find(Of Button)(frm, "btnParentSave").PerformClick()
+
+        ' 발주량입력: the converted amounts (100 servings x 0.1 / x 0.25) rounded up become the order quantities.
+        Answer(DialogResult.Yes)
+        Find(Of Button)(frm, "btnInputCount").PerformClick()
+        Assert.Equal("10", Find(Of DataGridView)(frm, "dgvList").Rows(0).Cells("GoodsCount").Value.ToString)
+        Assert.Equal("25", Find(Of DataGridView)(frm, "dgvList").Rows(1).Cells("GoodsCount").Value.ToString)
+
+        ' 발주등록: the closing-time check and the confirmation, the title in frmEstimateRegTitle.
+        Dim lstSeen = AnswerInOrder([Step](DialogResult.Yes),
+                                    [Step](DialogResult.OK, Sub(f) Find(Of TextBox)(f, "txtOrderTitle").Text = "점심 " & dtDay.ToString("MMdd")))
+        Find(Of Button)(frm, "btnSendOrder").PerformClick()
+        Assert.Contains(lstSeen, Function(s) s.Contains("발주 등록 하시겠습니까?"))
+
+        Dim dtOrder = Query("SELECT e.EstimateTitle, e.TotPrice, d.GoodsIdx, d.GoodsCount, o.ObtainIdx FROM CRM_FoodDB.TB_Estimate_Detail d JOIN CRM_FoodDB.TB_Estimate e ON e.CompanyKey = d.CompanyKey AND e.DateIdx = d.DateIdx AND e.EstimateIdx = d.EstimateIdx JOIN CRM_FoodDB.TB_Do_Menu m ON m.MenuIdx = d.MenuIdx LEFT JOIN CRM_FoodDB.TB_Obtain_Detail o ON o.CompanyKey = d.CompanyKey AND o.EstimateDateIdx = d.DateIdx AND o.EstimateIdx = d.EstimateIdx AND o.EstimateDetailIdx = d.DetailIdx WHERE m.MemberIdx = 1 AND m.DoDate = '" & dtDay.ToString("yyyy-MM-dd") & "' ORDER BY d.GoodsIdx")
+        Assert.Equal(2, dtOrder.Rows.Count)
+        Assert.Equal("메뉴발주 점심 " & dtDay.ToString("MMdd"), dtOrder.Rows(0)("EstimateTitle"))
+        ' 백미 10 x 38,000 + 두부 25 x 1,800
+        Assert.Equal(425000D, CDec(dtOrder.Rows(0)("TotPrice")))
+        Assert.Equal(10D, CDec(dtOrder.Rows(0)("GoodsCount")))
+        ' The seed company accepts orders automatically.
+        Assert.False(IsDBNull(dtOrder.Rows(1)("ObtainIdx")))
+        ' The list shows both lines ordered and accepted.
+        Assert.Equal("○", Find(Of DataGridView)(frm, "dgvList").Rows(1).Cells("OrderTF").Value)
+    End Sub
+
+    ''' <summary>
+    ''' Answers the next modal windows one after another, each with its own result and action (as Session.Answer
+    ''' does for one); returns the texts of the windows answered.
+    ''' </summary>
+    Private Shared Function AnswerInOrder(ParamArray steps As Tuple(Of DialogResult, Action(Of Form))()) As List(Of String)
+        Dim lstSeen As New List(Of String)
+        Dim intStep As Integer = 0
+        Dim frmLast As Form = Nothing
+        Dim timer As New Timer With {.Interval = 150}
+        AddHandler timer.Tick, Sub()
+                                   For Each frm As Form In Application.OpenForms
+                                       If frm.Modal AndAlso frm.Visible AndAlso Not frm.IsDisposed AndAlso frm IsNot frmLast Then
+                                           Dim fldText = frm.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                           lstSeen.Add(frm.Text & ": " & If(fldText?.GetValue(frm), String.Join(" ", frm.Controls.Cast(Of Control).Select(Function(c) c.Text))))
+                                           frmLast = frm
+                                           steps(intStep).Item2?.Invoke(frm)
+                                           frm.DialogResult = steps(intStep).Item1
+                                           intStep += 1
+                                           If intStep = steps.Length Then timer.Stop()
+                                           Exit For
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+        Return lstSeen
+    End Function
+
+    Private Shared Function [Step](result As DialogResult, Optional act As Action(Of Form) = Nothing) As Tuple(Of DialogResult, Action(Of Form))
+        Return Tuple.Create(result, act)
+    End Function
+
+    ''' <summary>Picks the goods of that name in the goods search (frmGoodsSearch) and confirms it.</summary>
+    Private Shared Function PickGoods(strGoodsName As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim dgv = Find(Of DataGridView)(f, "dgvGoods")
+                   Dim row = dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("GoodsName").Value) = strGoodsName)
+                   dgv.CurrentCell = row.Cells("GoodsName")
+                   ClickOK(f)
+               End Sub
+    End Function
+
+    Private Shared Sub SelectText(cbo As ComboBox, strText As String)
+        cbo.SelectedIndex = cbo.Items.Cast(Of Object).ToList.FindIndex(Function(o) o.ToString = strText)
+    End Sub
+
+    <Fact>
+    Public Sub AnotherSitesPublicRecipeIsCopiedToThisSiteWithItsLines()
+        Query("DELETE d FROM CRM_FoodDB.TB_Do_Recipe_Detail d JOIN CRM_FoodDB.TB_Do_Recipe r ON r.RecipeIdx = d.RecipeIdx WHERE r.MemberIdx = 1 AND r.RecipeName = '소불고기'")
+        Query("DELETE FROM CRM_FoodDB.TB_Do_Recipe WHERE MemberIdx = 1 AND RecipeName = '소불고기'")
+        Dim frm = Open(New frmSelectRecipe("소불고기", False, 0, 0, "", Today))
+        Find(Of CheckBox)(frm, "chkPublicTF").Checked = True
+        Find(Of Button)(frm, "btnSearch").PerformClick()
+        Dim lv = Find(Of ListView)(frm, "lvList")
+        Assert.Equal("샘플중학교", lv.Items(0).SubItems(3).Text)
+
+        Dim lstSeen = Answer(DialogResult.Yes)
+        ClickOK(frm)
+        Assert.Contains(lstSeen, Function(s) s.Contains("복사 하시겠습니까?"))
+        Dim dtCopy = Query("SELECT r.RecipeIdx, f.FoodDivName, d.BidGoodsName, d.GoodsIdx FROM CRM_FoodDB.TB_Do_Recipe r JOIN CRM_FoodDB.TB_Do_Recipe_FoodDiv f ON f.FoodDivIdx = r.FoodDivIdx AND f.MemberIdx = 1 JOIN CRM_FoodDB.TB_Do_Recipe_Detail d ON d.RecipeIdx = r.RecipeIdx WHERE r.MemberIdx = 1 AND r.RecipeName = '소불고기' ORDER BY d.DetailIdx")
+        Assert.Equal(2, dtCopy.Rows.Count)
+        Assert.Equal("반찬", dtCopy.Rows(0)("FoodDivName"))
+        Assert.Equal(9101, CInt(dtCopy.Rows(0)("GoodsIdx")))
+        Assert.Equal(CInt(dtCopy.Rows(0)("RecipeIdx")), frm.fnGetRecipeIdx)
+    End Sub
+
+    <Fact>
+    Public Sub RecipeLibraryFindsByKeywordWithServingsAndDeletesTheCheckedOne()
+        Dim strName = "삭제용 " & Now.ToString("HHmmssfff")
+        Query("INSERT INTO CRM_FoodDB.TB_Do_Recipe (CompanyKey, MemberIdx, RecipeName, FoodDivIdx, TimeDivIdx) VALUES ('" & CompanyKey & "', 1, '" & strName & "', 9002, 9002)")
+
+        ' A keyword with one match returns it at once, with the servings given.
+        Using frmPick As New frmRecipeSelect(Today, 120, "두부조림")
+            Assert.Equal(DialogResult.OK, frmPick.ShowDialog())
+            Assert.Equal(9002, frmPick.fnGetRecipeIdx)
+            Assert.Equal(120, frmPick.fnGetServingCount)
+        End Using
+
+        Dim frm = Open(New frmRecipeSelect(Today, 0, ""))
+        Find(Of TextBox)(frm, "txtKeyword").Text = strName
+        Find(Of Button)(frm, "btnSearch").PerformClick()
+        Dim lv = Find(Of ListView)(frm, "lvList")
+        Assert.Equal(1, lv.Items.Count)
+        lv.Items(0).Selected = True
+        lv.Items(0).Checked = True
+        Answer(DialogResult.Yes)
+        Find(Of Button)(frm, "btnDelete").PerformClick()
+        IO.File.WriteAllText("/tmp/m10/dbg.txt", String.Join(",", CType(dgv.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r.RowState.ToString & ":" & If(r.RowState = DataRowState.Deleted, "", r(2).ToString))) & " / " & String.Join(",", dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(2).Value & "")))
+        Assert.Equal(0, lv.Items.Count)
+        Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM CRM_FoodDB.TB_Do_Recipe WHERE RecipeName = '" & strName & "'")))
+    End Sub
+
+    <Fact>
+    Public Sub RecipeIsRegisteredWithMatchedGoodsEditedAndAnotherSitesOpensReadOnly()
+        Dim strName = "두부국 " & Now.ToString("HHmmssfff")
+        Dim frm = Open(New frmRecipeReg(0, False))
+        Find(Of TextBox)(frm, "txtRecipeName").Text = strName
+        SelectText(Find(Of ComboBox)(frm, "cboFoodDivIdx"), "국")
+        SelectText(Find(Of ComboBox)(frm, "cboTimeDivIdx"), "중식")
+        Dim dgv = Find(Of DataGridView)(frm, "dgvGoods")
+        Type(dgv, 0, "BidGoodsName", "두부")
+        Answer(DialogResult.OK, PickGoods("두부"))
+        Type(dgv, 0, "GoodsName", "두부")
+        Type(dgv, 0, "GoodsCount", "0.2")
+        Type(dgv, 1, "BidGoodsName", "호박")
+        Answer(DialogResult.OK, PickGoods("애호박"))
+        Type(dgv, 1, "GoodsName", "애호박")
+        Type(dgv, 1, "GoodsCount", "0.1")
+        ClickOK(frm)
+        Dim strLines = "SELECT GROUP_CONCAT(CONCAT(d.BidGoodsName, ':', d.GoodsIdx, ':', CAST(d.GoodsCountOne AS DOUBLE)) ORDER BY d.DetailIdx) FROM CRM_FoodDB.TB_Do_Recipe r JOIN CRM_FoodDB.TB_Do_Recipe_Detail d ON d.RecipeIdx = r.RecipeIdx WHERE r.MemberIdx = 1 AND r.RecipeName = '" & strName & "'"
+        Assert.Equal("두부:9103:0.2,호박:9104:0.1", Scalar(strLines))
+
+        ' Edited: the lines saved again replace the old ones.
+        Dim intRecipeIdx = CInt(Scalar("SELECT RecipeIdx FROM CRM_FoodDB.TB_Do_Recipe WHERE RecipeName = '" & strName & "'"))
+        Dim frmEdit = Open(New frmRecipeReg(intRecipeIdx, False))
+        Dim dgvEdit = Find(Of DataGridView)(frmEdit, "dgvGoods")
+        Assert.Equal("두부", dgvEdit.Rows(0).Cells("BidGoodsName").Value)
+        Type(dgvEdit, 0, "GoodsCount", "0.3")
+        ClickOK(frmEdit)
+        Assert.Equal("두부:9103:0.3,호박:9104:0.1", Scalar(strLines))
+
+        ' Site 2's recipe can be looked at, not saved.
+        Dim frmOther = Open(New frmRecipeReg(9011, False))
+        Assert.Equal("소불고기", Find(Of TextBox)(frmOther, "txtRecipeName").Text)
+        Assert.False(Find(Of Button)(frmOther, "btnOK").Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub FoodTypeIsAddedAndDeletedInMenuSettingsAndAMealTimeMadeFromThePicker()
+        Dim strFood = "후식" & Now.ToString("HHmmssfff")
+        Dim frm = Open(New frmRecipeDivCfg("FoodDiv"))
+        Find(Of TextBox)(frm, "txtFoodDivName").Text = strFood
+        Find(Of Button)(frm, "btnFoodDivSave").PerformClick()
+        Dim lv = Find(Of ListView)(frm, "lvFoodDiv")
+        lv.SelectedItems.Clear()
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM CRM_FoodDB.TB_Do_Recipe_FoodDiv WHERE MemberIdx = 1 AND FoodDivName = '" & strFood & "'")))
+        lv.Items.Cast(Of ListViewItem).First(Function(i) i.Text = strFood).Selected = True
+        Answer(DialogResult.Yes)
+        Find(Of Button)(frm, "btnFoodDivDelete").PerformClick()
+        Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM CRM_FoodDB.TB_Do_Recipe_FoodDiv WHERE FoodDivName = '" & strFood & "'")))
+
+        ' A food type in use is refused with the code's message.
+        lv.SelectedItems.Clear()
+        lv.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "밥").Selected = True
+        Dim lstSeen = Answer(DialogResult.Yes, intCount:=2)
+        Find(Of Button)(frm, "btnFoodDivDelete").PerformClick()
+        Assert.Contains(lstSeen, Function(s) s.Contains("사용된 정보입니다"))
+
+        ' The meal-time picker of the menu grid saves a typed new name at once (auto-save).
+        Dim strTime = "간식" & Now.ToString("HHmmssfff")
+        Using frmPicker As New frmSelectTimeDIvName(strTime, True, False)
+            Assert.Equal(DialogResult.OK, frmPicker.ShowDialog())
+            Assert.Equal(strTime, Scalar("SELECT TimeDivName FROM CRM_FoodDB.TB_Do_Recipe_TimeDiv WHERE TimeDivIdx = " & frmPicker.fnGetTimeDivIdx))
+        End Using
+        Query("DELETE FROM CRM_FoodDB.TB_Do_Recipe_TimeDiv WHERE TimeDivName = '" & strTime & "'")
+    End Sub
+
+    <Fact>
+    Public Sub MenuWorkbookIsImportedWithPastedAmountsAsRecipesAndADaysMenu()
+        Dim dtDay = Today.AddDays(40)
+        ClearDay(dtDay)
+        Dim strStamp = Now.ToString("HHmmssfff")
+        Dim strDay = dtDay.ToString("yyyy-MM-dd")
+        ' A workbook made by hand (through the Excel stand-in): a header row and three ingredient rows of two
+        ' new dishes, the amounts still empty.
+        Dim strFile = IO.Path.Combine(IO.Path.GetTempPath(), "menu" & strStamp & ".xlsx")
+        Dim objExcel As Object = Activator.CreateInstance(System.Type.GetType("Microsoft.Office.Interop.Excel.Application, Microsoft.Office.Interop.Excel"))
+        Dim objBook As Object = objExcel.Workbooks.Add()
+        Dim objSheet As Object = objBook.ActiveSheet
+        Dim strRows = {"시간구분|주/부식구분|일자|메뉴명|식품명|규격|단위|1인단량(g)|예상인원",
+                       "중식|국|" & strDay & "|미역국" & strStamp & "|미역|건|kg||200",
+                       "중식|국|" & strDay & "|미역국" & strStamp & "|두부|부침용|모||200",
+                       "중식|반찬|" & strDay & "|호박볶음" & strStamp & "|애호박||개||200"}
+        For r As Integer = 0 To strRows.Length - 1
+            Dim strCells = strRows(r).Split("|"c)
+            For c As Integer = 0 To strCells.Length - 1
+                objSheet.Cells(r + 1, c + 1).Value = strCells(c)
+            Next
+        Next
+        objBook.SaveAs(strFile)
+        objBook.Close()
+
+        Dim frm = Open(New frmMenuManagerRegExcel)
+        ' 찾아보기: the file dialog takes the file's name; the columns are matched from the header (자동컬럼조정).
+        AnswerInOrder([Step](DialogResult.OK, Sub(f)
+                                                  AllControls(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = strFile
+                                                  f.AcceptButton.PerformClick()
+                                              End Sub),
+                      [Step](DialogResult.Yes))
+        Find(Of Button)(frm, "btnOpen").PerformClick()
+        Dim dgv = Find(Of DataGridView)(frm, "dgvExcel")
+        Assert.Equal(4, dgv.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+
+        ' The amounts pasted from the clipboard into the 1인단량 column (Ctrl+V on the grid).
+        Clipboard.SetText("0.005" & vbCrLf & "0.05" & vbCrLf & "0.1")
+        dgv.CurrentCell = dgv.Rows(1).Cells(7)
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dgv, {New KeyEventArgs(Keys.Control Or Keys.V)})
+        Assert.Equal("0.1", dgv.Rows(3).Cells(7).Value.ToString)
+
+        ' 행삭제: the header row goes.
+        dgv.ClearSelection()
+        dgv.CurrentCell = dgv.Rows(0).Cells(0)
+        AnswerInOrder([Step](DialogResult.Yes))
+        Find(Of Button)(frm, "btnDelete").PerformClick()
+        Assert.Equal(3, dgv.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+
+        ' 저장: the first new dish is made in the recipe picker (신규입력), the next one added the same way
+        ' without asking, then the rows are saved in the background.
+        Dim lstSeen = AnswerInOrder([Step](DialogResult.OK, Sub(f)
+                                                               Find(Of RadioButton)(f, "rdoNew_TRUE").Checked = True
+                                                               ClickOK(f)
+                                                           End Sub),
+                                    [Step](DialogResult.Yes), [Step](DialogResult.Yes), [Step](DialogResult.No))
+        Find(Of Button)(frm, "btnSave").PerformClick()
+        Dim dtUntil = Now.AddSeconds(30)
+        While frm.DialogResult <> DialogResult.OK AndAlso Now < dtUntil
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+        Assert.Contains(lstSeen, Function(s) s.Contains("저장하시겠습니까?"))
+
+        Dim dtMenu = Query("SELECT r.RecipeName, f.FoodDivName, x.BidGoodsName, CAST(x.GoodsCountOne AS DOUBLE) AS GoodsCountOne, md.ServingCount FROM CRM_FoodDB.TB_Do_Menu m JOIN CRM_FoodDB.TB_Do_Menu_Detail md ON md.MenuIdx = m.MenuIdx JOIN CRM_FoodDB.TB_Do_Menu_DetailRecipe x ON x.DetailIdx = md.DetailIdx JOIN CRM_FoodDB.TB_Do_Recipe r ON r.RecipeIdx = md.RecipeIdx LEFT JOIN CRM_FoodDB.TB_Do_Recipe_FoodDiv f ON f.FoodDivIdx = r.FoodDivIdx WHERE m.MemberIdx = 1 AND m.DoDate = '" & strDay & "' ORDER BY x.RecipeDetailIdx")
+        Assert.Equal(3, dtMenu.Rows.Count)
+        Assert.Equal("미역국" & strStamp, dtMenu.Rows(0)("RecipeName"))
+        Assert.Equal("국", dtMenu.Rows(0)("FoodDivName"))
+        Assert.Equal("두부", dtMenu.Rows(1)("BidGoodsName"))
+        Assert.Equal(0.05, CDbl(dtMenu.Rows(1)("GoodsCountOne")))
+        Assert.Equal("호박볶음" & strStamp, dtMenu.Rows(2)("RecipeName"))
+        Assert.Equal(200D, CDec(dtMenu.Rows(2)("ServingCount")))
+    End Sub
+
+    Private Shared Function AllControls(ctl As Control) As IEnumerable(Of Control)
+        Return ctl.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
+
+End Class

@@ -1,0 +1,142 @@
+''' <summary>
+''' 발주등록 in both layouts, the goods search (F3 and picker), partners and the order from a workbook, as a user
+''' runs them, against the seeded goods 701-704 and partner 701. Each test makes its own orders on a delivery day
+''' a week ahead and removes them again.
+''' </summary>
+Public Class OrderTests
+
+    ''' <summary>A week ahead, past the seeded holidays: every ordering rule lets it through.</summary>
+    Private Shared ReadOnly DeliveryDay As Date = NextOpenDay(Today.AddDays(7))
+
+    Private Shared Function NextOpenDay(dt As Date) As Date
+        Do While dt.ToString("MM-dd") = "12-25" OrElse dt.ToString("MM-dd") = "01-01"
+            dt = dt.AddDays(1)
+        Loop
+        Return dt
+    End Function
+
+    ''' <summary>Types into a grid cell as a user does: the editor takes the text and the control's own end-of-edit
+    ''' handler runs (Mono's grid does not raise CellEndEdit for an editor closed from code).</summary>
+    Private Shared Sub TypeInto(owner As Control, strHandler As String, row As DataGridViewRow, strColumn As String, strText As String)
+        Dim dgv = row.DataGridView
+        Dim intRow = row.Index
+        dgv.CurrentCell = row.Cells(strColumn)
+        dgv.BeginEdit(True)
+        dgv.EditingControl.Text = strText
+        dgv.NotifyCurrentCellDirty(True)
+        dgv.EndEdit()
+        owner.GetType.GetMethod(strHandler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(owner,
+            New Object() {dgv, New DataGridViewCellEventArgs(dgv.Columns(strColumn).Index, intRow)})
+    End Sub
+
+    ''' <summary>Answers the goods picker the next line's name opens: OK on the first goods it found.</summary>
+    Private Shared Function PickFirstGoods(Optional blnStoppedTF As Boolean = False) As List(Of String)
+        Return Answer(DialogResult.OK, Sub(frm)
+                                           If TypeOf frm IsNot frmGoodsSearch Then Return
+                                           If blnStoppedTF Then
+                                               Find(Of CheckBox)(frm, "chkProcessTF").Checked = True
+                                               Find(Of Button)(frm, "btnSearch").PerformClick()
+                                           End If
+                                           Find(Of Button)(frm, "btnOK").PerformClick()
+                                       End Sub)
+    End Function
+
+    ''' <summary>The member's orders of this month as 발주등록 lists them (title, status).</summary>
+    Private Shared Function Orders(strTitle As String) As DataRow()
+        Dim dt = DF.fnGetExecProcSELECT(False, VARS_DBCONNECT.ConnectionStringFood, "OrderTests", "USP_Do_Estimate_SELECT_For_Order", New SqlClient.SqlParameter() {
+            New SqlClient.SqlParameter("@CompanyKey", VAR_COMPANY_KEY), New SqlClient.SqlParameter("@MemberIdx", VAR_MEMBER_Idx),
+            New SqlClient.SqlParameter("@StartDate", Today.AddDays(-1)), New SqlClient.SqlParameter("@EndDate", Today.AddDays(60)),
+            New SqlClient.SqlParameter("@EstimateStatus", ""), New SqlClient.SqlParameter("@Keyword", strTitle)})
+        Return dt.Select()
+    End Function
+
+    Private Shared Function OpenClassic() As frmEstimateReg
+        Dim frm As New frmEstimateReg
+        frm.Show()
+        Return frm
+    End Function
+
+    ''' <summary>Enters one line (goods by name through the picker, count, delivery day) on 발주등록 (classic).</summary>
+    Private Shared Sub AddClassicLine(frm As frmEstimateReg, strGoods As String, strCount As String, Optional blnStoppedTF As Boolean = False)
+        Dim uc = Find(Of ucGoodsList)(frm, "UcGoodsList1")
+        Dim dgv = uc.fnGetDGV
+        Dim intRow = dgv.Rows.Count - 1
+        TypeInto(uc, "dgvPlace_CellEndEdit", dgv.Rows(intRow), "ReserveDate", DeliveryDay.ToString("yyyy-MM-dd"))
+        Dim row = dgv.Rows(intRow)
+        Dim lstSeen = PickFirstGoods(blnStoppedTF)
+        TypeInto(uc, "dgvPlace_CellEndEdit", row, "GoodsName", strGoods)
+        Assert.True(CInt(row.Cells("GoodsIdx").Value) > 0, "picker: " & String.Join(" | ", lstSeen))
+        TypeInto(uc, "dgvPlace_CellEndEdit", row, "GoodsCount", strCount)
+    End Sub
+
+    Private Shared Sub SelectOrder(frm As frmEstimateReg, strTitle As String)
+        Dim lv = Find(Of ListView)(frm, "lvList")
+        For Each it As ListViewItem In lv.Items
+            it.Selected = it.SubItems.Cast(Of ListViewItem.ListViewSubItem).Any(Function(s) s.Text = strTitle)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ClassicOrderIsSavedAcceptedListedAndDeleted()
+        Assert.True(LogIn())
+        Dim strTitle = "T7 classic " & Now.Ticks
+        Dim frm = OpenClassic()
+        AddClassicLine(frm, "햇양파", "4")
+        Dim r0 = Find(Of ucGoodsList)(frm, "UcGoodsList1").fnGetDGV.Rows(0)
+        Assert.True(False, String.Join("|", r0.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.OwningColumn.Name & "=" & If(c.Value, "").ToString)))
+        Assert.Equal("10,000", Find(Of ucGoodsList)(frm, "UcGoodsList1").fnGetDGV.Rows(0).Cells("GoodsPriceSum").Value)
+        Find(Of TextBox)(frm, "txtEstimateTitle").Text = strTitle
+        Find(Of Button)(frm, "btnParentSave").PerformClick()
+
+        ' The company accepts orders itself: the order is saved and confirmed (확인) at once.
+        Dim rows = Orders(strTitle)
+        Assert.Single(rows)
+        Assert.Equal("B", rows(0)("EstimateStatus"))
+
+        SelectOrder(frm, strTitle)
+        Assert.Equal(1, Find(Of ucGoodsList)(frm, "UcGoodsList1").fnGetDGV.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+        Answer(DialogResult.Yes, intCount:=1)
+        Find(Of Button)(frm, "btnParentDelete").PerformClick()
+        Assert.Empty(Orders(strTitle))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ClassicOrderIsCopiedToAnotherDay()
+        Assert.True(LogIn())
+        Dim strTitle = "T7 copy " & Now.Ticks
+        Dim frm = OpenClassic()
+        AddClassicLine(frm, "진간장", "2")
+        Find(Of TextBox)(frm, "txtEstimateTitle").Text = strTitle
+        Find(Of Button)(frm, "btnParentSave").PerformClick()
+        SelectOrder(frm, strTitle)
+
+        ' 발주 복사: the delivery day is picked in frmSelectDate; saving makes a second order.
+        Answer(DialogResult.OK, Sub(f) If TypeOf f Is frmSelectDate Then Find(Of DateTimePicker)(f, "dtpDate").Value = DeliveryDay.AddDays(1), intCount:=2)
+        Find(Of Button)(frm, "btnCopy").PerformClick()
+        Find(Of TextBox)(frm, "txtEstimateTitle").Text = strTitle & " b"
+        Find(Of Button)(frm, "btnParentSave").PerformClick()
+        Assert.Equal(2, Orders(strTitle).Length)
+
+        For Each strEach In {strTitle, strTitle & " b"}
+            SelectOrder(frm, strEach)
+            Answer(DialogResult.Yes)
+            Find(Of Button)(frm, "btnParentDelete").PerformClick()
+        Next
+        Assert.Empty(Orders(strTitle))
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub StoppedGoodsAreRefusedWithTheCodesMessage()
+        Assert.True(LogIn())
+        Dim frm = OpenClassic()
+        ' 쪽파 is stopped (Process B): the price check (the table-valued parameter call) marks the line.
+        AddClassicLine(frm, "쪽파", "1", True)
+        Dim lstSeen = Answer(DialogResult.OK)
+        Find(Of Button)(frm, "btnParentSave").PerformClick()
+        Assert.Contains(lstSeen, Function(s) s.Contains("중지 상품"))
+        frm.Close()
+    End Sub
+
+End Class
