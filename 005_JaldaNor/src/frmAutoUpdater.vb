@@ -128,7 +128,7 @@ Public Class frmAutoUpdater
     Private Sub fnStartLastProcess()
         Try
             If LAST_PROCESS.Length > 0 Then
-                Process.Start(Application.StartupPath & "\" & LAST_PROCESS, strETC_PARA)
+                Process.Start(Path.Combine(Application.StartupPath, LAST_PROCESS), strETC_PARA)
             End If
         Catch ex As Exception
             fnErrorReport("frmAutoUpdater::fnStartLastProcess", ex, LAST_PROCESS)

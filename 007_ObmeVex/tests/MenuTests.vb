@@ -237,7 +237,6 @@ Public Class MenuTests
         lv.Items(0).Checked = True
         Answer(DialogResult.Yes)
         Find(Of Button)(frm, "btnDelete").PerformClick()
-        IO.File.WriteAllText("/tmp/m10/dbg.txt", String.Join(",", CType(dgv.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r.RowState.ToString & ":" & If(r.RowState = DataRowState.Deleted, "", r(2).ToString))) & " / " & String.Join(",", dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(2).Value & "")))
         Assert.Equal(0, lv.Items.Count)
         Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM CRM_FoodDB.TB_Do_Recipe WHERE RecipeName = '" & strName & "'")))
     End Sub
@@ -354,6 +353,7 @@ Public Class MenuTests
         dgv.CurrentCell = dgv.Rows(0).Cells(0)
         AnswerInOrder([Step](DialogResult.Yes))
         Find(Of Button)(frm, "btnDelete").PerformClick()
+        IO.File.WriteAllText("/tmp/m10/dbg.txt", String.Join(",", CType(dgv.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r.RowState.ToString & ":" & If(r.RowState = DataRowState.Deleted, "", r(2).ToString))) & " / " & String.Join(",", dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(2).Value & "")))
         Assert.Equal(3, dgv.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
 
         ' 저장: the first new dish is made in the recipe picker (신규입력), the next one added the same way
