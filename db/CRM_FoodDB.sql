@@ -1235,28 +1235,38 @@ BEGIN
    GROUP BY a.AccountIdx, a.AccountName ORDER BY COUNT(*), MAX(p.PayIdx);
 END//
 
--- ---- purchase ledger (frmMoneyInput): expenses paid out of the site, in date order with the carried balance first
+-- ---- purchase ledger (frmMoneyInput): the goods the supplier delivered to the site (TB_Obtain_Detail, valid lines)
+-- and the site's payments to it (TB_Member_Pay), in date order, after the balance carried from before StartDate.
 CREATE OR REPLACE PROCEDURE USP_Do_SELECT_FOR_MoneyListDoPay(IN CompanyKey VARCHAR(36), IN StoreIdx INT, IN MemberIdx INT,
   IN StartDate DATETIME, IN EndDate DATETIME, IN UserIdx INT, IN ShowPrePrice TINYINT, IN ShowOutput TINYINT, IN ShowInput TINYINT,
   IN ShowPayIn TINYINT, IN ShowPayOut TINYINT, IN ShowDeliver TINYINT, IN ShowObtainTF TINYINT, IN ShowZeroCount TINYINT,
   IN ShowTaxTF TINYINT, IN ShowZeroPrice TINYINT)
 BEGIN
   SELECT * FROM (
-    SELECT 0 AS PayPrice, IFNULL(SUM(p.GoodsPrice), 0) AS GoodsPrice, 0 AS GoodsIdx, DATE(StartDate) AS DoDate, 'H' AS DoCode,
-           '이월' AS GoodsName, '' AS GoodsStd, '' AS CompanyNickName, DATE(StartDate) AS DocDate, 'A' AS TaxDiv, 0 AS GoodsPriceShow,
-           IFNULL(SUM(p.GoodsTax), 0) AS GoodsTax, 0 AS NotDiscountTF, '' AS DetailMemo, '' AS ObtainDetailMemo, 0 AS OrderNumber,
-           '이월' AS DoDivText, '' AS UnitText, '' AS GoodsInfo, '' AS BidGoodsName, '' AS BidGoodsStd, '' AS BidUnitText,
-           '' AS BidGoodsInfo, 0 AS GoodsCount, '' AS GoodsCompany, '' AS ModifyText, '' AS SchoolNickName, MemberIdx AS MemberIdx,
-           0 AS DateIdx, 0 AS DoIdx
-      FROM TB_Do_Menu_Pay p WHERE p.CompanyKey = CompanyKey AND p.MemberIdx = MemberIdx AND p.DoDate < StartDate AND IFNULL(ShowPrePrice, 1) = 1
+    SELECT IFNULL((SELECT SUM(p.PayPrice) FROM TB_Member_Pay p WHERE p.CompanyKey = CompanyKey AND p.MemberIdx = MemberIdx AND p.PayDate < StartDate), 0) AS PayPrice,
+           IFNULL((SELECT SUM(d.GoodsPrice) FROM TB_Obtain_Detail d JOIN TB_Obtain o ON o.CompanyKey = d.CompanyKey AND o.DateIdx = d.DateIdx AND o.ObtainIdx = d.ObtainIdx
+                    WHERE d.CompanyKey = CompanyKey AND o.MemberIdx = MemberIdx AND d.ValidTF = 1 AND d.ReserveDate < StartDate), 0) AS GoodsPrice,
+           0 AS GoodsIdx, DATE(StartDate) AS DoDate, 'A' AS DoCode, '전기이월' AS GoodsName, '' AS GoodsStd, '' AS CompanyNickName,
+           DATE(StartDate) AS DocDate, 'A' AS TaxDiv, 0 AS GoodsPriceShow, 0 AS GoodsTax, 0 AS NotDiscountTF, '' AS DetailMemo,
+           '' AS ObtainDetailMemo, 1 AS OrderNumber, '이월' AS DoDivText, '' AS UnitText, '' AS GoodsInfo, '' AS BidGoodsName,
+           '' AS BidGoodsStd, '' AS BidUnitText, '' AS BidGoodsInfo, 0 AS GoodsCount, '' AS GoodsCompany, '' AS ModifyText,
+           '' AS SchoolNickName, MemberIdx AS MemberIdx, 0 AS DateIdx, 0 AS DoIdx
+     WHERE IFNULL(ShowPrePrice, 1) = 1
     UNION ALL
-    SELECT p.GoodsPrice, p.GoodsPrice, 0, p.DoDate, 'B', IFNULL(a.AccountName, ''), '', p.PayCompany, p.DoDate,
-           IF(p.GoodsTax = 0, 'D', 'A'), p.GoodsPrice, p.GoodsTax, 0, p.DetailMemo, '', 1, '지출', '', '', '', '', '', '', 1, '',
-           '', '', p.MemberIdx, p.DateIdx, p.PayIdx
-      FROM TB_Do_Menu_Pay p LEFT JOIN TB_Money_Account a ON a.AccountIdx = p.AccountIdx
-     WHERE p.CompanyKey = CompanyKey AND p.MemberIdx = MemberIdx AND p.DoDate >= StartDate AND p.DoDate < EndDate
-       AND IFNULL(ShowPayOut, 1) = 1) x
-  ORDER BY x.DoDate, x.DoCode DESC, x.DoIdx;
+    SELECT 0, d.GoodsPrice, d.GoodsIdx, DATE(d.ReserveDate), 'B', g.GoodsName, g.GoodsStd, IFNULL(s.CompanyNickName, ''),
+           DATE(IFNULL(d.DocDate, d.ReserveDate)), g.TaxDiv, d.GoodsPriceShow, d.GoodsTax, 0, d.DetailMemo, d.DetailMemo, 1, '입고',
+           g.UnitText, g.GoodsInfo, g.GoodsName, g.GoodsStd, g.UnitText, g.GoodsInfo, d.GoodsCount, g.GoodsCompany, IFNULL(d.ModifyMemo, ''),
+           d.SchoolNickName, o.MemberIdx, d.DateIdx, d.ObtainIdx
+      FROM TB_Obtain_Detail d JOIN TB_Obtain o ON o.CompanyKey = d.CompanyKey AND o.DateIdx = d.DateIdx AND o.ObtainIdx = d.ObtainIdx
+      JOIN TB_Goods g ON g.GoodsIdx = d.GoodsIdx LEFT JOIN TB_Store s ON s.StoreIdx = o.StoreIdx
+     WHERE d.CompanyKey = CompanyKey AND o.MemberIdx = MemberIdx AND d.ValidTF = 1 AND d.ReserveDate >= StartDate AND d.ReserveDate < EndDate
+       AND IFNULL(ShowInput, 1) = 1 AND (IFNULL(ShowZeroCount, 0) = 1 OR d.GoodsCount <> 0) AND (IFNULL(ShowZeroPrice, 0) = 1 OR d.GoodsPrice <> 0)
+    UNION ALL
+    SELECT p.PayPrice, 0, 0, DATE(p.PayDate), 'E', '결제', '', IFNULL(s.CompanyNickName, ''), DATE(p.PayDate), 'A', 0, 0, 0, '', '', 1, '입금',
+           '', '', '', '', '', '', 0, '', '', '', p.MemberIdx, CAST(DATE_FORMAT(p.PayDate, '%Y%m%d') AS INT), p.PayIdx
+      FROM TB_Member_Pay p LEFT JOIN TB_Store s ON s.StoreIdx = p.StoreIdx
+     WHERE p.CompanyKey = CompanyKey AND p.MemberIdx = MemberIdx AND p.PayDate >= StartDate AND p.PayDate < EndDate AND IFNULL(ShowPayIn, 1) = 1) x
+  ORDER BY x.DoDate, x.DoCode, x.DoIdx;
 END//
 
 -- ---- budget (frmBudgetReg): every account x month of the range, with the saved budget and the real amount
@@ -1481,14 +1491,19 @@ BEGIN
    ORDER BY c.DoDate, m.CompanyNickName, c.CloseIdx;
 END//
 
--- ---- P&L per day (frmReportsList): A sales, C labour (A wage, B on-costs), D stock counted for the period that ends
--- the day after, E stock counted for the period that starts that day, F expenses. B (materials bought) comes from
--- the receiving job's tables and is not given here.
+-- ---- P&L per day (frmReportsList): A sales, B materials received (the inbound section's lines), C labour (A wage,
+-- B on-costs), D stock counted for the period that ends that day, E stock counted for the period that starts that
+-- day, F expenses.
 CREATE OR REPLACE PROCEDURE USP_Do_Menu_Sell_SELECT_FOR_Sta(IN CompanyKey VARCHAR(36), IN MemberIdx INT, IN StartDate DATETIME, IN EndDate DATETIME)
 BEGIN
   SELECT s.DoDate, 'A' AS `Div`, SUM(s.GoodsPrice) AS GoodsPriceA, SUM(s.GoodsTax) AS GoodsTaxA, 0 AS GoodsPriceB
     FROM TB_Do_Menu_Sell s WHERE s.CompanyKey = CompanyKey AND s.RegMemberIdx = MemberIdx AND s.DoDate >= StartDate AND s.DoDate < EndDate
    GROUP BY s.DoDate
+  UNION ALL
+  SELECT DATE(d.ReserveDate), 'B', SUM(d.GoodsPrice), SUM(d.GoodsTax), 0
+    FROM TB_Obtain_Detail d JOIN TB_Obtain o ON o.CompanyKey = d.CompanyKey AND o.DateIdx = d.DateIdx AND o.ObtainIdx = d.ObtainIdx
+   WHERE d.CompanyKey = CompanyKey AND o.MemberIdx = MemberIdx AND d.ValidTF = 1 AND d.ReserveDate >= StartDate AND d.ReserveDate < EndDate
+   GROUP BY DATE(d.ReserveDate)
   UNION ALL
   SELECT a.DoDate, 'C', SUM(a.GoodsPrice), 0,
          SUM(a.GoodsPrice * (IF(p.PayDiv = 'D', IFNULL(c.AttRate3, 0), IFNULL(c.AttRate1, 0)) + IF(p.PayDiv = 'D', IFNULL(c.AttRate4, 0), IFNULL(c.AttRate2, 0))
@@ -3063,3 +3078,58 @@ END//
 
 DELIMITER ;
 -- ================================================================ end of orders, goods, partners, workbook drafts
+
+-- ================================================================ P&L materials tab (007 frmReportsList: issue 11)
+-- The received-lines procedure of the inbound section above, as it stands, with the two things the P&L materials
+-- tab also needs: the @GroupDiv it sends ('' there; no line is filtered by it) and each line's goods TaxDiv.
+USE CRM_FoodDB;
+DELIMITER //
+CREATE OR REPLACE PROCEDURE USP_Do_Obtain_Detail_SELECT_FOR_OutputChart_Order(IN CompanyKey VARCHAR(36), IN MemberIdxOut INT,
+  IN ShowZeroCount TINYINT(1), IN ShowZeroPrice TINYINT(1), IN StartDate DATETIME, IN EndDate DATETIME, IN Keyword VARCHAR(100),
+  IN GroupDiv VARCHAR(10))
+BEGIN
+  SELECT g.TaxDiv, d.DateIdx, d.ObtainIdx, d.DetailIdx, d.DetailIdxPre, d.ReserveDate, d.GoodsIdx, g.GoodsCode, g.GoodsName, g.GoodsStd,
+         g.UnitText, g.GoodsCompany, g.Nation, g.GoodsMemo, g.GoodsInfo, g.Explain1, g.OrderDDay, g.OrderDTime, g.PointOrderTF,
+         s.CompanyNickName, s.CompanyTitle AS StoreCompanyTitle, s.Tel AS StoreTel, o.StoreIdx, o.MemberIdx, o.MemberIdx AS SchoolMemberIdx,
+         m.CompanyTitle AS SchoolTitle, m.Tel AS SchoolTitleTel, '' AS OutAddress, '' AS DetailTitle, d.ValidTF AS DayTF, d.SchoolIdx,
+         d.SchoolNickName, d.TargetName, d.DetailMemo, d.DetailMemo AS CartMemo, o.OrderTitle AS EstimateTitle, o.EtcMemo,
+         d.GoodsPriceShow, g.PriceShow, g.PriceShow AS BidGoodsPriceShow, g.PriceBuy, 0.0 AS DiscountRate,
+         g.PriceShow AS PriceSchool, g.PriceShow AS PriceSchool2, d.ValidTF AND 0 AS UseStockTF,
+         d.GoodsCount, d.GoodsCountOrg, d.GoodsPrice AS GoodsPriceTot, d.GoodsPrice - d.GoodsTax AS GoodsPrice, d.GoodsTax,
+         d.GoodsPrice AS BuyGoodsPriceTot, d.GoodsTax AS BuyGoodsTax,
+         d.GoodsPrice AS PrintGoodsPriceTot, d.GoodsTax AS PrintGoodsTax, d.GoodsCount AS PrintGoodsCount,
+         d.ValidTF, d.BidModifyDiv, d.ReserveDatePre, d.GoodsCountPre, d.ModifyMemo, IFNULL(d.DocDate, d.ReserveDate) AS DocDate,
+         '' AS BidModifyDivNext, d.ReserveDate AS ReserveDateNext, d.GoodsCount AS GoodsCountNext, '' AS CompanyNickNamePre,
+         '' AS GoodsNamePre, d.DetailNo,
+         IF(r.DetailIdx IS NULL, 0, 1) AS ModifyOrderTF, IFNULL(r.ReserveDate, d.ReserveDate) AS ModifyReserveDate,
+         IFNULL(r.GoodsCount, d.GoodsCountOrg) AS ModifyGoodsCount,
+         IFNULL((SELECT MAX(c.ClaimIdx) FROM TB_Claim c WHERE c.CompanyKey = d.CompanyKey AND c.ObtainDateIdx = d.DateIdx
+                   AND c.ObtainIdx = d.ObtainIdx AND c.ObtainDetailIdx = d.DetailIdx), 0) AS ClaimIdx,
+         d.DateIdx AS OrgDateIdx, d.ObtainIdx AS OrgDoIdx, d.DetailIdx AS OrgDetailIdx,
+         d.RegDate, IFNULL(u.UserName, '') AS UserName,
+         '' AS CarNumber, 0 AS CarIdx, '' AS TestTime, '' AS LocationText, '' AS MemberCateNameOut, s.Tel AS CompanyNickNameTel,
+         '' AS CompanyNickNameMobile, '' AS DriverName1, '' AS DriverMobile, -16777216 AS GoodsColor, -1 AS GoodsBackColor,
+         '' AS DayMemoIn, '' AS DayMemoOut
+    FROM TB_Obtain_Detail d
+    JOIN TB_Obtain o ON o.CompanyKey = d.CompanyKey AND o.DateIdx = d.DateIdx AND o.ObtainIdx = d.ObtainIdx
+    JOIN TB_Goods g ON g.GoodsIdx = d.GoodsIdx
+    LEFT JOIN TB_Store s ON s.StoreIdx = o.StoreIdx
+    LEFT JOIN TB_Member m ON m.MemberIdx = o.MemberIdx
+    LEFT JOIN TB_User u ON u.UserIdx = d.UserIdx
+    LEFT JOIN (SELECT ed.OrgObtainDateIdx, ed.OrgObtainIdx, ed.OrgObtainDetailIdxPre, MAX(ed.DetailIdx) AS DetailIdx,
+                      MAX(ed.ReserveDate) AS ReserveDate, MAX(ed.GoodsCount) AS GoodsCount
+                 FROM TB_Estimate_Detail ed
+                 JOIN TB_Estimate e ON e.CompanyKey = ed.CompanyKey AND e.DateIdx = ed.DateIdx AND e.EstimateIdx = ed.EstimateIdx
+                WHERE e.CompanyKey = CompanyKey AND e.ModifyTF = 1 AND e.EstimateStatus = 'A'
+                GROUP BY ed.OrgObtainDateIdx, ed.OrgObtainIdx, ed.OrgObtainDetailIdxPre) r
+           ON r.OrgObtainDateIdx = d.DateIdx AND r.OrgObtainIdx = d.ObtainIdx AND r.OrgObtainDetailIdxPre = d.DetailIdxPre
+   WHERE d.CompanyKey = CompanyKey AND o.MemberIdx = MemberIdxOut AND d.ValidTF = 1
+     AND d.ReserveDate BETWEEN StartDate AND EndDate
+     AND (IFNULL(ShowZeroCount, 0) = 1 OR d.GoodsCount <> 0)
+     AND (IFNULL(ShowZeroPrice, 0) = 1 OR d.GoodsPriceShow <> 0)
+     AND (IFNULL(Keyword, '') = '' OR g.GoodsName LIKE CONCAT('%', Keyword, '%') OR d.DetailMemo LIKE CONCAT('%', Keyword, '%')
+          OR d.SchoolNickName LIKE CONCAT('%', Keyword, '%') OR d.TargetName LIKE CONCAT('%', Keyword, '%'))
+   ORDER BY d.ReserveDate, g.GoodsName, d.DetailIdxPre;
+END//
+DELIMITER ;
+-- ================================================================ end of P&L materials tab

@@ -79,11 +79,11 @@ VALUES ('', 7, '거 래 명 세 표', '', '', '', 'NanumGothic', 9, 2, 6, 7, 'A'
        ('', 22, '입고검수서 [일자]', '입고검수서', '입고내역', '검수자:              (인)', 'NanumGothic', 9, 1, 6, 7, 'A', 'A', 'A', 1, 1, 1, 1, 0, 0);
 DELETE FROM TB_Cfg_PrintCart WHERE CompanyKey = '' AND PrintCartIdx IN (7, 22);
 INSERT INTO TB_Cfg_PrintCart (CompanyKey, PrintCartIdx, SortNo, FieldName, PrintTitleReal, Width, Align, BoldTF, UseTF)
-VALUES ('', 7, 1, 'ReserveDate', '일자', 40, 2, 0, 1), ('', 7, 2, 'GoodsName', '품명', 120, 1, 1, 1),
-       ('', 7, 3, 'GoodsStd', '규격', 60, 1, 0, 1), ('', 7, 4, 'UnitText', '단위', 35, 2, 0, 1),
-       ('', 7, 5, 'GoodsCount', '수량', 45, 3, 0, 1), ('', 7, 6, 'GoodsPriceShow', '단가', 55, 3, 0, 1),
-       ('', 7, 7, 'GoodsPrice', '공급가액', 65, 3, 0, 1), ('', 7, 8, 'GoodsTax', '세액', 50, 3, 0, 1),
-       ('', 7, 9, 'DetailMemo', '비고', 70, 1, 0, 1),
+VALUES ('', 7, 1, 'NO', 'No', 20, 2, 0, 1), ('', 7, 2, 'ReserveDate', '일자', 40, 2, 0, 1),
+       ('', 7, 3, 'GoodsName', '품명', 120, 1, 1, 1), ('', 7, 4, 'GoodsStd', '규격', 55, 1, 0, 1),
+       ('', 7, 5, 'UnitText', '단위', 30, 2, 0, 1), ('', 7, 6, 'GoodsCount', '수량', 40, 3, 0, 1),
+       ('', 7, 7, 'GoodsPriceShow', '단가', 50, 3, 0, 1), ('', 7, 8, 'GoodsPrice', '공급가액', 60, 3, 0, 1),
+       ('', 7, 9, 'GoodsTax', '세액', 45, 3, 0, 1), ('', 7, 10, 'DetailMemo', '비고', 60, 1, 0, 1),
        ('', 22, 1, 'NO', 'No', 25, 2, 0, 1), ('', 22, 2, 'ReserveDate', '입고일', 70, 2, 0, 1),
        ('', 22, 3, 'GoodsName', '품명', 120, 1, 1, 1), ('', 22, 4, 'GoodsStd', '규격', 60, 1, 0, 1),
        ('', 22, 5, 'UnitText', '단위', 35, 2, 0, 1), ('', 22, 6, 'GoodsCount', '수량', 45, 3, 0, 1),
@@ -139,7 +139,8 @@ VALUES (601, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 601, 'acct6', MD5('demo1234
 
 -- ================================================================ accounting and attendance (007: issues 11 and 12)
 -- The seed site (member 1) has business entity 1; the second site (member 2) has none, so its closing is refused.
--- Two customers of site 1 with the meal time 중식, expense account titles (with a group and a formula row), the
+-- Two customers of site 1 with the meal time 중식, expense account titles (a group of three and a formula row summing
+-- the group by its name), the
 -- month settings of the P&L and pay rates, and one goods item to count.
 USE CRM_FoodDB;
 UPDATE TB_Member SET StoreIdx = 1 WHERE MemberIdx = 1;
@@ -160,7 +161,7 @@ VALUES (1101, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', '501', '소모품비', '�
        (1102, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', '502', '수도광열비', '경비', '', 'O', 2),
        (1103, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', '503', '차량유지비', '경비', '', 'O', 3),
        (1104, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', '401', '식대수입', '수입', '', 'I', 4),
-       (1105, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', '900', '경비합계', '합계', 'G1101+G1102+G1103', 'B', 5);
+       (1105, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', '900', '경비합계', '합계', '경비', 'B', 5);
 REPLACE INTO TB_Company_Cfg (CompanyKey, DateIdx, PriceEtcRate, PriceShareRate, Tax, CompanyPayRate, AttRate1, AttRate2, AttRate3, AttRate4, AttRate5, AttRate6)
 VALUES ('0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', '20260101', 3, 10, 1, 0.08358, 9.4, 1.003, 0.65, 0.01, 4.03, 8.3);
 REPLACE INTO TB_Goods (GoodsIdx, CompanyKey, GoodsCode, GoodsCompany, GoodsName, GoodsStd, UnitText, Nation, TaxDiv)
@@ -169,7 +170,8 @@ VALUES (1101, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 'G1101', '샘플식품', '
 
 -- ================================================================ menus and recipes (007 frmMenuManager2 and the recipe screens: issue 10)
 -- Goods to match ingredients to, each site's meal times and food types, two recipes of the first site (본점) to plan
--- meals with, and a public recipe of the second site (분점) for the first to find and copy. Ids from 9001 up, so re-running puts the same rows back.
+-- meals with, and a public recipe of the second site (분점) for the first to find and copy. Ids from 9001 up (중식 shares the
+-- rows 1101/1102 the sales seed gives the two sites), so re-running puts the same rows back.
 USE CRM_FoodDB;
 REPLACE INTO TB_Goods (GoodsIdx, CompanyKey, GoodsCode, GoodsName, GoodsStd, UnitText, GoodsCompany, Nation, TaxDiv, PriceShow,
                        OrderDDay, OrderDTime, PointOrderTF, Process) VALUES
@@ -179,18 +181,18 @@ REPLACE INTO TB_Goods (GoodsIdx, CompanyKey, GoodsCode, GoodsName, GoodsStd, Uni
  (9104, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 'M9104', '애호박', '1개', '개', '햇살농협', '국내산', 'B', 1500, 1, '0', 1, 'A');
 REPLACE INTO TB_Do_Recipe_TimeDiv (TimeDivIdx, CompanyKey, MemberIdx, TimeDivName, ColorNumber, OrderNumber) VALUES
  (9001, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 1, '조식', -16776961, 1),
- (9002, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 1, '중식', -16744448, 2),
+ (1101, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 1, '중식', -16744448, 2),
  (9003, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 1, '석식', -8388480, 3),
- (9011, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 2, '중식', -16744448, 1);
+ (1102, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 2, '중식', -16744448, 1);
 REPLACE INTO TB_Do_Recipe_FoodDiv (FoodDivIdx, CompanyKey, MemberIdx, FoodDivName, ColorNumber, OrderNumber) VALUES
  (9001, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 1, '밥', -16777216, 1),
  (9002, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 1, '국', -16776961, 2),
  (9003, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 1, '반찬', -16744448, 3),
  (9011, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 2, '반찬', -16744448, 1);
 REPLACE INTO TB_Do_Recipe (RecipeIdx, CompanyKey, MemberIdx, RecipeName, FoodDivIdx, TimeDivIdx, Process, PublicTF, EtcMemo) VALUES
- (9001, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 1, '흰밥', 9001, 9002, 'A', 0, ''),
- (9002, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 1, '두부조림', 9003, 9002, 'A', 0, ''),
- (9011, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 2, '소불고기', 9011, 9011, 'A', 1, '분점 공개 레시피');
+ (9001, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 1, '흰밥', 9001, 1101, 'A', 0, ''),
+ (9002, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 1, '두부조림', 9003, 1101, 'A', 0, ''),
+ (9011, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 2, '소불고기', 9011, 1102, 'A', 1, '분점 공개 레시피');
 DELETE FROM TB_Do_Recipe_Detail WHERE RecipeIdx IN (9001, 9002, 9011);
 REPLACE INTO TB_Do_Recipe_Detail (DetailIdx, CompanyKey, RecipeIdx, GoodsIdx, GoodsCountOne, BidGoodsName, BidGoodsStd, Unit, BidGoodsMemo, GoodsPriceOrg, DetailMemo) VALUES
  (9001, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 9001, 9102, 0.1, '쌀', '', 'kg', '', 0, ''),

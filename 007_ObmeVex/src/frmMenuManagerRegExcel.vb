@@ -455,8 +455,8 @@ Public Class frmMenuManagerRegExcel
             If strValideDiv = "C" Then
                 intRecipeDiv = dgvRow.Cells("FoodDivIdx").Value
                 intTimeDivIdx = dgvRow.Cells("TimeDivIdx").Value
-                If dgvExcel.Columns.Contains("FoodDivName") Then
-                    strFoodDivName = dgvRow.Cells("FoodDivName").Value
+                If dgvExcel.Columns.Contains("FoodDIvName") Then
+                    strFoodDivName = dgvRow.Cells("FoodDIvName").Value
                 Else
                     strFoodDivName = strDefaultFoodDivName
                 End If

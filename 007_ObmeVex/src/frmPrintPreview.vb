@@ -395,16 +395,18 @@ Public Class frmPrintPreview
                             ' widened only for this call and divided back afterwards. Without the
                             ' restore, every export would multiply the recorded width by 5 again.
                             p.Width = p.Width * 5
-                            gr.DrawLine(p, (dbMn.fnCode(2) + sngPrintGapX) * sngNS, (dbMn.fnCode(3) + sngPrintGapY) * sngNS, (dbMn.fnCode(4) + sngPrintGapX) * sngNS, (dbMn.fnCode(5) + sngPrintGapY) * sngNS)
+                            gr.DrawLine(p, CSng((dbMn.fnCode(2) + sngPrintGapX) * sngNS), CSng((dbMn.fnCode(3) + sngPrintGapY) * sngNS), CSng((dbMn.fnCode(4) + sngPrintGapX) * sngNS), CSng((dbMn.fnCode(5) + sngPrintGapY) * sngNS))
                             p.Width = p.Width / 5
                         Case "FillRectangle"
-                            gr.FillRectangle(dbMn.fnCode(1), (dbMn.fnCode(2) + sngPrintGapX) * sngNS, (dbMn.fnCode(3) + sngPrintGapY) * sngNS, (dbMn.fnCode(4)) * sngNS, (dbMn.fnCode(5)) * sngNS)
+                            ' Coordinates recorded as Double (e.g. a width / 5) fit both the Integer and the Single
+                            ' overload with narrowing, which the late binder refuses; Single is what the page uses.
+                            gr.FillRectangle(dbMn.fnCode(1), CSng((dbMn.fnCode(2) + sngPrintGapX) * sngNS), CSng((dbMn.fnCode(3) + sngPrintGapY) * sngNS), CSng((dbMn.fnCode(4)) * sngNS), CSng((dbMn.fnCode(5)) * sngNS))
                         Case "DrawRectangle"
                             p = CType(dbMn.fnCode(1), Pen)
                             ' Same widen-then-restore as DrawLine. The Pen is shared with the
                             ' recorded commands, and the divide must follow the draw.
                             p.Width = p.Width * 5
-                            gr.DrawRectangle(dbMn.fnCode(1), (dbMn.fnCode(2) + sngPrintGapX) * sngNS, (dbMn.fnCode(3) + sngPrintGapY) * sngNS, (dbMn.fnCode(4)) * sngNS, (dbMn.fnCode(5)) * sngNS)
+                            gr.DrawRectangle(dbMn.fnCode(1), CSng((dbMn.fnCode(2) + sngPrintGapX) * sngNS), CSng((dbMn.fnCode(3) + sngPrintGapY) * sngNS), CSng((dbMn.fnCode(4)) * sngNS), CSng((dbMn.fnCode(5)) * sngNS))
                             p.Width = p.Width / 5
                         Case "DrawImage"
                             rePrint = CType(dbMn.fnCode(2), RectangleF)
@@ -576,14 +578,16 @@ Public Class frmPrintPreview
                         Case "DrawLine"
                             p = CType(dbMn.fnCode(1), Pen)
                             p.Width = p.Width * 5
-                            gr.DrawLine(p, (dbMn.fnCode(2) + sngPrintGapX) * sngNS, (dbMn.fnCode(3) + sngPrintGapY) * sngNS, (dbMn.fnCode(4) + sngPrintGapX) * sngNS, (dbMn.fnCode(5) + sngPrintGapY) * sngNS)
+                            gr.DrawLine(p, CSng((dbMn.fnCode(2) + sngPrintGapX) * sngNS), CSng((dbMn.fnCode(3) + sngPrintGapY) * sngNS), CSng((dbMn.fnCode(4) + sngPrintGapX) * sngNS), CSng((dbMn.fnCode(5) + sngPrintGapY) * sngNS))
                             p.Width = p.Width / 5
                         Case "FillRectangle"
-                            gr.FillRectangle(dbMn.fnCode(1), (dbMn.fnCode(2) + sngPrintGapX) * sngNS, (dbMn.fnCode(3) + sngPrintGapY) * sngNS, (dbMn.fnCode(4)) * sngNS, (dbMn.fnCode(5)) * sngNS)
+                            ' Coordinates recorded as Double (e.g. a width / 5) fit both the Integer and the Single
+                            ' overload with narrowing, which the late binder refuses; Single is what the page uses.
+                            gr.FillRectangle(dbMn.fnCode(1), CSng((dbMn.fnCode(2) + sngPrintGapX) * sngNS), CSng((dbMn.fnCode(3) + sngPrintGapY) * sngNS), CSng((dbMn.fnCode(4)) * sngNS), CSng((dbMn.fnCode(5)) * sngNS))
                         Case "DrawRectangle"
                             p = CType(dbMn.fnCode(1), Pen)
                             p.Width = p.Width * 5
-                            gr.DrawRectangle(dbMn.fnCode(1), (dbMn.fnCode(2) + sngPrintGapX) * sngNS, (dbMn.fnCode(3) + sngPrintGapY) * sngNS, (dbMn.fnCode(4)) * sngNS, (dbMn.fnCode(5)) * sngNS)
+                            gr.DrawRectangle(dbMn.fnCode(1), CSng((dbMn.fnCode(2) + sngPrintGapX) * sngNS), CSng((dbMn.fnCode(3) + sngPrintGapY) * sngNS), CSng((dbMn.fnCode(4)) * sngNS), CSng((dbMn.fnCode(5)) * sngNS))
                             p.Width = p.Width / 5
                         Case "DrawImage"
                             rePrint = CType(dbMn.fnCode(2), RectangleF)

@@ -162,7 +162,8 @@ Public Class AccountTests
                                    If Not TypeOf frmTop Is frmMobileAuth Then
                                        frmTop.DialogResult = DialogResult.OK
                                    ElseIf Find(Of Button)(frmTop, "btnAuthSend").Enabled Then
-                                       Find(Of Control)(frmTop, "txtPhone").Text = strPhone
+                                       ' The phone box, not the inner box of the same name in the second phone box.
+                                       frmTop.Controls.Find("txtPhone", True).OfType(Of PriviNixPhoneValue).First().Text = strPhone
                                        Find(Of Button)(frmTop, "btnAuthSend").PerformClick()
                                    Else
                                        timer.Stop()

@@ -13,12 +13,18 @@ Public Class AccountingTests
             New Object() {row.DataGridView, New DataGridViewCellEventArgs(row.Cells(strColumn).ColumnIndex, row.Index)})
     End Sub
 
-    Private Shared Function OpenSales() As frmPayment
-        Dim frm As New frmPayment
+    ''' <summary>Opens a screen as its menu does and sets its date range.</summary>
+    Private Shared Function Open(Of T As {Form, New})(strPicker As String, dtStart As Date, dtEnd As Date) As T
+        Dim frm As New T
         frm.Show()
-        Dim dtp = Find(Of PriviNixDateTermPicker)(frm, "dtpSearchDoDate")
-        dtp.fnSetStartDate = #2026-04-01#
-        dtp.fnSetEndDate = #2026-04-01#
+        Dim dtp = Find(Of PriviNixDateTermPicker)(frm, strPicker)
+        dtp.fnSetStartDate = dtStart
+        dtp.fnSetEndDate = dtEnd
+        Return frm
+    End Function
+
+    Private Shared Function OpenSales() As frmPayment
+        Dim frm = Open(Of frmPayment)("dtpSearchDoDate", #2026-04-01#, #2026-04-01#)
         Find(Of VistaBox)(frm, "txtKeyword").Text = "샘플초교"
         Find(Of RadioButton)(frm, "rdoTax_A").Checked = True
         Find(Of Button)(frm, "btnParentRefresh").PerformClick()
@@ -104,11 +110,7 @@ Public Class AccountingTests
         Find(Of Button)(frm, "btnOK").PerformClick()
         Assert.Equal(DialogResult.OK, frm.DialogResult)
 
-        Dim frmPL As New frmReportsList
-        frmPL.Show()
-        Dim dtp = Find(Of PriviNixDateTermPicker)(frmPL, "dtpSearchDoDate")
-        dtp.fnSetStartDate = #2026-04-01#
-        dtp.fnSetEndDate = #2026-04-01#
+        Dim frmPL = Open(Of frmReportsList)("dtpSearchDoDate", #2026-04-01#, #2026-04-01#)
         Find(Of Button)(frmPL, "btnParentRefresh").PerformClick()
         Dim dgvList = Find(Of DataGridView)(frmPL, "dgvList")
         Dim rowDay = dgvList.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("chADoDate").Value) = "2026-04-08")
@@ -147,11 +149,7 @@ Public Class AccountingTests
     Public Sub ExpenseWithAccountSearchAndReceiptTypeSavedAutoFilledAndDeleted()
         Assert.True(LogIn())
         Dim strPayee = "상회" & Now.ToString("HHmmssfff")
-        Dim frm As New frmPayReg
-        frm.Show()
-        Dim dtp = Find(Of PriviNixDateTermPicker)(frm, "dtpDate")
-        dtp.fnSetStartDate = #2026-05-01#
-        dtp.fnSetEndDate = #2026-05-01#
+        Dim frm = Open(Of frmPayReg)("dtpDate", #2026-05-01#, #2026-05-01#)
         Find(Of VistaBox)(frm, "txtKeyword").Text = strPayee
         Find(Of Button)(frm, "btnParentRefresh").PerformClick()
         Dim dgv = Find(Of DataGridView)(frm, "dgvList")
@@ -194,11 +192,7 @@ Public Class AccountingTests
     <Fact>
     Public Sub BudgetMonthSavedAndReloadedWithItsGroupAndFormulaRows()
         Assert.True(LogIn())
-        Dim frm As New frmBudgetReg
-        frm.Show()
-        Dim dtp = Find(Of PriviNixDateTermPicker)(frm, "dtpSearchDoDate")
-        dtp.fnSetStartDate = #2026-06-01#
-        dtp.fnSetEndDate = #2026-07-01#
+        Dim frm = Open(Of frmBudgetReg)("dtpSearchDoDate", #2026-06-01#, #2026-07-01#)
         Find(Of Button)(frm, "btnParentRefresh").PerformClick()
         Dim dgv = Find(Of DataGridView)(frm, "dgvGoods")
         Dim rowOf = Function(strName As String) dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("AccountName").Value) = strName)
@@ -224,11 +218,7 @@ Public Class AccountingTests
     <Fact>
     Public Sub StockCountEnteredThroughTheGoodsSearchAndSaved()
         Assert.True(LogIn())
-        Dim frm As New frmRealStockReg
-        frm.Show()
-        Dim dtp = Find(Of PriviNixDateTermPicker)(frm, "dtpDate")
-        dtp.fnSetStartDate = #2026-07-01#
-        dtp.fnSetEndDate = #2026-07-01#
+        Dim frm = Open(Of frmRealStockReg)("dtpDate", #2026-07-01#, #2026-07-01#)
         Find(Of Button)(frm, "btnParentRefresh").PerformClick()
         Dim dgv = Find(Of DataGridView)(frm, "dgvList")
         Answer(DialogResult.OK, Sub(f)
@@ -243,20 +233,40 @@ Public Class AccountingTests
                                     Find(Of Button)(f, "btnOK").PerformClick()
                                 End Sub)
         Find(Of Button)(frm, "btnParentInit").PerformClick()
-        Dim row = dgv.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("GoodsName").Value) = "쌀")
+        Dim row = dgv.Rows(dgv.Rows.Count - 1)
+        Assert.Equal("쌀", row.Cells("GoodsName").Value)
         Edit(frm, row, "GoodsCount", "3")
         Edit(frm, row, "GoodsPriceShow", "52000")
         row.Cells("SelectTF").Value = True
-        Answer(DialogResult.Yes)
+        Dim lstSeen = Answer(DialogResult.Yes, Nothing, 2)
         Find(Of Button)(frm, "btnParentSave").PerformClick()
+        Assert.Contains(lstSeen, Function(s) s.Contains("1건의 정보가 변경되었습니다"))
         row = dgv.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("GoodsName").Value) = "쌀")
         Assert.Equal("156,000", row.Cells("GoodsPrice").Value)
         Assert.True(CInt(row.Cells("StockIdx").Value) > 0)
 
         row.Cells("SelectTF").Value = True
-        Answer(DialogResult.Yes)
+        Answer(DialogResult.Yes, Nothing, 2)
         Find(Of Button)(frm, "btnParentDelete").PerformClick()
         Assert.DoesNotContain(dgv.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("GoodsName").Value) = "쌀")
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseLedgerListsTheMonthWithItsRunningBalance()
+        Assert.True(LogIn())
+        Dim frm = Open(Of frmMoneyInput)("dtpDate", #2026-12-01#, #2026-12-01#)
+        Find(Of Button)(frm, "btnParentRefresh").PerformClick()
+        Dim dt = DF.fnGetExecProcSELECT(False, VARS_DBCONNECT.ConnectionStringFood(), "test", "USP_Do_SELECT_FOR_MoneyListDoPay",
+                                        New SqlParameter("@CompanyKey", VAR_COMPANY_KEY), New SqlParameter("@MemberIdx", VAR_MEMBER_Idx),
+                                        New SqlParameter("@StartDate", #2026-12-01#), New SqlParameter("@EndDate", #2027-01-01#))
+        Dim lstRows = dt.Select("PayPrice<>0 OR GoodsPrice<>0 OR GoodsIdx>2")
+        Dim dgv = Find(Of DataGridView)(frm, "dgvDetail")
+        ' Every line of the month is listed (besides the sum rows the screen adds), and the running balance ends at
+        ' the month's deliveries less its payments, the carried balance included.
+        Assert.True(dgv.Rows.Count >= lstRows.Length)
+        Assert.Equal(lstRows.Sum(Function(r) CDbl(r("GoodsPrice")) - CDbl(r("PayPrice"))),
+                     DF.fnFormatInteger(CStr(dgv.Rows(dgv.Rows.Count - 1).Cells("chrTotal").Value)))
         frm.Close()
     End Sub
 

@@ -8,8 +8,12 @@ Imports System.Data.SqlClient
 Public Class AttendanceTests
 
     ''' <summary>Adds a staff member through 직원 추가 with an hourly rate; the sheet reloads.</summary>
-    Private Shared Sub AddStaff(frm As frmAttendReg, strName As String, dblHourly As Double)
+    Private Shared Sub AddStaff(frm As frmAttendReg, strName As String, dblHourly As Double, Optional dblMonthly As Double = 0)
         Answer(DialogResult.OK, Sub(f)
+                                    If dblMonthly > 0 Then
+                                        Find(Of RadioButton)(f, "rdoPayDiv_A").Checked = True
+                                        Find(Of VistaBox)(f, "txtDefaultPrice").fnSetMoneyValue = dblMonthly
+                                    End If
                                     Find(Of VistaBox)(f, "txtMemberName").Text = strName
                                     Find(Of VistaBox)(f, "txtWorkHour").fnSetMoneyValue = 8
                                     Find(Of VistaBox)(f, "txtDefaultPriceWeek").fnSetMoneyValue = dblHourly
@@ -27,6 +31,14 @@ Public Class AttendanceTests
         dtp.fnSetStartDate = dtStart
         dtp.fnSetEndDate = dtEnd
         Find(Of VistaBox)(frm, "txtKeyword").Text = strName
+        Return frm
+    End Function
+
+    ''' <summary>The sheet of the range, showing only a staff member it adds through the card.</summary>
+    Private Shared Function SheetWithNewStaff(strPrefix As String, dtStart As Date, dtEnd As Date, dblHourly As Double, Optional dblMonthly As Double = 0) As frmAttendReg
+        Dim strName = strPrefix & Now.ToString("HHmmssfff")
+        Dim frm = OpenSheet(strName, dtStart, dtEnd)
+        AddStaff(frm, strName, dblHourly, dblMonthly)
         Return frm
     End Function
 
@@ -69,10 +81,8 @@ Public Class AttendanceTests
 
     <Fact>
     Public Sub HoursForTwoDaysSavedAndTheMonthReloadsWithTheSameTotals()
-        Dim strName = "근태" & Now.ToString("HHmmssfff")
-        Dim frm = OpenSheet(strName, #2026-03-02#, #2026-03-03#)
+        Dim frm = SheetWithNewStaff("근태", #2026-03-02#, #2026-03-03#, 10000)
         Dim dgv = Find(Of DataGridView)(frm, "dgvList")
-        AddStaff(frm, strName, 10000)
         Find(Of CheckBox)(frm, "chkAllDateTF").Checked = True
 
         Edit(frm, RowOf(dgv, "2026-03-02"), "StartTime", "9")
@@ -98,8 +108,48 @@ Public Class AttendanceTests
         Dim dt = DF.fnGetExecProcSELECT(False, VARS_DBCONNECT.ConnectionStringFood(), "test", "USP_PhoneBook_Attend_SELECT_FOR_Reg",
                                         New SqlParameter("@CompanyKey", VAR_COMPANY_KEY), New SqlParameter("@MemberIdx", VAR_MEMBER_Idx),
                                         New SqlParameter("@StartDate", #2026-03-01#), New SqlParameter("@EndDate", #2026-04-01#),
-                                        New SqlParameter("@Keyword", strName))
+                                        New SqlParameter("@Keyword", Find(Of VistaBox)(frm, "txtKeyword").Text))
         Assert.Equal(190000.0, dt.Rows.Cast(Of DataRow).Sum(Function(r) CDbl(r("GoodsPrice"))))
+
+        ' 전일 복사 on the next day brings the last worked day's times and pay.
+        Dim dtp = Find(Of PriviNixDateTermPicker)(frm, "dtpSearchDoDate")
+        dtp.fnSetStartDate = #2026-03-04#
+        dtp.fnSetEndDate = #2026-03-04#
+        Find(Of CheckBox)(frm, "chkAllDateTF").Checked = False
+        Find(Of Button)(frm, "btnParentRefresh").PerformClick()
+        Answer(DialogResult.Yes)
+        Find(Of Button)(frm, "btnCopy").PerformClick()
+        Assert.Equal("08:00", RowOf(dgv, "2026-03-04").Cells("StartTime").Value)
+        Assert.Equal("110,000", RowOf(dgv, "2026-03-04").Cells("GoodsPrice").Value)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub MonthlyWageCloseBooksTheRestOfTheSalaryOnTheLastDay()
+        Dim frm = SheetWithNewStaff("월급", #2026-09-01#, #2026-09-30#, 10000, 2000000)
+        Dim dgv = Find(Of DataGridView)(frm, "dgvList")
+        Edit(frm, RowOf(dgv, "2026-09-01"), "StartTime", "9")
+        Edit(frm, RowOf(dgv, "2026-09-01"), "EndTime", "18")
+        Find(Of Button)(frm, "btnParentSave").PerformClick()
+
+        Dim frmPL As New frmReportsList
+        frmPL.Show()
+        Dim dtp = Find(Of PriviNixDateTermPicker)(frmPL, "dtpSearchDoDate")
+        dtp.fnSetStartDate = #2026-09-01#
+        dtp.fnSetEndDate = #2026-09-01#
+        Dim btnClose = Find(Of Button)(frmPL, "btnDefaultPriceInput")
+        Dim ctl As Control = btnClose
+        While ctl IsNot Nothing AndAlso Not TypeOf ctl Is TabPage
+            ctl = ctl.Parent
+        End While
+        If ctl IsNot Nothing Then DirectCast(ctl.Parent, TabControl).SelectedTab = DirectCast(ctl, TabPage)
+        Answer(DialogResult.Yes)
+        btnClose.PerformClick()
+        frmPL.Close()
+
+        Find(Of Button)(frm, "btnParentRefresh").PerformClick()
+        Assert.Equal("2,000,000", RowOf(dgv, "2026-09-01").Cells("PriceEtc").Value)
+        Assert.Equal("2,080,000", RowOf(dgv, "2026-09-01").Cells("GoodsPrice").Value)
         frm.Close()
     End Sub
 

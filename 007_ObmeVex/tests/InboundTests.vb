@@ -94,7 +94,7 @@ Public Class InboundTests
                                       If fldText IsNot Nothing Then
                                           lstSeen.Add(CStr(fldText.GetValue(frm)))
                                           frm.DialogResult = DialogResult.Yes
-                                      ElseIf frm.GetType.FullName.Contains("FileDialog") Then
+                                      ElseIf frm.GetType.FullName = "System.Windows.Forms.CommonDialog+DialogForm" Then
                                           lstDone.Add(frm)
                                           Dim cbo = All(frm).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
                                           cbo.Text = strFile
@@ -236,11 +236,12 @@ Public Class InboundTests
     Private Function PreviewToPdf(frm As frmDoOutputCart, strButton As String, strName As String) As String
         Dim strPdf = IO.Path.Combine(strDir, strName)
         IO.File.Delete(strPdf)
-        Drive(Of frmPrintPreview)(Sub(f)
-                                      Find(Of Button)(f, "btnPDF").PerformClick()
-                                      f.DialogResult = DialogResult.Cancel
-                                  End Sub, strPdf)
+        Dim lstSeen = Drive(Of frmPrintPreview)(Sub(f)
+                                                    Find(Of Button)(f, "btnPDF").PerformClick()
+                                                    f.DialogResult = DialogResult.Cancel
+                                                End Sub, strPdf)
         Find(Of Button)(frm, strButton).PerformClick()
+        Assert.True(IO.File.Exists(strPdf), String.Join("/", lstSeen))
         Return strPdf
     End Function
 
@@ -257,19 +258,37 @@ Public Class InboundTests
     End Sub
 
     <Fact>
-    Public Sub DeliveryNotePreviewsOnePagePerStoreAndDay()
+    Public Sub DeliveryNotePreviewsOnePagePerStoreAndDayAndPrintsToThePdfPrinter()
+        ' The printer set up by stubs/printer/setup.sh (cups-pdf) writes the job into ~/PDF.
+        Dim strOut = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim dtStart = Now.AddSeconds(-1)
         Dim frm = OpenList()
         Dim intPages As Integer = -1
         Drive(Of PrintPreviewDialog)(Sub(f)
                                          ' The pages the preview rendered, as its control holds them.
                                          Dim ppc = All(f).OfType(Of PrintPreviewControl).First
                                          Dim fld = GetType(PrintPreviewControl).GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).First(Function(x) x.FieldType Is GetType(Printing.PreviewPageInfo()))
-                                         intPages = DirectCast(fld.GetValue(ppc), Printing.PreviewPageInfo()).Length
+                                         Dim pages = DirectCast(fld.GetValue(ppc), Printing.PreviewPageInfo())
+                                         intPages = pages.Length
+                                         pages(0).Image.Save(IO.Path.Combine(strDir, "delivery-1.png"), Imaging.ImageFormat.Png)
+                                         ' Its print button (a stub in Mono's dialog) prints the document to the default printer.
+                                         ppc.Document.PrintController = New StandardPrintController
+                                         ppc.Document.Print()
                                          f.DialogResult = DialogResult.Cancel
                                      End Sub)
         Find(Of Button)(frm, "btnParentPrint2").PerformClick()
         Dim intDays = Rows(frm).Select(Function(r) CStr(r.Cells("ReserveDate").Value)).Distinct.Count
         Assert.True(intPages >= intDays, intPages & " pages for " & intDays & " days")
+
+        Dim strPdf As String = Nothing
+        For intWait As Integer = 1 To 60
+            strPdf = If(IO.Directory.Exists(strOut), IO.Directory.GetFiles(strOut, "*.pdf").FirstOrDefault(Function(f) IO.File.GetLastWriteTime(f) >= dtStart), Nothing)
+            If strPdf IsNot Nothing Then Exit For
+            Threading.Thread.Sleep(500)
+        Next
+        Assert.NotNull(strPdf)
+        Threading.Thread.Sleep(1000)
+        Assert.Equal(intPages, PdfPages(strPdf))
     End Sub
 
     <Fact>
@@ -286,6 +305,9 @@ Public Class InboundTests
     Public Sub SupplyConfirmationFillsTheTemplateWithTheDaysCounts()
         Dim strFile = IO.Path.Combine(strDir, "supply.xlsx")
         IO.File.Delete(strFile)
+        ' The template ships beside the program; under the test host the program's folder is the host's.
+        IO.Directory.CreateDirectory(IO.Path.Combine(Application.StartupPath, "EXCEL"))
+        IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "EXCEL", "OutputSta.xlsx"), IO.Path.Combine(Application.StartupPath, "EXCEL", "OutputSta.xlsx"), True)
         Dim frm = OpenList()
         Drive(Of Form)(Sub(f) f.DialogResult = DialogResult.Cancel, strFile)
         Find(Of Button)(frm, "btnOutExcel").PerformClick()

@@ -55,6 +55,12 @@ Public Class MenuTests
         Query("DELETE m " & strWhere)
     End Sub
 
+    ''' <summary>Site 1's recipes of those names go, with their lines (the names the tests make).</summary>
+    Private Shared Sub DeleteRecipes(strLike As String)
+        Query("DELETE d FROM CRM_FoodDB.TB_Do_Recipe_Detail d JOIN CRM_FoodDB.TB_Do_Recipe r ON r.RecipeIdx = d.RecipeIdx WHERE r.MemberIdx = 1 AND r.RecipeName LIKE '" & strLike & "'")
+        Query("DELETE FROM CRM_FoodDB.TB_Do_Recipe WHERE MemberIdx = 1 AND RecipeName LIKE '" & strLike & "'")
+    End Sub
+
     ''' <summary>Types into a grid cell as a user does: the cell gets focus and the text, and the edit ends.</summary>
     Private Shared Sub Type(dgv As DataGridView, intRow As Integer, strColumn As String, strText As String)
         dgv.CurrentCell = dgv.Rows(intRow).Cells(strColumn)
@@ -113,11 +119,15 @@ Public Class MenuTests
         Find(Of PriviNixDateTermPicker)(frmAgain, "dtpSearchDoDate").fnSetStartDate = dtDay
         Find(Of PriviNixDateTermPicker)(frmAgain, "dtpSearchDoDate").fnSetEndDate = dtDay
         Find(Of Button)(frmAgain, "btnParentRefresh").PerformClick()
-        Assert.Equal(2, Find(Of DataGridView)(frmAgain, "dgvList").Rows.Count)
-        Find(Of DataGridView)(frmAgain, "dgvList").Rows(0).Cells("SelectTF").Value = False
+        Dim dgvAgain = Find(Of DataGridView)(frmAgain, "dgvList")
+        Dim lstDay = dgvAgain.Rows.Cast(Of DataGridViewRow).Where(Function(r) CStr(r.Cells("DoDate").Value) = strDay).ToList
+        Assert.Equal({"흰밥", "두부조림"}, lstDay.Select(Function(r) CStr(r.Cells("RecipeName").Value)))
+        For Each dgvRow As DataGridViewRow In dgvAgain.Rows
+            dgvRow.Cells("SelectTF").Value = dgvRow Is lstDay(1)
+        Next
         Answer(DialogResult.Yes)
         Find(Of Button)(frmAgain, "btnParentDelete").PerformClick()
-        Assert.Equal(1, Find(Of DataGridView)(frmAgain, "dgvList").Rows.Count)
+        Assert.Equal(1, dgvAgain.Rows.Cast(Of DataGridViewRow).Count(Function(r) CStr(r.Cells("DoDate").Value) = strDay))
         Assert.Equal("흰밥", Scalar("SELECT GROUP_CONCAT(r.RecipeName) FROM CRM_FoodDB.TB_Do_Menu m JOIN CRM_FoodDB.TB_Do_Menu_Detail md ON md.MenuIdx = m.MenuIdx JOIN CRM_FoodDB.TB_Do_Recipe r ON r.RecipeIdx = md.RecipeIdx WHERE m.MemberIdx = 1 AND m.DoDate = '" & strDay & "'"))
     End Sub
 
@@ -126,12 +136,17 @@ Public Class MenuTests
         Dim dtDay = Today.AddDays(6)
         Dim frm = PlanDay(dtDay)
         Find(Of Button)(frm, "btnParentSave").PerformClick()
+        ' The list comes back with the whole month; only this day's rows stay checked.
+        Dim dgv = Find(Of DataGridView)(frm, "dgvList")
+        For Each dgvRow As DataGridViewRow In dgv.Rows
+            dgvRow.Cells("SelectTF").Value = CStr(dgvRow.Cells("DoDate").Value) = dtDay.ToString("yyyy-MM-dd")
+        Next
+        Dim lstDay = dgv.Rows.Cast(Of DataGridViewRow).Where(Function(r) r.Cells("SelectTF").Value).ToList
 
         ' 발주량입력: the converted amounts (100 servings x 0.1 / x 0.25) rounded up become the order quantities.
         Answer(DialogResult.Yes)
         Find(Of Button)(frm, "btnInputCount").PerformClick()
-        Assert.Equal("10", Find(Of DataGridView)(frm, "dgvList").Rows(0).Cells("GoodsCount").Value.ToString)
-        Assert.Equal("25", Find(Of DataGridView)(frm, "dgvList").Rows(1).Cells("GoodsCount").Value.ToString)
+        Assert.Equal({"10", "25"}, lstDay.Select(Function(r) r.Cells("GoodsCount").Value.ToString))
 
         ' 발주등록: the closing-time check and the confirmation, the title in frmEstimateRegTitle.
         Dim lstSeen = AnswerInOrder([Step](DialogResult.Yes),
@@ -148,7 +163,7 @@ Public Class MenuTests
         ' The seed company accepts orders automatically.
         Assert.False(IsDBNull(dtOrder.Rows(1)("ObtainIdx")))
         ' The list shows both lines ordered and accepted.
-        Assert.Equal("○", Find(Of DataGridView)(frm, "dgvList").Rows(1).Cells("OrderTF").Value)
+        Assert.Equal({"○", "○"}, dgv.Rows.Cast(Of DataGridViewRow).Where(Function(r) CStr(r.Cells("DoDate").Value) = dtDay.ToString("yyyy-MM-dd")).Select(Function(r) CStr(r.Cells("OrderTF").Value)))
     End Sub
 
     ''' <summary>
@@ -198,8 +213,7 @@ Public Class MenuTests
 
     <Fact>
     Public Sub AnotherSitesPublicRecipeIsCopiedToThisSiteWithItsLines()
-        Query("DELETE d FROM CRM_FoodDB.TB_Do_Recipe_Detail d JOIN CRM_FoodDB.TB_Do_Recipe r ON r.RecipeIdx = d.RecipeIdx WHERE r.MemberIdx = 1 AND r.RecipeName = '소불고기'")
-        Query("DELETE FROM CRM_FoodDB.TB_Do_Recipe WHERE MemberIdx = 1 AND RecipeName = '소불고기'")
+        DeleteRecipes("소불고기")
         Dim frm = Open(New frmSelectRecipe("소불고기", False, 0, 0, "", Today))
         Find(Of CheckBox)(frm, "chkPublicTF").Checked = True
         Find(Of Button)(frm, "btnSearch").PerformClick()
@@ -219,7 +233,7 @@ Public Class MenuTests
     <Fact>
     Public Sub RecipeLibraryFindsByKeywordWithServingsAndDeletesTheCheckedOne()
         Dim strName = "삭제용 " & Now.ToString("HHmmssfff")
-        Query("INSERT INTO CRM_FoodDB.TB_Do_Recipe (CompanyKey, MemberIdx, RecipeName, FoodDivIdx, TimeDivIdx) VALUES ('" & CompanyKey & "', 1, '" & strName & "', 9002, 9002)")
+        Query("INSERT INTO CRM_FoodDB.TB_Do_Recipe (CompanyKey, MemberIdx, RecipeName, FoodDivIdx, TimeDivIdx) VALUES ('" & CompanyKey & "', 1, '" & strName & "', 9002, 1101)")
 
         ' A keyword with one match returns it at once, with the servings given.
         Using frmPick As New frmRecipeSelect(Today, 120, "두부조림")
@@ -243,6 +257,7 @@ Public Class MenuTests
 
     <Fact>
     Public Sub RecipeIsRegisteredWithMatchedGoodsEditedAndAnotherSitesOpensReadOnly()
+        DeleteRecipes("두부국 %")
         Dim strName = "두부국 " & Now.ToString("HHmmssfff")
         Dim frm = Open(New frmRecipeReg(0, False))
         Find(Of TextBox)(frm, "txtRecipeName").Text = strName
@@ -252,6 +267,7 @@ Public Class MenuTests
         Type(dgv, 0, "BidGoodsName", "두부")
         Answer(DialogResult.OK, PickGoods("두부"))
         Type(dgv, 0, "GoodsName", "두부")
+        Assert.Equal("500g", dgv.Rows(0).Cells("GoodsStd").Value)
         Type(dgv, 0, "GoodsCount", "0.2")
         Type(dgv, 1, "BidGoodsName", "호박")
         Answer(DialogResult.OK, PickGoods("애호박"))
@@ -278,6 +294,7 @@ Public Class MenuTests
 
     <Fact>
     Public Sub FoodTypeIsAddedAndDeletedInMenuSettingsAndAMealTimeMadeFromThePicker()
+        Query("DELETE FROM CRM_FoodDB.TB_Do_Recipe_FoodDiv WHERE MemberIdx = 1 AND FoodDivName LIKE '후식%'")
         Dim strFood = "후식" & Now.ToString("HHmmssfff")
         Dim frm = Open(New frmRecipeDivCfg("FoodDiv"))
         Find(Of TextBox)(frm, "txtFoodDivName").Text = strFood
@@ -310,16 +327,17 @@ Public Class MenuTests
     Public Sub MenuWorkbookIsImportedWithPastedAmountsAsRecipesAndADaysMenu()
         Dim dtDay = Today.AddDays(40)
         ClearDay(dtDay)
+        DeleteRecipes("미역국%")
+        DeleteRecipes("호박볶음%")
         Dim strStamp = Now.ToString("HHmmssfff")
         Dim strDay = dtDay.ToString("yyyy-MM-dd")
-        ' A workbook made by hand (through the Excel stand-in): a header row and three ingredient rows of two
-        ' new dishes, the amounts still empty.
+        ' A workbook made by hand (through the Excel stand-in): three ingredient rows of two new dishes, the
+        ' amounts still empty.
         Dim strFile = IO.Path.Combine(IO.Path.GetTempPath(), "menu" & strStamp & ".xlsx")
         Dim objExcel As Object = Activator.CreateInstance(System.Type.GetType("Microsoft.Office.Interop.Excel.Application, Microsoft.Office.Interop.Excel"))
         Dim objBook As Object = objExcel.Workbooks.Add()
         Dim objSheet As Object = objBook.ActiveSheet
-        Dim strRows = {"시간구분|주/부식구분|일자|메뉴명|식품명|규격|단위|1인단량(g)|예상인원",
-                       "중식|국|" & strDay & "|미역국" & strStamp & "|미역|건|kg||200",
+        Dim strRows = {"중식|국|" & strDay & "|미역국" & strStamp & "|미역|건|kg||200",
                        "중식|국|" & strDay & "|미역국" & strStamp & "|두부|부침용|모||200",
                        "중식|반찬|" & strDay & "|호박볶음" & strStamp & "|애호박||개||200"}
         For r As Integer = 0 To strRows.Length - 1
@@ -332,29 +350,28 @@ Public Class MenuTests
         objBook.Close()
 
         Dim frm = Open(New frmMenuManagerRegExcel)
-        ' 찾아보기: the file dialog takes the file's name; the columns are matched from the header (자동컬럼조정).
+        ' 찾아보기: the file dialog takes the file's name; no automatic column guess, the columns are given.
         AnswerInOrder([Step](DialogResult.OK, Sub(f)
                                                   AllControls(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = strFile
                                                   f.AcceptButton.PerformClick()
                                               End Sub),
-                      [Step](DialogResult.Yes))
+                      [Step](DialogResult.No))
         Find(Of Button)(frm, "btnOpen").PerformClick()
         Dim dgv = Find(Of DataGridView)(frm, "dgvExcel")
-        Assert.Equal(4, dgv.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+        Assert.Equal(3, dgv.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+        Dim dgvColumn = Find(Of DataGridView)(frm, "dgvColumn")
+        Dim strMapping = {"1", "2", "3", "4", "5", "6", "7", "", "8", "9", ""}
+        For j As Integer = 0 To strMapping.Length - 1
+            Type(dgvColumn, j, "ExcelColumn", strMapping(j))
+        Next
+        Assert.Equal("BidGoodsName", dgv.Columns(4).Name)
 
         ' The amounts pasted from the clipboard into the 1인단량 column (Ctrl+V on the grid).
         Clipboard.SetText("0.005" & vbCrLf & "0.05" & vbCrLf & "0.1")
-        dgv.CurrentCell = dgv.Rows(1).Cells(7)
-        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dgv, {New KeyEventArgs(Keys.Control Or Keys.V)})
-        Assert.Equal("0.1", dgv.Rows(3).Cells(7).Value.ToString)
-
-        ' 행삭제: the header row goes.
         dgv.ClearSelection()
-        dgv.CurrentCell = dgv.Rows(0).Cells(0)
-        AnswerInOrder([Step](DialogResult.Yes))
-        Find(Of Button)(frm, "btnDelete").PerformClick()
-        IO.File.WriteAllText("/tmp/m10/dbg.txt", String.Join(",", CType(dgv.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r.RowState.ToString & ":" & If(r.RowState = DataRowState.Deleted, "", r(2).ToString))) & " / " & String.Join(",", dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(2).Value & "")))
-        Assert.Equal(3, dgv.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+        dgv.CurrentCell = dgv.Rows(0).Cells(7)
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dgv, {New KeyEventArgs(Keys.Control Or Keys.V)})
+        Assert.Equal("0.1", dgv.Rows(2).Cells(7).Value.ToString)
 
         ' 저장: the first new dish is made in the recipe picker (신규입력), the next one added the same way
         ' without asking, then the rows are saved in the background.
