@@ -3133,3 +3133,45 @@ BEGIN
 END//
 DELIMITER ;
 -- ================================================================ end of P&L materials tab
+
+-- ================================================================ menus and recipes: the goods search as the recipe screen reads it (issue 10)
+-- frmRecipeReg takes CompanyNickName (매입처) from the goods search's row, in both its goods picks (상품명 and 상품
+-- 일괄추가). This is the orders section's USP_Goods_SELECT_FOR_OrderSearch1 (OrderSearch2 calls it) with that
+-- one column added, as the orders section names it elsewhere (the maker, GoodsCompany).
+USE CRM_FoodDB;
+DELIMITER //
+
+CREATE OR REPLACE PROCEDURE USP_Goods_SELECT_FOR_OrderSearch1(IN CompanyKey VARCHAR(36), IN Keyword VARCHAR(1000),
+  IN CompanyKeyword VARCHAR(1000), IN KeywordExept VARCHAR(1000), IN Keyword2 VARCHAR(1000), IN KeywordSynonym VARCHAR(1000),
+  IN MemberIdxOut INT, IN Process VARCHAR(1), IN TargetDate DATETIME, IN GoodsGroupIdx INT, IN GroupDiv VARCHAR(1))
+BEGIN
+  DECLARE strHost VARCHAR(200) DEFAULT IFNULL((SELECT c.FileWebUrl FROM TB_Company c WHERE c.CompanyKey = CompanyKey), '');
+  DECLARE dtTarget DATETIME DEFAULT IFNULL(TargetDate, NOW());
+  SELECT b0.BitValue AS SelectTF, g.GoodsIdx, g.GoodsCode, g.GoodsCompany, g.GoodsCompany AS CompanyNickName, g.GoodsName, g.GoodsStd, g.UnitText,
+         g.Nation, g.GoodsMemo, g.Explain1, g.Explain3, g.PriceShow, g.PriceShow AS PriceShowNon, g.GoodsInfo, g.OrderDDay,
+         g.OrderDTime, g.PointOrderTF, CAST(DATE_FORMAT(dtTarget, '%Y%m%d') AS CHAR(8)) AS DateIdx, 'A' AS PriceKind, g.TaxDiv,
+         g.EditDate, g.Process, g.GroupDiv, g.GoodsGroupIdx, g.PriceBuy,
+         IF(g.Image1 = '', '', CONCAT(strHost, '/service/weldero/goods/', g.CompanyKey, '/', g.GoodsIdx MOD 10, '/Goods_', g.GoodsIdx, '_1.', g.Image1)) AS Image1,
+         IF(g.Image2 = '', '', CONCAT(strHost, '/service/weldero/goods/', g.CompanyKey, '/', g.GoodsIdx MOD 10, '/Goods_', g.GoodsIdx, '_2.', g.Image2)) AS Image2,
+         IF(g.Image3 = '', '', CONCAT(strHost, '/service/weldero/goods/', g.CompanyKey, '/', g.GoodsIdx MOD 10, '/Goods_', g.GoodsIdx, '_3.', g.Image3)) AS Image3,
+         IFNULL((SELECT CONCAT(d.GoodsCount, '/', d.GoodsPriceShow, '/', DATE_FORMAT(d.ReserveDate, '%Y-%m-%d'))
+                   FROM TB_Estimate_Detail d
+                   JOIN TB_Estimate e ON e.CompanyKey = d.CompanyKey AND e.DateIdx = d.DateIdx AND e.EstimateIdx = d.EstimateIdx
+                  WHERE d.GoodsIdx = g.GoodsIdx AND e.CompanyKey = g.CompanyKey AND e.MemberIdx = IFNULL(MemberIdxOut, 0)
+                  ORDER BY d.ReserveDate DESC, d.DetailIdx DESC LIMIT 1), '0/0/1900-01-01') AS LastPriceString,
+         b0.BitValue AS PriceLastTF, CAST('' AS CHAR(10)) AS PriceDate, g.PriceShow AS LastPrice, CAST('' AS CHAR(10)) AS LastDate, 0 AS CloseColor
+    FROM TB_Goods g JOIN TB_Order_Bit b0 ON b0.BitValue = 0
+   WHERE g.CompanyKey = CompanyKey
+     AND (IFNULL(Process, '') = '' OR g.Process = Process)
+     AND (IFNULL(GoodsGroupIdx, 0) = 0 OR g.GoodsGroupIdx = GoodsGroupIdx)
+     AND (IFNULL(GroupDiv, '') = '' OR g.GroupDiv = GroupDiv)
+     AND (UFN_Order_LikeAny(g.GoodsName, Keyword) = 1
+          OR (IFNULL(KeywordSynonym, '') <> '' AND UFN_Order_LikeAny(g.GoodsName, KeywordSynonym) = 1))
+     AND UFN_Order_LikeAny(g.GoodsCompany, CompanyKeyword) = 1
+     AND UFN_Order_LikeAny(CONCAT(g.GoodsName, ' ', g.GoodsStd, ' ', g.GoodsMemo), Keyword2) = 1
+     AND (IFNULL(REPLACE(KeywordExept, ',', ''), '') = '' OR UFN_Order_LikeAny(g.GoodsName, KeywordExept) = 0)
+   ORDER BY g.GoodsName, g.GoodsStd, g.GoodsIdx;
+END//
+
+DELIMITER ;
+-- ================================================================ end of menus and recipes: the goods search

@@ -84,7 +84,8 @@ Public Class AccountTests
     <Fact>
     Public Sub SettingsAreSavedForTheNextStartWithTheAutoStartEntry()
         Assert.True(LogIn("acct6", "demo1234"))
-        Const RUN_KEY As String = "Software\Microsoft\Windows\CurrentVersion\Run"
+        ' The key as DF.fnSetAutoStart names it: Mono keeps an open key per name until it writes it out.
+        Const RUN_KEY As String = "Software\\Microsoft\\Windows\\CurrentVersion\\Run"
         Assert.NotNull(Microsoft.Win32.Registry.LocalMachine.OpenSubKey(RUN_KEY))   ' stubs/registry/setup.sh
         Dim strOld() As String
         Using frm As New frmSysConfig

@@ -57,11 +57,10 @@ Public Class InboundTests
     End Function
 
     ''' <summary>입고 내역 from the main menu's form, searching the months from two days ago to in three weeks.</summary>
-    Private Function OpenList(Optional blnMerge As Boolean = False) As frmDoOutputCart
+    Private Function OpenList() As frmDoOutputCart
         Dim frm As New frmDoOutputCart
         lstForms.Add(frm)
         frm.Show()
-        Find(Of CheckBox)(frm, "chkSumGoods").Checked = blnMerge
         Dim dtp = Find(Of PriviNixDateTermPicker)(frm, "dtpDate")
         dtp.fnSetStartDate = Today.AddDays(-2)
         dtp.fnSetEndDate = Today.AddDays(21)
@@ -265,14 +264,12 @@ Public Class InboundTests
         Dim frm = OpenList()
         Dim intPages As Integer = -1
         Drive(Of PrintPreviewDialog)(Sub(f)
-                                         ' The pages the preview rendered, as its control holds them.
                                          Dim ppc = All(f).OfType(Of PrintPreviewControl).First
-                                         Dim fld = GetType(PrintPreviewControl).GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).First(Function(x) x.FieldType Is GetType(Printing.PreviewPageInfo()))
-                                         Dim pages = DirectCast(fld.GetValue(ppc), Printing.PreviewPageInfo())
+                                         Dim pages = PreviewPages(f)
                                          intPages = pages.Length
                                          pages(0).Image.Save(IO.Path.Combine(strDir, "delivery-1.png"), Imaging.ImageFormat.Png)
                                          ' Its print button (a stub in Mono's dialog) prints the document to the default printer.
-                                         ppc.Document.PrintController = New StandardPrintController
+                                         ppc.Document.PrintController = New Printing.StandardPrintController
                                          ppc.Document.Print()
                                          f.DialogResult = DialogResult.Cancel
                                      End Sub)
@@ -291,14 +288,35 @@ Public Class InboundTests
         Assert.Equal(intPages, PdfPages(strPdf))
     End Sub
 
+    ''' <summary>The pages a print preview rendered, as its control holds them.</summary>
+    Private Shared Function PreviewPages(frm As Form) As Printing.PreviewPageInfo()
+        Dim ppc = All(frm).OfType(Of PrintPreviewControl).First
+        Dim fld = GetType(PrintPreviewControl).GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).First(Function(x) x.FieldType Is GetType(Printing.PreviewPageInfo()))
+        Return DirectCast(fld.GetValue(ppc), Printing.PreviewPageInfo())
+    End Function
+
     <Fact>
-    Public Sub ListExportsToAWorkbook()
+    Public Sub ListPrintsAndExportsToAWorkbook()
+        Dim frm = OpenList()
+        Dim intPages As Integer = -1
+        Drive(Of Form)(Sub(f)
+                           If TypeOf f Is PrintPreviewDialog Then
+                               intPages = PreviewPages(f).Length
+                               f.DialogResult = DialogResult.Cancel
+                           Else
+                               Find(Of Button)(f, "btnOk").PerformClick()
+                           End If
+                       End Sub)
+        Find(Of Button)(frm, "btnParentPrint").PerformClick()
+        Assert.True(intPages >= 1)
+        tmrDrive.Dispose()
+
+        ' The export is a comma-separated .xls in the Korean code page.
         Dim strFile = IO.Path.Combine(strDir, "inbound.xls")
         IO.File.Delete(strFile)
-        Dim frm = OpenList()
         Drive(Of Form)(Sub(f) f.DialogResult = DialogResult.Cancel, strFile)
         Find(Of Button)(frm, "btnParentExcel").PerformClick()
-        Assert.True(IO.File.Exists(strFile))
+        Assert.Contains("시험1", IO.File.ReadAllText(strFile, Text.Encoding.GetEncoding(949)))
     End Sub
 
     <Fact>

@@ -101,34 +101,45 @@ Public Class MenuTests
     Public Sub DayMenuWithTwoDishesIsSavedReopenedAndALineDeleted()
         Dim dtDay = Today.AddDays(20)
         Dim frm = PlanDay(dtDay)
-        Assert.Equal("쌀", Find(Of DataGridView)(frm, "dgvList").Rows(0).Cells("BidGoodsName").Value)
-        Assert.Equal("두부", Find(Of DataGridView)(frm, "dgvList").Rows(1).Cells("BidGoodsName").Value)
+        Dim dgv = Find(Of DataGridView)(frm, "dgvList")
+        Assert.Equal("쌀", dgv.Rows(0).Cells("BidGoodsName").Value)
+        Assert.Equal("두부", dgv.Rows(1).Cells("BidGoodsName").Value)
+        ' One more ingredient for 두부조림 (추가 from its ingredient cell copies the dish), matched to goods by hand.
+        dgv.CurrentCell = dgv.Rows(1).Cells("BidGoodsName")
+        Find(Of Button)(frm, "btnParentInit").PerformClick()
+        Type(dgv, 2, "BidGoodsName", "애호박")
+        Type(dgv, 2, "GoodsCountOne", "0.1")
+        Answer(DialogResult.OK, PickGoods("애호박"))
+        Type(dgv, 2, "GoodsName", "애호박")
+        Assert.Equal("1개", dgv.Rows(2).Cells("GoodsStd").Value)
         Find(Of Button)(frm, "btnParentSave").PerformClick()
 
         Dim strDay = dtDay.ToString("yyyy-MM-dd")
         Dim dtSaved = Query("SELECT t.TimeDivName, r.RecipeName, x.BidGoodsName, x.GoodsIdx, md.ServingCount FROM CRM_FoodDB.TB_Do_Menu m JOIN CRM_FoodDB.TB_Do_Menu_Detail md ON md.MenuIdx = m.MenuIdx JOIN CRM_FoodDB.TB_Do_Menu_DetailRecipe x ON x.DetailIdx = md.DetailIdx JOIN CRM_FoodDB.TB_Do_Recipe r ON r.RecipeIdx = md.RecipeIdx JOIN CRM_FoodDB.TB_Do_Recipe_TimeDiv t ON t.TimeDivIdx = m.TimeDivIdx WHERE m.MemberIdx = 1 AND m.DoDate = '" & strDay & "' ORDER BY x.RecipeDetailIdx")
-        Assert.Equal(2, dtSaved.Rows.Count)
+        Assert.Equal(3, dtSaved.Rows.Count)
         Assert.Equal("중식", dtSaved.Rows(0)("TimeDivName"))
         Assert.Equal("흰밥", dtSaved.Rows(0)("RecipeName"))
         Assert.Equal("두부조림", dtSaved.Rows(1)("RecipeName"))
         Assert.Equal(9103, CInt(dtSaved.Rows(1)("GoodsIdx")))
         Assert.Equal(100D, CDec(dtSaved.Rows(1)("ServingCount")))
+        Assert.Equal("두부조림", dtSaved.Rows(2)("RecipeName"))
+        Assert.Equal(9104, CInt(dtSaved.Rows(2)("GoodsIdx")))
 
-        ' Reopened: the day comes back from the database; the second dish is deleted, the first stays.
+        ' Reopened: the day comes back from the database; the 두부 line is deleted, the rest stays.
         Dim frmAgain = Open(New frmMenuManager2)
         Find(Of PriviNixDateTermPicker)(frmAgain, "dtpSearchDoDate").fnSetStartDate = dtDay
         Find(Of PriviNixDateTermPicker)(frmAgain, "dtpSearchDoDate").fnSetEndDate = dtDay
         Find(Of Button)(frmAgain, "btnParentRefresh").PerformClick()
         Dim dgvAgain = Find(Of DataGridView)(frmAgain, "dgvList")
         Dim lstDay = dgvAgain.Rows.Cast(Of DataGridViewRow).Where(Function(r) CStr(r.Cells("DoDate").Value) = strDay).ToList
-        Assert.Equal({"흰밥", "두부조림"}, lstDay.Select(Function(r) CStr(r.Cells("RecipeName").Value)))
+        Assert.Equal({"쌀", "두부", "애호박"}, lstDay.Select(Function(r) CStr(r.Cells("BidGoodsName").Value)))
         For Each dgvRow As DataGridViewRow In dgvAgain.Rows
             dgvRow.Cells("SelectTF").Value = dgvRow Is lstDay(1)
         Next
         Answer(DialogResult.Yes)
         Find(Of Button)(frmAgain, "btnParentDelete").PerformClick()
-        Assert.Equal(1, dgvAgain.Rows.Cast(Of DataGridViewRow).Count(Function(r) CStr(r.Cells("DoDate").Value) = strDay))
-        Assert.Equal("흰밥", Scalar("SELECT GROUP_CONCAT(r.RecipeName) FROM CRM_FoodDB.TB_Do_Menu m JOIN CRM_FoodDB.TB_Do_Menu_Detail md ON md.MenuIdx = m.MenuIdx JOIN CRM_FoodDB.TB_Do_Recipe r ON r.RecipeIdx = md.RecipeIdx WHERE m.MemberIdx = 1 AND m.DoDate = '" & strDay & "'"))
+        Assert.Equal(2, dgvAgain.Rows.Cast(Of DataGridViewRow).Count(Function(r) CStr(r.Cells("DoDate").Value) = strDay))
+        Assert.Equal("쌀,애호박", Scalar("SELECT GROUP_CONCAT(x.BidGoodsName ORDER BY x.RecipeDetailIdx) FROM CRM_FoodDB.TB_Do_Menu m JOIN CRM_FoodDB.TB_Do_Menu_DetailRecipe x ON x.MenuIdx = m.MenuIdx WHERE m.MemberIdx = 1 AND m.DoDate = '" & strDay & "'"))
     End Sub
 
     <Fact>
@@ -164,6 +175,15 @@ Public Class MenuTests
         Assert.False(IsDBNull(dtOrder.Rows(1)("ObtainIdx")))
         ' The list shows both lines ordered and accepted.
         Assert.Equal({"○", "○"}, dgv.Rows.Cast(Of DataGridViewRow).Where(Function(r) CStr(r.Cells("DoDate").Value) = dtDay.ToString("yyyy-MM-dd")).Select(Function(r) CStr(r.Cells("OrderTF").Value)))
+
+        ' An ordered line is not deleted, with the code's message.
+        For Each dgvRow As DataGridViewRow In dgv.Rows
+            dgvRow.Cells("SelectTF").Value = CStr(dgvRow.Cells("DoDate").Value) = dtDay.ToString("yyyy-MM-dd") AndAlso CStr(dgvRow.Cells("BidGoodsName").Value) = "두부"
+        Next
+        lstSeen = AnswerInOrder([Step](DialogResult.Yes), [Step](DialogResult.OK))
+        Find(Of Button)(frm, "btnParentDelete").PerformClick()
+        Assert.Contains(lstSeen, Function(s) s.Contains("발주된 메뉴는 삭제할 수 없습니다."))
+        Assert.Equal(2L, CLng(Scalar("SELECT COUNT(*) FROM CRM_FoodDB.TB_Do_Menu m JOIN CRM_FoodDB.TB_Do_Menu_DetailRecipe x ON x.MenuIdx = m.MenuIdx WHERE m.MemberIdx = 1 AND m.DoDate = '" & dtDay.ToString("yyyy-MM-dd") & "'")))
     End Sub
 
     ''' <summary>

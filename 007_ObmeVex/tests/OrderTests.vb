@@ -29,16 +29,37 @@ Public Class OrderTests
             New Object() {dgv, New DataGridViewCellEventArgs(dgv.Columns(strColumn).Index, intRow)})
     End Sub
 
-    ''' <summary>Answers the goods picker the next line's name opens: OK on the first goods it found.</summary>
+    ''' <summary>
+    ''' Answers the goods picker the next line's name opens, once it is shown with its search done: OK on the first
+    ''' goods found (stopped goods included when asked). Returns the picker's grid rows as seen.
+    ''' </summary>
     Private Shared Function PickFirstGoods(Optional blnStoppedTF As Boolean = False) As List(Of String)
-        Return Answer(DialogResult.OK, Sub(frm)
-                                           If TypeOf frm IsNot frmGoodsSearch Then Return
-                                           If blnStoppedTF Then
-                                               Find(Of CheckBox)(frm, "chkProcessTF").Checked = True
-                                               Find(Of Button)(frm, "btnSearch").PerformClick()
-                                           End If
-                                           Find(Of Button)(frm, "btnOK").PerformClick()
-                                       End Sub)
+        Dim lstSeen As New List(Of String)
+        Dim timer As New Timer With {.Interval = 150}
+        AddHandler timer.Tick, Sub()
+                                   IO.File.AppendAllText("/tmp/h7/tick.log", String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.GetType.Name & ":" & f.Modal & ":" & f.Visible)) & vbLf)
+                                   Dim frm = Application.OpenForms.OfType(Of frmGoodsSearch).FirstOrDefault(Function(f) f.Modal AndAlso f.Visible)
+                                   If frm Is Nothing Then Return
+                                   timer.Stop()
+                                   Try
+                                   If blnStoppedTF Then
+                                       Find(Of CheckBox)(frm, "chkProcessTF").Checked = True
+                                       Find(Of Button)(frm, "btnSearch").PerformClick()
+                                   End If
+                                   Dim dgv = Find(Of DataGridView)(frm, "dgvGoods")
+                                   lstSeen.AddRange(dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("GoodsName").Value)))
+                                   If dgv.Rows.Count > 0 Then dgv.CurrentCell = dgv.Rows(0).Cells("GoodsName")
+                                   Find(Of Button)(frm, "btnOK").PerformClick()
+                                   IO.File.AppendAllText("/tmp/h7/tick.log", "clicked " & frm.DialogResult.ToString & vbLf)
+                                   Dim t2 As New Timer With {.Interval = 500}
+                                   AddHandler t2.Tick, Sub() IO.File.AppendAllText("/tmp/h7/tick.log", "t2 " & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.GetType.Name & ":" & f.Modal & ":" & f.Visible)) & vbLf)
+                                   t2.Start()
+                                   Catch ex As Exception
+                                   IO.File.AppendAllText("/tmp/h7/tick.log", ex.ToString & vbLf)
+                                   End Try
+                               End Sub
+        timer.Start()
+        Return lstSeen
     End Function
 
     ''' <summary>The member's orders of this month as 발주등록 lists them (title, status).</summary>
