@@ -1,3 +1,6 @@
+using System;
+using System.Linq;
+using System.Reflection;
 using System.Windows.Forms;
 using Xunit;
 
@@ -7,7 +10,7 @@ namespace AxWellaRio.Tests
     {
         /// <summary>
         /// The wrapper placed on a form as a caller does: without Windows COM the control is never
-        /// created, so ocx stays null and a call throws InvalidActiveXStateException.
+        /// created, so ocx stays null and every method of the control throws InvalidActiveXStateException.
         /// </summary>
         [Fact]
         public void CallsThrowWhileNoControlIsAttached()
@@ -18,7 +21,14 @@ namespace AxWellaRio.Tests
                 ((System.ComponentModel.ISupportInitialize)ax).BeginInit();
                 form.Controls.Add(ax);
                 ((System.ComponentModel.ISupportInitialize)ax).EndInit();
-                Assert.Throws<AxHost.InvalidActiveXStateException>(() => ax.ConnectServer("127.0.0.1", "5038", "user", "password"));
+                var methods = typeof(AxMITEZOBaseOpenApi).GetMethods(BindingFlags.Public | BindingFlags.Instance | BindingFlags.DeclaredOnly).Where(m => !m.IsSpecialName).ToArray();
+                Assert.Equal(57, methods.Length);
+                foreach (var method in methods)
+                {
+                    var arguments = method.GetParameters().Select(p => p.ParameterType == typeof(string) ? "" : Activator.CreateInstance(p.ParameterType)).ToArray();
+                    var thrown = Assert.Throws<TargetInvocationException>(() => method.Invoke(ax, arguments));
+                    Assert.True(thrown.InnerException is AxHost.InvalidActiveXStateException, method.Name);
+                }
             }
         }
     }

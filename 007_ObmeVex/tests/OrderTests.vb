@@ -16,17 +16,23 @@ Public Class OrderTests
     End Function
 
     ''' <summary>Types into a grid cell as a user does: the editor takes the text and the control's own end-of-edit
-    ''' handler runs (Mono's grid does not raise CellEndEdit for an editor closed from code).</summary>
+    ''' handler runs (run here when Mono's grid does not raise CellEndEdit, as for its new row).</summary>
     Private Shared Sub TypeInto(owner As Control, strHandler As String, row As DataGridViewRow, strColumn As String, strText As String)
         Dim dgv = row.DataGridView
         Dim intRow = row.Index
+        Dim intEnded = 0
+        Dim handler As DataGridViewCellEventHandler = Sub(s, e) intEnded += 1
+        AddHandler dgv.CellEndEdit, handler
         dgv.CurrentCell = row.Cells(strColumn)
         dgv.BeginEdit(True)
         dgv.EditingControl.Text = strText
         dgv.NotifyCurrentCellDirty(True)
         dgv.EndEdit()
-        owner.GetType.GetMethod(strHandler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(owner,
-            New Object() {dgv, New DataGridViewCellEventArgs(dgv.Columns(strColumn).Index, intRow)})
+        RemoveHandler dgv.CellEndEdit, handler
+        If intEnded = 0 Then
+            owner.GetType.GetMethod(strHandler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(owner,
+                New Object() {dgv, New DataGridViewCellEventArgs(dgv.Columns(strColumn).Index, intRow)})
+        End If
     End Sub
 
     ''' <summary>
@@ -37,11 +43,9 @@ Public Class OrderTests
         Dim lstSeen As New List(Of String)
         Dim timer As New Timer With {.Interval = 150}
         AddHandler timer.Tick, Sub()
-                                   IO.File.AppendAllText("/tmp/h7/tick.log", String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.GetType.Name & ":" & f.Modal & ":" & f.Visible)) & vbLf)
                                    Dim frm = Application.OpenForms.OfType(Of frmGoodsSearch).FirstOrDefault(Function(f) f.Modal AndAlso f.Visible)
                                    If frm Is Nothing Then Return
                                    timer.Stop()
-                                   Try
                                    If blnStoppedTF Then
                                        Find(Of CheckBox)(frm, "chkProcessTF").Checked = True
                                        Find(Of Button)(frm, "btnSearch").PerformClick()
@@ -50,13 +54,6 @@ Public Class OrderTests
                                    lstSeen.AddRange(dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("GoodsName").Value)))
                                    If dgv.Rows.Count > 0 Then dgv.CurrentCell = dgv.Rows(0).Cells("GoodsName")
                                    Find(Of Button)(frm, "btnOK").PerformClick()
-                                   IO.File.AppendAllText("/tmp/h7/tick.log", "clicked " & frm.DialogResult.ToString & vbLf)
-                                   Dim t2 As New Timer With {.Interval = 500}
-                                   AddHandler t2.Tick, Sub() IO.File.AppendAllText("/tmp/h7/tick.log", "t2 " & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.GetType.Name & ":" & f.Modal & ":" & f.Visible)) & vbLf)
-                                   t2.Start()
-                                   Catch ex As Exception
-                                   IO.File.AppendAllText("/tmp/h7/tick.log", ex.ToString & vbLf)
-                                   End Try
                                End Sub
         timer.Start()
         Return lstSeen
@@ -82,11 +79,13 @@ Public Class OrderTests
         Dim uc = Find(Of ucGoodsList)(frm, "UcGoodsList1")
         Dim dgv = uc.fnGetDGV
         Dim intRow = dgv.Rows.Count - 1
+        ' The first cell typed into makes the grid's new row a line; the picker then fills it and its day.
         TypeInto(uc, "dgvPlace_CellEndEdit", dgv.Rows(intRow), "ReserveDate", DeliveryDay.ToString("yyyy-MM-dd"))
-        Dim row = dgv.Rows(intRow)
         Dim lstSeen = PickFirstGoods(blnStoppedTF)
-        TypeInto(uc, "dgvPlace_CellEndEdit", row, "GoodsName", strGoods)
+        TypeInto(uc, "dgvPlace_CellEndEdit", dgv.Rows(intRow), "GoodsName", strGoods)
+        Dim row = dgv.Rows(intRow)
         Assert.True(CInt(row.Cells("GoodsIdx").Value) > 0, "picker: " & String.Join(" | ", lstSeen))
+        TypeInto(uc, "dgvPlace_CellEndEdit", row, "ReserveDate", DeliveryDay.ToString("yyyy-MM-dd"))
         TypeInto(uc, "dgvPlace_CellEndEdit", row, "GoodsCount", strCount)
     End Sub
 
@@ -103,8 +102,6 @@ Public Class OrderTests
         Dim strTitle = "T7 classic " & Now.Ticks
         Dim frm = OpenClassic()
         AddClassicLine(frm, "햇양파", "4")
-        Dim r0 = Find(Of ucGoodsList)(frm, "UcGoodsList1").fnGetDGV.Rows(0)
-        Assert.True(False, String.Join("|", r0.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.OwningColumn.Name & "=" & If(c.Value, "").ToString)))
         Assert.Equal("10,000", Find(Of ucGoodsList)(frm, "UcGoodsList1").fnGetDGV.Rows(0).Cells("GoodsPriceSum").Value)
         Find(Of TextBox)(frm, "txtEstimateTitle").Text = strTitle
         Find(Of Button)(frm, "btnParentSave").PerformClick()
