@@ -165,7 +165,8 @@ Public Class AccountTests
                                    ElseIf Find(Of Button)(frmTop, "btnAuthSend").Enabled Then
                                        ' The phone box, not the inner box of the same name in the second phone box.
                                        frmTop.Controls.Find("txtPhone", True).OfType(Of PriviNixPhoneValue).First().Text = strPhone
-                                       Find(Of Button)(frmTop, "btnAuthSend").PerformClick()
+                                       ' Posted, so this tick ends and the next one answers the notice the click shows.
+                                       frmTop.BeginInvoke(New Action(AddressOf Find(Of Button)(frmTop, "btnAuthSend").PerformClick))
                                    Else
                                        timer.Stop()
                                        Find(Of Control)(frmTop, "txtAuth").Text = Regex.Match(LastSms(strPhone), "\[(\d{6})\]").Groups(1).Value

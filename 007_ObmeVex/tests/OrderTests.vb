@@ -59,6 +59,27 @@ Public Class OrderTests
         Return lstSeen
     End Function
 
+    ''' <summary>
+    ''' Session.Answer for windows still on screen: a dialog closed with its result (the picker) stays among the open,
+    ''' modal forms under Mono and would take the answer meant for the next one.
+    ''' </summary>
+    Private Shared Function Reply(result As DialogResult, Optional act As Action(Of Form) = Nothing, Optional intCount As Integer = 1) As List(Of String)
+        Dim lstSeen As New List(Of String)
+        Dim timer As New Timer With {.Interval = 150}
+        AddHandler timer.Tick, Sub()
+                                   Dim frm = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not f.IsDisposed AndAlso Not TypeOf f Is frmGoodsSearch)
+                                   If frm Is Nothing Then Return
+                                   Dim fldText = frm.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                   lstSeen.Add(frm.Text & ": " & If(fldText?.GetValue(frm), String.Join(" ", frm.Controls.Cast(Of Control).Select(Function(c) c.Text))))
+                                   If act IsNot Nothing Then act(frm)
+                                   frm.DialogResult = result
+                                   intCount -= 1
+                                   If intCount = 0 Then timer.Stop()
+                               End Sub
+        timer.Start()
+        Return lstSeen
+    End Function
+
     ''' <summary>The member's orders of this month as 발주등록 lists them (title, status).</summary>
     Private Shared Function Orders(strTitle As String) As DataRow()
         Dim dt = DF.fnGetExecProcSELECT(False, VARS_DBCONNECT.ConnectionStringFood, "OrderTests", "USP_Do_Estimate_SELECT_For_Order", New SqlClient.SqlParameter() {
@@ -113,7 +134,7 @@ Public Class OrderTests
 
         SelectOrder(frm, strTitle)
         Assert.Equal(1, Find(Of ucGoodsList)(frm, "UcGoodsList1").fnGetDGV.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
-        Answer(DialogResult.Yes, intCount:=1)
+        Reply(DialogResult.Yes, intCount:=1)
         Find(Of Button)(frm, "btnParentDelete").PerformClick()
         Assert.Empty(Orders(strTitle))
         frm.Close()
@@ -130,7 +151,7 @@ Public Class OrderTests
         SelectOrder(frm, strTitle)
 
         ' 발주 복사: the delivery day is picked in frmSelectDate; saving makes a second order.
-        Answer(DialogResult.OK, Sub(f) If TypeOf f Is frmSelectDate Then Find(Of DateTimePicker)(f, "dtpDate").Value = DeliveryDay.AddDays(1), intCount:=2)
+        Reply(DialogResult.OK, Sub(f) If TypeOf f Is frmSelectDate Then Find(Of DateTimePicker)(f, "dtpDate").Value = DeliveryDay.AddDays(1), intCount:=2)
         Find(Of Button)(frm, "btnCopy").PerformClick()
         Find(Of TextBox)(frm, "txtEstimateTitle").Text = strTitle & " b"
         Find(Of Button)(frm, "btnParentSave").PerformClick()
@@ -138,7 +159,7 @@ Public Class OrderTests
 
         For Each strEach In {strTitle, strTitle & " b"}
             SelectOrder(frm, strEach)
-            Answer(DialogResult.Yes)
+            Reply(DialogResult.Yes)
             Find(Of Button)(frm, "btnParentDelete").PerformClick()
         Next
         Assert.Empty(Orders(strTitle))
@@ -151,7 +172,7 @@ Public Class OrderTests
         Dim frm = OpenClassic()
         ' 쪽파 is stopped (Process B): the price check (the table-valued parameter call) marks the line.
         AddClassicLine(frm, "쪽파", "1", True)
-        Dim lstSeen = Answer(DialogResult.OK)
+        Dim lstSeen = Reply(DialogResult.OK)
         Find(Of Button)(frm, "btnParentSave").PerformClick()
         Assert.Contains(lstSeen, Function(s) s.Contains("중지 상품"))
         frm.Close()
