@@ -47,18 +47,18 @@ Public Class MenuTests
 
     ''' <summary>Site 1's menus of that day go, with the orders made from them (test days only).</summary>
     Private Shared Sub ClearDay(dtDay As Date)
-        Dim strWhere = "FROM CRM_FoodDB.TB_Do_Menu m WHERE m.MemberIdx = 1 AND m.DoDate = '" & dtDay.ToString("yyyy-MM-dd") & "'"
-        Query("DELETE o FROM CRM_FoodDB.TB_Obtain_Detail o JOIN CRM_FoodDB.TB_Estimate_Detail d ON d.CompanyKey = o.CompanyKey AND d.DateIdx = o.EstimateDateIdx AND d.EstimateIdx = o.EstimateIdx WHERE d.MenuIdx IN (SELECT m.MenuIdx " & strWhere & ")")
-        Query("DELETE FROM CRM_FoodDB.TB_Estimate_Detail WHERE MenuIdx IN (SELECT m.MenuIdx " & strWhere & ")")
-        Query("DELETE FROM CRM_FoodDB.TB_Do_Menu_DetailRecipe WHERE MenuIdx IN (SELECT m.MenuIdx " & strWhere & ")")
-        Query("DELETE FROM CRM_FoodDB.TB_Do_Menu_Detail WHERE MenuIdx IN (SELECT m.MenuIdx " & strWhere & ")")
+        Dim strWhere = "FROM TB_Do_Menu m WHERE m.MemberIdx = 1 AND m.DoDate = '" & dtDay.ToString("yyyy-MM-dd") & "'"
+        Query("DELETE o FROM TB_Obtain_Detail o JOIN TB_Estimate_Detail d ON d.CompanyKey = o.CompanyKey AND d.DateIdx = o.EstimateDateIdx AND d.EstimateIdx = o.EstimateIdx WHERE d.MenuIdx IN (SELECT m.MenuIdx " & strWhere & ")")
+        Query("DELETE FROM TB_Estimate_Detail WHERE MenuIdx IN (SELECT m.MenuIdx " & strWhere & ")")
+        Query("DELETE FROM TB_Do_Menu_DetailRecipe WHERE MenuIdx IN (SELECT m.MenuIdx " & strWhere & ")")
+        Query("DELETE FROM TB_Do_Menu_Detail WHERE MenuIdx IN (SELECT m.MenuIdx " & strWhere & ")")
         Query("DELETE m " & strWhere)
     End Sub
 
     ''' <summary>Site 1's recipes of those names go, with their lines (the names the tests make).</summary>
     Private Shared Sub DeleteRecipes(strLike As String)
-        Query("DELETE d FROM CRM_FoodDB.TB_Do_Recipe_Detail d JOIN CRM_FoodDB.TB_Do_Recipe r ON r.RecipeIdx = d.RecipeIdx WHERE r.MemberIdx = 1 AND r.RecipeName LIKE '" & strLike & "'")
-        Query("DELETE FROM CRM_FoodDB.TB_Do_Recipe WHERE MemberIdx = 1 AND RecipeName LIKE '" & strLike & "'")
+        Query("DELETE d FROM TB_Do_Recipe_Detail d JOIN TB_Do_Recipe r ON r.RecipeIdx = d.RecipeIdx WHERE r.MemberIdx = 1 AND r.RecipeName LIKE '" & strLike & "'")
+        Query("DELETE FROM TB_Do_Recipe WHERE MemberIdx = 1 AND RecipeName LIKE '" & strLike & "'")
     End Sub
 
     ''' <summary>Types into a grid cell as a user does: the cell gets focus and the text, and the edit ends.</summary>
@@ -115,7 +115,7 @@ Public Class MenuTests
         Find(Of Button)(frm, "btnParentSave").PerformClick()
 
         Dim strDay = dtDay.ToString("yyyy-MM-dd")
-        Dim dtSaved = Query("SELECT t.TimeDivName, r.RecipeName, x.BidGoodsName, x.GoodsIdx, md.ServingCount FROM CRM_FoodDB.TB_Do_Menu m JOIN CRM_FoodDB.TB_Do_Menu_Detail md ON md.MenuIdx = m.MenuIdx JOIN CRM_FoodDB.TB_Do_Menu_DetailRecipe x ON x.DetailIdx = md.DetailIdx JOIN CRM_FoodDB.TB_Do_Recipe r ON r.RecipeIdx = md.RecipeIdx JOIN CRM_FoodDB.TB_Do_Recipe_TimeDiv t ON t.TimeDivIdx = m.TimeDivIdx WHERE m.MemberIdx = 1 AND m.DoDate = '" & strDay & "' ORDER BY x.RecipeDetailIdx")
+        Dim dtSaved = Query("SELECT t.TimeDivName, r.RecipeName, x.BidGoodsName, x.GoodsIdx, md.ServingCount FROM TB_Do_Menu m JOIN TB_Do_Menu_Detail md ON md.MenuIdx = m.MenuIdx JOIN TB_Do_Menu_DetailRecipe x ON x.DetailIdx = md.DetailIdx JOIN TB_Do_Recipe r ON r.RecipeIdx = md.RecipeIdx JOIN TB_Do_Recipe_TimeDiv t ON t.TimeDivIdx = m.TimeDivIdx WHERE m.MemberIdx = 1 AND m.DoDate = '" & strDay & "' ORDER BY x.RecipeDetailIdx")
         Assert.Equal(3, dtSaved.Rows.Count)
         Assert.Equal("중식", dtSaved.Rows(0)("TimeDivName"))
         Assert.Equal("흰밥", dtSaved.Rows(0)("RecipeName"))
@@ -139,7 +139,7 @@ Public Class MenuTests
         Answer(DialogResult.Yes)
         Find(Of Button)(frmAgain, "btnParentDelete").PerformClick()
         Assert.Equal(2, dgvAgain.Rows.Cast(Of DataGridViewRow).Count(Function(r) CStr(r.Cells("DoDate").Value) = strDay))
-        Assert.Equal("쌀,애호박", Scalar("SELECT GROUP_CONCAT(x.BidGoodsName ORDER BY x.RecipeDetailIdx) FROM CRM_FoodDB.TB_Do_Menu m JOIN CRM_FoodDB.TB_Do_Menu_DetailRecipe x ON x.MenuIdx = m.MenuIdx WHERE m.MemberIdx = 1 AND m.DoDate = '" & strDay & "'"))
+        Assert.Equal("쌀,애호박", Scalar("SELECT GROUP_CONCAT(x.BidGoodsName ORDER BY x.RecipeDetailIdx) FROM TB_Do_Menu m JOIN TB_Do_Menu_DetailRecipe x ON x.MenuIdx = m.MenuIdx WHERE m.MemberIdx = 1 AND m.DoDate = '" & strDay & "'"))
     End Sub
 
     <Fact>
@@ -165,7 +165,7 @@ Public Class MenuTests
         Find(Of Button)(frm, "btnSendOrder").PerformClick()
         Assert.Contains(lstSeen, Function(s) s.Contains("발주 등록 하시겠습니까?"))
 
-        Dim dtOrder = Query("SELECT e.EstimateTitle, e.TotPrice, d.GoodsIdx, d.GoodsCount, o.ObtainIdx FROM CRM_FoodDB.TB_Estimate_Detail d JOIN CRM_FoodDB.TB_Estimate e ON e.CompanyKey = d.CompanyKey AND e.DateIdx = d.DateIdx AND e.EstimateIdx = d.EstimateIdx JOIN CRM_FoodDB.TB_Do_Menu m ON m.MenuIdx = d.MenuIdx LEFT JOIN CRM_FoodDB.TB_Obtain_Detail o ON o.CompanyKey = d.CompanyKey AND o.EstimateDateIdx = d.DateIdx AND o.EstimateIdx = d.EstimateIdx AND o.EstimateDetailIdx = d.DetailIdx WHERE m.MemberIdx = 1 AND m.DoDate = '" & dtDay.ToString("yyyy-MM-dd") & "' ORDER BY d.GoodsIdx")
+        Dim dtOrder = Query("SELECT e.EstimateTitle, e.TotPrice, d.GoodsIdx, d.GoodsCount, o.ObtainIdx FROM TB_Estimate_Detail d JOIN TB_Estimate e ON e.CompanyKey = d.CompanyKey AND e.DateIdx = d.DateIdx AND e.EstimateIdx = d.EstimateIdx JOIN TB_Do_Menu m ON m.MenuIdx = d.MenuIdx LEFT JOIN TB_Obtain_Detail o ON o.CompanyKey = d.CompanyKey AND o.EstimateDateIdx = d.DateIdx AND o.EstimateIdx = d.EstimateIdx AND o.EstimateDetailIdx = d.DetailIdx WHERE m.MemberIdx = 1 AND m.DoDate = '" & dtDay.ToString("yyyy-MM-dd") & "' ORDER BY d.GoodsIdx")
         Assert.Equal(2, dtOrder.Rows.Count)
         Assert.Equal("메뉴발주 점심 " & dtDay.ToString("MMdd"), dtOrder.Rows(0)("EstimateTitle"))
         ' 백미 10 x 38,000 + 두부 25 x 1,800
@@ -183,7 +183,7 @@ Public Class MenuTests
         lstSeen = AnswerInOrder([Step](DialogResult.Yes), [Step](DialogResult.OK))
         Find(Of Button)(frm, "btnParentDelete").PerformClick()
         Assert.Contains(lstSeen, Function(s) s.Contains("발주된 메뉴는 삭제할 수 없습니다."))
-        Assert.Equal(2L, CLng(Scalar("SELECT COUNT(*) FROM CRM_FoodDB.TB_Do_Menu m JOIN CRM_FoodDB.TB_Do_Menu_DetailRecipe x ON x.MenuIdx = m.MenuIdx WHERE m.MemberIdx = 1 AND m.DoDate = '" & dtDay.ToString("yyyy-MM-dd") & "'")))
+        Assert.Equal(2L, CLng(Scalar("SELECT COUNT(*) FROM TB_Do_Menu m JOIN TB_Do_Menu_DetailRecipe x ON x.MenuIdx = m.MenuIdx WHERE m.MemberIdx = 1 AND m.DoDate = '" & dtDay.ToString("yyyy-MM-dd") & "'")))
     End Sub
 
     ''' <summary>
@@ -243,7 +243,7 @@ Public Class MenuTests
         Dim lstSeen = Answer(DialogResult.Yes)
         ClickOK(frm)
         Assert.Contains(lstSeen, Function(s) s.Contains("복사 하시겠습니까?"))
-        Dim dtCopy = Query("SELECT r.RecipeIdx, f.FoodDivName, d.BidGoodsName, d.GoodsIdx FROM CRM_FoodDB.TB_Do_Recipe r JOIN CRM_FoodDB.TB_Do_Recipe_FoodDiv f ON f.FoodDivIdx = r.FoodDivIdx AND f.MemberIdx = 1 JOIN CRM_FoodDB.TB_Do_Recipe_Detail d ON d.RecipeIdx = r.RecipeIdx WHERE r.MemberIdx = 1 AND r.RecipeName = '소불고기' ORDER BY d.DetailIdx")
+        Dim dtCopy = Query("SELECT r.RecipeIdx, f.FoodDivName, d.BidGoodsName, d.GoodsIdx FROM TB_Do_Recipe r JOIN TB_Do_Recipe_FoodDiv f ON f.FoodDivIdx = r.FoodDivIdx AND f.MemberIdx = 1 JOIN TB_Do_Recipe_Detail d ON d.RecipeIdx = r.RecipeIdx WHERE r.MemberIdx = 1 AND r.RecipeName = '소불고기' ORDER BY d.DetailIdx")
         Assert.Equal(2, dtCopy.Rows.Count)
         Assert.Equal("반찬", dtCopy.Rows(0)("FoodDivName"))
         Assert.Equal(9101, CInt(dtCopy.Rows(0)("GoodsIdx")))
@@ -253,7 +253,7 @@ Public Class MenuTests
     <Fact>
     Public Sub RecipeLibraryFindsByKeywordWithServingsAndDeletesTheCheckedOne()
         Dim strName = "삭제용 " & Now.ToString("HHmmssfff")
-        Query("INSERT INTO CRM_FoodDB.TB_Do_Recipe (CompanyKey, MemberIdx, RecipeName, FoodDivIdx, TimeDivIdx) VALUES ('" & CompanyKey & "', 1, '" & strName & "', 9002, 1101)")
+        Query("INSERT INTO TB_Do_Recipe (CompanyKey, MemberIdx, RecipeName, FoodDivIdx, TimeDivIdx) VALUES ('" & CompanyKey & "', 1, '" & strName & "', 9002, 1101)")
 
         ' A keyword with one match returns it at once, with the servings given.
         Using frmPick As New frmRecipeSelect(Today, 120, "두부조림")
@@ -272,7 +272,7 @@ Public Class MenuTests
         Answer(DialogResult.Yes)
         Find(Of Button)(frm, "btnDelete").PerformClick()
         Assert.Equal(0, lv.Items.Count)
-        Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM CRM_FoodDB.TB_Do_Recipe WHERE RecipeName = '" & strName & "'")))
+        Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM TB_Do_Recipe WHERE RecipeName = '" & strName & "'")))
     End Sub
 
     <Fact>
@@ -294,11 +294,11 @@ Public Class MenuTests
         Type(dgv, 1, "GoodsName", "애호박")
         Type(dgv, 1, "GoodsCount", "0.1")
         ClickOK(frm)
-        Dim strLines = "SELECT GROUP_CONCAT(CONCAT(d.BidGoodsName, ':', d.GoodsIdx, ':', CAST(d.GoodsCountOne AS DOUBLE)) ORDER BY d.DetailIdx) FROM CRM_FoodDB.TB_Do_Recipe r JOIN CRM_FoodDB.TB_Do_Recipe_Detail d ON d.RecipeIdx = r.RecipeIdx WHERE r.MemberIdx = 1 AND r.RecipeName = '" & strName & "'"
+        Dim strLines = "SELECT GROUP_CONCAT(CONCAT(d.BidGoodsName, ':', d.GoodsIdx, ':', CAST(d.GoodsCountOne AS DOUBLE)) ORDER BY d.DetailIdx) FROM TB_Do_Recipe r JOIN TB_Do_Recipe_Detail d ON d.RecipeIdx = r.RecipeIdx WHERE r.MemberIdx = 1 AND r.RecipeName = '" & strName & "'"
         Assert.Equal("두부:9103:0.2,호박:9104:0.1", Scalar(strLines))
 
         ' Edited: the lines saved again replace the old ones.
-        Dim intRecipeIdx = CInt(Scalar("SELECT RecipeIdx FROM CRM_FoodDB.TB_Do_Recipe WHERE RecipeName = '" & strName & "'"))
+        Dim intRecipeIdx = CInt(Scalar("SELECT RecipeIdx FROM TB_Do_Recipe WHERE RecipeName = '" & strName & "'"))
         Dim frmEdit = Open(New frmRecipeReg(intRecipeIdx, False))
         Dim dgvEdit = Find(Of DataGridView)(frmEdit, "dgvGoods")
         Assert.Equal("두부", dgvEdit.Rows(0).Cells("BidGoodsName").Value)
@@ -314,18 +314,18 @@ Public Class MenuTests
 
     <Fact>
     Public Sub FoodTypeIsAddedAndDeletedInMenuSettingsAndAMealTimeMadeFromThePicker()
-        Query("DELETE FROM CRM_FoodDB.TB_Do_Recipe_FoodDiv WHERE MemberIdx = 1 AND FoodDivName LIKE '후식%'")
+        Query("DELETE FROM TB_Do_Recipe_FoodDiv WHERE MemberIdx = 1 AND FoodDivName LIKE '후식%'")
         Dim strFood = "후식" & Now.ToString("HHmmssfff")
         Dim frm = Open(New frmRecipeDivCfg("FoodDiv"))
         Find(Of TextBox)(frm, "txtFoodDivName").Text = strFood
         Find(Of Button)(frm, "btnFoodDivSave").PerformClick()
         Dim lv = Find(Of ListView)(frm, "lvFoodDiv")
         lv.SelectedItems.Clear()
-        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM CRM_FoodDB.TB_Do_Recipe_FoodDiv WHERE MemberIdx = 1 AND FoodDivName = '" & strFood & "'")))
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TB_Do_Recipe_FoodDiv WHERE MemberIdx = 1 AND FoodDivName = '" & strFood & "'")))
         lv.Items.Cast(Of ListViewItem).First(Function(i) i.Text = strFood).Selected = True
         Answer(DialogResult.Yes)
         Find(Of Button)(frm, "btnFoodDivDelete").PerformClick()
-        Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM CRM_FoodDB.TB_Do_Recipe_FoodDiv WHERE FoodDivName = '" & strFood & "'")))
+        Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM TB_Do_Recipe_FoodDiv WHERE FoodDivName = '" & strFood & "'")))
 
         ' A food type in use is refused with the code's message.
         lv.SelectedItems.Clear()
@@ -338,9 +338,9 @@ Public Class MenuTests
         Dim strTime = "간식" & Now.ToString("HHmmssfff")
         Using frmPicker As New frmSelectTimeDIvName(strTime, True, False)
             Assert.Equal(DialogResult.OK, frmPicker.ShowDialog())
-            Assert.Equal(strTime, Scalar("SELECT TimeDivName FROM CRM_FoodDB.TB_Do_Recipe_TimeDiv WHERE TimeDivIdx = " & frmPicker.fnGetTimeDivIdx))
+            Assert.Equal(strTime, Scalar("SELECT TimeDivName FROM TB_Do_Recipe_TimeDiv WHERE TimeDivIdx = " & frmPicker.fnGetTimeDivIdx))
         End Using
-        Query("DELETE FROM CRM_FoodDB.TB_Do_Recipe_TimeDiv WHERE TimeDivName = '" & strTime & "'")
+        Query("DELETE FROM TB_Do_Recipe_TimeDiv WHERE TimeDivName = '" & strTime & "'")
     End Sub
 
     <Fact>
@@ -408,7 +408,7 @@ Public Class MenuTests
         End While
         Assert.Contains(lstSeen, Function(s) s.Contains("저장하시겠습니까?"))
 
-        Dim dtMenu = Query("SELECT r.RecipeName, f.FoodDivName, x.BidGoodsName, CAST(x.GoodsCountOne AS DOUBLE) AS GoodsCountOne, md.ServingCount FROM CRM_FoodDB.TB_Do_Menu m JOIN CRM_FoodDB.TB_Do_Menu_Detail md ON md.MenuIdx = m.MenuIdx JOIN CRM_FoodDB.TB_Do_Menu_DetailRecipe x ON x.DetailIdx = md.DetailIdx JOIN CRM_FoodDB.TB_Do_Recipe r ON r.RecipeIdx = md.RecipeIdx LEFT JOIN CRM_FoodDB.TB_Do_Recipe_FoodDiv f ON f.FoodDivIdx = r.FoodDivIdx WHERE m.MemberIdx = 1 AND m.DoDate = '" & strDay & "' ORDER BY x.RecipeDetailIdx")
+        Dim dtMenu = Query("SELECT r.RecipeName, f.FoodDivName, x.BidGoodsName, CAST(x.GoodsCountOne AS DOUBLE) AS GoodsCountOne, md.ServingCount FROM TB_Do_Menu m JOIN TB_Do_Menu_Detail md ON md.MenuIdx = m.MenuIdx JOIN TB_Do_Menu_DetailRecipe x ON x.DetailIdx = md.DetailIdx JOIN TB_Do_Recipe r ON r.RecipeIdx = md.RecipeIdx LEFT JOIN TB_Do_Recipe_FoodDiv f ON f.FoodDivIdx = r.FoodDivIdx WHERE m.MemberIdx = 1 AND m.DoDate = '" & strDay & "' ORDER BY x.RecipeDetailIdx")
         Assert.Equal(3, dtMenu.Rows.Count)
         Assert.Equal("미역국" & strStamp, dtMenu.Rows(0)("RecipeName"))
         Assert.Equal("국", dtMenu.Rows(0)("FoodDivName"))

@@ -35,48 +35,60 @@ Public Class OrderTests
         End If
     End Sub
 
-    ''' <summary>
-    ''' Answers the goods picker the next line's name opens, once it is shown with its search done: OK on the first
-    ''' goods found (stopped goods included when asked). Returns the picker's grid rows as seen.
-    ''' </summary>
+    ''' <summary>Answers the goods picker the next line's name opens: OK on the first goods found (stopped goods
+    ''' included when asked). Returns the goods it listed.</summary>
     Private Shared Function PickFirstGoods(Optional blnStoppedTF As Boolean = False) As List(Of String)
-        Dim lstSeen As New List(Of String)
-        Dim timer As New Timer With {.Interval = 150}
-        AddHandler timer.Tick, Sub()
-                                   Dim frm = Application.OpenForms.OfType(Of frmGoodsSearch).FirstOrDefault(Function(f) f.Modal AndAlso f.Visible)
-                                   If frm Is Nothing Then Return
-                                   timer.Stop()
+        Dim lstGoods As New List(Of String)
+        Reply(DialogResult.OK, Sub(frm)
                                    If blnStoppedTF Then
                                        Find(Of CheckBox)(frm, "chkProcessTF").Checked = True
                                        Find(Of Button)(frm, "btnSearch").PerformClick()
                                    End If
                                    Dim dgv = Find(Of DataGridView)(frm, "dgvGoods")
-                                   lstSeen.AddRange(dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("GoodsName").Value)))
-                                   If dgv.Rows.Count > 0 Then dgv.CurrentCell = dgv.Rows(0).Cells("GoodsName")
+                                   lstGoods.AddRange(dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("GoodsName").Value)))
+                                   If dgv.Rows.Count > 0 Then
+                                       dgv.CurrentCell = dgv.Rows(0).Cells("GoodsStd")
+                                       dgv.CurrentCell = dgv.Rows(0).Cells("GoodsName")
+                                   End If
                                    Find(Of Button)(frm, "btnOK").PerformClick()
-                               End Sub
-        timer.Start()
-        Return lstSeen
+                               End Sub, blnPickerTF:=True)
+        Return lstGoods
     End Function
 
     ''' <summary>
-    ''' Session.Answer for windows still on screen: a dialog closed with its result (the picker) stays among the open,
-    ''' modal forms under Mono and would take the answer meant for the next one.
+    ''' Session.Answer for windows still on screen, from a watcher thread that hands the answer to the window's own
+    ''' thread: under Mono a dialog closed with its result (the picker) stays among the open modal forms, and while
+    ''' 발주등록 is up the UI thread's timers hardly tick.
     ''' </summary>
-    Private Shared Function Reply(result As DialogResult, Optional act As Action(Of Form) = Nothing, Optional intCount As Integer = 1) As List(Of String)
+    Private Shared Function Reply(result As DialogResult, Optional act As Action(Of Form) = Nothing, Optional intCount As Integer = 1,
+                                  Optional blnPickerTF As Boolean = False) As List(Of String)
         Dim lstSeen As New List(Of String)
-        Dim timer As New Timer With {.Interval = 150}
-        AddHandler timer.Tick, Sub()
-                                   Dim frm = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not f.IsDisposed AndAlso Not TypeOf f Is frmGoodsSearch)
-                                   If frm Is Nothing Then Return
+        Dim watcher As New Threading.Thread(
+            Sub()
+                Dim dtEnd = Now.AddSeconds(60)
+                Do While intCount > 0 AndAlso Now < dtEnd
+                    Threading.Thread.Sleep(200)
+                    Dim frm As Form = Nothing
+                    Try
+                        frm = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not f.IsDisposed AndAlso
+                                                                                  (TypeOf f Is frmGoodsSearch) = blnPickerTF)
+                    Catch ex As InvalidOperationException
+                    End Try
+                    If frm Is Nothing Then Continue Do
+                    Dim blnDone As Boolean = False
+                    frm.Invoke(Sub()
+                                   If Not frm.Visible Then Return
                                    Dim fldText = frm.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                    lstSeen.Add(frm.Text & ": " & If(fldText?.GetValue(frm), String.Join(" ", frm.Controls.Cast(Of Control).Select(Function(c) c.Text))))
                                    If act IsNot Nothing Then act(frm)
-                                   frm.DialogResult = result
-                                   intCount -= 1
-                                   If intCount = 0 Then timer.Stop()
-                               End Sub
-        timer.Start()
+                                   If frm.DialogResult = DialogResult.None Then frm.DialogResult = result
+                                   blnDone = True
+                               End Sub)
+                    If blnDone Then intCount -= 1
+                    Threading.Thread.Sleep(300)
+                Loop
+            End Sub) With {.IsBackground = True}
+        watcher.Start()
         Return lstSeen
     End Function
 
