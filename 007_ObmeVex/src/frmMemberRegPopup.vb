@@ -256,8 +256,8 @@ Public Class frmMemberRegPopup
     End Sub
 
     Private Sub btnMap_Click(sender As Object, e As EventArgs) Handles btnMap.Click
-        ' The two address parts are joined with a single space for the map search.
-        Call DF.fnViewWebPageMap(Me.txtAddress1.Text & " " & Me.txtAddress2.Text)
+        ' The two address parts are joined with a single space for the map search, shown in frmMap.
+        Call New frmMap(Me.txtAddress1.Text & " " & Me.txtAddress2.Text).Show()
     End Sub
 
     Public Property fnGetMemberIdx() As Integer

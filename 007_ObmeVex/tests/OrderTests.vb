@@ -37,21 +37,27 @@ Public Class OrderTests
 
     ''' <summary>Answers the goods picker the next line's name opens: OK on the first goods found (stopped goods
     ''' included when asked). Returns the goods it listed.</summary>
-    Private Shared Function PickFirstGoods(Optional blnStoppedTF As Boolean = False) As List(Of String)
+    Private Shared Function PickFirstGoods(Optional blnStoppedTF As Boolean = False, Optional strGoodsName As String = Nothing) As List(Of String)
         Dim lstGoods As New List(Of String)
-        Reply(DialogResult.OK, Sub(frm)
-                                   If blnStoppedTF Then
+        Dim blnSearched As Boolean = Not blnStoppedTF
+        Reply(DialogResult.OK, Function(frm)
+                                   If Not blnSearched Then
                                        Find(Of CheckBox)(frm, "chkProcessTF").Checked = True
                                        Find(Of Button)(frm, "btnSearch").PerformClick()
+                                       blnSearched = True
                                    End If
                                    Dim dgv = Find(Of DataGridView)(frm, "dgvGoods")
+                                   If dgv.Rows.Count = 0 Then Return False
+                                   ' The click on the first goods (Mono raises no CurrentCellChanged for the cell already current).
+                                   Dim rowPick = dgv.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) strGoodsName Is Nothing OrElse CStr(r.Cells("GoodsName").Value) = strGoodsName)
+                                   If rowPick Is Nothing Then Return False
+                                   dgv.CurrentCell = rowPick.Cells("GoodsName")
+                                   frm.GetType.GetMethod("dgvGoods_CurrentCellChanged", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, New Object() {dgv, EventArgs.Empty})
+                                   If DirectCast(frm, frmGoodsSearch).fnGetGoodsIdx = 0 Then Return False
                                    lstGoods.AddRange(dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("GoodsName").Value)))
-                                   If dgv.Rows.Count > 0 Then
-                                       dgv.CurrentCell = dgv.Rows(0).Cells("GoodsStd")
-                                       dgv.CurrentCell = dgv.Rows(0).Cells("GoodsName")
-                                   End If
                                    Find(Of Button)(frm, "btnOK").PerformClick()
-                               End Sub, blnPickerTF:=True)
+                                   Return True
+                               End Function, blnPickerTF:=True)
         Return lstGoods
     End Function
 
@@ -60,7 +66,7 @@ Public Class OrderTests
     ''' thread: under Mono a dialog closed with its result (the picker) stays among the open modal forms, and while
     ''' 발주등록 is up the UI thread's timers hardly tick.
     ''' </summary>
-    Private Shared Function Reply(result As DialogResult, Optional act As Action(Of Form) = Nothing, Optional intCount As Integer = 1,
+    Private Shared Function Reply(result As DialogResult, Optional act As Func(Of Form, Boolean) = Nothing, Optional intCount As Integer = 1,
                                   Optional blnPickerTF As Boolean = False) As List(Of String)
         Dim lstSeen As New List(Of String)
         Dim watcher As New Threading.Thread(
@@ -80,7 +86,7 @@ Public Class OrderTests
                                    If Not frm.Visible Then Return
                                    Dim fldText = frm.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                    lstSeen.Add(frm.Text & ": " & If(fldText?.GetValue(frm), String.Join(" ", frm.Controls.Cast(Of Control).Select(Function(c) c.Text))))
-                                   If act IsNot Nothing Then act(frm)
+                                   If act IsNot Nothing AndAlso Not act(frm) Then Return
                                    If frm.DialogResult = DialogResult.None Then frm.DialogResult = result
                                    blnDone = True
                                End Sub)
@@ -91,6 +97,11 @@ Public Class OrderTests
         watcher.Start()
         Return lstSeen
     End Function
+
+    ''' <summary>A click on one of Quariza's small picture buttons (a UserControl: no PerformClick).</summary>
+    Private Shared Sub ClickMini(btn As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(btn, New Object() {EventArgs.Empty})
+    End Sub
 
     ''' <summary>The member's orders of this month as 발주등록 lists them (title, status).</summary>
     Private Shared Function Orders(strTitle As String) As DataRow()
@@ -163,7 +174,10 @@ Public Class OrderTests
         SelectOrder(frm, strTitle)
 
         ' 발주 복사: the delivery day is picked in frmSelectDate; saving makes a second order.
-        Reply(DialogResult.OK, Sub(f) If TypeOf f Is frmSelectDate Then Find(Of DateTimePicker)(f, "dtpDate").Value = DeliveryDay.AddDays(1), intCount:=2)
+        Reply(DialogResult.OK, Function(f)
+                                   If TypeOf f Is frmSelectDate Then Find(Of DateTimePicker)(f, "dtpDate").Value = DeliveryDay.AddDays(1)
+                                   Return True
+                               End Function, intCount:=2)
         Find(Of Button)(frm, "btnCopy").PerformClick()
         Find(Of TextBox)(frm, "txtEstimateTitle").Text = strTitle & " b"
         Find(Of Button)(frm, "btnParentSave").PerformClick()
@@ -186,7 +200,128 @@ Public Class OrderTests
         AddClassicLine(frm, "쪽파", "1", True)
         Dim lstSeen = Reply(DialogResult.OK)
         Find(Of Button)(frm, "btnParentSave").PerformClick()
+        Reply(DialogResult.No)
+        frm.Close()
         Assert.Contains(lstSeen, Function(s) s.Contains("중지 상품"))
+    End Sub
+
+    <Fact>
+    Public Sub PartnerIsFoundPickedAndRegisteredWithItsMap()
+        Assert.True(LogIn())
+        ' 발주처: the partner search from 발주등록 finds the seeded partner and hands it back.
+        Dim frm = OpenClassic()
+        Find(Of TextBox)(frm, "txtCompanyNickName").Text = "한빛"
+        Reply(DialogResult.OK, Function(f)
+                                   Find(Of Button)(f, "btnSelect").PerformClick()
+                                   Return True
+                               End Function)
+        ClickMini(Find(Of Control)(frm, "btnMember"))
+        Assert.Equal("한빛식자재", Find(Of TextBox)(frm, "txtCompanyNickName").Text)
+        Reply(DialogResult.No)
+        frm.Close()
+
+        ' A new partner with its address and meal time; the map opens on that address.
+        Dim strName = "T7 거래처 " & Now.Ticks
+        Dim frmReg As New frmMemberRegPopup(0)
+        frmReg.Show()
+        Find(Of TextBox)(frmReg, "txtCompanyNickname").Text = strName
+        Find(Of TextBox)(frmReg, "txtAddress1").Text = "서울특별시 중구 세종대로 110"
+        Find(Of ListView)(frmReg, "lvTimeDiv").Items(0).Checked = True
+        Find(Of Button)(frmReg, "btnOK").PerformClick()
+        Assert.Equal(DialogResult.OK, frmReg.DialogResult)
+        Dim dt = DF.fnGetExecProcSELECT(False, VARS_DBCONNECT.ConnectionStringFood, "OrderTests", "USP_Member_Agency_SELECT", New SqlClient.SqlParameter() {
+            New SqlClient.SqlParameter("@CompanyKey", VAR_COMPANY_KEY), New SqlClient.SqlParameter("@MemberIdx", VAR_MEMBER_Idx),
+            New SqlClient.SqlParameter("@Process", ""), New SqlClient.SqlParameter("@Keyword", strName)})
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal("서울특별시 중구 세종대로 110", dt.Rows(0)("Address1"))
+
+        ClickMini(Find(Of Control)(frmReg, "btnMap"))
+        Dim frmMapOpen = Application.OpenForms.OfType(Of frmMap).Single()
+        Assert.Equal("서울특별시 중구 세종대로 110 ", frmMapOpen.GetType.GetField("strAddress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frmMapOpen))
+        frmMapOpen.Close()
+        frmReg.Close()
+    End Sub
+
+    <Fact>
+    Public Sub GoodsQuickSearchFindsSeededGoodsWithTheirPicture()
+        Assert.True(LogIn())
+        ' The picture of 햇양파 on the file host, put there over FTP as the picture registration does.
+        Dim strPicture = IO.Path.Combine(IO.Path.GetTempPath, "Goods_701_1.png")
+        Using bmp As New Drawing.Bitmap(40, 30)
+            Drawing.Graphics.FromImage(bmp).Clear(Drawing.Color.OrangeRed)
+            bmp.Save(strPicture, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Using wc As New Net.WebClient With {.Credentials = New Net.NetworkCredential(ftpUserNameWEB, ftpPasswordWEB)}
+            For Each strDir In {"service/weldero/goods", "service/weldero/goods/" & VAR_COMPANY_KEY, "service/weldero/goods/" & VAR_COMPANY_KEY & "/1"}
+                Try
+                    Dim req = DirectCast(Net.WebRequest.Create("ftp://" & ftpHostNameWEB & ":" & ftpPortWEB & "/" & strDir), Net.FtpWebRequest)
+                    req.Method = Net.WebRequestMethods.Ftp.MakeDirectory
+                    req.Credentials = wc.Credentials
+                    req.GetResponse().Close()
+                Catch ex As Net.WebException
+                End Try
+            Next
+            wc.UploadFile("ftp://" & ftpHostNameWEB & ":" & ftpPortWEB & "/service/weldero/goods/" & VAR_COMPANY_KEY & "/1/Goods_701_1.png", strPicture)
+        End Using
+        If IO.Directory.Exists("Image") Then IO.Directory.Delete("Image", True)
+
+        ' 상품 빠른조회 (F3) as the main window opens it: modeless, without the OK button.
+        Dim frm As New frmGoodsSearch("", Now, 100000, "", False, False, False, False, False, Nothing, "")
+        frm.Show()
+        Find(Of TextBox)(frm, "txtKeyword").Text = "양파"
+        Find(Of Button)(frm, "btnSearch").PerformClick()
+        Dim dgv = Find(Of DataGridView)(frm, "dgvGoods")
+        Dim row = dgv.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("GoodsName").Value) = "햇양파")
+        dgv.CurrentCell = row.Cells("GoodsName")
+        frm.GetType.GetMethod("dgvGoods_CurrentCellChanged", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, New Object() {dgv, EventArgs.Empty})
+        Dim pic = Find(Of PictureBox)(frm, "picPartImage1")
+        Dim dtEnd = Now.AddSeconds(15)
+        Do While pic.Image Is Nothing AndAlso Now < dtEnd
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Loop
+        Assert.NotNull(pic.Image)
+        Assert.Equal(40, pic.Image.Width)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub NewLayoutOrderIsSavedAcceptedAndItsCountChanged()
+        Assert.True(LogIn())
+        Dim strTitle = "T7 new " & Now.Ticks
+        Dim frm As New frmEstimateReg2
+        frm.Show()
+        Dim dgv = Find(Of DataGridView)(frm, "dgvGoods")
+        ' A line typed into the grid's last row (Mono's grid commits it without typing: the row is added as it would be).
+        Dim intRow = dgv.Rows.Add()
+        TypeInto(frm, "dgvBidDetail_CellEndEdit", dgv.Rows(intRow), "ReserveDate", DeliveryDay.ToString("yyyy-MM-dd"))
+        Dim row = dgv.Rows(intRow)
+        PickFirstGoods(strGoodsName:="한우 불고기")
+        TypeInto(frm, "dgvBidDetail_CellEndEdit", row, "GoodsName", "불고기")
+        Assert.True(702 = CInt(row.Cells("GoodsIdx").Value), "begin=" & CStr(frm.GetType.GetField("strBeginText", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm)) & " name=" & CStr(row.Cells("GoodsName").Value) & " cur=" & dgv.CurrentRow.Index & " row=" & row.Index & " est=" & CStr(row.Cells("EstimateIdx").Value))
+        TypeInto(frm, "dgvBidDetail_CellEndEdit", row, "GoodsCount", "3")
+        TypeInto(frm, "dgvBidDetail_CellEndEdit", row, "EstimateTitle", strTitle)
+        Dim lstSeen = Reply(DialogResult.Yes, intCount:=2)
+        Find(Of Button)(frm, "btnParentSave").PerformClick()
+        Assert.Contains(lstSeen, Function(s) s.Contains("저장되었습니다"))
+
+        ' Listed again: the line is accepted (완료) at once, the company accepting its orders itself.
+        Find(Of Button)(frm, "btnSearch").PerformClick()
+        Dim Line = Function() dgv.Rows.Cast(Of DataGridViewRow).SingleOrDefault(Function(r) CStr(r.Cells("EstimateTitle").Value) = strTitle)
+        Find(Of DataGridView)(frm, "dgvDate").CurrentCell = Find(Of DataGridView)(frm, "dgvDate").Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("memReserveDate").Value) = DeliveryDay.ToString("yyyy-MM-dd")).Cells("memReserveDate")
+        Assert.Equal("완료", Line().Cells("ObtainStatus").Value)
+
+        ' A changed count before the cut-off writes a new version of the accepted line.
+        TypeInto(frm, "dgvBidDetail_CellEndEdit", Line(), "GoodsCount", "5")
+        For Each r As DataGridViewRow In dgv.Rows
+            If Not r.IsNewRow Then r.Cells("SelectTF").Value = (r Is Line())
+        Next
+        Reply(DialogResult.Yes, intCount:=2)
+        Find(Of Button)(frm, "btnParentSave").PerformClick()
+        Find(Of Button)(frm, "btnSearch").PerformClick()
+        Find(Of DataGridView)(frm, "dgvDate").CurrentCell = Find(Of DataGridView)(frm, "dgvDate").Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("memReserveDate").Value) = DeliveryDay.ToString("yyyy-MM-dd")).Cells("memReserveDate")
+        Assert.Equal("5", CStr(Line().Cells("GoodsCount").Value))
+        Assert.Equal("수량증가", CStr(Line().Cells("ModifyText").Value))
         frm.Close()
     End Sub
 
