@@ -2529,7 +2529,8 @@ CREATE OR REPLACE PROCEDURE USP_Goods_SELECT_FOR_OrderSearch1(IN CompanyKey VARC
 BEGIN
   DECLARE strHost VARCHAR(200) DEFAULT IFNULL((SELECT c.FileWebUrl FROM TB_Company c WHERE c.CompanyKey = CompanyKey), '');
   DECLARE dtTarget DATETIME DEFAULT IFNULL(TargetDate, NOW());
-  SELECT b0.BitValue AS SelectTF, g.GoodsIdx, g.GoodsCode, g.GoodsCompany, g.GoodsName, g.GoodsStd, g.UnitText,
+  SELECT b0.BitValue AS SelectTF, g.GoodsIdx, g.GoodsCode, g.GoodsCompany, IFNULL(NULLIF(st.CompanyNickName, ''), g.GoodsCompany) AS CompanyNickName,
+         g.GoodsName, g.GoodsStd, g.UnitText,
          g.Nation, g.GoodsMemo, g.Explain1, g.Explain3, g.PriceShow, g.PriceShow AS PriceShowNon, g.GoodsInfo, g.OrderDDay,
          g.OrderDTime, g.PointOrderTF, CAST(DATE_FORMAT(dtTarget, '%Y%m%d') AS CHAR(8)) AS DateIdx, 'A' AS PriceKind, g.TaxDiv,
          g.EditDate, g.Process, g.GroupDiv, g.GoodsGroupIdx, g.PriceBuy,
@@ -2543,6 +2544,7 @@ BEGIN
                   ORDER BY d.ReserveDate DESC, d.DetailIdx DESC LIMIT 1), '0/0/1900-01-01') AS LastPriceString,
          b0.BitValue AS PriceLastTF, CAST('' AS CHAR(10)) AS PriceDate, g.PriceShow AS LastPrice, CAST('' AS CHAR(10)) AS LastDate, 0 AS CloseColor
     FROM TB_Goods g JOIN TB_Order_Bit b0 ON b0.BitValue = 0
+    LEFT JOIN TB_Store st ON st.StoreIdx = g.StoreIdx AND g.StoreIdx > 0
    WHERE g.CompanyKey = CompanyKey
      AND (IFNULL(Process, '') = '' OR g.Process = Process)
      AND (IFNULL(GoodsGroupIdx, 0) = 0 OR g.GoodsGroupIdx = GoodsGroupIdx)
@@ -2637,7 +2639,7 @@ END//
 -- company's own auto-accept (which removes the accepted order first), is refused with -100.
 CREATE OR REPLACE PROCEDURE USP_Do_Estimate_INSERT(IN CompanyKey VARCHAR(36), IN DateIdx INT, IN EstimateIdx INT, IN DoDate DATETIME,
   IN TotPrice DECIMAL(18,2), IN TotCount DECIMAL(18,2), IN EstimateTitle VARCHAR(200), IN EtcMemo VARCHAR(1000), IN GroupDiv VARCHAR(1),
-  IN MemberIdx INT, IN UserIdx INT, IN DoDiv VARCHAR(1), IN DocTF TINYINT(1), IN RequestTF TINYINT(1), IN ModifyTF TINYINT(1))
+  IN MemberIdx INT, IN UserIdx INT, IN DoDiv VARCHAR(1), IN DocTF VARCHAR(5), IN RequestTF VARCHAR(5), IN ModifyTF VARCHAR(5))
 BEGIN
   DECLARE nDate INT DEFAULT IFNULL(NULLIF(DateIdx, 0), CAST(DATE_FORMAT(IFNULL(DoDate, NOW()), '%Y%m') AS INT));
   DECLARE nIdx INT DEFAULT IFNULL(EstimateIdx, 0);
@@ -2650,7 +2652,7 @@ BEGIN
       INSERT INTO TB_Estimate (CompanyKey, DateIdx, EstimateIdx, DoDate, EstimateTitle, EtcMemo, MemberIdx, UserIdx, DoDiv, DocTF, RequestTF,
                                ModifyTF, GroupDiv, StoreIdx, TotPrice, TotCount)
       VALUES (CompanyKey, nDate, nIdx, IFNULL(DoDate, NOW()), IFNULL(EstimateTitle, ''), IFNULL(EtcMemo, ''), IFNULL(MemberIdx, 0),
-              IFNULL(UserIdx, 0), IFNULL(DoDiv, 'G'), IFNULL(DocTF, 1), IFNULL(RequestTF, 1), IFNULL(ModifyTF, 0),
+              IFNULL(UserIdx, 0), IFNULL(DoDiv, 'G'), UFN_Order_Bit(DocTF, 1), UFN_Order_Bit(RequestTF, 1), UFN_Order_Bit(ModifyTF, 0),
               IFNULL(NULLIF(GroupDiv, ''), 'A'), nStore, IFNULL(TotPrice, 0), IFNULL(TotCount, 0));
     ELSE
       UPDATE TB_Estimate e SET e.DoDate = IFNULL(DoDate, e.DoDate), e.EstimateTitle = IFNULL(EstimateTitle, e.EstimateTitle),
@@ -3074,6 +3076,84 @@ BEGIN
        AND TB_Member_TimeDiv.MemberIdx = MemberIdx;
   END IF;
   SELECT TimeDivIdx AS Idx;
+END//
+
+DELIMITER ;
+-- Flags that the new layout sends from its grid cells arrive as the text 'True'/'False' (SQL Server turns such
+-- text into bit); the two line changes of the inbound section take them that way here.
+DELIMITER //
+CREATE OR REPLACE FUNCTION UFN_Order_Bit(Flag VARCHAR(5), DefaultValue TINYINT) RETURNS TINYINT DETERMINISTIC
+BEGIN
+  RETURN CASE WHEN Flag IS NULL OR Flag = '' THEN DefaultValue WHEN Flag IN ('1', 'True', 'true', 'TRUE') THEN 1 ELSE 0 END;
+END//
+
+CREATE OR REPLACE PROCEDURE USP_Do_Obtain_Detail_UPDATE_For_Order2(IN CompanyKey VARCHAR(36), IN DateIdx INT, IN ObtainIdx INT,
+  IN DetailIdxPre INT, IN ReserveDate DATETIME, IN GoodsCount DECIMAL(18,4), IN GoodsCountOrg DECIMAL(18,4), IN DocTF VARCHAR(5),
+  IN DetailMemo VARCHAR(500), IN ModifyMemo VARCHAR(200), IN SchoolName VARCHAR(100), IN TargetName VARCHAR(100), IN RequestTF VARCHAR(5))
+BEGIN
+  DECLARE nOld INT DEFAULT NULL;
+  DECLARE nNew INT DEFAULT 0;
+  DECLARE dOld DATETIME;
+  DECLARE cOld DECIMAL(18,2);
+  SELECT d.DetailIdx, d.ReserveDate, d.GoodsCount INTO nOld, dOld, cOld FROM TB_Obtain_Detail d
+   WHERE d.CompanyKey = CompanyKey AND d.DateIdx = DateIdx AND d.ObtainIdx = ObtainIdx AND d.DetailIdxPre = DetailIdxPre AND d.ValidTF = 1
+   ORDER BY d.DetailIdx DESC LIMIT 1;
+  IF nOld IS NULL THEN
+    SELECT 0 AS Idx, DateIdx AS DateIdx, '변경할 납품 내역이 없습니다.' AS ErrorMessage;
+  ELSE
+    SELECT IFNULL(MAX(d.DetailIdx), 0) + 1 INTO nNew FROM TB_Obtain_Detail d
+     WHERE d.CompanyKey = CompanyKey AND d.DateIdx = DateIdx AND d.ObtainIdx = ObtainIdx;
+    INSERT INTO TB_Obtain_Detail (CompanyKey, DateIdx, ObtainIdx, DetailIdx, DetailIdxPre, ValidTF, ReserveDate, GoodsIdx, GoodsCount,
+           GoodsCountOrg, ExchangeX, ExchangeD, ExchangeText, GoodsPriceShow, GoodsPrice, GoodsTax, DetailMemo, SchoolNickName, TargetName,
+           SchoolIdx, BidModifyDiv, ReserveDatePre, GoodsCountPre, ModifyMemo, DocTF, RequestTF, DocDate, EstimateDateIdx, EstimateIdx,
+           EstimateDetailIdx, DetailNo, UserIdx)
+    SELECT d.CompanyKey, d.DateIdx, d.ObtainIdx, nNew, d.DetailIdxPre, 1, IFNULL(ReserveDate, d.ReserveDate), d.GoodsIdx,
+           IFNULL(GoodsCount, d.GoodsCount), IFNULL(GoodsCountOrg, d.GoodsCountOrg), d.ExchangeX, d.ExchangeD, d.ExchangeText,
+           d.GoodsPriceShow, ROUND(d.GoodsPriceShow * IFNULL(GoodsCountOrg, d.GoodsCountOrg)),
+           IF(g.TaxDiv = 'A', ROUND(d.GoodsPriceShow * IFNULL(GoodsCountOrg, d.GoodsCountOrg) / 11), 0),
+           IFNULL(DetailMemo, d.DetailMemo), IFNULL(SchoolName, d.SchoolNickName), IFNULL(TargetName, d.TargetName), d.SchoolIdx,
+           CASE WHEN DATE(IFNULL(ReserveDate, d.ReserveDate)) <> DATE(d.ReserveDate) THEN 'C'
+                WHEN IFNULL(GoodsCount, d.GoodsCount) > d.GoodsCount THEN 'H' WHEN IFNULL(GoodsCount, d.GoodsCount) < d.GoodsCount THEN 'I'
+                ELSE 'A' END,
+           d.ReserveDate, d.GoodsCount, IFNULL(ModifyMemo, ''), UFN_Order_Bit(DocTF, 1), UFN_Order_Bit(RequestTF, 1),
+           IF(UFN_Order_Bit(DocTF, 1) = 1, IFNULL(ReserveDate, d.ReserveDate), d.ReserveDate), d.EstimateDateIdx, d.EstimateIdx,
+           d.EstimateDetailIdx, d.DetailNo, d.UserIdx
+      FROM TB_Obtain_Detail d JOIN TB_Goods g ON g.GoodsIdx = d.GoodsIdx
+     WHERE d.CompanyKey = CompanyKey AND d.DateIdx = DateIdx AND d.ObtainIdx = ObtainIdx AND d.DetailIdx = nOld;
+    UPDATE TB_Obtain_Detail d SET d.ValidTF = 0
+     WHERE d.CompanyKey = CompanyKey AND d.DateIdx = DateIdx AND d.ObtainIdx = ObtainIdx AND d.DetailIdx = nOld;
+    SELECT nNew AS Idx, DateIdx AS DateIdx, '' AS ErrorMessage;
+  END IF;
+END//
+
+CREATE OR REPLACE PROCEDURE USP_Do_Obtain_Detail_UPDATE_For_Del_Order2(IN CompanyKey VARCHAR(36), IN DateIdx INT, IN ObtainIdx INT,
+  IN DetailIdxPre INT, IN DetailMemo VARCHAR(500), IN DocTF VARCHAR(5), IN SchoolName VARCHAR(100), IN TargetName VARCHAR(100),
+  IN RequestTF VARCHAR(5), IN ModifyMemo VARCHAR(200))
+BEGIN
+  DECLARE nOld INT DEFAULT NULL;
+  DECLARE nNew INT DEFAULT 0;
+  SELECT d.DetailIdx INTO nOld FROM TB_Obtain_Detail d
+   WHERE d.CompanyKey = CompanyKey AND d.DateIdx = DateIdx AND d.ObtainIdx = ObtainIdx AND d.DetailIdxPre = DetailIdxPre AND d.ValidTF = 1
+   ORDER BY d.DetailIdx DESC LIMIT 1;
+  IF nOld IS NULL THEN
+    SELECT 0 AS Idx, DateIdx AS DateIdx, '삭제할 납품 내역이 없습니다.' AS ErrorMessage;
+  ELSE
+    SELECT IFNULL(MAX(d.DetailIdx), 0) + 1 INTO nNew FROM TB_Obtain_Detail d
+     WHERE d.CompanyKey = CompanyKey AND d.DateIdx = DateIdx AND d.ObtainIdx = ObtainIdx;
+    INSERT INTO TB_Obtain_Detail (CompanyKey, DateIdx, ObtainIdx, DetailIdx, DetailIdxPre, ValidTF, ReserveDate, GoodsIdx, GoodsCount,
+           GoodsCountOrg, ExchangeX, ExchangeD, ExchangeText, GoodsPriceShow, GoodsPrice, GoodsTax, DetailMemo, SchoolNickName, TargetName,
+           SchoolIdx, BidModifyDiv, ReserveDatePre, GoodsCountPre, ModifyMemo, DocTF, RequestTF, DocDate, EstimateDateIdx, EstimateIdx,
+           EstimateDetailIdx, DetailNo, UserIdx)
+    SELECT d.CompanyKey, d.DateIdx, d.ObtainIdx, nNew, d.DetailIdxPre, 1, d.ReserveDate, d.GoodsIdx, 0, 0, d.ExchangeX, d.ExchangeD,
+           d.ExchangeText, d.GoodsPriceShow, 0, 0, IFNULL(DetailMemo, d.DetailMemo), IFNULL(SchoolName, d.SchoolNickName),
+           IFNULL(TargetName, d.TargetName), d.SchoolIdx, 'D', d.ReserveDate, d.GoodsCount, IFNULL(ModifyMemo, ''), UFN_Order_Bit(DocTF, 1),
+           UFN_Order_Bit(RequestTF, 1), d.DocDate, d.EstimateDateIdx, d.EstimateIdx, d.EstimateDetailIdx, d.DetailNo, d.UserIdx
+      FROM TB_Obtain_Detail d
+     WHERE d.CompanyKey = CompanyKey AND d.DateIdx = DateIdx AND d.ObtainIdx = ObtainIdx AND d.DetailIdx = nOld;
+    UPDATE TB_Obtain_Detail d SET d.ValidTF = 0
+     WHERE d.CompanyKey = CompanyKey AND d.DateIdx = DateIdx AND d.ObtainIdx = ObtainIdx AND d.DetailIdx = nOld;
+    SELECT nNew AS Idx, DateIdx AS DateIdx, '' AS ErrorMessage;
+  END IF;
 END//
 
 DELIMITER ;

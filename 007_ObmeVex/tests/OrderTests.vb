@@ -1,7 +1,7 @@
 ''' <summary>
-''' 발주등록 in both layouts, the goods search (F3 and picker), partners and the order from a workbook, as a user
-''' runs them, against the seeded goods 701-704 and partner 701. Each test makes its own orders on a delivery day
-''' a week ahead and removes them again.
+''' 발주등록 in both layouts, the goods search (F3 and picker) and partners, as a user runs them, against the
+''' seeded goods 701-704 and partner 701. Each test makes its own orders on a delivery day a week ahead (the
+''' classic ones are deleted again; the new layout's stays, accepted).
 ''' </summary>
 Public Class OrderTests
 
@@ -37,7 +37,7 @@ Public Class OrderTests
 
     ''' <summary>Answers the goods picker the next line's name opens: OK on the first goods found (stopped goods
     ''' included when asked). Returns the goods it listed.</summary>
-    Private Shared Function PickFirstGoods(Optional blnStoppedTF As Boolean = False, Optional strGoodsName As String = Nothing) As List(Of String)
+    Private Shared Function PickFirstGoods(Optional blnStoppedTF As Boolean = False) As List(Of String)
         Dim lstGoods As New List(Of String)
         Dim blnSearched As Boolean = Not blnStoppedTF
         Reply(DialogResult.OK, Function(frm)
@@ -49,9 +49,7 @@ Public Class OrderTests
                                    Dim dgv = Find(Of DataGridView)(frm, "dgvGoods")
                                    If dgv.Rows.Count = 0 Then Return False
                                    ' The click on the first goods (Mono raises no CurrentCellChanged for the cell already current).
-                                   Dim rowPick = dgv.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) strGoodsName Is Nothing OrElse CStr(r.Cells("GoodsName").Value) = strGoodsName)
-                                   If rowPick Is Nothing Then Return False
-                                   dgv.CurrentCell = rowPick.Cells("GoodsName")
+                                   dgv.CurrentCell = dgv.Rows(0).Cells("GoodsName")
                                    frm.GetType.GetMethod("dgvGoods_CurrentCellChanged", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, New Object() {dgv, EventArgs.Empty})
                                    If DirectCast(frm, frmGoodsSearch).fnGetGoodsIdx = 0 Then Return False
                                    lstGoods.AddRange(dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("GoodsName").Value)))
@@ -296,9 +294,9 @@ Public Class OrderTests
         Dim intRow = dgv.Rows.Add()
         TypeInto(frm, "dgvBidDetail_CellEndEdit", dgv.Rows(intRow), "ReserveDate", DeliveryDay.ToString("yyyy-MM-dd"))
         Dim row = dgv.Rows(intRow)
-        PickFirstGoods(strGoodsName:="한우 불고기")
-        TypeInto(frm, "dgvBidDetail_CellEndEdit", row, "GoodsName", "불고기")
-        Assert.True(702 = CInt(row.Cells("GoodsIdx").Value), "begin=" & CStr(frm.GetType.GetField("strBeginText", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm)) & " name=" & CStr(row.Cells("GoodsName").Value) & " cur=" & dgv.CurrentRow.Index & " row=" & row.Index & " est=" & CStr(row.Cells("EstimateIdx").Value))
+        PickFirstGoods()
+        TypeInto(frm, "dgvBidDetail_CellEndEdit", row, "GoodsName", "한우")
+        Assert.Equal(702, CInt(row.Cells("GoodsIdx").Value))
         TypeInto(frm, "dgvBidDetail_CellEndEdit", row, "GoodsCount", "3")
         TypeInto(frm, "dgvBidDetail_CellEndEdit", row, "EstimateTitle", strTitle)
         Dim lstSeen = Reply(DialogResult.Yes, intCount:=2)
@@ -306,7 +304,7 @@ Public Class OrderTests
         Assert.Contains(lstSeen, Function(s) s.Contains("저장되었습니다"))
 
         ' Listed again: the line is accepted (완료) at once, the company accepting its orders itself.
-        Find(Of Button)(frm, "btnSearch").PerformClick()
+        ClickMini(Find(Of Control)(frm, "btnSearch"))
         Dim Line = Function() dgv.Rows.Cast(Of DataGridViewRow).SingleOrDefault(Function(r) CStr(r.Cells("EstimateTitle").Value) = strTitle)
         Find(Of DataGridView)(frm, "dgvDate").CurrentCell = Find(Of DataGridView)(frm, "dgvDate").Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("memReserveDate").Value) = DeliveryDay.ToString("yyyy-MM-dd")).Cells("memReserveDate")
         Assert.Equal("완료", Line().Cells("ObtainStatus").Value)
@@ -318,7 +316,7 @@ Public Class OrderTests
         Next
         Reply(DialogResult.Yes, intCount:=2)
         Find(Of Button)(frm, "btnParentSave").PerformClick()
-        Find(Of Button)(frm, "btnSearch").PerformClick()
+        ClickMini(Find(Of Control)(frm, "btnSearch"))
         Find(Of DataGridView)(frm, "dgvDate").CurrentCell = Find(Of DataGridView)(frm, "dgvDate").Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("memReserveDate").Value) = DeliveryDay.ToString("yyyy-MM-dd")).Cells("memReserveDate")
         Assert.Equal("5", CStr(Line().Cells("GoodsCount").Value))
         Assert.Equal("수량증가", CStr(Line().Cells("ModifyText").Value))
