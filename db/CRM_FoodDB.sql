@@ -566,54 +566,6 @@ BEGIN
     FROM TB_Cfg_Holiday h WHERE h.CompanyKey = CompanyKey AND h.RegDate >= CURDATE() ORDER BY h.RegDate;
 END//
 
--- The member's received lines in a date range (the current version of each line), with change, request and
--- claim state and the fields the printed forms read.
-CREATE OR REPLACE PROCEDURE USP_Do_Obtain_Detail_SELECT_FOR_OutputChart_Order(IN CompanyKey VARCHAR(36), IN MemberIdxOut INT,
-  IN ShowZeroCount TINYINT(1), IN ShowZeroPrice TINYINT(1), IN StartDate DATETIME, IN EndDate DATETIME, IN Keyword VARCHAR(100))
-BEGIN
-  SELECT d.DateIdx, d.ObtainIdx, d.DetailIdx, d.DetailIdxPre, d.ReserveDate, d.GoodsIdx, g.GoodsCode, g.GoodsName, g.GoodsStd,
-         g.UnitText, g.GoodsCompany, g.Nation, g.GoodsMemo, g.GoodsInfo, g.Explain1, g.OrderDDay, g.OrderDTime, g.PointOrderTF,
-         s.CompanyNickName, s.CompanyTitle AS StoreCompanyTitle, s.Tel AS StoreTel, o.StoreIdx, o.MemberIdx, o.MemberIdx AS SchoolMemberIdx,
-         m.CompanyTitle AS SchoolTitle, m.Tel AS SchoolTitleTel, '' AS OutAddress, '' AS DetailTitle, d.ValidTF AS DayTF, d.SchoolIdx,
-         d.SchoolNickName, d.TargetName, d.DetailMemo, d.DetailMemo AS CartMemo, o.OrderTitle AS EstimateTitle, o.EtcMemo,
-         d.GoodsPriceShow, g.PriceShow, g.PriceShow AS BidGoodsPriceShow, g.PriceBuy, 0.0 AS DiscountRate,
-         g.PriceShow AS PriceSchool, g.PriceShow AS PriceSchool2, d.ValidTF AND 0 AS UseStockTF,
-         d.GoodsCount, d.GoodsCountOrg, d.GoodsPrice AS GoodsPriceTot, d.GoodsPrice - d.GoodsTax AS GoodsPrice, d.GoodsTax,
-         d.GoodsPrice AS BuyGoodsPriceTot, d.GoodsTax AS BuyGoodsTax,
-         d.GoodsPrice AS PrintGoodsPriceTot, d.GoodsTax AS PrintGoodsTax, d.GoodsCount AS PrintGoodsCount,
-         d.ValidTF, d.BidModifyDiv, d.ReserveDatePre, d.GoodsCountPre, d.ModifyMemo, IFNULL(d.DocDate, d.ReserveDate) AS DocDate,
-         '' AS BidModifyDivNext, d.ReserveDate AS ReserveDateNext, d.GoodsCount AS GoodsCountNext, '' AS CompanyNickNamePre,
-         '' AS GoodsNamePre, d.DetailNo,
-         IF(r.DetailIdx IS NULL, 0, 1) AS ModifyOrderTF, IFNULL(r.ReserveDate, d.ReserveDate) AS ModifyReserveDate,
-         IFNULL(r.GoodsCount, d.GoodsCountOrg) AS ModifyGoodsCount,
-         IFNULL((SELECT MAX(c.ClaimIdx) FROM TB_Claim c WHERE c.CompanyKey = d.CompanyKey AND c.ObtainDateIdx = d.DateIdx
-                   AND c.ObtainIdx = d.ObtainIdx AND c.ObtainDetailIdx = d.DetailIdx), 0) AS ClaimIdx,
-         d.DateIdx AS OrgDateIdx, d.ObtainIdx AS OrgDoIdx, d.DetailIdx AS OrgDetailIdx,
-         d.RegDate, IFNULL(u.UserName, '') AS UserName,
-         '' AS CarNumber, 0 AS CarIdx, '' AS TestTime, '' AS LocationText, '' AS MemberCateNameOut, s.Tel AS CompanyNickNameTel,
-         '' AS CompanyNickNameMobile, '' AS DriverName1, '' AS DriverMobile, -16777216 AS GoodsColor, -1 AS GoodsBackColor,
-         '' AS DayMemoIn, '' AS DayMemoOut
-    FROM TB_Obtain_Detail d
-    JOIN TB_Obtain o ON o.CompanyKey = d.CompanyKey AND o.DateIdx = d.DateIdx AND o.ObtainIdx = d.ObtainIdx
-    JOIN TB_Goods g ON g.GoodsIdx = d.GoodsIdx
-    LEFT JOIN TB_Store s ON s.StoreIdx = o.StoreIdx
-    LEFT JOIN TB_Member m ON m.MemberIdx = o.MemberIdx
-    LEFT JOIN TB_User u ON u.UserIdx = d.UserIdx
-    LEFT JOIN (SELECT ed.OrgObtainDateIdx, ed.OrgObtainIdx, ed.OrgObtainDetailIdxPre, MAX(ed.DetailIdx) AS DetailIdx,
-                      MAX(ed.ReserveDate) AS ReserveDate, MAX(ed.GoodsCount) AS GoodsCount
-                 FROM TB_Estimate_Detail ed
-                 JOIN TB_Estimate e ON e.CompanyKey = ed.CompanyKey AND e.DateIdx = ed.DateIdx AND e.EstimateIdx = ed.EstimateIdx
-                WHERE e.CompanyKey = CompanyKey AND e.ModifyTF = 1 AND e.EstimateStatus = 'A'
-                GROUP BY ed.OrgObtainDateIdx, ed.OrgObtainIdx, ed.OrgObtainDetailIdxPre) r
-           ON r.OrgObtainDateIdx = d.DateIdx AND r.OrgObtainIdx = d.ObtainIdx AND r.OrgObtainDetailIdxPre = d.DetailIdxPre
-   WHERE d.CompanyKey = CompanyKey AND o.MemberIdx = MemberIdxOut AND d.ValidTF = 1
-     AND d.ReserveDate BETWEEN StartDate AND EndDate
-     AND (IFNULL(ShowZeroCount, 0) = 1 OR d.GoodsCount <> 0)
-     AND (IFNULL(ShowZeroPrice, 0) = 1 OR d.GoodsPriceShow <> 0)
-     AND (IFNULL(Keyword, '') = '' OR g.GoodsName LIKE CONCAT('%', Keyword, '%') OR d.DetailMemo LIKE CONCAT('%', Keyword, '%')
-          OR d.SchoolNickName LIKE CONCAT('%', Keyword, '%') OR d.TargetName LIKE CONCAT('%', Keyword, '%'))
-   ORDER BY d.ReserveDate, g.GoodsName, d.DetailIdxPre;
-END//
 
 -- Idx > 0 refuses a change of date and count: the line is gone or a request for it is pending.
 CREATE OR REPLACE PROCEDURE USP_Do_Obtain_Detail_SELECT_FOR_ChangeValidate(IN CompanyKey VARCHAR(36), IN DateIdx INT,
@@ -656,76 +608,7 @@ BEGIN
     LEFT JOIN TB_Member m ON m.MemberIdx = t.MemberIdx;
 END//
 
--- Writes a new version of a line (date and/or count changed); returns the new DetailIdx as Idx.
-CREATE OR REPLACE PROCEDURE USP_Do_Obtain_Detail_UPDATE_For_Order2(IN CompanyKey VARCHAR(36), IN DateIdx INT, IN ObtainIdx INT,
-  IN DetailIdxPre INT, IN ReserveDate DATETIME, IN GoodsCount DECIMAL(18,4), IN GoodsCountOrg DECIMAL(18,4), IN DocTF TINYINT(1),
-  IN DetailMemo VARCHAR(500), IN ModifyMemo VARCHAR(200), IN SchoolName VARCHAR(100), IN TargetName VARCHAR(100), IN RequestTF TINYINT(1))
-BEGIN
-  DECLARE nOld INT DEFAULT NULL;
-  DECLARE nNew INT DEFAULT 0;
-  DECLARE dOld DATETIME;
-  DECLARE cOld DECIMAL(18,2);
-  SELECT d.DetailIdx, d.ReserveDate, d.GoodsCount INTO nOld, dOld, cOld FROM TB_Obtain_Detail d
-   WHERE d.CompanyKey = CompanyKey AND d.DateIdx = DateIdx AND d.ObtainIdx = ObtainIdx AND d.DetailIdxPre = DetailIdxPre AND d.ValidTF = 1
-   ORDER BY d.DetailIdx DESC LIMIT 1;
-  IF nOld IS NULL THEN
-    SELECT 0 AS Idx, DateIdx AS DateIdx, '변경할 납품 내역이 없습니다.' AS ErrorMessage;
-  ELSE
-    SELECT IFNULL(MAX(d.DetailIdx), 0) + 1 INTO nNew FROM TB_Obtain_Detail d
-     WHERE d.CompanyKey = CompanyKey AND d.DateIdx = DateIdx AND d.ObtainIdx = ObtainIdx;
-    INSERT INTO TB_Obtain_Detail (CompanyKey, DateIdx, ObtainIdx, DetailIdx, DetailIdxPre, ValidTF, ReserveDate, GoodsIdx, GoodsCount,
-           GoodsCountOrg, ExchangeX, ExchangeD, ExchangeText, GoodsPriceShow, GoodsPrice, GoodsTax, DetailMemo, SchoolNickName, TargetName,
-           SchoolIdx, BidModifyDiv, ReserveDatePre, GoodsCountPre, ModifyMemo, DocTF, RequestTF, DocDate, EstimateDateIdx, EstimateIdx,
-           EstimateDetailIdx, DetailNo, UserIdx)
-    SELECT d.CompanyKey, d.DateIdx, d.ObtainIdx, nNew, d.DetailIdxPre, 1, IFNULL(ReserveDate, d.ReserveDate), d.GoodsIdx,
-           IFNULL(GoodsCount, d.GoodsCount), IFNULL(GoodsCountOrg, d.GoodsCountOrg), d.ExchangeX, d.ExchangeD, d.ExchangeText,
-           d.GoodsPriceShow, ROUND(d.GoodsPriceShow * IFNULL(GoodsCountOrg, d.GoodsCountOrg)),
-           IF(g.TaxDiv = 'A', ROUND(d.GoodsPriceShow * IFNULL(GoodsCountOrg, d.GoodsCountOrg) / 11), 0),
-           IFNULL(DetailMemo, d.DetailMemo), IFNULL(SchoolName, d.SchoolNickName), IFNULL(TargetName, d.TargetName), d.SchoolIdx,
-           CASE WHEN DATE(IFNULL(ReserveDate, d.ReserveDate)) <> DATE(d.ReserveDate) THEN 'C'
-                WHEN IFNULL(GoodsCount, d.GoodsCount) > d.GoodsCount THEN 'H' WHEN IFNULL(GoodsCount, d.GoodsCount) < d.GoodsCount THEN 'I'
-                ELSE 'A' END,
-           d.ReserveDate, d.GoodsCount, IFNULL(ModifyMemo, ''), IFNULL(DocTF, 1), IFNULL(RequestTF, 1),
-           IF(IFNULL(DocTF, 1) = 1, IFNULL(ReserveDate, d.ReserveDate), d.ReserveDate), d.EstimateDateIdx, d.EstimateIdx,
-           d.EstimateDetailIdx, d.DetailNo, d.UserIdx
-      FROM TB_Obtain_Detail d JOIN TB_Goods g ON g.GoodsIdx = d.GoodsIdx
-     WHERE d.CompanyKey = CompanyKey AND d.DateIdx = DateIdx AND d.ObtainIdx = ObtainIdx AND d.DetailIdx = nOld;
-    UPDATE TB_Obtain_Detail d SET d.ValidTF = 0
-     WHERE d.CompanyKey = CompanyKey AND d.DateIdx = DateIdx AND d.ObtainIdx = ObtainIdx AND d.DetailIdx = nOld;
-    SELECT nNew AS Idx, DateIdx AS DateIdx, '' AS ErrorMessage;
-  END IF;
-END//
 
--- Deletes a line by writing a "삭제" version with count 0; returns the new DetailIdx as Idx.
-CREATE OR REPLACE PROCEDURE USP_Do_Obtain_Detail_UPDATE_For_Del_Order2(IN CompanyKey VARCHAR(36), IN DateIdx INT, IN ObtainIdx INT,
-  IN DetailIdxPre INT, IN DetailMemo VARCHAR(500), IN DocTF TINYINT(1), IN SchoolName VARCHAR(100), IN TargetName VARCHAR(100),
-  IN RequestTF TINYINT(1), IN ModifyMemo VARCHAR(200))
-BEGIN
-  DECLARE nOld INT DEFAULT NULL;
-  DECLARE nNew INT DEFAULT 0;
-  SELECT d.DetailIdx INTO nOld FROM TB_Obtain_Detail d
-   WHERE d.CompanyKey = CompanyKey AND d.DateIdx = DateIdx AND d.ObtainIdx = ObtainIdx AND d.DetailIdxPre = DetailIdxPre AND d.ValidTF = 1
-   ORDER BY d.DetailIdx DESC LIMIT 1;
-  IF nOld IS NULL THEN
-    SELECT 0 AS Idx, DateIdx AS DateIdx, '삭제할 납품 내역이 없습니다.' AS ErrorMessage;
-  ELSE
-    SELECT IFNULL(MAX(d.DetailIdx), 0) + 1 INTO nNew FROM TB_Obtain_Detail d
-     WHERE d.CompanyKey = CompanyKey AND d.DateIdx = DateIdx AND d.ObtainIdx = ObtainIdx;
-    INSERT INTO TB_Obtain_Detail (CompanyKey, DateIdx, ObtainIdx, DetailIdx, DetailIdxPre, ValidTF, ReserveDate, GoodsIdx, GoodsCount,
-           GoodsCountOrg, ExchangeX, ExchangeD, ExchangeText, GoodsPriceShow, GoodsPrice, GoodsTax, DetailMemo, SchoolNickName, TargetName,
-           SchoolIdx, BidModifyDiv, ReserveDatePre, GoodsCountPre, ModifyMemo, DocTF, RequestTF, DocDate, EstimateDateIdx, EstimateIdx,
-           EstimateDetailIdx, DetailNo, UserIdx)
-    SELECT d.CompanyKey, d.DateIdx, d.ObtainIdx, nNew, d.DetailIdxPre, 1, d.ReserveDate, d.GoodsIdx, 0, 0, d.ExchangeX, d.ExchangeD,
-           d.ExchangeText, d.GoodsPriceShow, 0, 0, IFNULL(DetailMemo, d.DetailMemo), IFNULL(SchoolName, d.SchoolNickName),
-           IFNULL(TargetName, d.TargetName), d.SchoolIdx, 'D', d.ReserveDate, d.GoodsCount, IFNULL(ModifyMemo, ''), IFNULL(DocTF, 1),
-           IFNULL(RequestTF, 1), d.DocDate, d.EstimateDateIdx, d.EstimateIdx, d.EstimateDetailIdx, d.DetailNo, d.UserIdx
-      FROM TB_Obtain_Detail d
-     WHERE d.CompanyKey = CompanyKey AND d.DateIdx = DateIdx AND d.ObtainIdx = ObtainIdx AND d.DetailIdx = nOld;
-    UPDATE TB_Obtain_Detail d SET d.ValidTF = 0
-     WHERE d.CompanyKey = CompanyKey AND d.DateIdx = DateIdx AND d.ObtainIdx = ObtainIdx AND d.DetailIdx = nOld;
-    SELECT nNew AS Idx, DateIdx AS DateIdx, '' AS ErrorMessage;
-  END IF;
-END//
 
 -- Memo, school and recipient of the current version only.
 CREATE OR REPLACE PROCEDURE USP_Do_Obtain_Detail_UPDATE_FOR_OrderMemo(IN CompanyKey VARCHAR(36), IN DateIdx INT, IN ObtainIdx INT,
@@ -737,50 +620,7 @@ BEGIN
   SELECT IF(ROW_COUNT() > 0, DetailIdxPre, 0) AS Idx, IF(ROW_COUNT() > 0, '', '수정할 납품 내역이 없습니다.') AS ErrorMessage;
 END//
 
--- An order header; a change request (DoDiv K, ModifyTF) waits in status A for the supplier's approval.
-CREATE OR REPLACE PROCEDURE USP_Do_Estimate_INSERT(IN CompanyKey VARCHAR(36), IN DateIdx INT, IN EstimateIdx INT, IN DoDate DATETIME,
-  IN TotPrice DECIMAL(18,2), IN TotCount DECIMAL(18,2), IN EstimateTitle VARCHAR(200), IN EtcMemo VARCHAR(1000), IN GroupDiv VARCHAR(1),
-  IN MemberIdx INT, IN UserIdx INT, IN DoDiv VARCHAR(1), IN DocTF TINYINT(1), IN RequestTF TINYINT(1), IN ModifyTF TINYINT(1))
-BEGIN
-  DECLARE nDate INT DEFAULT IFNULL(NULLIF(DateIdx, 0), CAST(DATE_FORMAT(IFNULL(DoDate, NOW()), '%Y%m') AS INT));
-  DECLARE nIdx INT DEFAULT IFNULL(EstimateIdx, 0);
-  IF nIdx = 0 THEN
-    SELECT IFNULL(MAX(e.EstimateIdx), 0) + 1 INTO nIdx FROM TB_Estimate e WHERE e.CompanyKey = CompanyKey AND e.DateIdx = nDate;
-    INSERT INTO TB_Estimate (CompanyKey, DateIdx, EstimateIdx, DoDate, EstimateTitle, EtcMemo, MemberIdx, UserIdx, DoDiv, DocTF, RequestTF, ModifyTF)
-    VALUES (CompanyKey, nDate, nIdx, IFNULL(DoDate, NOW()), IFNULL(EstimateTitle, ''), IFNULL(EtcMemo, ''), IFNULL(MemberIdx, 0),
-            IFNULL(UserIdx, 0), IFNULL(DoDiv, 'G'), IFNULL(DocTF, 1), IFNULL(RequestTF, 1), IFNULL(ModifyTF, 0));
-  ELSE
-    UPDATE TB_Estimate e SET e.DoDate = IFNULL(DoDate, e.DoDate), e.EstimateTitle = IFNULL(EstimateTitle, e.EstimateTitle),
-           e.EtcMemo = IFNULL(EtcMemo, e.EtcMemo)
-     WHERE e.CompanyKey = CompanyKey AND e.DateIdx = nDate AND e.EstimateIdx = nIdx;
-  END IF;
-  SELECT nIdx AS Idx, nDate AS DateIdx, IFNULL(m.StoreIdx, 0) AS StoreIdx, 0 AS PlaceIdx, '' AS ErrorMessage
-    FROM (SELECT 1) one LEFT JOIN TB_Member m ON m.MemberIdx = MemberIdx;
-END//
 
--- An order line; with the Org keys it asks to change that obtain line. Returns the DetailIdx first.
-CREATE OR REPLACE PROCEDURE USP_Do_Estimate_Detail_INSERT(IN CompanyKey VARCHAR(36), IN DateIdx INT, IN EstimateIdx INT, IN DetailIdx INT,
-  IN ReserveDate DATETIME, IN GoodsCount DECIMAL(18,4), IN GoodsPriceShow DECIMAL(18,2), IN GoodsPrice DECIMAL(18,2), IN GoodsIdx INT,
-  IN DetailMemo VARCHAR(500), IN SchoolName VARCHAR(100), IN MemberName VARCHAR(100), IN OrgObtainDateIdx INT, IN OrgObtainIdx INT,
-  IN OrgObtainDetailIdxPre INT)
-BEGIN
-  DECLARE nIdx INT DEFAULT IFNULL(DetailIdx, 0);
-  DECLARE nGoods INT DEFAULT IFNULL(GoodsIdx, 0);
-  IF nGoods = 0 AND IFNULL(OrgObtainIdx, 0) > 0 THEN
-    SELECT d.GoodsIdx INTO nGoods FROM TB_Obtain_Detail d
-     WHERE d.CompanyKey = CompanyKey AND d.DateIdx = OrgObtainDateIdx AND d.ObtainIdx = OrgObtainIdx
-       AND d.DetailIdxPre = OrgObtainDetailIdxPre AND d.ValidTF = 1 LIMIT 1;
-  END IF;
-  IF nIdx = 0 THEN
-    SELECT IFNULL(MAX(ed.DetailIdx), 0) + 1 INTO nIdx FROM TB_Estimate_Detail ed
-     WHERE ed.CompanyKey = CompanyKey AND ed.DateIdx = DateIdx AND ed.EstimateIdx = EstimateIdx;
-  END IF;
-  REPLACE INTO TB_Estimate_Detail (CompanyKey, DateIdx, EstimateIdx, DetailIdx, ReserveDate, GoodsIdx, GoodsCount, DetailMemo,
-         OrgObtainDateIdx, OrgObtainIdx, OrgObtainDetailIdxPre)
-  VALUES (CompanyKey, DateIdx, EstimateIdx, nIdx, IFNULL(ReserveDate, NOW()), nGoods, IFNULL(GoodsCount, 0), IFNULL(DetailMemo, ''),
-          IFNULL(OrgObtainDateIdx, 0), IFNULL(OrgObtainIdx, 0), IFNULL(OrgObtainDetailIdxPre, 0));
-  SELECT nIdx AS DetailIdx, nIdx AS idx;
-END//
 
 -- One obtain line made ready for a claim, with the claim already raised on it (ClaimIdx, Dateidx 0 when none);
 -- Image1..3 are the photos' web addresses.
@@ -860,11 +700,6 @@ BEGIN
     FROM TB_Cfg_PrintCart p WHERE p.CompanyKey = sKey AND p.PrintCartIdx = PrintCartIdx ORDER BY p.SortNo;
 END//
 
--- Company print settings (delivery note title).
-CREATE OR REPLACE PROCEDURE USP_Company_Cfg_SELECT(IN CompanyKey VARCHAR(36))
-BEGIN
-  SELECT IF(c.NameObtain = '', '납  품  서', c.NameObtain) AS NameObtain FROM TB_Company c WHERE c.CompanyKey = CompanyKey;
-END//
 
 -- The lines of one delivery note: a store's deliveries to a member in a date range.
 CREATE OR REPLACE PROCEDURE USP_Do_Obtain_Detail_SELECT_FOR_PrintDetail2(IN CompanyKey VARCHAR(36), IN StoreIdx INT, IN MemberIdx INT,
@@ -3214,44 +3049,3 @@ END//
 DELIMITER ;
 -- ================================================================ end of P&L materials tab
 
--- ================================================================ menus and recipes: the goods search as the recipe screen reads it (issue 10)
--- frmRecipeReg takes CompanyNickName (매입처) from the goods search's row, in both its goods picks (상품명 and 상품
--- 일괄추가). This is the orders section's USP_Goods_SELECT_FOR_OrderSearch1 (OrderSearch2 calls it) with that
--- one column added, as the orders section names it elsewhere (the maker, GoodsCompany).
-USE CRM_FoodDB;
-DELIMITER //
-
-CREATE OR REPLACE PROCEDURE USP_Goods_SELECT_FOR_OrderSearch1(IN CompanyKey VARCHAR(36), IN Keyword VARCHAR(1000),
-  IN CompanyKeyword VARCHAR(1000), IN KeywordExept VARCHAR(1000), IN Keyword2 VARCHAR(1000), IN KeywordSynonym VARCHAR(1000),
-  IN MemberIdxOut INT, IN Process VARCHAR(1), IN TargetDate DATETIME, IN GoodsGroupIdx INT, IN GroupDiv VARCHAR(1))
-BEGIN
-  DECLARE strHost VARCHAR(200) DEFAULT IFNULL((SELECT c.FileWebUrl FROM TB_Company c WHERE c.CompanyKey = CompanyKey), '');
-  DECLARE dtTarget DATETIME DEFAULT IFNULL(TargetDate, NOW());
-  SELECT b0.BitValue AS SelectTF, g.GoodsIdx, g.GoodsCode, g.GoodsCompany, g.GoodsCompany AS CompanyNickName, g.GoodsName, g.GoodsStd, g.UnitText,
-         g.Nation, g.GoodsMemo, g.Explain1, g.Explain3, g.PriceShow, g.PriceShow AS PriceShowNon, g.GoodsInfo, g.OrderDDay,
-         g.OrderDTime, g.PointOrderTF, CAST(DATE_FORMAT(dtTarget, '%Y%m%d') AS CHAR(8)) AS DateIdx, 'A' AS PriceKind, g.TaxDiv,
-         g.EditDate, g.Process, g.GroupDiv, g.GoodsGroupIdx, g.PriceBuy,
-         IF(g.Image1 = '', '', CONCAT(strHost, '/service/weldero/goods/', g.CompanyKey, '/', g.GoodsIdx MOD 10, '/Goods_', g.GoodsIdx, '_1.', g.Image1)) AS Image1,
-         IF(g.Image2 = '', '', CONCAT(strHost, '/service/weldero/goods/', g.CompanyKey, '/', g.GoodsIdx MOD 10, '/Goods_', g.GoodsIdx, '_2.', g.Image2)) AS Image2,
-         IF(g.Image3 = '', '', CONCAT(strHost, '/service/weldero/goods/', g.CompanyKey, '/', g.GoodsIdx MOD 10, '/Goods_', g.GoodsIdx, '_3.', g.Image3)) AS Image3,
-         IFNULL((SELECT CONCAT(d.GoodsCount, '/', d.GoodsPriceShow, '/', DATE_FORMAT(d.ReserveDate, '%Y-%m-%d'))
-                   FROM TB_Estimate_Detail d
-                   JOIN TB_Estimate e ON e.CompanyKey = d.CompanyKey AND e.DateIdx = d.DateIdx AND e.EstimateIdx = d.EstimateIdx
-                  WHERE d.GoodsIdx = g.GoodsIdx AND e.CompanyKey = g.CompanyKey AND e.MemberIdx = IFNULL(MemberIdxOut, 0)
-                  ORDER BY d.ReserveDate DESC, d.DetailIdx DESC LIMIT 1), '0/0/1900-01-01') AS LastPriceString,
-         b0.BitValue AS PriceLastTF, CAST('' AS CHAR(10)) AS PriceDate, g.PriceShow AS LastPrice, CAST('' AS CHAR(10)) AS LastDate, 0 AS CloseColor
-    FROM TB_Goods g JOIN TB_Order_Bit b0 ON b0.BitValue = 0
-   WHERE g.CompanyKey = CompanyKey
-     AND (IFNULL(Process, '') = '' OR g.Process = Process)
-     AND (IFNULL(GoodsGroupIdx, 0) = 0 OR g.GoodsGroupIdx = GoodsGroupIdx)
-     AND (IFNULL(GroupDiv, '') = '' OR g.GroupDiv = GroupDiv)
-     AND (UFN_Order_LikeAny(g.GoodsName, Keyword) = 1
-          OR (IFNULL(KeywordSynonym, '') <> '' AND UFN_Order_LikeAny(g.GoodsName, KeywordSynonym) = 1))
-     AND UFN_Order_LikeAny(g.GoodsCompany, CompanyKeyword) = 1
-     AND UFN_Order_LikeAny(CONCAT(g.GoodsName, ' ', g.GoodsStd, ' ', g.GoodsMemo), Keyword2) = 1
-     AND (IFNULL(REPLACE(KeywordExept, ',', ''), '') = '' OR UFN_Order_LikeAny(g.GoodsName, KeywordExept) = 0)
-   ORDER BY g.GoodsName, g.GoodsStd, g.GoodsIdx;
-END//
-
-DELIMITER ;
--- ================================================================ end of menus and recipes: the goods search

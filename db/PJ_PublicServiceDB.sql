@@ -42,14 +42,6 @@ BEGIN
     FROM TB_Program_Updater u WHERE u.ProgramCode = ProgramCode ORDER BY u.UpdaterIdx;
 END//
 
-CREATE OR REPLACE PROCEDURE USP_Program_ErrorReports_INSERT(IN ProgramTitle VARCHAR(200), IN ComputerIP VARCHAR(100),
-  IN Sender VARCHAR(400), IN ErrorMessage TEXT, IN Trace TEXT, IN Version VARCHAR(50), IN UserIdx INT, IN EtcMemo TEXT,
-  IN CompanyKey VARCHAR(36))
-BEGIN
-  INSERT INTO TB_Program_ErrorReports (ProgramTitle, ComputerIP, Sender, ErrorMessage, Trace, Version, UserIdx, EtcMemo, CompanyKey)
-  VALUES (IFNULL(ProgramTitle, ''), IFNULL(ComputerIP, ''), IFNULL(Sender, ''), IFNULL(ErrorMessage, ''), IFNULL(Trace, ''),
-          IFNULL(Version, ''), IFNULL(UserIdx, 0), IFNULL(EtcMemo, ''), IFNULL(CompanyKey, ''));
-END//
 
 DELIMITER ;
 
