@@ -163,7 +163,7 @@ Public Class frmPhoneBookRegPopup
         End Try
     End Sub
     Private Sub btnMap_Click(sender As Object, e As EventArgs) Handles btnMap.Click
-        Call DF.fnViewWebPageMap(Me.txtAddress1.Text & " " & Me.txtAddress2.Text)
+        Call New frmMap(Me.txtAddress1.Text & " " & Me.txtAddress2.Text).Show()
     End Sub
 
     Private Sub btnZip_Click(sender As Object, e As EventArgs) Handles btnZip.Click
