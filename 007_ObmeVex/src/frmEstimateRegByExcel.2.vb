@@ -102,7 +102,9 @@ Partial Public Class frmEstimateRegByExcel
             txtStaGoodsCount.fnSetMoneyValue = intDetailCount
             txtStaCountSum.fnSetMoneyValue = fltCount
             txtStaPriceOrder.fnSetMoneyValue = intPriceOrder
-            txtStaMatchCountAll.fnSetMoneyValue = intMatchCount
+            ' 매칭수량 / 전체, as 적용 and the matching fill them.
+            txtStaMatchCount.fnSetMoneyValue = intMatchCount
+            txtStaMatchCountAll.fnSetMoneyValue = intDetailCount
         Catch ex As Exception
             fnErrorReport(Me.Text, ex)
         Finally

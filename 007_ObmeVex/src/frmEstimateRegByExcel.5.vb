@@ -283,6 +283,9 @@ Partial Public Class frmEstimateRegByExcel
                 End If
             End If
 
+            ' The mapping row's open cell editor (EditOnEnter) still shows the value from before the
+            ' fields were set; it takes them, or leaving the row writes the old text back.
+            dgvColumn.RefreshEdit()
             '-- 열 조정 끝나면 미리보기 실시
             fnPreview(False)
         Catch ex As Exception

@@ -64,7 +64,7 @@ Public Class OrderTests
     ''' thread: under Mono a dialog closed with its result (the picker) stays among the open modal forms, and while
     ''' 발주등록 is up the UI thread's timers hardly tick.
     ''' </summary>
-    Private Shared Function Reply(result As DialogResult, Optional act As Func(Of Form, Boolean) = Nothing, Optional intCount As Integer = 1,
+    Friend Shared Function Reply(result As DialogResult, Optional act As Func(Of Form, Boolean) = Nothing, Optional intCount As Integer = 1,
                                   Optional blnPickerTF As Boolean = False) As List(Of String)
         Dim lstSeen As New List(Of String)
         Dim watcher As New Threading.Thread(
