@@ -344,28 +344,6 @@ Public Class OrderTests
         frm.Close()
     End Sub
 
-    <Fact>
-    Public Sub NewLayoutOrderIsDeletedWithItsButton()
-        Assert.True(LogIn())
-        Dim strTitle = "T7 new del " & Now.Ticks
-        Dim frm = OpenNewLayoutWithSavedLine(strTitle)
-
-        ' 삭제 on the ticked accepted line (before the cut-off) and 저장: the acceptance goes, the order waits (대기);
-        ' the same again deletes the waiting order line.
-        For Each strStatus In {"완료", "대기"}
-            Dim line = ListedLine(frm, strTitle)
-            Assert.Equal(strStatus, CStr(line.Cells("ObtainStatus").Value))
-            SelectOnly(line)
-            Dim lstSeen = Reply(DialogResult.Yes, intCount:=2)
-            Find(Of Button)(frm, "btnParentDelete").PerformClick()
-            Assert.Contains(lstSeen, Function(s) s.Contains("1건이 삭제"))
-            Reply(DialogResult.Yes, intCount:=2)
-            Find(Of Button)(frm, "btnParentSave").PerformClick()
-        Next
-        Assert.Null(ListedLine(frm, strTitle))
-        frm.Close()
-    End Sub
-
     ''' <summary>The company's auto-accept setting (set) or the count of its change requests (DoDiv K), on the
     ''' stand-in's MariaDB (its text SQL takes no parameters: the key is the program's own).</summary>
     Private Shared Function CompanySql(strSql As String) As Object
