@@ -40,7 +40,8 @@ Public Module Session
                                            Dim fldText = frm.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                            lstSeen.Add(frm.Text & ": " & If(fldText?.GetValue(frm), String.Join(" ", frm.Controls.Cast(Of Control).Select(Function(c) c.Text))))
                                            If act IsNot Nothing Then act(frm)
-                                           frm.DialogResult = result
+                                           ' A window the act already closed keeps its own result.
+                                           If frm.DialogResult = DialogResult.None Then frm.DialogResult = result
                                            intCount -= 1
                                            If intCount = 0 Then timer.Stop()
                                            Exit For

@@ -234,6 +234,17 @@ Public Class SessionStartTests
         Assert.True(frmMain.IsDisposed)
     End Sub
 
+    <Fact>
+    Public Sub LogoutAsksEndsTheSessionAndLogsInAgain()
+        StartMain("center")
+        Dim mnuLogout = DirectCast(DirectCast(Session.Find(Of MenuStrip)(frmMain, "mnuMainMenu").Items("mnuSys"), ToolStripMenuItem).DropDownItems("mnuLogout"), ToolStripMenuItem)
+        Dim lstSeen = Answer(DialogResult.Yes, Sub(frm) If TypeOf frm Is frmMainLogin Then LogInWith(frm, "center2"), 2)
+        mnuLogout.PerformClick()
+        Assert.Contains(lstSeen, Function(s) s.Contains("로그아웃하시겠습니까?"))
+        Assert.Equal("center2", VAR_USER_ID)
+        Assert.StartsWith("두탑 샘플급식/샘플고등학교 - 두탑Order", frmMain.Text)
+    End Sub
+
     Private Shared Function Scalar(strSql As String) As Object
         Using cn As New SqlClient.SqlConnection(VARS_DBCONNECT.ConnectionStringFood)
             cn.Open()
