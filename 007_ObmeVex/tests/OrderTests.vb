@@ -1,7 +1,7 @@
 ''' <summary>
 ''' 발주등록 in both layouts, the goods search (F3 and picker) and partners, as a user runs them, against the
 ''' seeded goods 701-704 and partner 701. Each test makes its own orders on a delivery day a week ahead (the
-''' classic ones are deleted again; the new layout's stays, accepted).
+''' classic ones are deleted again; the new layout's stay, accepted, but for the one its delete test removes).
 ''' </summary>
 Public Class OrderTests
 
@@ -283,10 +283,8 @@ Public Class OrderTests
         frm.Close()
     End Sub
 
-    <Fact>
-    Public Sub NewLayoutOrderIsSavedAcceptedAndItsCountChanged()
-        Assert.True(LogIn())
-        Dim strTitle = "T7 new " & Now.Ticks
+    ''' <summary>Opens 발주등록 (new layout), enters one line of 한우 (count 3, title given) and saves it.</summary>
+    Private Shared Function OpenNewLayoutWithSavedLine(strTitle As String) As frmEstimateReg2
         Dim frm As New frmEstimateReg2
         frm.Show()
         Dim dgv = Find(Of DataGridView)(frm, "dgvGoods")
@@ -302,24 +300,107 @@ Public Class OrderTests
         Dim lstSeen = Reply(DialogResult.Yes, intCount:=2)
         Find(Of Button)(frm, "btnParentSave").PerformClick()
         Assert.Contains(lstSeen, Function(s) s.Contains("저장되었습니다"))
+        Return frm
+    End Function
 
-        ' Listed again: the line is accepted (완료) at once, the company accepting its orders itself.
-        ClickMini(Find(Of Control)(frm, "btnSearch"))
-        Dim Line = Function() dgv.Rows.Cast(Of DataGridViewRow).SingleOrDefault(Function(r) CStr(r.Cells("EstimateTitle").Value) = strTitle)
-        Find(Of DataGridView)(frm, "dgvDate").CurrentCell = Find(Of DataGridView)(frm, "dgvDate").Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("memReserveDate").Value) = DeliveryDay.ToString("yyyy-MM-dd")).Cells("memReserveDate")
-        Assert.Equal("완료", Line().Cells("ObtainStatus").Value)
-
-        ' A changed count before the cut-off writes a new version of the accepted line.
-        TypeInto(frm, "dgvBidDetail_CellEndEdit", Line(), "GoodsCount", "5")
-        For Each r As DataGridViewRow In dgv.Rows
-            If Not r.IsNewRow Then r.Cells("SelectTF").Value = (r Is Line())
-        Next
+    ''' <summary>Types a new count into the listed line of the title, ticks it alone and saves.</summary>
+    Private Shared Sub SaveChangedCount(frm As frmEstimateReg2, strTitle As String, strCount As String)
+        Dim line = ListedLine(frm, strTitle)
+        TypeInto(frm, "dgvBidDetail_CellEndEdit", line, "GoodsCount", strCount)
+        SelectOnly(line)
         Reply(DialogResult.Yes, intCount:=2)
         Find(Of Button)(frm, "btnParentSave").PerformClick()
+    End Sub
+
+    ''' <summary>Lists again and shows the delivery day; returns the line of the title (Nothing when gone).</summary>
+    Private Shared Function ListedLine(frm As frmEstimateReg2, strTitle As String) As DataGridViewRow
         ClickMini(Find(Of Control)(frm, "btnSearch"))
-        Find(Of DataGridView)(frm, "dgvDate").CurrentCell = Find(Of DataGridView)(frm, "dgvDate").Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("memReserveDate").Value) = DeliveryDay.ToString("yyyy-MM-dd")).Cells("memReserveDate")
-        Assert.Equal("5", CStr(Line().Cells("GoodsCount").Value))
-        Assert.Equal("수량증가", CStr(Line().Cells("ModifyText").Value))
+        Dim dgvDate = Find(Of DataGridView)(frm, "dgvDate")
+        dgvDate.CurrentCell = dgvDate.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("memReserveDate").Value) = DeliveryDay.ToString("yyyy-MM-dd")).Cells("memReserveDate")
+        Return Find(Of DataGridView)(frm, "dgvGoods").Rows.Cast(Of DataGridViewRow).SingleOrDefault(Function(r) Not r.IsNewRow AndAlso CStr(r.Cells("EstimateTitle").Value) = strTitle)
+    End Function
+
+    ''' <summary>Ticks 선택 on the one line only.</summary>
+    Private Shared Sub SelectOnly(line As DataGridViewRow)
+        For Each r As DataGridViewRow In line.DataGridView.Rows
+            If Not r.IsNewRow Then r.Cells("SelectTF").Value = (r Is line)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub NewLayoutOrderIsSavedAcceptedAndItsCountChanged()
+        Assert.True(LogIn())
+        Dim strTitle = "T7 new " & Now.Ticks
+        Dim frm = OpenNewLayoutWithSavedLine(strTitle)
+
+        ' Listed again: the line is accepted (완료) at once, the company accepting its orders itself.
+        Assert.Equal("완료", ListedLine(frm, strTitle).Cells("ObtainStatus").Value)
+
+        ' A changed count before the cut-off writes a new version of the accepted line.
+        SaveChangedCount(frm, strTitle, "5")
+        Dim line = ListedLine(frm, strTitle)
+        Assert.Equal("5", CStr(line.Cells("GoodsCount").Value))
+        Assert.Equal("수량증가", CStr(line.Cells("ModifyText").Value))
+        frm.Close()
+    End Sub
+
+    ''' <summary>The company's auto-accept setting (set) or the count of its change requests (DoDiv K), on the
+    ''' stand-in's MariaDB (its text SQL takes no parameters: the key is the program's own).</summary>
+    Private Shared Function CompanySql(strSql As String) As Object
+        Return StandInDb.Query(strSql.Replace("@CompanyKey", "'" & VAR_COMPANY_KEY & "'")).Rows.Cast(Of DataRow).Select(Function(r) r(0)).FirstOrDefault()
+    End Function
+
+    <Fact>
+    Public Sub NewLayoutChangeIsRequestedWhenTheCompanyDoesNotAccept()
+        Assert.True(LogIn())
+        Dim strTitle = "T7 new req " & Now.Ticks
+        Dim frm = OpenNewLayoutWithSavedLine(strTitle)
+        frm.Close()
+        Const strRequests = "SELECT COUNT(*) FROM CRM_FoodDB.TB_Estimate WHERE CompanyKey = @CompanyKey AND DoDiv = 'K' AND EstimateTitle = '수정발주'"
+        Dim intRequests = CInt(CompanySql(strRequests))
+
+        ' The company no longer accepts orders itself: a changed count of the accepted line becomes a change request.
+        CompanySql("UPDATE CRM_FoodDB.TB_Company SET OrderAutoObtain = 0 WHERE CompanyKey = @CompanyKey")
+        Try
+            frm = New frmEstimateReg2
+            frm.Show()
+            SaveChangedCount(frm, strTitle, "5")
+            Assert.Equal(intRequests + 1, CInt(CompanySql(strRequests)))
+            Assert.Equal("3", CStr(ListedLine(frm, strTitle).Cells("GoodsCount").Value))
+            frm.Close()
+        Finally
+            CompanySql("UPDATE CRM_FoodDB.TB_Company SET OrderAutoObtain = 1 WHERE CompanyKey = @CompanyKey")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ClassicOrderTakesTheLinesOfRecipes()
+        Assert.True(LogIn())
+        Dim frm = OpenClassic()
+        ' 레시피발주: 흰밥 and 두부조림 ticked for 40 servings; their ingredients come in as lines, per serving × 40.
+        Reply(DialogResult.OK, Function(f)
+                                   Dim lv = Find(Of ListView)(f, "lvList")
+                                   For Each it As ListViewItem In lv.Items
+                                       it.Checked = it.SubItems.Cast(Of ListViewItem.ListViewSubItem).Any(Function(x) x.Text = "흰밥" OrElse x.Text = "두부조림")
+                                   Next
+                                   Find(Of Quariza.VistaBox)(f, "txtServingCount").fnSetMoneyValue = 40
+                                   Find(Of DateTimePicker)(f, "dtpTargetDate").Value = DeliveryDay
+                                   Return lv.CheckedItems.Count = 2
+                               End Function)
+        Find(Of Button)(frm, "btnRecipeReg").PerformClick()
+        Dim lines = Find(Of ucGoodsList)(frm, "UcGoodsList1").fnGetDGV.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToList()
+        Assert.Equal({"백미 4", "두부 10"}, lines.Select(Function(r) r.Cells("GoodsName").Value & " " & r.Cells("GoodsCount").Value).ToArray())
+
+        ' Saved as an order of two lines for the delivery day, then deleted again.
+        Dim strTitle = "T7 recipe " & Now.Ticks
+        Find(Of TextBox)(frm, "txtEstimateTitle").Text = strTitle
+        Find(Of Button)(frm, "btnParentSave").PerformClick()
+        Assert.Single(Orders(strTitle))
+        SelectOrder(frm, strTitle)
+        Assert.Equal(2, Find(Of ucGoodsList)(frm, "UcGoodsList1").fnGetDGV.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+        Reply(DialogResult.Yes)
+        Find(Of Button)(frm, "btnParentDelete").PerformClick()
+        Assert.Empty(Orders(strTitle))
         frm.Close()
     End Sub
 
