@@ -207,13 +207,14 @@ Public Class frmClaimReg
             If blnImageFileTF1 = True Then
                 ' An empty name with a flagged slot means the image came from the clipboard, so it
                 ' is written to a local jpg named by goods number before upload. A file picked
-                ' from disk keeps its own path and is uploaded from there.
+                ' from disk keeps its own path and is uploaded from there. (GetFullPath: GDI+ writes
+                ' the file itself, past Mono's mapping of the backslashes.)
                 If strImageFile1.Length = 0 Then
                     ' A cleared slot has no image, so nothing is written. Its empty name fails
                     ' IO.File.Exists below and nothing is uploaded for it.
                     If picPartImage1.Image IsNot Nothing Then
                         strImageFile1 = Application.StartupPath & "\Image\img_" & intGoodsIdx & "_1.jpg"
-                        picPartImage1.Image.Save(strImageFile1)
+                        picPartImage1.Image.Save(IO.Path.GetFullPath(strImageFile1))
                     End If
                 End If
             End If
@@ -221,7 +222,7 @@ Public Class frmClaimReg
                 If strImageFile2.Length = 0 Then
                     If picPartImage2.Image IsNot Nothing Then
                         strImageFile2 = Application.StartupPath & "\Image\img_" & intGoodsIdx & "_2.jpg"
-                        picPartImage2.Image.Save(strImageFile2)
+                        picPartImage2.Image.Save(IO.Path.GetFullPath(strImageFile2))
                     End If
                 End If
             End If
@@ -229,7 +230,7 @@ Public Class frmClaimReg
                 If strImageFile3.Length = 0 Then
                     If picPartImage3.Image IsNot Nothing Then
                         strImageFile3 = Application.StartupPath & "\Image\img_" & intGoodsIdx & "_3.jpg"
-                        picPartImage3.Image.Save(strImageFile3)
+                        picPartImage3.Image.Save(IO.Path.GetFullPath(strImageFile3))
                     End If
                 End If
             End If

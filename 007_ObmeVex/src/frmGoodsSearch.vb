@@ -777,9 +777,10 @@ Public Class frmGoodsSearch
 
                 If tBox.Image IsNot Nothing Then
                     ' The picture is written to a local file so it can be uploaded. The procedure
-                    ' below receives only the extension.
+                    ' below receives only the extension. (GetFullPath: GDI+ writes the file itself, past
+                    ' Mono's mapping of the backslashes.)
                     strFile = Application.StartupPath & "\Image\img_" & intGoodsIdx & "_" & intIndex.ToString & ".jpg"
-                    tBox.Image.Save(strFile)
+                    tBox.Image.Save(IO.Path.GetFullPath(strFile))
                 Else
                     ' A delete with no picture passes "aa". Having no dot, the whole string
                     ' becomes the extension parameter.

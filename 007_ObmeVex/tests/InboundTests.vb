@@ -108,7 +108,7 @@ Public Class InboundTests
         Return lstSeen
     End Function
 
-    Private Shared Function All(ctl As Control) As IEnumerable(Of Control)
+    Friend Shared Function All(ctl As Control) As IEnumerable(Of Control)
         Return ctl.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(All(c)))
     End Function
 
@@ -289,7 +289,7 @@ Public Class InboundTests
     End Sub
 
     ''' <summary>The pages a print preview rendered, as its control holds them.</summary>
-    Private Shared Function PreviewPages(frm As Form) As Printing.PreviewPageInfo()
+    Friend Shared Function PreviewPages(frm As Form) As Printing.PreviewPageInfo()
         Dim ppc = All(frm).OfType(Of PrintPreviewControl).First
         Dim fld = GetType(PrintPreviewControl).GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).First(Function(x) x.FieldType Is GetType(Printing.PreviewPageInfo()))
         Return DirectCast(fld.GetValue(ppc), Printing.PreviewPageInfo())

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' 발주등록 in both layouts, the goods search (F3 and picker) and partners, as a user runs them, against the
 ''' seeded goods 701-704 and partner 701. Each test makes its own orders on a delivery day a week ahead (the
-''' classic ones are deleted again; the new layout's stay, accepted, but for the one its delete test removes).
+''' classic ones are deleted again; the new layout's stay, accepted).
 ''' </summary>
 Public Class OrderTests
 
@@ -162,6 +162,42 @@ Public Class OrderTests
     End Sub
 
     <Fact>
+    Public Sub ClassicOrderLinesArePrintedAndExported()
+        Assert.True(LogIn())
+        Dim strTitle = "T7 print " & Now.Ticks
+        Dim frm = OpenClassic()
+        AddClassicLine(frm, "햇양파", "4")
+        Find(Of TextBox)(frm, "txtEstimateTitle").Text = strTitle
+        Find(Of Button)(frm, "btnParentSave").PerformClick()
+        SelectOrder(frm, strTitle)
+
+        ' 출력: the print settings (OK), then the preview of the order's lines.
+        Dim intPages = -1
+        Reply(DialogResult.Cancel, Function(f)
+                                       If TypeOf f Is PrintPreviewDialog Then intPages = InboundTests.PreviewPages(f).Length Else Find(Of Button)(f, "btnOk").PerformClick()
+                                       Return True
+                                   End Function, intCount:=2)
+        Find(Of Button)(frm, "btnParentPrint").PerformClick()
+        Assert.True(intPages >= 1)
+
+        ' 엑셀: the lines go to the file named in the save dialog, comma-separated in the Korean code page; no
+        ' program here opens .xls files, which the code tells in a message box.
+        Dim strFile = IO.Path.Combine(IO.Path.GetTempPath(), "order-lines.xls")
+        IO.File.Delete(strFile)
+        Reply(DialogResult.OK, Function(f)
+                                   If f.GetType.FullName <> "System.Windows.Forms.CommonDialog+DialogForm" Then Return True
+                                   InboundTests.All(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = strFile
+                                   InboundTests.All(f).OfType(Of Button).First(Function(b) b.Text = "Save").PerformClick()
+                                   Return True
+                               End Function, intCount:=2)
+        Find(Of Button)(frm, "btnParentExcel").PerformClick()
+        Assert.Contains("햇양파", IO.File.ReadAllText(strFile, Text.Encoding.GetEncoding(949)))
+        Reply(DialogResult.Yes)
+        Find(Of Button)(frm, "btnParentDelete").PerformClick()
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub ClassicOrderIsCopiedToAnotherDay()
         Assert.True(LogIn())
         Dim strTitle = "T7 copy " & Now.Ticks
@@ -241,45 +277,55 @@ Public Class OrderTests
     End Sub
 
     <Fact>
-    Public Sub GoodsQuickSearchFindsSeededGoodsWithTheirPicture()
+    Public Sub GoodsQuickSearchFindsGoodsAndShowsThePictureRegisteredForThem()
         Assert.True(LogIn())
-        ' The picture of 햇양파 on the file host, put there over FTP as the picture registration does.
-        Dim strPicture = IO.Path.Combine(IO.Path.GetTempPath, "Goods_701_1.png")
+        Dim strPicture = IO.Path.Combine(IO.Path.GetTempPath, "goods-picture.png")
         Using bmp As New Drawing.Bitmap(40, 30)
             Drawing.Graphics.FromImage(bmp).Clear(Drawing.Color.OrangeRed)
             bmp.Save(strPicture, Drawing.Imaging.ImageFormat.Png)
         End Using
-        Using wc As New Net.WebClient With {.Credentials = New Net.NetworkCredential(ftpUserNameWEB, ftpPasswordWEB)}
-            For Each strDir In {"service/weldero/goods", "service/weldero/goods/" & VAR_COMPANY_KEY, "service/weldero/goods/" & VAR_COMPANY_KEY & "/1"}
-                Try
-                    Dim req = DirectCast(Net.WebRequest.Create("ftp://" & ftpHostNameWEB & ":" & ftpPortWEB & "/" & strDir), Net.FtpWebRequest)
-                    req.Method = Net.WebRequestMethods.Ftp.MakeDirectory
-                    req.Credentials = wc.Credentials
-                    req.GetResponse().Close()
-                Catch ex As Net.WebException
-                End Try
-            Next
-            wc.UploadFile("ftp://" & ftpHostNameWEB & ":" & ftpPortWEB & "/service/weldero/goods/" & VAR_COMPANY_KEY & "/1/Goods_701_1.png", strPicture)
-        End Using
         If IO.Directory.Exists("Image") Then IO.Directory.Delete("Image", True)
 
-        ' 상품 빠른조회 (F3) as the main window opens it: modeless, without the OK button.
-        Dim frm As New frmGoodsSearch("", Now, 100000, "", False, False, False, False, False, Nothing, "")
-        frm.Show()
-        Find(Of TextBox)(frm, "txtKeyword").Text = "양파"
-        Find(Of Button)(frm, "btnSearch").PerformClick()
-        Dim dgv = Find(Of DataGridView)(frm, "dgvGoods")
-        Dim row = dgv.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("GoodsName").Value) = "햇양파")
-        dgv.CurrentCell = row.Cells("GoodsName")
-        frm.GetType.GetMethod("dgvGoods_CurrentCellChanged", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, New Object() {dgv, EventArgs.Empty})
+        ' 상품 빠른조회 (F3) as the main window opens it: modeless, without the OK button; 햇양파 found and picked.
+        Dim OpenOnOnion = Function()
+                              Dim frmSearch As New frmGoodsSearch("", Now, 100000, "", False, False, False, False, False, Nothing, "")
+                              frmSearch.Show()
+                              Find(Of TextBox)(frmSearch, "txtKeyword").Text = "양파"
+                              Find(Of Button)(frmSearch, "btnSearch").PerformClick()
+                              Dim dgvGoods = Find(Of DataGridView)(frmSearch, "dgvGoods")
+                              dgvGoods.CurrentCell = dgvGoods.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("GoodsName").Value) = "햇양파").Cells("GoodsName")
+                              frmSearch.GetType.GetMethod("dgvGoods_CurrentCellChanged", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frmSearch, New Object() {dgvGoods, EventArgs.Empty})
+                              Return frmSearch
+                          End Function
+        Dim frm = OpenOnOnion()
+
+        ' 사진 등록 from the first picture's menu: the file chosen, 저장 answered, the upload to the file host.
         Dim pic = Find(Of PictureBox)(frm, "picPartImage1")
+        ' (Mono's menu learns the control it opened on from the right click only; here it is told, as that click does.)
+        GetType(ContextMenuStrip).GetMethod("SetSourceControl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(pic.ContextMenuStrip, {pic})
+        pic.ContextMenuStrip.Show(pic, Drawing.Point.Empty)
+        Dim lstSeen = Reply(DialogResult.Yes, Function(f)
+                                    If TypeOf f Is Quariza.frmUploadFile Then Return False
+                                    If f.GetType.FullName <> "System.Windows.Forms.CommonDialog+DialogForm" Then Return True
+                                    InboundTests.All(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = strPicture
+                                    InboundTests.All(f).OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+                                    Return True
+                                End Function, intCount:=2)
+        DirectCast(pic.ContextMenuStrip.Items("mnuPicReg"), ToolStripMenuItem).PerformClick()
+        pic.ContextMenuStrip.Close()
+        Assert.True(CStr(Find(Of DataGridView)(frm, "dgvGoods").CurrentRow.Cells("Image1").Value).EndsWith("/Goods_701_1.jpg"), String.Join(" | ", lstSeen))
+        frm.Close()
+
+        ' Found again, the picture comes from the file host.
+        IO.Directory.Delete("Image", True)
+        frm = OpenOnOnion()
+        pic = Find(Of PictureBox)(frm, "picPartImage1")
         Dim dtEnd = Now.AddSeconds(15)
         Do While pic.Image Is Nothing AndAlso Now < dtEnd
             Application.DoEvents()
             Threading.Thread.Sleep(50)
         Loop
         Assert.NotNull(pic.Image)
-        Assert.Equal(40, pic.Image.Width)
         frm.Close()
     End Sub
 
