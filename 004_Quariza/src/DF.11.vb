@@ -99,11 +99,11 @@ Partial Public Class DF
                     Return fnSetTextFromDataRow(dritem, CType(ctlTarget, Label))
                 Case "CHECKBOX"
                     Return fnSetTextFromDataRow(dritem, CType(ctlTarget, CheckBox))
-                Case "AKINGPHONEVALUE"
+                Case "PRIVINIXPHONEVALUE"
                     Return fnSetTextFromDataRow(dritem, CType(ctlTarget, PriviNixPhoneValue))
-                Case "AKINGEMAILVALUE"
+                Case "PRIVINIXEMAILVALUE"
                     Return fnSetTextFromDataRow(dritem, CType(ctlTarget, PriviNixEmailValue))
-                Case "AKINGCOLORSELECTER2"
+                Case "PRIVINIXCOLORSELECTER2"
                     Return fnSetTextFromDataRow(dritem, CType(ctlTarget, PriviNixColorSelecter2))
                 Case "COMBOBOX"
                     Return fnSetTextFromDataRow(dritem, CType(ctlTarget, ComboBox))

@@ -268,6 +268,14 @@ Partial Public Class frmEstimateReg2
         End Try
     End Sub
 
+    Private Sub dgvGoods_UserAddedRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles dgvGoods.UserAddedRow
+        ' Mono's grid raises no RowsAdded for a line typed into the last row, so that line (above the new last row) gets
+        ' the same starting values here; where RowsAdded already gave them, nothing changes.
+        If e.Row.Index > 0 AndAlso dgvGoods.Rows(e.Row.Index - 1).Cells(EstimateIdx.Index).Value Is Nothing Then
+            Call dgvGoods_RowsAdded(dgvGoods, New System.Windows.Forms.DataGridViewRowsAddedEventArgs(e.Row.Index - 1, 1))
+        End If
+    End Sub
+
 
     Private Sub dgvBidDetail_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvGoods.CellEndEdit
         Dim dtyyyy As DateTime = dtDateStart

@@ -118,6 +118,9 @@ Public Class AccountingTests
         Dim dgvClose = Find(Of DataGridView)(frmPL, "dgvClose")
         Dim lstClose = dgvClose.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow AndAlso r.Cells("FDoDate").Value IsNot Nothing AndAlso CStr(r.Cells("FDoDate").Value).StartsWith("2026-04-08")).ToList
         Assert.NotEmpty(lstClose)
+        ' The closing's supply amount, tax and total add up to the day's sales.
+        Dim Amount = Function(strColumn As String) CDec(lstClose(0).Cells(strColumn).Value)
+        Assert.Equal({300000D, 30000D, 330000D}, {Amount("FGoodsTaxNonOut"), Amount("FGoodsTaxOut"), Amount("FGoodsPriceOut")})
         For Each r As DataGridViewRow In dgvClose.Rows
             r.Cells("FSelectTF").Value = lstClose.Contains(r)
         Next

@@ -8,8 +8,9 @@ Imports System.Data.SqlClient
 Public Class AttendanceTests
 
     ''' <summary>Adds a staff member through 직원 추가 with an hourly rate; the sheet reloads.</summary>
-    Private Shared Sub AddStaff(frm As frmAttendReg, strName As String, dblHourly As Double, Optional dblMonthly As Double = 0)
+    Private Shared Sub AddStaff(frm As frmAttendReg, strName As String, dblHourly As Double, Optional dblMonthly As Double = 0, Optional strMobile As String = "")
         Answer(DialogResult.OK, Sub(f)
+                                    Find(Of PriviNixPhoneValue)(f, "txtMobile").Text = strMobile
                                     If dblMonthly > 0 Then
                                         Find(Of RadioButton)(f, "rdoPayDiv_A").Checked = True
                                         Find(Of VistaBox)(f, "txtDefaultPrice").fnSetMoneyValue = dblMonthly
@@ -63,7 +64,7 @@ Public Class AttendanceTests
         Find(Of Button)(frm, "btnMemberModify").PerformClick()
         Assert.Contains(lstNone, Function(s) s.Contains("직원을 선택하세요"))
 
-        AddStaff(frm, strName, 9860)
+        AddStaff(frm, strName, 9860, strMobile:="01099990003")
         Dim row = RowOf(dgv, "2026-02-02")
         Assert.Equal(strName, row.Cells("MemberName").Value)
         Assert.Equal("9,860", row.Cells("GoodsPriceShow").Value)
@@ -71,6 +72,7 @@ Public Class AttendanceTests
         dgv.CurrentCell = row.Cells("MemberName")
         Answer(DialogResult.OK, Sub(f)
                                     Assert.Equal(strName, Find(Of VistaBox)(f, "txtMemberName").Text)
+                                    Assert.Equal("01099990003", Find(Of PriviNixPhoneValue)(f, "txtMobile").Text)
                                     Find(Of VistaBox)(f, "txtDefaultPriceWeek").fnSetMoneyValue = 10030
                                     Find(Of Button)(f, "btnOK").PerformClick()
                                 End Sub)

@@ -232,10 +232,15 @@ Public Class InboundTests
     End Sub
 
     ''' <summary>The document's preview is saved as a PDF (its PDF button) and closed; returns the file.</summary>
-    Private Function PreviewToPdf(frm As frmDoOutputCart, strButton As String, strName As String) As String
+    Private Function PreviewToPdf(frm As frmDoOutputCart, strButton As String, strName As String, Optional blnPrintTF As Boolean = False) As String
         Dim strPdf = IO.Path.Combine(strDir, strName)
         IO.File.Delete(strPdf)
         Dim lstSeen = Drive(Of frmPrintPreview)(Sub(f)
+                                                    If blnPrintTF Then
+                                                        ' 인쇄 with 출력후 창 닫기 off, so the same preview is saved next.
+                                                        Find(Of CheckBox)(f, "chkAutoClose").Checked = False
+                                                        Find(Of Button)(f, "btnPrint").PerformClick()
+                                                    End If
                                                     Find(Of Button)(f, "btnPDF").PerformClick()
                                                     f.DialogResult = DialogResult.Cancel
                                                 End Sub, strPdf)
@@ -245,9 +250,11 @@ Public Class InboundTests
     End Function
 
     <Fact>
-    Public Sub ReceivingInspectionSheetPreviewsAndIsSavedAsPdf()
-        Dim strPdf = PreviewToPdf(OpenList(), "btnPrintDetail2", "inspection.pdf")
-        Assert.True(PdfPages(strPdf) >= 1)
+    Public Sub ReceivingInspectionSheetPreviewsPrintsAndIsSavedAsPdf()
+        ' 인쇄 in the preview prints to the default printer, then the same pages are saved as a PDF.
+        Dim dtStart = Now.AddSeconds(-1)
+        Dim strPdf = PreviewToPdf(OpenList(), "btnPrintDetail2", "inspection.pdf", blnPrintTF:=True)
+        Assert.Equal(PdfPages(strPdf), PdfPages(PrintedPdf(dtStart)))
     End Sub
 
     <Fact>
@@ -258,8 +265,6 @@ Public Class InboundTests
 
     <Fact>
     Public Sub DeliveryNotePreviewsOnePagePerStoreAndDayAndPrintsToThePdfPrinter()
-        ' The printer set up by stubs/printer/setup.sh (cups-pdf) writes the job into ~/PDF.
-        Dim strOut = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         Dim dtStart = Now.AddSeconds(-1)
         Dim frm = OpenList()
         Dim intPages As Integer = -1
@@ -277,6 +282,12 @@ Public Class InboundTests
         Dim intDays = Rows(frm).Select(Function(r) CStr(r.Cells("ReserveDate").Value)).Distinct.Count
         Assert.True(intPages >= intDays, intPages & " pages for " & intDays & " days")
 
+        Assert.Equal(intPages, PdfPages(PrintedPdf(dtStart)))
+    End Sub
+
+    ''' <summary>The job the printer set up by stubs/printer/setup.sh (cups-pdf) wrote into ~/PDF since dtStart.</summary>
+    Private Shared Function PrintedPdf(dtStart As Date) As String
+        Dim strOut = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         Dim strPdf As String = Nothing
         For intWait As Integer = 1 To 60
             strPdf = If(IO.Directory.Exists(strOut), IO.Directory.GetFiles(strOut, "*.pdf").FirstOrDefault(Function(f) IO.File.GetLastWriteTime(f) >= dtStart), Nothing)
@@ -285,8 +296,8 @@ Public Class InboundTests
         Next
         Assert.NotNull(strPdf)
         Threading.Thread.Sleep(1000)
-        Assert.Equal(intPages, PdfPages(strPdf))
-    End Sub
+        Return strPdf
+    End Function
 
     ''' <summary>The pages a print preview rendered, as its control holds them.</summary>
     Friend Shared Function PreviewPages(frm As Form) As Printing.PreviewPageInfo()
