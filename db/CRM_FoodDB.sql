@@ -2377,7 +2377,7 @@ BEGIN
                    JOIN TB_Estimate e ON e.CompanyKey = d.CompanyKey AND e.DateIdx = d.DateIdx AND e.EstimateIdx = d.EstimateIdx
                   WHERE d.GoodsIdx = g.GoodsIdx AND e.CompanyKey = g.CompanyKey AND e.MemberIdx = IFNULL(MemberIdxOut, 0)
                   ORDER BY d.ReserveDate DESC, d.DetailIdx DESC LIMIT 1), '0/0/1900-01-01') AS LastPriceString,
-         b0.BitValue AS PriceLastTF, CAST('' AS CHAR(10)) AS PriceDate, g.PriceShow AS LastPrice, CAST('' AS CHAR(10)) AS LastDate, 0 AS CloseColor
+         b0.BitValue AS PriceLastTF, CAST('' AS CHAR(10)) AS PriceDate, g.PriceShow AS LastPrice, CAST('' AS CHAR(10)) AS LastDate, CAST(NULL AS SIGNED) AS CloseColor
     FROM TB_Goods g JOIN TB_Order_Bit b0 ON b0.BitValue = 0
     LEFT JOIN TB_Store st ON st.StoreIdx = g.StoreIdx AND g.StoreIdx > 0
    WHERE g.CompanyKey = CompanyKey

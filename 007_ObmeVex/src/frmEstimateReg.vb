@@ -1103,6 +1103,9 @@ Public Class frmEstimateReg
 
             If frmSelectDt.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 intEstimateIdx = 0
+                ' The copy is a new order: it has no accepted order of its own to replace.
+                intObtainDateIdx = 0
+                intObtainIdx = 0
                 dtpDoDate.Value = Now
                 txtEstimateTitle.Text = ""
                 blnModifyTF = True
@@ -1183,6 +1186,9 @@ Public Class frmEstimateReg
                                                     .Cells(dc.Name).Value = fnFormatComma(dr(dc.DataPropertyName) * frmRecipeSel.fnGetServingCount, 2)
                                                 Case "ReserveDate"
                                                     .Cells(dc.Name).Value = fnFormatDate(CDate(dr(dc.DataPropertyName)))
+                                                Case "PointOrderTF"
+                                                    ' The grid shows the flag as ○/X, as the goods picker fills it.
+                                                    .Cells(dc.Name).Value = If(dr(dc.DataPropertyName), "○", "X")
                                                 Case Else
                                                     .Cells(dc.Name).Value = dr(dc.DataPropertyName)
                                             End Select

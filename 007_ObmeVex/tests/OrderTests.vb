@@ -215,7 +215,8 @@ Public Class OrderTests
         Find(Of Button)(frm, "btnCopy").PerformClick()
         Find(Of TextBox)(frm, "txtEstimateTitle").Text = strTitle & " b"
         Find(Of Button)(frm, "btnParentSave").PerformClick()
-        Assert.Equal(2, Orders(strTitle).Length)
+        ' Both orders stand confirmed (확인): saving the copy leaves the original's acceptance alone.
+        Assert.Equal({"B", "B"}, Orders(strTitle).Select(Function(r) CStr(r("EstimateStatus"))).ToArray())
 
         For Each strEach In {strTitle, strTitle & " b"}
             SelectOrder(frm, strEach)
@@ -286,10 +287,12 @@ Public Class OrderTests
         End Using
         If IO.Directory.Exists("Image") Then IO.Directory.Delete("Image", True)
 
-        ' 상품 빠른조회 (F3) as the main window opens it: modeless, without the OK button; 햇양파 found and picked.
+        ' 상품 빠른조회 (F3) as the main window opens it (modeless, without the OK button), for the delivery day; 햇양파
+        ' found and picked.
         Dim OpenOnOnion = Function()
                               Dim frmSearch As New frmGoodsSearch("", Now, 100000, "", False, False, False, False, False, Nothing, "")
                               frmSearch.Show()
+                              Find(Of DateTimePicker)(frmSearch, "dtpDate").Value = DeliveryDay
                               Find(Of TextBox)(frmSearch, "txtKeyword").Text = "양파"
                               Find(Of Button)(frmSearch, "btnSearch").PerformClick()
                               Dim dgvGoods = Find(Of DataGridView)(frmSearch, "dgvGoods")
@@ -298,6 +301,8 @@ Public Class OrderTests
                               Return frmSearch
                           End Function
         Dim frm = OpenOnOnion()
+        ' Open for ordering on that day: the name keeps the grid's colour (only closed goods get CloseColor).
+        Assert.True(IsDBNull(Find(Of DataGridView)(frm, "dgvGoods").CurrentRow.Cells("CloseColor").Value))
 
         ' 사진 등록 from the first picture's menu: the file chosen, 저장 answered, the upload to the file host.
         Dim pic = Find(Of PictureBox)(frm, "picPartImage1")
@@ -334,9 +339,11 @@ Public Class OrderTests
         Dim frm As New frmEstimateReg2
         frm.Show()
         Dim dgv = Find(Of DataGridView)(frm, "dgvGoods")
-        ' A line typed into the grid's last row (Mono's grid commits it without typing: the row is added as it would be).
-        Dim intRow = dgv.Rows.Add()
-        TypeInto(frm, "dgvBidDetail_CellEndEdit", dgv.Rows(intRow), "ReserveDate", DeliveryDay.ToString("yyyy-MM-dd"))
+        ' A line typed into the grid's last row: the first value makes it a line (Mono's grid drops it), typed again.
+        Dim intRow = dgv.Rows.Count - 1
+        For intTimes = 1 To 2
+            TypeInto(frm, "dgvBidDetail_CellEndEdit", dgv.Rows(intRow), "ReserveDate", DeliveryDay.ToString("yyyy-MM-dd"))
+        Next
         Dim row = dgv.Rows(intRow)
         PickFirstGoods()
         TypeInto(frm, "dgvBidDetail_CellEndEdit", row, "GoodsName", "한우")
@@ -423,19 +430,20 @@ Public Class OrderTests
     Public Sub ClassicOrderTakesTheLinesOfRecipes()
         Assert.True(LogIn())
         Dim frm = OpenClassic()
-        ' 레시피발주: 흰밥 and 두부조림 ticked for 40 servings; their ingredients come in as lines, per serving × 40.
+        ' 레시피발주: 흰밥 and 두부조림 ticked for 30 servings; their ingredients come in as lines, per serving × 30 (두부 in
+        ' halves, which its goods allow).
         Reply(DialogResult.OK, Function(f)
                                    Dim lv = Find(Of ListView)(f, "lvList")
                                    For Each it As ListViewItem In lv.Items
                                        it.Checked = it.SubItems.Cast(Of ListViewItem.ListViewSubItem).Any(Function(x) x.Text = "흰밥" OrElse x.Text = "두부조림")
                                    Next
-                                   Find(Of Quariza.VistaBox)(f, "txtServingCount").fnSetMoneyValue = 40
+                                   Find(Of Quariza.VistaBox)(f, "txtServingCount").fnSetMoneyValue = 30
                                    Find(Of DateTimePicker)(f, "dtpTargetDate").Value = DeliveryDay
                                    Return lv.CheckedItems.Count = 2
                                End Function)
         Find(Of Button)(frm, "btnRecipeReg").PerformClick()
         Dim lines = Find(Of ucGoodsList)(frm, "UcGoodsList1").fnGetDGV.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToList()
-        Assert.Equal({"백미 4", "두부 10"}, lines.Select(Function(r) r.Cells("GoodsName").Value & " " & r.Cells("GoodsCount").Value).ToArray())
+        Assert.Equal({"백미 3", "두부 7.5"}, lines.Select(Function(r) r.Cells("GoodsName").Value & " " & r.Cells("GoodsCount").Value).ToArray())
 
         ' Saved as an order of two lines for the delivery day, then deleted again.
         Dim strTitle = "T7 recipe " & Now.Ticks
