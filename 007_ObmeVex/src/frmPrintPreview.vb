@@ -1234,6 +1234,8 @@ Public Class frmPrintPreview
         '출력
         REM ===========================
         ppcPrint.Document.PrinterSettings.PrinterName = cboPrinter.Text
+        ' Mono's preview can leave its own controller on the document; print through the standard one.
+        ppcPrint.Document.PrintController = New Printing.StandardPrintController
         If rdoAllTF_TRUE.Checked = False Then
             ' The page range is applied only in partial mode. Otherwise the document's existing
             ' range settings stay as they are.

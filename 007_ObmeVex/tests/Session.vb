@@ -13,6 +13,12 @@ Public Module Session
         VAR_PROGRAM_CODE_MAIN = "ObmeVex"
         VAR_COMPANY_PROGRAMDIV = "ObmeVex"
         VAR_PROGRAM_TITLE = "두탑Order"
+        ' Each setting set to the value it holds, as the start does before the login saves (Mono saves a setting
+        ' still at its default as empty).
+        Dim settings = DirectCast(GetType(frmMainMDI).Assembly.GetType("ObmeVex.My.MySettings").GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)
+        For Each prop As Configuration.SettingsProperty In settings.Properties
+            settings(prop.Name) = settings(prop.Name)
+        Next
         Using frm As New frmMainLogin
             frm.Show()
             Find(Of TextBox)(frm, "txtUserID").Text = strUserID
