@@ -131,6 +131,17 @@ Public Class OrderTests
         TypeInto(uc, "dgvPlace_CellEndEdit", row, "GoodsCount", strCount)
     End Sub
 
+    ''' <summary>Logs in, saves a one-line order of the title on 발주등록 (classic) and selects it in the list.</summary>
+    Private Shared Function SavedClassicOrder(strTitle As String, strGoods As String, strCount As String) As frmEstimateReg
+        Assert.True(LogIn())
+        Dim frm = OpenClassic()
+        AddClassicLine(frm, strGoods, strCount)
+        Find(Of TextBox)(frm, "txtEstimateTitle").Text = strTitle
+        Find(Of Button)(frm, "btnParentSave").PerformClick()
+        SelectOrder(frm, strTitle)
+        Return frm
+    End Function
+
     Private Shared Sub SelectOrder(frm As frmEstimateReg, strTitle As String)
         Dim lv = Find(Of ListView)(frm, "lvList")
         For Each it As ListViewItem In lv.Items
@@ -163,13 +174,8 @@ Public Class OrderTests
 
     <Fact>
     Public Sub ClassicOrderLinesArePrintedAndExported()
-        Assert.True(LogIn())
         Dim strTitle = "T7 print " & Now.Ticks
-        Dim frm = OpenClassic()
-        AddClassicLine(frm, "햇양파", "4")
-        Find(Of TextBox)(frm, "txtEstimateTitle").Text = strTitle
-        Find(Of Button)(frm, "btnParentSave").PerformClick()
-        SelectOrder(frm, strTitle)
+        Dim frm = SavedClassicOrder(strTitle, "햇양파", "4")
 
         ' 출력: the print settings (OK), then the preview of the order's lines.
         Dim intPages = -1
@@ -199,13 +205,8 @@ Public Class OrderTests
 
     <Fact>
     Public Sub ClassicOrderIsCopiedToAnotherDay()
-        Assert.True(LogIn())
         Dim strTitle = "T7 copy " & Now.Ticks
-        Dim frm = OpenClassic()
-        AddClassicLine(frm, "진간장", "2")
-        Find(Of TextBox)(frm, "txtEstimateTitle").Text = strTitle
-        Find(Of Button)(frm, "btnParentSave").PerformClick()
-        SelectOrder(frm, strTitle)
+        Dim frm = SavedClassicOrder(strTitle, "진간장", "2")
 
         ' 발주 복사: the delivery day is picked in frmSelectDate; saving makes a second order.
         Reply(DialogResult.OK, Function(f)
