@@ -40,17 +40,6 @@ Public Class InboundTests
         lstForms.ForEach(Sub(f) f.Dispose())
     End Sub
 
-    Private Shared Function Query(strSql As String) As DataTable
-        Dim dt As New DataTable
-        Using cn As New SqlConnection(VARS_DBCONNECT.ConnectionStringFood)
-            cn.Open()
-            Using ad As New SqlDataAdapter(strSql, cn)
-                ad.Fill(dt)
-            End Using
-        End Using
-        Return dt
-    End Function
-
     ''' <summary>The current version of a test line.</summary>
     Private Shared Function Line(intDetailIdxPre As Integer) As DataRow
         Return Query("SELECT * FROM CRM_FoodDB.TB_Obtain_Detail WHERE DateIdx = 209912 AND DetailIdxPre = " & intDetailIdxPre & " AND ValidTF = 1").Rows(0)
@@ -95,9 +84,9 @@ Public Class InboundTests
                                           frm.DialogResult = DialogResult.Yes
                                       ElseIf frm.GetType.FullName = "System.Windows.Forms.CommonDialog+DialogForm" Then
                                           lstDone.Add(frm)
-                                          Dim cbo = All(frm).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                          Dim cbo = AllControls(frm).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
                                           cbo.Text = strFile
-                                          Dim btn = All(frm).OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open")
+                                          Dim btn = AllControls(frm).OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open")
                                           frm.BeginInvoke(Sub() btn.PerformClick())
                                       ElseIf TypeOf frm Is T Then
                                           lstDone.Add(frm)
@@ -106,10 +95,6 @@ Public Class InboundTests
                                   End Sub
         tmrDrive.Start()
         Return lstSeen
-    End Function
-
-    Friend Shared Function All(ctl As Control) As IEnumerable(Of Control)
-        Return ctl.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(All(c)))
     End Function
 
     Private Shared Function PdfPages(strFile As String) As Integer
@@ -269,7 +254,7 @@ Public Class InboundTests
         Dim frm = OpenList()
         Dim intPages As Integer = -1
         Drive(Of PrintPreviewDialog)(Sub(f)
-                                         Dim ppc = All(f).OfType(Of PrintPreviewControl).First
+                                         Dim ppc = AllControls(f).OfType(Of PrintPreviewControl).First
                                          Dim pages = PreviewPages(f)
                                          intPages = pages.Length
                                          pages(0).Image.Save(IO.Path.Combine(strDir, "delivery-1.png"), Imaging.ImageFormat.Png)
@@ -301,7 +286,7 @@ Public Class InboundTests
 
     ''' <summary>The pages a print preview rendered, as its control holds them.</summary>
     Friend Shared Function PreviewPages(frm As Form) As Printing.PreviewPageInfo()
-        Dim ppc = All(frm).OfType(Of PrintPreviewControl).First
+        Dim ppc = AllControls(frm).OfType(Of PrintPreviewControl).First
         Dim fld = GetType(PrintPreviewControl).GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).First(Function(x) x.FieldType Is GetType(Printing.PreviewPageInfo()))
         Return DirectCast(fld.GetValue(ppc), Printing.PreviewPageInfo())
     End Function

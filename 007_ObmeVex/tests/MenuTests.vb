@@ -30,21 +30,6 @@ Public Class MenuTests
         Return frm
     End Function
 
-    Private Shared Function Query(strSql As String) As DataTable
-        Dim dt As New DataTable
-        Using cn As New SqlConnection(VARS_DBCONNECT.ConnectionStringFood)
-            cn.Open()
-            Using ad As New SqlDataAdapter(strSql, cn)
-                ad.Fill(dt)
-            End Using
-        End Using
-        Return dt
-    End Function
-
-    Private Shared Function Scalar(strSql As String) As Object
-        Return Query(strSql).Rows(0)(0)
-    End Function
-
     ''' <summary>Site 1's menus of that day go, with the orders made from them (test days only).</summary>
     Private Shared Sub ClearDay(dtDay As Date)
         Dim strWhere = "FROM TB_Do_Menu m WHERE m.MemberIdx = 1 AND m.DoDate = '" & dtDay.ToString("yyyy-MM-dd") & "'"
@@ -417,9 +402,5 @@ Public Class MenuTests
         Assert.Equal("호박볶음" & strStamp, dtMenu.Rows(2)("RecipeName"))
         Assert.Equal(200D, CDec(dtMenu.Rows(2)("ServingCount")))
     End Sub
-
-    Private Shared Function AllControls(ctl As Control) As IEnumerable(Of Control)
-        Return ctl.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(AllControls(c)))
-    End Function
 
 End Class

@@ -192,8 +192,8 @@ Public Class OrderTests
         IO.File.Delete(strFile)
         Reply(DialogResult.OK, Function(f)
                                    If f.GetType.FullName <> "System.Windows.Forms.CommonDialog+DialogForm" Then Return True
-                                   InboundTests.All(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = strFile
-                                   InboundTests.All(f).OfType(Of Button).First(Function(b) b.Text = "Save").PerformClick()
+                                   AllControls(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = strFile
+                                   AllControls(f).OfType(Of Button).First(Function(b) b.Text = "Save").PerformClick()
                                    Return True
                                End Function, intCount:=2)
         Find(Of Button)(frm, "btnParentExcel").PerformClick()
@@ -313,8 +313,8 @@ Public Class OrderTests
         Dim lstSeen = Reply(DialogResult.Yes, Function(f)
                                     If TypeOf f Is Quariza.frmUploadFile Then Return False
                                     If f.GetType.FullName <> "System.Windows.Forms.CommonDialog+DialogForm" Then Return True
-                                    InboundTests.All(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = strPicture
-                                    InboundTests.All(f).OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+                                    AllControls(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = strPicture
+                                    AllControls(f).OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
                                     Return True
                                 End Function, intCount:=2)
         DirectCast(pic.ContextMenuStrip.Items("mnuPicReg"), ToolStripMenuItem).PerformClick()

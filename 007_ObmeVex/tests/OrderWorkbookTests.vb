@@ -7,15 +7,6 @@ Imports NPOI.XSSF.UserModel
 ''' </summary>
 Public Class OrderWorkbookTests
 
-    Private Shared Iterator Function AllControls(owner As Control) As IEnumerable(Of Control)
-        For Each ctl As Control In owner.Controls
-            Yield ctl
-            For Each child In AllControls(ctl)
-                Yield child
-            Next
-        Next
-    End Function
-
     ''' <summary>The open-file window: the path typed into its file name box, then 열기.</summary>
     Private Shared Function ChooseFile(strFile As String) As Func(Of Form, Boolean)
         Return Function(frm)

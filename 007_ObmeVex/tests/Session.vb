@@ -28,6 +28,11 @@ Public Module Session
         End Using
     End Function
 
+    ''' <summary>Every control on the form or control, nested ones included.</summary>
+    Public Function AllControls(ctl As Control) As IEnumerable(Of Control)
+        Return ctl.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
+
     Public Function Find(Of T As Control)(frm As Control, strName As String) As T
         Return DirectCast(frm.Controls.Find(strName, True)(0), T)
     End Function

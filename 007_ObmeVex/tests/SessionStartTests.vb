@@ -245,11 +245,4 @@ Public Class SessionStartTests
         Assert.StartsWith("두탑 샘플급식/샘플고등학교 - 두탑Order", frmMain.Text)
     End Sub
 
-    Private Shared Function Scalar(strSql As String) As Object
-        Using cn As New SqlClient.SqlConnection(VARS_DBCONNECT.ConnectionStringFood)
-            cn.Open()
-            Return New SqlClient.SqlCommand(strSql, cn).ExecuteScalar()
-        End Using
-    End Function
-
 End Class
