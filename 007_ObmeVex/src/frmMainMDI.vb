@@ -701,7 +701,8 @@ Public Class frmMainMDI
                 Next
             End If
             MsgBox("프로그램 환경설정 오류가 발생하여 설정을 초기화하였습니다. 프로그램을 다시 실행하여 주세요.", MsgBoxStyle.Information)
-            Return
+            Me.Close()
+            End
         End Try
 
         Try

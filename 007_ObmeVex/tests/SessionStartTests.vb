@@ -164,7 +164,7 @@ Public Class SessionStartTests
     End Sub
 
     <Fact>
-    Public Sub SettingsCheckRemovesASettingsFileThatCannotBeRead()
+    Public Sub SettingsCheckRemovesASettingsFileThatCannotBeReadAndEnds()
         StartProgram("<configuration><userSettings><broken")
         ' The program removes the settings folder, then says so and waits for OK.
         For i As Integer = 1 To 600
@@ -173,6 +173,12 @@ Public Class SessionStartTests
         Next
         Assert.False(Directory.Exists(Path.GetDirectoryName(UserConfig)))
         Assert.False(psProgram.HasExited)
+        ' OK (Enter, from xdotool, into the program's message) ends the program, as the message asks for a new start.
+        For i As Integer = 1 To 60
+            Process.Start("xdotool", "key Return").WaitForExit()
+            If psProgram.WaitForExit(500) Then Exit For
+        Next
+        Assert.True(psProgram.HasExited)
     End Sub
 
     <Fact>
