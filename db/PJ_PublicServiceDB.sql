@@ -504,3 +504,31 @@ END//
 
 DELIMITER ;
 -- ================================================================ end of program start: error reports, school search
+
+-- ================================================================ address search (004_Quariza frmZipRoad: issue 24)
+USE PJ_PublicServiceDB;
+
+-- Addresses by postal code: the road-name address and the lot-number address of one building, and its name.
+CREATE TABLE IF NOT EXISTS TB_ZipRoad (
+  ZipRoadIdx INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  ZipCode VARCHAR(10) NOT NULL,
+  RoadAddress VARCHAR(200) NOT NULL,
+  LotAddress VARCHAR(200) NOT NULL DEFAULT '',
+  BuildingName VARCHAR(100) NOT NULL DEFAULT ''
+);
+
+DELIMITER //
+
+-- Addresses whose road-name or lot-number address or building name holds the keyword, as road-name addresses
+-- (RoadTF 1, the default) or lot-number addresses (RoadTF 0).
+CREATE OR REPLACE PROCEDURE USP_ZipRoad_SELECT(IN Keyword VARCHAR(100), IN RoadTF TINYINT(1))
+BEGIN
+  SELECT z.ZipCode, IF(IFNULL(RoadTF, 1) = 1, z.RoadAddress, z.LotAddress) AS Address
+    FROM TB_ZipRoad z
+   WHERE z.RoadAddress LIKE CONCAT('%', TRIM(Keyword), '%') OR z.LotAddress LIKE CONCAT('%', TRIM(Keyword), '%')
+      OR z.BuildingName LIKE CONCAT('%', TRIM(Keyword), '%')
+   ORDER BY z.ZipCode, z.ZipRoadIdx;
+END//
+
+DELIMITER ;
+-- ================================================================ end of address search

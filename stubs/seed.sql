@@ -234,3 +234,14 @@ VALUES (1103, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 1103, '중식', 0, 1);
 REPLACE INTO TB_Member_Agency (CompanyKey, MemberIdx, AgencyMemberIdx) VALUES ('0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 1103, 1101);
 REPLACE INTO TB_Member_TimeDiv (CompanyKey, TimeDivIdx, MemberIdx) VALUES ('0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 1103, 1101);
 -- ================================================================ end of accounting: a site without a business entity
+
+-- ================================================================ address search (004_Quariza frmZipRoad: issue 24)
+-- A few addresses to find by road name (세종대로, 판교역로), place (종로구, 삼평동) or building (시청).
+USE PJ_PublicServiceDB;
+REPLACE INTO TB_ZipRoad (ZipRoadIdx, ZipCode, RoadAddress, LotAddress, BuildingName) VALUES
+  (1, '04524', '서울특별시 중구 세종대로 110', '서울특별시 중구 태평로1가 31', '서울특별시청'),
+  (2, '03172', '서울특별시 종로구 세종대로 209', '서울특별시 종로구 세종로 1-57', '정부서울청사'),
+  (3, '03045', '서울특별시 종로구 사직로 161', '서울특별시 종로구 세종로 1-1', '경복궁'),
+  (4, '13494', '경기도 성남시 분당구 판교역로 235', '경기도 성남시 분당구 삼평동 681', '에이치스퀘어'),
+  (5, '13487', '경기도 성남시 분당구 판교역로 166', '경기도 성남시 분당구 백현동 532', '카카오판교아지트');
+-- ================================================================ end of address search

@@ -6,8 +6,9 @@ Imports LandeTra
 Imports Xunit
 
 ''' <summary>
-''' Quariza's grid dialogs, column layout, list printing and upload, driven as 007's screens drive them, on the
-''' Xvfb display against the stand-ins (stubs/start.sh, stubs/file-server/start.sh, stubs/printer/setup.sh).
+''' Quariza's grid dialogs, column layout, list printing, address search and upload, driven as 007's
+''' screens drive them, on the Xvfb display against the stand-ins (stubs/start.sh, stubs/file-server/start.sh,
+''' stubs/printer/setup.sh).
 ''' </summary>
 Public Class GridPrintUploadTests
 
@@ -50,7 +51,8 @@ Public Class GridPrintUploadTests
                     Dim actAnswer As Action = fnAnswer(frm)
                     If actAnswer IsNot Nothing Then
                         lstAnswered.Add(frm)
-                        actAnswer()
+                        ' From the message loop, not from the tick: a message box the answer opens would end the process.
+                        frm.BeginInvoke(actAnswer)
                     End If
                 End If
             Next
@@ -220,6 +222,31 @@ Public Class GridPrintUploadTests
                                                  End Sub, intPageCount)
         Assert.Equal(2, intPages)
         Assert.Equal(5, intPageCount)
+    End Sub
+
+    <Fact>
+    Public Sub AddressFoundByRoadNameFillsThePickedZipAndAddress()
+        ' As 007's partner and phone-book cards open it (road-name addresses), answered as the user does.
+        Using frmZip As New Quariza.frmZipRoad(VARS_DBCONNECT.ConnectionStringVitamin, "두탑Order", "", "", True, Nothing)
+            Using New DialogAnswerer(Function(frm)
+                                         If frm.Modal AndAlso frm.GetType().Name = "MessageBoxForm" Then Return Sub() frm.DialogResult = DialogResult.OK
+                                         If frm IsNot frmZip Then Return Nothing
+                                         Return Sub()
+                                                    fnControl(Of TextBox)(frm, "txtKeyword").Text = "세종대로"
+                                                    fnControl(Of Button)(frm, "btnSearch").PerformClick()
+                                                    Dim lvItem As ListViewItem = fnControl(Of ListView)(frm, "lvZip").Items.Cast(Of ListViewItem)().FirstOrDefault(Function(item) item.Text = "04524")
+                                                    If lvItem Is Nothing Then frm.DialogResult = DialogResult.Cancel : Return
+                                                    lvItem.Selected = True
+                                                    fnControl(Of TextBox)(frm, "txtAddress2").Text = "3층"
+                                                    fnControl(Of Button)(frm, "btnOk").PerformClick()
+                                                End Sub
+                                     End Function)
+                Assert.Equal(DialogResult.OK, frmZip.ShowDialog())
+            End Using
+            Assert.Equal("04524", frmZip.fnGetZip)
+            Assert.Equal("서울특별시 중구 세종대로 110", frmZip.fnGetAddress1)
+            Assert.Equal("3층", frmZip.fnGetAddress2)
+        End Using
     End Sub
 
     <Fact>
