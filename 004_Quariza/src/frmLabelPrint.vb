@@ -84,6 +84,9 @@ Public Class frmLabelPrint
         ' A zero size returns before the division, and the counts keep their previous values.
         If txtSizeWidth.fnMoneyValue = 0 Or txtSizeHeight.fnMoneyValue = 0 Then Return False
 
+        ' The total stays 0 until both counts are found, so OK refuses a sheet on which no label fits.
+        txtCountAll.fnSetMoneyValue = 0
+
         ' Each label is counted together with the gap after it, so the last column must also fit
         ' its gap. Example: (210 - 20) / (32 + 3) = 5.43, which gives 5 columns.
         txtCountWidth.fnSetMoneyValue = Int(((pnPreview.Size.Width) - txtLocationX.fnMoneyValue) / (txtSizeWidth.fnMoneyValue + txtGapWidth.fnMoneyValue))

@@ -6,7 +6,7 @@ Imports LandeTra
 Imports Xunit
 
 ''' <summary>
-''' Quariza's grid dialogs, column layout, list printing, address search and upload, driven as 007's
+''' Quariza's grid dialogs, column layout, list and label printing, address search and upload, driven as 007's
 ''' screens drive them, on the Xvfb display against the stand-ins (stubs/start.sh, stubs/file-server/start.sh,
 ''' stubs/printer/setup.sh).
 ''' </summary>
@@ -222,6 +222,43 @@ Public Class GridPrintUploadTests
                                                  End Sub, intPageCount)
         Assert.Equal(2, intPages)
         Assert.Equal(5, intPageCount)
+    End Sub
+
+    <Fact>
+    Public Sub LabelsPreviewOnOneSheetOnceTheSheetHasSlots()
+        ' README's example: two labels, the sheet chosen in frmLabelPrint, then the preview.
+        Dim aryLabels As New ArrayList
+        aryLabels.Add(New Quariza.MyCode("2,C,B,12:1,L,N,9", "홍길동 귀하", "서울시 중구 세종대로 110"))
+        aryLabels.Add(New Quariza.MyCode("2,C,B,12:1,L,N,9", "김영희 귀하", "서울시 종로구 사직로 161"))
+        Dim blnRefused As Boolean = False
+        Dim intPages As Integer = 0
+        Using New DialogAnswerer(Function(frm)
+                                     If frm.Modal AndAlso frm.GetType().Name = "MessageBoxForm" Then Return Sub() frm.DialogResult = DialogResult.OK
+                                     If TypeOf frm Is Quariza.frmLabelPrint Then
+                                         Return Sub()
+                                                    ' A label wider than the sheet leaves it no slot: OK must refuse it, and one it
+                                                    ' took is taken back here, as its preview would never end.
+                                                    fnControl(Of TextBox)(frm, "txtSizeWidth").Text = "250"
+                                                    fnControl(Of Button)(frm, "btnOK").PerformClick()
+                                                    blnRefused = frm.DialogResult <> DialogResult.OK
+                                                    If Not blnRefused Then frm.DialogResult = DialogResult.Cancel : Return
+                                                    fnControl(Of TextBox)(frm, "txtSizeWidth").Text = "32"
+                                                    fnControl(Of Button)(frm, "btnOK").PerformClick()
+                                                End Sub
+                                     End If
+                                     If TypeOf frm IsNot PrintPreviewDialog Then Return Nothing
+                                     Return Sub()
+                                                Dim ppc As New PreviewPrintController
+                                                CType(frm, PrintPreviewDialog).Document.PrintController = ppc
+                                                CType(frm, PrintPreviewDialog).Document.Print()
+                                                intPages = ppc.GetPreviewPageInfo().Length
+                                                frm.Close()
+                                            End Sub
+                                 End Function)
+            Call New Quariza.DF_DM_Label(aryLabels).fnPrintDocument()
+        End Using
+        Assert.True(blnRefused)
+        Assert.Equal(1, intPages)
     End Sub
 
     <Fact>
