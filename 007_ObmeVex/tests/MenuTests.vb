@@ -179,8 +179,10 @@ Public Class MenuTests
         Dim lstSeen As New List(Of String)
         Dim intStep As Integer = 0
         Dim frmLast As Form = Nothing
+        Dim intGeneration = DialogGuard.Generation
         Dim timer As New Timer With {.Interval = 150}
         AddHandler timer.Tick, Sub()
+                                   If intGeneration <> DialogGuard.Generation Then timer.Stop() : Return
                                    For Each frm As Form In Application.OpenForms
                                        If frm.Modal AndAlso frm.Visible AndAlso Not frm.IsDisposed AndAlso frm IsNot frmLast Then
                                            Dim fldText = frm.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)

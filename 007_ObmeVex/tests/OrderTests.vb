@@ -62,15 +62,16 @@ Public Class OrderTests
     ''' <summary>
     ''' Session.Answer for windows still on screen, from a watcher thread that hands the answer to the window's own
     ''' thread: under Mono a dialog closed with its result (the picker) stays among the open modal forms, and while
-    ''' 발주등록 is up the UI thread's timers hardly tick.
+    ''' 발주등록 is up the UI thread's timers hardly tick. The watcher ends with the test (DialogGuard); a hand-over that
+    ''' is not taken within 5 s is made again, and an act that throws counts as not done.
     ''' </summary>
     Friend Shared Function Reply(result As DialogResult, Optional act As Func(Of Form, Boolean) = Nothing, Optional intCount As Integer = 1,
                                   Optional blnPickerTF As Boolean = False) As List(Of String)
         Dim lstSeen As New List(Of String)
+        Dim intGeneration = DialogGuard.Generation
         Dim watcher As New Threading.Thread(
             Sub()
-                Dim dtEnd = Now.AddSeconds(60)
-                Do While intCount > 0 AndAlso Now < dtEnd
+                Do While intCount > 0 AndAlso intGeneration = DialogGuard.Generation
                     Threading.Thread.Sleep(200)
                     Dim frm As Form = Nothing
                     Try
@@ -80,14 +81,19 @@ Public Class OrderTests
                     End Try
                     If frm Is Nothing Then Continue Do
                     Dim blnDone As Boolean = False
-                    frm.Invoke(Sub()
-                                   If Not frm.Visible Then Return
-                                   Dim fldText = frm.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                   lstSeen.Add(frm.Text & ": " & If(fldText?.GetValue(frm), String.Join(" ", frm.Controls.Cast(Of Control).Select(Function(c) c.Text))))
-                                   If act IsNot Nothing AndAlso Not act(frm) Then Return
-                                   If frm.DialogResult = DialogResult.None Then frm.DialogResult = result
-                                   blnDone = True
-                               End Sub)
+                    Dim ar = frm.BeginInvoke(Sub()
+                                                 If Not frm.Visible OrElse intGeneration <> DialogGuard.Generation Then Return
+                                                 lstSeen.Add(DialogGuard.Describe(frm))
+                                                 Try
+                                                     If act IsNot Nothing AndAlso Not act(frm) Then Return
+                                                 Catch ex As Exception
+                                                     lstSeen.Add(ex.Message)
+                                                     Return
+                                                 End Try
+                                                 If frm.DialogResult = DialogResult.None Then frm.DialogResult = result
+                                                 blnDone = True
+                                             End Sub)
+                    If Not ar.AsyncWaitHandle.WaitOne(5000) Then Continue Do
                     If blnDone Then intCount -= 1
                     Threading.Thread.Sleep(300)
                 Loop

@@ -1,5 +1,70 @@
-' The tests answer modal windows with timers over Application.OpenForms: one test at a time.
+' The tests answer modal windows with timers over Application.OpenForms: one test at a time, each under the guard.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+<Assembly: DialogGuard>
+
+''' <summary>
+''' Around every test: the answerers a test started (Answer, Reply) stop when it ends, and a modal window that stays
+''' open unanswered for 30 s is closed (Cancel) and fails the test that left it, instead of blocking the run.
+''' </summary>
+Public Class DialogGuard
+    Inherits Xunit.Sdk.BeforeAfterTestAttribute
+
+    ''' <summary>Counts test starts and ends; an answerer works only while it holds the number it started with.</summary>
+    Public Shared Generation As Integer
+    Private Shared ReadOnly lstUnanswered As New List(Of String)
+    Private Shared thrWatch As Threading.Thread
+
+    Public Overrides Sub Before(methodUnderTest As Reflection.MethodInfo)
+        Threading.Interlocked.Increment(Generation)
+        SyncLock lstUnanswered
+            lstUnanswered.Clear()
+        End SyncLock
+        If thrWatch Is Nothing Then
+            thrWatch = New Threading.Thread(AddressOf Watch) With {.IsBackground = True}
+            thrWatch.Start()
+        End If
+    End Sub
+
+    Public Overrides Sub After(methodUnderTest As Reflection.MethodInfo)
+        Threading.Interlocked.Increment(Generation)
+        SyncLock lstUnanswered
+            If lstUnanswered.Count > 0 Then Throw New Xunit.Sdk.XunitException("modal windows left unanswered: " & String.Join(" | ", lstUnanswered))
+        End SyncLock
+    End Sub
+
+    Private Shared Sub Watch()
+        Dim dicOpened As New Dictionary(Of Form, Date)
+        Do
+            Threading.Thread.Sleep(1000)
+            Try
+                Dim lstModal = Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal AndAlso f.Visible AndAlso Not f.IsDisposed).ToList
+                For Each frm In dicOpened.Keys.Except(lstModal).ToList
+                    dicOpened.Remove(frm)
+                Next
+                For Each frm In lstModal
+                    If Not dicOpened.ContainsKey(frm) Then
+                        dicOpened(frm) = Now
+                    ElseIf Now - dicOpened(frm) > TimeSpan.FromSeconds(30) Then
+                        SyncLock lstUnanswered
+                            lstUnanswered.Add(Describe(frm))
+                        End SyncLock
+                        ' Closed on its own thread; should that message never be taken, directly on the next round.
+                        If Now - dicOpened(frm) > TimeSpan.FromSeconds(40) Then frm.DialogResult = DialogResult.Cancel Else frm.BeginInvoke(Sub() frm.DialogResult = DialogResult.Cancel)
+                    End If
+                Next
+            Catch ex As InvalidOperationException
+                ' The open forms changed while they were read: the next round reads them again.
+            End Try
+        Loop
+    End Sub
+
+    ''' <summary>A window's title and text (Mono's MsgBox paints its text, kept in the field msgbox_text).</summary>
+    Public Shared Function Describe(frm As Form) As String
+        Dim fldText = frm.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Return frm.Text & ": " & If(fldText?.GetValue(frm), String.Join(" ", frm.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+    End Function
+
+End Class
 
 ''' <summary>
 ''' What every 007 test starts from: the program constants the start sets (ApplicationEvents) and a login
@@ -43,13 +108,13 @@ Public Module Session
     ''' </summary>
     Public Function Answer(result As DialogResult, Optional act As Action(Of Form) = Nothing, Optional intCount As Integer = 1) As List(Of String)
         Dim lstSeen As New List(Of String)
+        Dim intGeneration = DialogGuard.Generation
         Dim timer As New Timer With {.Interval = 150}
         AddHandler timer.Tick, Sub()
+                                   If intGeneration <> DialogGuard.Generation Then timer.Stop() : Return
                                    For Each frm As Form In Application.OpenForms
                                        If frm.Modal AndAlso Not frm.IsDisposed Then
-                                           ' Mono's MsgBox paints its text, kept in the field msgbox_text.
-                                           Dim fldText = frm.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                           lstSeen.Add(frm.Text & ": " & If(fldText?.GetValue(frm), String.Join(" ", frm.Controls.Cast(Of Control).Select(Function(c) c.Text))))
+                                           lstSeen.Add(DialogGuard.Describe(frm))
                                            If act IsNot Nothing Then act(frm)
                                            ' A window the act already closed keeps its own result.
                                            If frm.DialogResult = DialogResult.None Then frm.DialogResult = result
