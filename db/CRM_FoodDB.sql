@@ -1922,10 +1922,11 @@ BEGIN
   END IF;
 END//
 
--- Deletes the site's own recipe and its lines unless a menu uses it; returns 1 or 0.
-CREATE OR REPLACE PROCEDURE USP_Do_Recipe_DELETE(IN CompanyKey VARCHAR(36), IN RecipeIdx INT)
+-- Deletes the site's own recipe and its lines unless a menu uses it; returns 1 or 0 (0 for another site's).
+CREATE OR REPLACE PROCEDURE USP_Do_Recipe_DELETE(IN CompanyKey VARCHAR(36), IN MemberIdx INT, IN RecipeIdx INT)
 BEGIN
-  IF EXISTS (SELECT 1 FROM TB_Do_Menu_Detail d WHERE d.RecipeIdx = RecipeIdx) THEN
+  IF EXISTS (SELECT 1 FROM TB_Do_Menu_Detail d WHERE d.RecipeIdx = RecipeIdx)
+     OR NOT EXISTS (SELECT 1 FROM TB_Do_Recipe r WHERE r.RecipeIdx = RecipeIdx AND r.CompanyKey = CompanyKey AND r.MemberIdx = MemberIdx) THEN
     SELECT 0 AS Idx;
   ELSE
     DELETE FROM TB_Do_Recipe_Detail WHERE TB_Do_Recipe_Detail.RecipeIdx = RecipeIdx AND TB_Do_Recipe_Detail.CompanyKey = CompanyKey;

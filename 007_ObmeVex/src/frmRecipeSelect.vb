@@ -290,10 +290,11 @@ Public Class frmRecipeSelect
             For Each item As ListViewItem In Me.lvList.CheckedItems
                 ' Values are listed in the same order as the SqlParameters passed below. Every
                 ' entry starts with fnText "0", which the count further down reads.
-                lstTagMycode.Add(New Quariza.MyCode("0", New Object() {VAR_COMPANY_KEY, Quariza.MyCode.fnCtype(item.Tag).fnCode("RecipeIdx")}))
+                lstTagMycode.Add(New Quariza.MyCode("0", New Object() {VAR_COMPANY_KEY, VAR_MEMBER_Idx, Quariza.MyCode.fnCtype(item.Tag).fnCode("RecipeIdx")}))
             Next
             intRets = mdCommonFunction.fnGetExecProcScalar(Me.Text, lstTagMycode, "USP_Do_Recipe_DELETE", _
                                                     New SqlClient.SqlParameter("@CompanyKey", VAR_COMPANY_KEY) _
+                                                    , New SqlClient.SqlParameter("@MemberIdx", VAR_MEMBER_Idx) _
                                                     , New SqlClient.SqlParameter("@RecipeIdx", 0) _
                                                     )
             '변수선언---------------

@@ -261,6 +261,25 @@ Public Class MenuTests
     End Sub
 
     <Fact>
+    Public Sub AnotherSitesPublicRecipeIsNotDeleted()
+        Dim strName = "타사 " & Now.ToString("HHmmssfff")
+        Query("INSERT INTO TB_Do_Recipe (CompanyKey, MemberIdx, RecipeName, FoodDivIdx, TimeDivIdx, PublicTF) VALUES ('" & CompanyKey & "', 2, '" & strName & "', 9011, 1102, 1)")
+        Dim frm = Open(New frmRecipeSelect(Today, 0, ""))
+        Find(Of CheckBox)(frm, "chkPublicTF").Checked = True
+        Find(Of TextBox)(frm, "txtKeyword").Text = strName
+        Find(Of Button)(frm, "btnSearch").PerformClick()
+        Dim lv = Find(Of ListView)(frm, "lvList")
+        Assert.Equal("타사", lv.Items(0).SubItems(3).Text)
+        lv.Items(0).Selected = True
+        lv.Items(0).Checked = True
+        Dim lstSeen = Answer(DialogResult.Yes, intCount:=2)
+        Find(Of Button)(frm, "btnDelete").PerformClick()
+        Assert.Contains(lstSeen, Function(s) s.Contains("삭제할 수 없는 정보입니다."))
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TB_Do_Recipe WHERE RecipeName = '" & strName & "'")))
+        Query("DELETE FROM TB_Do_Recipe WHERE MemberIdx = 2 AND RecipeName = '" & strName & "'")
+    End Sub
+
+    <Fact>
     Public Sub RecipeIsRegisteredWithMatchedGoodsEditedAndAnotherSitesOpensReadOnly()
         DeleteRecipes("두부국 %")
         Dim strName = "두부국 " & Now.ToString("HHmmssfff")
