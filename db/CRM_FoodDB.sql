@@ -2118,10 +2118,11 @@ ALTER TABLE TB_Estimate ADD COLUMN IF NOT EXISTS TotPrice DECIMAL(18,2) NOT NULL
 
 DELIMITER //
 
--- A recipe's ingredient lines with the matched goods and its price on TargetDate (GoodsPriceSum: per serving).
+-- A recipe's ingredient lines with the matched goods and its price on TargetDate (GoodsPriceSum: per serving);
+-- the line's key is RecipeDetailIdx2, as the meal plan names it (an order made from the lines gives them keys of its own).
 CREATE OR REPLACE PROCEDURE USP_Do_Recipe_Detail_SELECT(IN CompanyKey VARCHAR(36), IN RecipeIdx INT, IN TargetDate DATETIME)
 BEGIN
-  SELECT r.FoodDivIdx, IFNULL(f.FoodDivName, '') AS FoodDIvName, d.GoodsCountOne, d.GoodsCountOne AS GoodsCount, d.DetailIdx,
+  SELECT r.FoodDivIdx, IFNULL(f.FoodDivName, '') AS FoodDIvName, d.GoodsCountOne, d.GoodsCountOne AS GoodsCount, d.DetailIdx AS RecipeDetailIdx2,
          d.BidGoodsName, d.BidGoodsMemo, d.BidGoodsStd, d.Unit, d.GoodsIdx,
          IFNULL(g.GoodsName, '') AS GoodsName, IFNULL(g.GoodsStd, '') AS GoodsStd, IFNULL(g.UnitText, '') AS UnitText,
          IFNULL(g.PriceShow, 0) AS GoodsPriceShow, ROUND(d.GoodsCountOne * IFNULL(g.PriceShow, 0), 2) AS GoodsPriceSum,

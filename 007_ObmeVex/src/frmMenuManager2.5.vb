@@ -395,7 +395,7 @@ Partial Public Class frmMenuManager2
                                             End If
 
                                             .Cells(GoodsCountOne.Index).Value = fnFormatComma(frmRow("GoodsCountOne"), 2, False, False)
-                                            .Cells(RecipeDetailIdx2.Index).Value = frmRow("DetailIdx")
+                                            .Cells(RecipeDetailIdx2.Index).Value = frmRow("RecipeDetailIdx2")
                                             .Cells(BidGoodsName.Index).Value = frmRow("BidGoodsName").ToString
                                             .Cells(BidGoodsMemo.Index).Value = frmRow("BidGoodsMemo").ToString
                                             .Cells(BidGoodsStd.Index).Value = frmRow("BidGoodsStd").ToString

@@ -451,6 +451,8 @@ Public Class OrderTests
         Find(Of TextBox)(frm, "txtEstimateTitle").Text = strTitle
         Find(Of Button)(frm, "btnParentSave").PerformClick()
         Assert.Single(Orders(strTitle))
+        ' The lines get keys of the order's own, not the recipe lines'.
+        Assert.Equal("1,2", StandInDb.Scalar("SELECT GROUP_CONCAT(d.DetailIdx ORDER BY d.DetailIdx) FROM TB_Estimate e JOIN TB_Estimate_Detail d ON d.CompanyKey = e.CompanyKey AND d.DateIdx = e.DateIdx AND d.EstimateIdx = e.EstimateIdx WHERE e.EstimateTitle = '" & strTitle & "'"))
         SelectOrder(frm, strTitle)
         Assert.Equal(2, Find(Of ucGoodsList)(frm, "UcGoodsList1").fnGetDGV.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
         Reply(DialogResult.Yes)
