@@ -2425,6 +2425,7 @@ BEGIN
 END//
 
 -- ---------------------------------------------------------------- orders (발주) and accepted orders (수주)
+-- The orders of the member and of its partners (발주처, TB_Member_Agency).
 CREATE OR REPLACE PROCEDURE USP_Do_Estimate_SELECT_For_Order(IN CompanyKey VARCHAR(36), IN MemberIdx INT, IN StartDate DATETIME,
   IN EndDate DATETIME, IN EstimateStatus VARCHAR(1), IN Keyword VARCHAR(200))
 BEGIN
@@ -2432,7 +2433,9 @@ BEGIN
          CASE e.EstimateStatus WHEN 'A' THEN '확인중' WHEN 'B' THEN '확인' WHEN 'C' THEN '완료' WHEN 'D' THEN '삭제요청' ELSE '' END AS EstimateStatusText,
          e.ModifyTF, e.ConfirmDate, CASE e.GroupDiv WHEN 'A' THEN '일반' WHEN 'B' THEN '양념' WHEN 'C' THEN '소모품' ELSE '' END AS GroupDivText
     FROM TB_Estimate e
-   WHERE e.CompanyKey = CompanyKey AND e.MemberIdx = MemberIdx AND e.DoDiv = 'G'
+   WHERE e.CompanyKey = CompanyKey AND e.DoDiv = 'G'
+     AND (e.MemberIdx = MemberIdx OR e.MemberIdx IN (SELECT a.AgencyMemberIdx FROM TB_Member_Agency a
+                                                      WHERE a.CompanyKey = CompanyKey AND a.MemberIdx = MemberIdx))
      AND e.DoDate >= IFNULL(StartDate, '1900-01-01') AND e.DoDate <= IFNULL(EndDate, '2999-12-31')
      AND (IFNULL(EstimateStatus, '') = '' OR e.EstimateStatus = EstimateStatus)
      AND (IFNULL(Keyword, '') = '' OR e.EstimateTitle LIKE CONCAT('%', Keyword, '%') OR e.EtcMemo LIKE CONCAT('%', Keyword, '%'))

@@ -279,6 +279,31 @@ Public Class OrderTests
     End Sub
 
     <Fact>
+    Public Sub OrderForAPartnerIsListedReopenedAndDeleted()
+        Assert.True(LogIn())
+        Dim strTitle = "T7 partner " & Now.Ticks
+        Dim frm = OpenClassic()
+        Find(Of TextBox)(frm, "txtCompanyNickName").Text = "한빛"
+        Reply(DialogResult.OK, Function(f)
+                                   Find(Of Button)(f, "btnSelect").PerformClick()
+                                   Return True
+                               End Function)
+        ClickMini(Find(Of Control)(frm, "btnMember"))
+        AddClassicLine(frm, "햇양파", "4")
+        Find(Of TextBox)(frm, "txtEstimateTitle").Text = strTitle
+        Find(Of Button)(frm, "btnParentSave").PerformClick()
+
+        ' Saved under the partner, the order stays in 발주등록's list, opens there with its line and is deleted.
+        SelectOrder(frm, strTitle)
+        Assert.Equal(1, Find(Of ListView)(frm, "lvList").SelectedItems.Count)
+        Assert.Equal(1, Find(Of ucGoodsList)(frm, "UcGoodsList1").fnGetDGV.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+        Reply(DialogResult.Yes)
+        Find(Of Button)(frm, "btnParentDelete").PerformClick()
+        Assert.Equal(0, StandInDb.Query("SELECT 1 FROM TB_Estimate WHERE MemberIdx = 701 AND EstimateTitle = '" & strTitle & "'").Rows.Count)
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub GoodsQuickSearchFindsGoodsAndShowsThePictureRegisteredForThem()
         Assert.True(LogIn())
         Dim strPicture = IO.Path.Combine(IO.Path.GetTempPath, "goods-picture.png")
