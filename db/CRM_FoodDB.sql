@@ -651,7 +651,7 @@ BEGIN
    ORDER BY c.ClaimIdx DESC LIMIT 1;
 END//
 
--- Adds (ClaimIdx 0) or changes a claim; an image slot holds the photo's file extension, '' for none.
+-- Adds (ClaimIdx 0) or changes a claim (0 when it is gone); an image slot holds the photo's file extension, '' for none.
 CREATE OR REPLACE PROCEDURE USP_Do_Claim_INSERT(IN CompanyKey VARCHAR(36), IN DateIdx INT, IN ClaimIdx INT, IN DoDate DATETIME,
   IN GoodsCount DECIMAL(18,4), IN GoodsPriceShow DECIMAL(18,2), IN GoodsPrice DECIMAL(18,2), IN GoodsTax DECIMAL(18,2),
   IN EtcMemo VARCHAR(2000), IN EtcMemoRe VARCHAR(2000), IN ObtainDateIdx INT, IN ObtainIdx INT, IN ObtainDetailIdx INT,
@@ -663,6 +663,8 @@ BEGIN
   IF nIdx = 0 THEN
     SELECT IFNULL(MAX(c.ClaimIdx), 0) + 1 INTO nIdx FROM TB_Claim c WHERE c.CompanyKey = CompanyKey AND c.DateIdx = nDate;
     INSERT INTO TB_Claim (CompanyKey, DateIdx, ClaimIdx) VALUES (CompanyKey, nDate, nIdx);
+  ELSEIF NOT EXISTS (SELECT 1 FROM TB_Claim c WHERE c.CompanyKey = CompanyKey AND c.DateIdx = nDate AND c.ClaimIdx = nIdx) THEN
+    SET nIdx = 0;
   END IF;
   UPDATE TB_Claim c SET c.DoDate = IFNULL(DoDate, NOW()), c.GoodsCount = IFNULL(GoodsCount, 0), c.GoodsPriceShow = IFNULL(GoodsPriceShow, 0),
          c.GoodsPrice = IFNULL(GoodsPrice, 0), c.GoodsTax = IFNULL(GoodsTax, 0), c.EtcMemo = IFNULL(EtcMemo, ''),
@@ -671,7 +673,7 @@ BEGIN
          c.GoodsIdx = IFNULL(GoodsIdx, 0), c.OrderTF = IFNULL(OrderTF, 1), c.Image1 = IFNULL(Image1, ''), c.Image2 = IFNULL(Image2, ''),
          c.Image3 = IFNULL(Image3, ''), c.EditDate = NOW()
    WHERE c.CompanyKey = CompanyKey AND c.DateIdx = nDate AND c.ClaimIdx = nIdx;
-  SELECT nIdx AS Idx, nDate AS DateIdx, '' AS ErrorMessage;
+  SELECT nIdx AS Idx, nDate AS DateIdx, IF(nIdx = 0, '삭제된 클레임입니다.', '') AS ErrorMessage;
 END//
 
 -- Deletes a claim not yet linked to an order or an output.

@@ -178,7 +178,7 @@ Public Class InboundTests
     End Sub
 
     <Fact>
-    Public Sub ClaimWithAPhotoIsUploadedShownAgainAndDeleted()
+    Public Sub ClaimWithAPhotoIsUploadedShownAgainDeletedAndNotSavedAfter()
         Dim strPhoto = IO.Path.Combine(strDir, "claim.png")
         Using bmp As New Bitmap(40, 30)
             Using g = Graphics.FromImage(bmp)
@@ -211,8 +211,13 @@ Public Class InboundTests
         Assert.Equal("포장 파손", Find(Of VistaBox)(frmAgain, "txtEtcMemo").Text)
         Assert.NotNull(Find(Of PictureBox)(frmAgain, "picPartImage1").Image)
         Assert.True(Find(Of Button)(frmAgain, "btnDelete").Visible)
-        Drive(Of Form)(Sub(f) f.DialogResult = DialogResult.Yes)
+        Dim lstSeen = Drive(Of Form)(Sub(f) f.DialogResult = DialogResult.Yes)
         Find(Of Button)(frmAgain, "btnDelete").PerformClick()
+        Assert.Equal(0, Query("SELECT 1 FROM CRM_FoodDB.TB_Claim WHERE ObtainDateIdx = 209912 AND ObtainDetailIdx = 1").Rows.Count)
+
+        ' 확인 on the form still open: the deleted claim is not saved again, and the form says so.
+        Find(Of Button)(frmAgain, "btnOK").PerformClick()
+        Assert.Contains(lstSeen, Function(s) s.Contains("삭제된 클레임입니다."))
         Assert.Equal(0, Query("SELECT 1 FROM CRM_FoodDB.TB_Claim WHERE ObtainDateIdx = 209912 AND ObtainDetailIdx = 1").Rows.Count)
     End Sub
 
