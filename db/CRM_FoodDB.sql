@@ -651,7 +651,7 @@ BEGIN
    ORDER BY c.ClaimIdx DESC LIMIT 1;
 END//
 
--- Adds (ClaimIdx 0) or changes a claim; an image slot holds the photo's file extension, '' for none.
+-- Adds (ClaimIdx 0) or changes a claim (0 when it is gone); an image slot holds the photo's file extension, '' for none.
 CREATE OR REPLACE PROCEDURE USP_Do_Claim_INSERT(IN CompanyKey VARCHAR(36), IN DateIdx INT, IN ClaimIdx INT, IN DoDate DATETIME,
   IN GoodsCount DECIMAL(18,4), IN GoodsPriceShow DECIMAL(18,2), IN GoodsPrice DECIMAL(18,2), IN GoodsTax DECIMAL(18,2),
   IN EtcMemo VARCHAR(2000), IN EtcMemoRe VARCHAR(2000), IN ObtainDateIdx INT, IN ObtainIdx INT, IN ObtainDetailIdx INT,
@@ -663,6 +663,8 @@ BEGIN
   IF nIdx = 0 THEN
     SELECT IFNULL(MAX(c.ClaimIdx), 0) + 1 INTO nIdx FROM TB_Claim c WHERE c.CompanyKey = CompanyKey AND c.DateIdx = nDate;
     INSERT INTO TB_Claim (CompanyKey, DateIdx, ClaimIdx) VALUES (CompanyKey, nDate, nIdx);
+  ELSEIF NOT EXISTS (SELECT 1 FROM TB_Claim c WHERE c.CompanyKey = CompanyKey AND c.DateIdx = nDate AND c.ClaimIdx = nIdx) THEN
+    SET nIdx = 0;
   END IF;
   UPDATE TB_Claim c SET c.DoDate = IFNULL(DoDate, NOW()), c.GoodsCount = IFNULL(GoodsCount, 0), c.GoodsPriceShow = IFNULL(GoodsPriceShow, 0),
          c.GoodsPrice = IFNULL(GoodsPrice, 0), c.GoodsTax = IFNULL(GoodsTax, 0), c.EtcMemo = IFNULL(EtcMemo, ''),
@@ -671,7 +673,7 @@ BEGIN
          c.GoodsIdx = IFNULL(GoodsIdx, 0), c.OrderTF = IFNULL(OrderTF, 1), c.Image1 = IFNULL(Image1, ''), c.Image2 = IFNULL(Image2, ''),
          c.Image3 = IFNULL(Image3, ''), c.EditDate = NOW()
    WHERE c.CompanyKey = CompanyKey AND c.DateIdx = nDate AND c.ClaimIdx = nIdx;
-  SELECT nIdx AS Idx, nDate AS DateIdx, '' AS ErrorMessage;
+  SELECT nIdx AS Idx, nDate AS DateIdx, IF(nIdx = 0, '삭제된 클레임입니다.', '') AS ErrorMessage;
 END//
 
 -- Deletes a claim not yet linked to an order or an output.
@@ -1922,10 +1924,11 @@ BEGIN
   END IF;
 END//
 
--- Deletes the site's own recipe and its lines unless a menu uses it; returns 1 or 0.
-CREATE OR REPLACE PROCEDURE USP_Do_Recipe_DELETE(IN CompanyKey VARCHAR(36), IN RecipeIdx INT)
+-- Deletes the site's own recipe and its lines unless a menu uses it; returns 1 or 0 (0 for another site's).
+CREATE OR REPLACE PROCEDURE USP_Do_Recipe_DELETE(IN CompanyKey VARCHAR(36), IN MemberIdx INT, IN RecipeIdx INT)
 BEGIN
-  IF EXISTS (SELECT 1 FROM TB_Do_Menu_Detail d WHERE d.RecipeIdx = RecipeIdx) THEN
+  IF EXISTS (SELECT 1 FROM TB_Do_Menu_Detail d WHERE d.RecipeIdx = RecipeIdx)
+     OR NOT EXISTS (SELECT 1 FROM TB_Do_Recipe r WHERE r.RecipeIdx = RecipeIdx AND r.CompanyKey = CompanyKey AND r.MemberIdx = MemberIdx) THEN
     SELECT 0 AS Idx;
   ELSE
     DELETE FROM TB_Do_Recipe_Detail WHERE TB_Do_Recipe_Detail.RecipeIdx = RecipeIdx AND TB_Do_Recipe_Detail.CompanyKey = CompanyKey;
@@ -2117,10 +2120,11 @@ ALTER TABLE TB_Estimate ADD COLUMN IF NOT EXISTS TotPrice DECIMAL(18,2) NOT NULL
 
 DELIMITER //
 
--- A recipe's ingredient lines with the matched goods and its price on TargetDate (GoodsPriceSum: per serving).
+-- A recipe's ingredient lines with the matched goods and its price on TargetDate (GoodsPriceSum: per serving);
+-- the line's key is RecipeDetailIdx2, as the meal plan names it (an order made from the lines gives them keys of its own).
 CREATE OR REPLACE PROCEDURE USP_Do_Recipe_Detail_SELECT(IN CompanyKey VARCHAR(36), IN RecipeIdx INT, IN TargetDate DATETIME)
 BEGIN
-  SELECT r.FoodDivIdx, IFNULL(f.FoodDivName, '') AS FoodDIvName, d.GoodsCountOne, d.GoodsCountOne AS GoodsCount, d.DetailIdx,
+  SELECT r.FoodDivIdx, IFNULL(f.FoodDivName, '') AS FoodDIvName, d.GoodsCountOne, d.GoodsCountOne AS GoodsCount, d.DetailIdx AS RecipeDetailIdx2,
          d.BidGoodsName, d.BidGoodsMemo, d.BidGoodsStd, d.Unit, d.GoodsIdx,
          IFNULL(g.GoodsName, '') AS GoodsName, IFNULL(g.GoodsStd, '') AS GoodsStd, IFNULL(g.UnitText, '') AS UnitText,
          IFNULL(g.PriceShow, 0) AS GoodsPriceShow, ROUND(d.GoodsCountOne * IFNULL(g.PriceShow, 0), 2) AS GoodsPriceSum,
@@ -2423,6 +2427,7 @@ BEGIN
 END//
 
 -- ---------------------------------------------------------------- orders (발주) and accepted orders (수주)
+-- The orders of the member and of its partners (발주처, TB_Member_Agency).
 CREATE OR REPLACE PROCEDURE USP_Do_Estimate_SELECT_For_Order(IN CompanyKey VARCHAR(36), IN MemberIdx INT, IN StartDate DATETIME,
   IN EndDate DATETIME, IN EstimateStatus VARCHAR(1), IN Keyword VARCHAR(200))
 BEGIN
@@ -2430,7 +2435,9 @@ BEGIN
          CASE e.EstimateStatus WHEN 'A' THEN '확인중' WHEN 'B' THEN '확인' WHEN 'C' THEN '완료' WHEN 'D' THEN '삭제요청' ELSE '' END AS EstimateStatusText,
          e.ModifyTF, e.ConfirmDate, CASE e.GroupDiv WHEN 'A' THEN '일반' WHEN 'B' THEN '양념' WHEN 'C' THEN '소모품' ELSE '' END AS GroupDivText
     FROM TB_Estimate e
-   WHERE e.CompanyKey = CompanyKey AND e.MemberIdx = MemberIdx AND e.DoDiv = 'G'
+   WHERE e.CompanyKey = CompanyKey AND e.DoDiv = 'G'
+     AND (e.MemberIdx = MemberIdx OR e.MemberIdx IN (SELECT a.AgencyMemberIdx FROM TB_Member_Agency a
+                                                      WHERE a.CompanyKey = CompanyKey AND a.MemberIdx = MemberIdx))
      AND e.DoDate >= IFNULL(StartDate, '1900-01-01') AND e.DoDate <= IFNULL(EndDate, '2999-12-31')
      AND (IFNULL(EstimateStatus, '') = '' OR e.EstimateStatus = EstimateStatus)
      AND (IFNULL(Keyword, '') = '' OR e.EstimateTitle LIKE CONCAT('%', Keyword, '%') OR e.EtcMemo LIKE CONCAT('%', Keyword, '%'))
