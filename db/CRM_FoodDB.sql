@@ -1416,7 +1416,8 @@ END//
 -- ---- attendance and pay sheet (frmAttendReg, the P&L labour tab, the wage closes)
 -- One row per staff member and day with a start record in [StartDate, EndDate), and one row (DateIdx 0, on
 -- StartDate) for each staff member without any, so every staff member shows. Pay per hour column is hours x
--- GoodsPriceShow; PriceRate1/2/5/6 are GoodsPrice x the month's AttRate (a 가사원's 3대보험 and 산재보험 rates
+-- GoodsPriceShow, the day's 시급, or the card's (DefaultPriceWeek) for a staff member with 시급자동계산 (AutoPrice,
+-- which the sheet locks); PriceRate1/2/5/6 are GoodsPrice x the month's AttRate (a 가사원's 3대보험 and 산재보험 rates
 -- are AttRate3 and AttRate4) in percent; PriceSum is GoodsPrice plus them.
 CREATE OR REPLACE PROCEDURE USP_PhoneBook_Attend_SELECT_FOR_Reg(IN CompanyKey VARCHAR(36), IN MemberIdx INT, IN StartDate DATETIME,
   IN EndDate DATETIME, IN Process VARCHAR(1), IN Keyword VARCHAR(100))
@@ -1429,7 +1430,7 @@ BEGIN
          x.GoodsPrice + ROUND(x.GoodsPrice * x.AttRate1 / 100) + ROUND(x.GoodsPrice * x.AttRate2 / 100)
            + ROUND(x.GoodsPrice * x.AttRate5 / 100) + ROUND(x.GoodsPrice * x.AttRate6 / 100) AS PriceSum
   FROM (
-    SELECT IFNULL(CAST(DATE_FORMAT(a.DoDate, '%Y%m%d') AS INT), 0) AS DateIdx, p.MemberName, p.PhoneBookIdx, DATE_FORMAT(IFNULL(a.DoDate, StartDate), '%Y-%m-%d') AS DoDate,
+    SELECT IFNULL(CAST(DATE_FORMAT(a.DoDate, '%Y%m%d') AS INT), 0) AS DateIdx, p.MemberName, p.PhoneBookIdx, IFNULL(a.DoDate, DATE(StartDate)) AS DoDate,
            IFNULL(a.PayDiv, p.PayDiv) AS PayDiv, IFNULL(a.AttendIdx, 0) AS AttendIdx, a.AttendDiv,
            CASE a.AttendDiv WHEN 'A' THEN '출근' WHEN 'C' THEN '주마감' WHEN 'D' THEN '결근' WHEN 'E' THEN '주휴' WHEN 'F' THEN '연차'
                             WHEN 'G' THEN '유급' WHEN 'H' THEN '무급' WHEN 'I' THEN '파견' WHEN 'J' THEN '휴무' WHEN 'K' THEN '반차' ELSE '' END AS AttendDivText,
@@ -1437,7 +1438,7 @@ BEGIN
            IFNULL(p.HealthLicEnd, '2099-12-31') AS HealthLicEnd, p.AutoPrice, IFNULL(a.TimeTerm, 0) AS TimeTerm, IFNULL(a.TimeBasic, 0) AS TimeBasic,
            IFNULL(a.TimeOT, 0) AS TimeOT, IFNULL(a.TimeEtc, 0) AS TimeEtc, IFNULL(a.TimeWeek, 0) AS TimeWeek, IFNULL(a.TimeNight, 0) AS TimeNight,
            IFNULL(a.PriceEtc, 0) AS PriceEtc, IFNULL(a.PriceCar, 0) AS PriceCar, IFNULL(a.GoodsPrice, 0) AS GoodsPrice,
-           IFNULL(a.GoodsPriceShow, p.DefaultPriceWeek) AS GoodsPriceShow, IFNULL(a.DefaultPrice, p.DefaultPrice) AS DefaultPriceOrg,
+           IF(p.AutoPrice, p.DefaultPriceWeek, IFNULL(a.GoodsPriceShow, p.DefaultPriceWeek)) AS GoodsPriceShow, IFNULL(a.DefaultPrice, p.DefaultPrice) AS DefaultPriceOrg,
            IF(p.Process = 'A', '사용', '중지') AS ProcessText, p.WorkHour, p.CompanyPayRate,
            IFNULL(IF(IFNULL(a.PayDiv, p.PayDiv) = 'D', c.AttRate3, c.AttRate1), 0) AS AttRate1,
            IFNULL(IF(IFNULL(a.PayDiv, p.PayDiv) = 'D', c.AttRate4, c.AttRate2), 0) AS AttRate2,

@@ -127,6 +127,52 @@ Public Class AttendanceTests
     End Sub
 
     <Fact>
+    Public Sub HourlyRateSavedOnTheCardGivesThePayOfSavedDays()
+        Dim frm = SheetWithNewStaff("시급", #2026-12-14#, #2026-12-14#, 0)
+        Dim dgv = Find(Of DataGridView)(frm, "dgvList")
+        Edit(frm, RowOf(dgv, "2026-12-14"), "StartTime", "9")
+        Edit(frm, RowOf(dgv, "2026-12-14"), "EndTime", "18")
+        Find(Of Button)(frm, "btnParentSave").PerformClick()
+
+        ' 시급자동계산 (the card's default) locks the sheet's 시급: it follows the card's.
+        dgv.CurrentCell = RowOf(dgv, "2026-12-14").Cells("MemberName")
+        Answer(DialogResult.OK, Sub(f)
+                                    Find(Of RadioButton)(f, "rdoPayDiv_B").Checked = True
+                                    Find(Of VistaBox)(f, "txtDefaultPriceWeek").fnSetMoneyValue = 10000
+                                    Find(Of Button)(f, "btnOK").PerformClick()
+                                End Sub)
+        Find(Of Button)(frm, "btnMemberModify").PerformClick()
+        Assert.Equal("10,000", RowOf(dgv, "2026-12-14").Cells("GoodsPriceShow").Value)
+        Assert.Equal("80,000", RowOf(dgv, "2026-12-14").Cells("GoodsPrice").Value)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub LabourTabOfTheProfitAndLossListsTheStaffWithTheirDayAndPay()
+        Dim frm = SheetWithNewStaff("노무", #2026-10-05#, #2026-10-05#, 10000)
+        Dim strName = Find(Of VistaBox)(frm, "txtKeyword").Text
+        Dim dgv = Find(Of DataGridView)(frm, "dgvList")
+        Edit(frm, RowOf(dgv, "2026-10-05"), "StartTime", "9")
+        Edit(frm, RowOf(dgv, "2026-10-05"), "EndTime", "18")
+        Find(Of Button)(frm, "btnParentSave").PerformClick()
+        frm.Close()
+
+        Dim frmPL As New frmReportsList
+        frmPL.Show()
+        Dim dtp = Find(Of PriviNixDateTermPicker)(frmPL, "dtpSearchDoDate")
+        dtp.fnSetStartDate = #2026-10-01#
+        dtp.fnSetEndDate = #2026-10-31#
+        Find(Of VistaBox)(frmPL, "txtKeyword").Text = strName
+        Find(Of Button)(frmPL, "btnParentRefresh").PerformClick()
+        Find(Of TabControl)(frmPL, "TabControl1").SelectedTab = Find(Of TabPage)(frmPL, "tpAttend")
+        Dim dgvList = Find(Of DataGridView)(frmPL, "dgvList")
+        dgvList.CurrentCell = dgvList.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("chADoDate").Value) = "2026-10-05").Cells("chADoDate")
+        Dim row = Find(Of DataGridView)(frmPL, "dgvAttend").Rows(0)
+        Assert.Equal({"2026-10-05", strName, "80,000"}, {row.Cells("attDoDate").Value, row.Cells("attMemberName").Value, row.Cells("attGoodsPrice").Value})
+        frmPL.Close()
+    End Sub
+
+    <Fact>
     Public Sub MonthlyWageCloseBooksTheRestOfTheSalaryOnTheLastDay()
         Dim frm = SheetWithNewStaff("월급", #2026-09-01#, #2026-09-30#, 10000, 2000000)
         Dim dgv = Find(Of DataGridView)(frm, "dgvList")
