@@ -1313,7 +1313,7 @@ END//
 CREATE OR REPLACE PROCEDURE USP_Do_Menu_SellClose_SELECT_FOR_ReportClose2(IN CompanyKey VARCHAR(36), IN MemberIdx INT, IN StartDate DATETIME,
   IN EndDate DATETIME, IN Keyword VARCHAR(100))
 BEGIN
-  SELECT c.DoDate, c.RegDate, o.TotPrice AS GoodsPriceOut, o.TotTax AS GoodsTaxOut, IFNULL(x.SendTF, 0) AS SendTF,
+  SELECT c.DoDate, c.RegDate, c.GoodsPrice AS GoodsPriceOut, c.GoodsTax AS GoodsTaxOut, IFNULL(x.SendTF, 0) AS SendTF,
          m.CompanyNickName, IFNULL(t.TimeDivName, '') AS TimeDIvName, c.TargetName, c.GoodsCount,
          IF(c.GoodsCount = 0, 0, ROUND(c.GoodsPrice / c.GoodsCount, 2)) AS GoodsPriceShow, o.EtcMemo, '' AS DetailMemo, o.MemberIdx,
          c.TimeDivIdx, o.StoreIdx, c.OutputDateIdx, c.OutputIdx, c.OutputDetailIdx, c.TaxDateIdx, c.TaxIdx

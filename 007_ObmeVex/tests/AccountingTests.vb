@@ -36,10 +36,10 @@ Public Class AccountingTests
     End Function
 
     ''' <summary>Enters 100 meals at 3,300 (tax included) on the day and saves; returns the saved row.</summary>
-    Private Shared Function Sell(frm As frmPayment, strDate As String) As DataGridViewRow
+    Private Shared Function Sell(frm As frmPayment, strDate As String, Optional strTarget As String = "학생") As DataGridViewRow
         Dim dgv = Find(Of DataGridView)(frm, "dgvList")
         Dim row = RowOf(dgv, strDate, False)
-        row.Cells("TargetName").Value = "학생"
+        row.Cells("TargetName").Value = strTarget
         Edit(frm, row, "GoodsCount", "100")
         Edit(frm, row, "GoodsPriceShow", "3300")
         For Each r As DataGridViewRow In dgv.Rows
@@ -99,8 +99,9 @@ Public Class AccountingTests
         Assert.True(LogIn())
         Dim frmSales = OpenSales()
         Assert.NotNull(Sell(frmSales, "2026-04-08"))
+        Assert.NotNull(Sell(frmSales, "2026-04-09", "교직원"))
 
-        Dim frm As New frmReportsCloseReg(#2026-04-08#, #2026-04-08#)
+        Dim frm As New frmReportsCloseReg(#2026-04-08#, #2026-04-09#)
         frm.Show()
         Find(Of DateTimePicker)(frm, "dtpDoDate").Value = #2026-04-08#
         For Each r As DataGridViewRow In Find(Of DataGridView)(frm, "dgvList").Rows
@@ -117,10 +118,11 @@ Public Class AccountingTests
         Assert.Equal("330,000", rowDay.Cells("chAPriceSell").Value)
         Dim dgvClose = Find(Of DataGridView)(frmPL, "dgvClose")
         Dim lstClose = dgvClose.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow AndAlso r.Cells("FDoDate").Value IsNot Nothing AndAlso CStr(r.Cells("FDoDate").Value).StartsWith("2026-04-08")).ToList
-        Assert.NotEmpty(lstClose)
-        ' The closing's supply amount, tax and total add up to the day's sales.
-        Dim Amount = Function(strColumn As String) CDec(lstClose(0).Cells(strColumn).Value)
-        Assert.Equal({300000D, 30000D, 330000D}, {Amount("FGoodsTaxNonOut"), Amount("FGoodsTaxOut"), Amount("FGoodsPriceOut")})
+        Assert.Equal(2, lstClose.Count)
+        ' Each line of the closing shows its own sale's supply amount, tax and total.
+        For Each r In lstClose
+            Assert.Equal({300000D, 30000D, 330000D}, {CDec(r.Cells("FGoodsTaxNonOut").Value), CDec(r.Cells("FGoodsTaxOut").Value), CDec(r.Cells("FGoodsPriceOut").Value)})
+        Next
         For Each r As DataGridViewRow In dgvClose.Rows
             r.Cells("FSelectTF").Value = lstClose.Contains(r)
         Next
@@ -138,6 +140,7 @@ Public Class AccountingTests
 
         Find(Of Button)(frmSales, "btnParentRefresh").PerformClick()
         DeleteSale(frmSales, "2026-04-08")
+        DeleteSale(frmSales, "2026-04-09")
         frmSales.Close()
     End Sub
 
