@@ -1315,9 +1315,10 @@ CREATE OR REPLACE PROCEDURE USP_Do_Menu_SellClose_SELECT_FOR_ReportClose2(IN Com
 BEGIN
   SELECT c.DoDate, c.RegDate, c.GoodsPrice AS GoodsPriceOut, c.GoodsTax AS GoodsTaxOut, IFNULL(x.SendTF, 0) AS SendTF,
          m.CompanyNickName, IFNULL(t.TimeDivName, '') AS TimeDIvName, c.TargetName, c.GoodsCount,
-         IF(c.GoodsCount = 0, 0, ROUND(c.GoodsPrice / c.GoodsCount, 2)) AS GoodsPriceShow, o.EtcMemo, '' AS DetailMemo, o.MemberIdx,
+         d.GoodsPriceShow, o.EtcMemo, '' AS DetailMemo, o.MemberIdx,
          c.TimeDivIdx, o.StoreIdx, c.OutputDateIdx, c.OutputIdx, c.OutputDetailIdx, c.TaxDateIdx, c.TaxIdx
     FROM TB_Do_Menu_SellClose c JOIN TB_Do_Output o ON o.OutputIdx = c.OutputIdx
+    LEFT JOIN TB_Do_Output_Detail d ON d.DetailIdx = c.OutputDetailIdx
     JOIN TB_Member m ON m.MemberIdx = o.MemberIdx
     LEFT JOIN TB_Do_Recipe_TimeDiv t ON t.TimeDivIdx = c.TimeDivIdx
     LEFT JOIN TB_Tax x ON x.TaxIdx = c.TaxIdx

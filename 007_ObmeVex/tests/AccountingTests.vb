@@ -99,6 +99,7 @@ Public Class AccountingTests
         Assert.True(LogIn())
         Dim frmSales = OpenSales()
         Assert.NotNull(Sell(frmSales, "2026-04-08"))
+        Find(Of RadioButton)(frmSales, "rdoTax_B").Checked = True
         Assert.NotNull(Sell(frmSales, "2026-04-09", "교직원"))
 
         Dim frm As New frmReportsCloseReg(#2026-04-08#, #2026-04-09#)
@@ -118,11 +119,9 @@ Public Class AccountingTests
         Assert.Equal("330,000", rowDay.Cells("chAPriceSell").Value)
         Dim dgvClose = Find(Of DataGridView)(frmPL, "dgvClose")
         Dim lstClose = dgvClose.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow AndAlso r.Cells("FDoDate").Value IsNot Nothing AndAlso CStr(r.Cells("FDoDate").Value).StartsWith("2026-04-08")).ToList
-        Assert.Equal(2, lstClose.Count)
-        ' Each line of the closing shows its own sale's supply amount, tax and total.
-        For Each r In lstClose
-            Assert.Equal({300000D, 30000D, 330000D}, {CDec(r.Cells("FGoodsTaxNonOut").Value), CDec(r.Cells("FGoodsTaxOut").Value), CDec(r.Cells("FGoodsPriceOut").Value)})
-        Next
+        ' Each line of the closing shows its own sale: supply amount, tax, total and the price entered (교직원's with the tax on top).
+        Assert.Equal({"330000 33000 363000 3300", "300000 30000 330000 3300"},
+                     lstClose.Select(Function(r) String.Join(" ", {"FGoodsTaxNonOut", "FGoodsTaxOut", "FGoodsPriceOut", "FGoodsPriceShow"}.Select(Function(c) CDec(r.Cells(c).Value)))))
         For Each r As DataGridViewRow In dgvClose.Rows
             r.Cells("FSelectTF").Value = lstClose.Contains(r)
         Next
