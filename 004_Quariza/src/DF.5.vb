@@ -441,7 +441,13 @@ Partial Public Class DF
     ''' </summary>
     ''' <remarks></remarks>
     Public Shared Sub fnShowMsgHiddenMsg()
-        MessageBox.Hide()
+        ' Called from another thread (an error report from a background worker), the box is hidden on its own
+        ' thread: Mono's X11 driver waits for ever when a window is hidden from a thread other than its own.
+        If MessageBox.InvokeRequired Then
+            MessageBox.BeginInvoke(New MethodInvoker(AddressOf MessageBox.Hide))
+        Else
+            MessageBox.Hide()
+        End If
     End Sub
 #End Region
 

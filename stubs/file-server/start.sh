@@ -9,6 +9,11 @@ ftp_port="${FTP_PORT:-14321}"
 http_port="${HTTP_PORT:-14380}"
 root="${FILE_ROOT:-${TMPDIR:-/tmp}/file-server}"
 mkdir -p "$root/service/weldero/msg" "$root/service/weldero/goods" "$root/service/weldero/claim"
+# The picture stubs/seed.sql gives goods 701 (Image1 'png'), where the goods picture upload puts it.
+goods="$root/service/weldero/goods/0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01/1"
+mkdir -p "$goods"
+[ -f "$goods/Goods_701_1.png" ] || base64 -d > "$goods/Goods_701_1.png" \
+  <<< 'iVBORw0KGgoAAAANSUhEUgAAAAgAAAAICAIAAABLbSncAAAAEUlEQVR42mN4ESWHFTEMLQkAlUZYAXNANAgAAAAASUVORK5CYII='
 
 up() { (exec 3<>"/dev/tcp/127.0.0.1/$1") 2>/dev/null; }
 
