@@ -48,8 +48,9 @@ Public Class DialogGuard
                         SyncLock lstUnanswered
                             lstUnanswered.Add(Describe(frm))
                         End SyncLock
-                        ' Closed on its own thread; should that message never be taken, directly on the next round.
-                        If Now - dicOpened(frm) > TimeSpan.FromSeconds(40) Then frm.DialogResult = DialogResult.Cancel Else frm.BeginInvoke(Sub() frm.DialogResult = DialogResult.Cancel)
+                        ' Closed on its own thread (Mono's X11 driver hangs on a window closed from another one).
+                        frm.BeginInvoke(Sub() frm.DialogResult = DialogResult.Cancel)
+                        dicOpened(frm) = Now
                     End If
                 Next
             Catch ex As InvalidOperationException
