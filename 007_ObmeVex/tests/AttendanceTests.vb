@@ -50,6 +50,14 @@ Public Class AttendanceTests
             New Object() {row.DataGridView, New DataGridViewCellEventArgs(row.Cells(strColumn).ColumnIndex, row.Index)})
     End Sub
 
+    ''' <summary>The day worked 9 to 18 on the sheet and saved.</summary>
+    Private Shared Sub SaveDayNineToSix(frm As frmAttendReg, strDate As String)
+        Dim dgv = Find(Of DataGridView)(frm, "dgvList")
+        Edit(frm, RowOf(dgv, strDate), "StartTime", "9")
+        Edit(frm, RowOf(dgv, strDate), "EndTime", "18")
+        Find(Of Button)(frm, "btnParentSave").PerformClick()
+    End Sub
+
     Private Shared Function RowOf(dgv As DataGridView, strDate As String) As DataGridViewRow
         Return dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("DoDate").Value) = strDate AndAlso IsNumeric(r.Cells("PhoneBookIdx").Value))
     End Function
@@ -130,9 +138,7 @@ Public Class AttendanceTests
     Public Sub HourlyRateSavedOnTheCardGivesThePayOfSavedDays()
         Dim frm = SheetWithNewStaff("시급", #2026-12-14#, #2026-12-14#, 0)
         Dim dgv = Find(Of DataGridView)(frm, "dgvList")
-        Edit(frm, RowOf(dgv, "2026-12-14"), "StartTime", "9")
-        Edit(frm, RowOf(dgv, "2026-12-14"), "EndTime", "18")
-        Find(Of Button)(frm, "btnParentSave").PerformClick()
+        SaveDayNineToSix(frm, "2026-12-14")
 
         ' 시급자동계산 (the card's default) locks the sheet's 시급: it follows the card's.
         dgv.CurrentCell = RowOf(dgv, "2026-12-14").Cells("MemberName")
@@ -151,10 +157,7 @@ Public Class AttendanceTests
     Public Sub LabourTabOfTheProfitAndLossListsTheStaffWithTheirDayAndPay()
         Dim frm = SheetWithNewStaff("노무", #2026-10-05#, #2026-10-05#, 10000)
         Dim strName = Find(Of VistaBox)(frm, "txtKeyword").Text
-        Dim dgv = Find(Of DataGridView)(frm, "dgvList")
-        Edit(frm, RowOf(dgv, "2026-10-05"), "StartTime", "9")
-        Edit(frm, RowOf(dgv, "2026-10-05"), "EndTime", "18")
-        Find(Of Button)(frm, "btnParentSave").PerformClick()
+        SaveDayNineToSix(frm, "2026-10-05")
         frm.Close()
 
         Dim frmPL As New frmReportsList
@@ -176,9 +179,7 @@ Public Class AttendanceTests
     Public Sub MonthlyWageCloseBooksTheRestOfTheSalaryOnTheLastDay()
         Dim frm = SheetWithNewStaff("월급", #2026-09-01#, #2026-09-30#, 10000, 2000000)
         Dim dgv = Find(Of DataGridView)(frm, "dgvList")
-        Edit(frm, RowOf(dgv, "2026-09-01"), "StartTime", "9")
-        Edit(frm, RowOf(dgv, "2026-09-01"), "EndTime", "18")
-        Find(Of Button)(frm, "btnParentSave").PerformClick()
+        SaveDayNineToSix(frm, "2026-09-01")
 
         Dim frmPL As New frmReportsList
         frmPL.Show()

@@ -185,8 +185,7 @@ Public Class MenuTests
                                    If intGeneration <> DialogGuard.Generation Then timer.Stop() : Return
                                    For Each frm As Form In Application.OpenForms
                                        If frm.Modal AndAlso frm.Visible AndAlso Not frm.IsDisposed AndAlso frm IsNot frmLast Then
-                                           Dim fldText = frm.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                           lstSeen.Add(frm.Text & ": " & If(fldText?.GetValue(frm), String.Join(" ", frm.Controls.Cast(Of Control).Select(Function(c) c.Text))))
+                                           lstSeen.Add(DialogGuard.Describe(frm))
                                            frmLast = frm
                                            steps(intStep).Item2?.Invoke(frm)
                                            frm.DialogResult = steps(intStep).Item1

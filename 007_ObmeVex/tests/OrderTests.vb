@@ -107,6 +107,16 @@ Public Class OrderTests
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(btn, New Object() {EventArgs.Empty})
     End Sub
 
+    ''' <summary>발주처: the partner search from 발주등록 for "한빛", the seeded partner picked.</summary>
+    Private Shared Sub PickPartner(frm As frmEstimateReg)
+        Find(Of TextBox)(frm, "txtCompanyNickName").Text = "한빛"
+        Reply(DialogResult.OK, Function(f)
+                                   Find(Of Button)(f, "btnSelect").PerformClick()
+                                   Return True
+                               End Function)
+        ClickMini(Find(Of Control)(frm, "btnMember"))
+    End Sub
+
     ''' <summary>The member's orders of this month as 발주등록 lists them (title, status).</summary>
     Private Shared Function Orders(strTitle As String) As DataRow()
         Dim dt = DF.fnGetExecProcSELECT(False, VARS_DBCONNECT.ConnectionStringFood, "OrderTests", "USP_Do_Estimate_SELECT_For_Order", New SqlClient.SqlParameter() {
@@ -252,12 +262,7 @@ Public Class OrderTests
         Assert.True(LogIn())
         ' 발주처: the partner search from 발주등록 finds the seeded partner and hands it back.
         Dim frm = OpenClassic()
-        Find(Of TextBox)(frm, "txtCompanyNickName").Text = "한빛"
-        Reply(DialogResult.OK, Function(f)
-                                   Find(Of Button)(f, "btnSelect").PerformClick()
-                                   Return True
-                               End Function)
-        ClickMini(Find(Of Control)(frm, "btnMember"))
+        PickPartner(frm)
         Assert.Equal("한빛식자재", Find(Of TextBox)(frm, "txtCompanyNickName").Text)
         Reply(DialogResult.No)
         frm.Close()
@@ -289,12 +294,7 @@ Public Class OrderTests
         Assert.True(LogIn())
         Dim strTitle = "T7 partner " & Now.Ticks
         Dim frm = OpenClassic()
-        Find(Of TextBox)(frm, "txtCompanyNickName").Text = "한빛"
-        Reply(DialogResult.OK, Function(f)
-                                   Find(Of Button)(f, "btnSelect").PerformClick()
-                                   Return True
-                               End Function)
-        ClickMini(Find(Of Control)(frm, "btnMember"))
+        PickPartner(frm)
         AddClassicLine(frm, "햇양파", "4")
         Find(Of TextBox)(frm, "txtEstimateTitle").Text = strTitle
         Find(Of Button)(frm, "btnParentSave").PerformClick()
