@@ -969,11 +969,29 @@ namespace WellaRio
         }
         
         /// <summary>
-        /// This only suppresses finalization. Advised sinks and the connection point are detached
-        /// and released only through the remove_ methods.
+        /// Detaches every advised sink, releases the connection point and suppresses finalization.
         /// </summary>
         public void Dispose()
         {
+            bool tmp = false;
+            try {
+                System.Threading.Monitor.Enter(this, ref tmp);
+                if ((this.m_ConnectionPoint != null)) {
+                    if ((this.m_aEventSinkHelpers != null)) {
+                        foreach (_DLGUBaseOpenApiEvents_SinkHelper tmp2 in this.m_aEventSinkHelpers) {
+                            this.m_ConnectionPoint.Unadvise(tmp2.m_dwCookie);
+                        }
+                    }
+                    System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                    this.m_ConnectionPoint = null;
+                    this.m_aEventSinkHelpers = null;
+                }
+            }
+            finally {
+                if (tmp) {
+                    System.Threading.Monitor.Exit(this);
+                }
+            }
             GC.SuppressFinalize(this);
         }
     }
