@@ -3,7 +3,7 @@
 CREATE DATABASE IF NOT EXISTS CO_CALROFEN CHARACTER SET utf8mb4 COLLATE utf8mb4_general_ci;
 USE CO_CALROFEN;
 
--- ================================================================ vendor notices (Quariza: issue 15)
+-- ================================================================ vendor notices (Quariza)
 -- The vendor's announcements per program (frmZalsanixNotice, DF.fnShowUpdateMemo); NoticeTF = pinned.
 USE CO_CALROFEN;
 CREATE TABLE IF NOT EXISTS CS_NOTICE (

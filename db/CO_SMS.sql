@@ -3,7 +3,7 @@
 CREATE DATABASE IF NOT EXISTS CO_SMS CHARACTER SET utf8mb4 COLLATE utf8mb4_general_ci;
 USE CO_SMS;
 
--- ================================================================ SMS queue and messenger queue (Quariza: issue 15)
+-- ================================================================ SMS queue and messenger queue (Quariza)
 -- The vendor's own messages (codes, notices: DF_SMS.fnSmsSend_Admin) and messenger (alimtalk) messages
 -- (frmPayGateMobile), each a queue row for the gateway that delivers them.
 USE CO_SMS;

@@ -3,7 +3,7 @@
 CREATE DATABASE IF NOT EXISTS CO_SMS_FAX CHARACTER SET utf8mb4 COLLATE utf8mb4_general_ci;
 USE CO_SMS_FAX;
 
--- ================================================================ fax resend (Quariza: issue 15)
+-- ================================================================ fax resend (Quariza)
 -- Fax batches a company sent (one row per batch: its document, page count and price) and the companies that
 -- subscribed to the fax service with their price per page. The balance is the company's prepaid balance in
 -- PJ_PublicServiceDB.TB_Company_Service (the same top-up as SMS).
