@@ -1,6 +1,6 @@
 ' Stand-in for Microsoft.Office.Interop.Excel, Excel's COM interop, which cannot be had here (no
-' Excel, no COM). It holds only the types and members that Quariza (DF.8, DF.9, DF.10) and ObmeVex
-' (frmDoOutputCart.5) call, under Excel's names, and does the work on the workbook files themselves
+' Excel, no COM). It holds only the types and members that Quariza's DF (workbook imports and exports) and
+' ObmeVex's frmDoOutputCart call, under Excel's names, and does the work on the workbook files themselves
 ' (.xlsx and .xls) through the NPOI package. Rows and columns count from 1, as in Excel.
 Imports System.Globalization
 Imports System.IO
