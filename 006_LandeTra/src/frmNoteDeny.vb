@@ -6,11 +6,10 @@ Public Class frmNoteDeny
     ''' <summary>
     ''' The list is filled once on load; sbViewModify reloads it after each change.
     ''' </summary>
-    Private Sub frmCfgFavorLocationReg_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmNoteDeny_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         fnUpdateList(lvList)
     End Sub
     Private Sub fnUpdateList(ByVal lvListItem As VistaList)
-        Dim intCurIndex As Integer = -1
         Try
             Me.Cursor = Cursors.WaitCursor
             ' This database name is written here directly, not taken from VAR_MAIN_DB. The three
@@ -56,7 +55,7 @@ Public Class frmNoteDeny
     Private Sub btnViewModify_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnViewModify.Click
         sbViewModify()
     End Sub
-    Private Sub lvLocation_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvList.DoubleClick
+    Private Sub lvList_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvList.DoubleClick
         sbViewModify()
     End Sub
     Private Sub sbViewModify()

@@ -220,8 +220,7 @@ Public Class frmNoteMsgView
                 ' An existing cached file is used as is and is not downloaded again.
                 If File.Exists(".\Image\" & strKey & "." & strFileType) Then
                     Dim fs As FileStream = New System.IO.FileStream(".\Image\" & strKey & "." & strFileType, FileMode.Open, FileAccess.Read)
-                    Dim im As System.Drawing.Image = System.Drawing.Image.FromStream(fs)
-                    Image = im
+                    Image = System.Drawing.Image.FromStream(fs)
                     fs.Close()
                 Else
                     ' The folder must exist before the download writes into it.
@@ -230,8 +229,7 @@ Public Class frmNoteMsgView
                     DF_WEB_DOWNLOADER.fnDownLoad(".\Image\" & strKey & "." & strFileType, strFileName)
 
                     Dim fs As FileStream = New System.IO.FileStream(".\Image\" & strKey & "." & strFileType, FileMode.Open, FileAccess.Read)
-                    Dim im As System.Drawing.Image = System.Drawing.Image.FromStream(fs)
-                    Image = im
+                    Image = System.Drawing.Image.FromStream(fs)
                     fs.Close()
                 End If
             Catch ex As Exception

@@ -212,7 +212,7 @@ Public Class frmNoteUser
     End Function
 
 
-    Private Sub frmFavorSchoolSearch_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmNoteUser_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.Control = True Then
             Select Case e.KeyCode
                 Case Keys.A
