@@ -22,7 +22,7 @@ Public Class WebDownloader
             intFileSize = 0
             'Stream에서 파일로 바이트를 쓰기및 프로그레스 바를 제어하기 위해 루프를 만듭니다.
             Do
-                intReadByte = Stream.Read(byteBuf, 0, BUFFERSIZE)         'Stream변수명.Read(버퍼, 시작위치, 크기)를 입력합니다.
+                intReadByte = Stream.Read(byteBuf, OFFSET, BUFFERSIZE)         'Stream변수명.Read(버퍼, 시작위치, 크기)를 입력합니다.
                 FileStream.Write(byteBuf, 0, intReadByte)                   'intReadByte = Stream변수명.Read(byteBuf, OFFSET, BUFFERSIZE) 가 실행되면 byteBuf에 BUFFERSIZE(파일사이즈)만큼의 데이터가 입력되고 intReadByte에 읽혀진 Byte수가 입력됩니다.
                 intFileSize += CInt(intReadByte / 1024)
                 intAllFileSize += CInt(intReadByte / 1024)
