@@ -106,9 +106,9 @@ Public Class frmAutoUpdater
         Dim fi As New FileInfo(Application.StartupPath & "\" & dtrow.Item("Location").ToString & "\" & dtrow.Item("ObjectName").ToString)
         If RESTORE_MODE OrElse Not fi.Exists Then Return True
         If objectType = "exe" Or objectType = "dll" Then
-            Dim vsV As String = FileVersionInfo.GetVersionInfo(fi.FullName).FileVersion
-            If vsV Is Nothing Then vsV = "1.0"
-            Return objectVersion > vsV
+            Dim strFileVersion As String = FileVersionInfo.GetVersionInfo(fi.FullName).FileVersion
+            If strFileVersion Is Nothing Then strFileVersion = "1.0"
+            Return objectVersion > strFileVersion
         End If
         If Not IsDate(objectMakeDate) Then objectMakeDate = objectMakeDate.Replace("오후", "").Replace("오전", "").Replace("AM", "").Replace("PM", "")
         Return objectMakeDate > fi.LastWriteTime
