@@ -182,8 +182,8 @@ namespace WellaRio
         /// </summary>
         private void Init()
         {
-            System.Runtime.InteropServices.ComTypes.IConnectionPoint tmp = null;
-            System.Guid tmp2 = new System.Guid(new byte[] {
+            System.Runtime.InteropServices.ComTypes.IConnectionPoint connectionPoint = null;
+            System.Guid interfaceId = new System.Guid(new byte[] {
                         175,
                         149,
                         180,
@@ -203,8 +203,8 @@ namespace WellaRio
             // This signature turns failure HRESULTs into exceptions, so if the container has no
             // connection point for this interface the call throws. Both fields then stay null, and
             // the next add tries again.
-            this.m_ConnectionPointContainer.FindConnectionPoint(ref tmp2, out tmp);
-            this.m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(tmp));
+            this.m_ConnectionPointContainer.FindConnectionPoint(ref interfaceId, out connectionPoint);
+            this.m_ConnectionPoint = connectionPoint;
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
         
@@ -214,28 +214,28 @@ namespace WellaRio
         /// </summary>
         public void add_ReadyStateChange(_DLGUBaseOpenApiEvents_ReadyStateChangeEventHandler value)
         {
-            bool tmp = false;
+            bool lockTaken = false;
             try {
-                // With this overload tmp becomes true only once the lock is held, so the finally
-                // block exits only a lock that was actually taken.
-                System.Threading.Monitor.Enter(this, ref tmp);
+                // With this overload lockTaken becomes true only once the lock is held, so the
+                // finally block exits only a lock that was actually taken.
+                System.Threading.Monitor.Enter(this, ref lockTaken);
                 // This covers the first subscription and also the first one after the last handler
                 // was removed, which reconnects.
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
                 }
-                _DLGUBaseOpenApiEvents_SinkHelper tmp2 = new _DLGUBaseOpenApiEvents_SinkHelper();
-                int tmp3 = 0;
+                _DLGUBaseOpenApiEvents_SinkHelper sinkHelper = new _DLGUBaseOpenApiEvents_SinkHelper();
+                int cookie = 0;
                 // If Advise throws, the helper is never given a delegate or added to the list. The
                 // list therefore only ever holds helpers that were advised, each with the cookie
                 // it needs for Unadvise.
-                this.m_ConnectionPoint.Advise(tmp2, out tmp3);
-                tmp2.m_dwCookie = tmp3;
-                tmp2.m_ReadyStateChangeDelegate = value;
-                this.m_aEventSinkHelpers.Add(tmp2);
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_ReadyStateChangeDelegate = value;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally {
-                if (tmp) {
+                if (lockTaken) {
                     System.Threading.Monitor.Exit(this);
                 }
             }
@@ -248,30 +248,30 @@ namespace WellaRio
         /// </summary>
         public void remove_ReadyStateChange(_DLGUBaseOpenApiEvents_ReadyStateChangeEventHandler value)
         {
-            bool tmp = false;
+            bool lockTaken = false;
             try {
-                System.Threading.Monitor.Enter(this, ref tmp);
+                System.Threading.Monitor.Enter(this, ref lockTaken);
                 // The list is null before the first add and after the last removal; removing a
                 // handler then does nothing.
                 if ((this.m_aEventSinkHelpers != null)) {
                     // Count is read once. The loop breaks right after RemoveAt, so the shifted
                     // indices are never read against the stale count.
-                    int tmp2 = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers.Count;
                     int i = 0;
-                    if ((0 < tmp2)) {
+                    if ((0 < count)) {
                         do {
-                            _DLGUBaseOpenApiEvents_SinkHelper tmp3 = ((_DLGUBaseOpenApiEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
+                            _DLGUBaseOpenApiEvents_SinkHelper sinkHelper = ((_DLGUBaseOpenApiEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
                             // A helper for a different event has this field null and is skipped.
-                            if (((tmp3.m_ReadyStateChangeDelegate != null) 
-                                        && tmp3.m_ReadyStateChangeDelegate.Equals(value))) {
+                            if (((sinkHelper.m_ReadyStateChangeDelegate != null) 
+                                        && sinkHelper.m_ReadyStateChangeDelegate.Equals(value))) {
                                 this.m_aEventSinkHelpers.RemoveAt(i);
-                                this.m_ConnectionPoint.Unadvise(tmp3.m_dwCookie);
-                                // tmp2 is the count before removal, so a value of 1 means the list
+                                this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+                                // count was read before the removal, so a value of 1 means the list
                                 // is now empty. For example, with three sinks, removing one leaves
                                 // the connection point in place; removing the last one releases
                                 // it. Nulling both fields returns the provider to its starting
                                 // state, so the next add runs Init again.
-                                if ((tmp2 <= 1)) {
+                                if ((count <= 1)) {
                                     // Once ReleaseComObject has run, this runtime wrapper must not
                                     // be used again, which is why the field is cleared on the next
                                     // line.
@@ -283,12 +283,12 @@ namespace WellaRio
                             }
                             i = (i + 1);
                         }
-                        while ((i < tmp2));
+                        while ((i < count));
                     }
                 }
             }
             finally {
-                if (tmp) {
+                if (lockTaken) {
                     System.Threading.Monitor.Exit(this);
                 }
             }
@@ -299,21 +299,21 @@ namespace WellaRio
         /// </summary>
         public void add_SendRingEvent(_DLGUBaseOpenApiEvents_SendRingEventEventHandler value)
         {
-            bool tmp = false;
+            bool lockTaken = false;
             try {
-                System.Threading.Monitor.Enter(this, ref tmp);
+                System.Threading.Monitor.Enter(this, ref lockTaken);
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
                 }
-                _DLGUBaseOpenApiEvents_SinkHelper tmp2 = new _DLGUBaseOpenApiEvents_SinkHelper();
-                int tmp3 = 0;
-                this.m_ConnectionPoint.Advise(tmp2, out tmp3);
-                tmp2.m_dwCookie = tmp3;
-                tmp2.m_SendRingEventDelegate = value;
-                this.m_aEventSinkHelpers.Add(tmp2);
+                _DLGUBaseOpenApiEvents_SinkHelper sinkHelper = new _DLGUBaseOpenApiEvents_SinkHelper();
+                int cookie = 0;
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_SendRingEventDelegate = value;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally {
-                if (tmp) {
+                if (lockTaken) {
                     System.Threading.Monitor.Exit(this);
                 }
             }
@@ -324,20 +324,20 @@ namespace WellaRio
         /// </summary>
         public void remove_SendRingEvent(_DLGUBaseOpenApiEvents_SendRingEventEventHandler value)
         {
-            bool tmp = false;
+            bool lockTaken = false;
             try {
-                System.Threading.Monitor.Enter(this, ref tmp);
+                System.Threading.Monitor.Enter(this, ref lockTaken);
                 if ((this.m_aEventSinkHelpers != null)) {
-                    int tmp2 = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers.Count;
                     int i = 0;
-                    if ((0 < tmp2)) {
+                    if ((0 < count)) {
                         do {
-                            _DLGUBaseOpenApiEvents_SinkHelper tmp3 = ((_DLGUBaseOpenApiEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
-                            if (((tmp3.m_SendRingEventDelegate != null) 
-                                        && tmp3.m_SendRingEventDelegate.Equals(value))) {
+                            _DLGUBaseOpenApiEvents_SinkHelper sinkHelper = ((_DLGUBaseOpenApiEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
+                            if (((sinkHelper.m_SendRingEventDelegate != null) 
+                                        && sinkHelper.m_SendRingEventDelegate.Equals(value))) {
                                 this.m_aEventSinkHelpers.RemoveAt(i);
-                                this.m_ConnectionPoint.Unadvise(tmp3.m_dwCookie);
-                                if ((tmp2 <= 1)) {
+                                this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+                                if ((count <= 1)) {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                     this.m_ConnectionPoint = null;
                                     this.m_aEventSinkHelpers = null;
@@ -346,12 +346,12 @@ namespace WellaRio
                             }
                             i = (i + 1);
                         }
-                        while ((i < tmp2));
+                        while ((i < count));
                     }
                 }
             }
             finally {
-                if (tmp) {
+                if (lockTaken) {
                     System.Threading.Monitor.Exit(this);
                 }
             }
@@ -359,21 +359,21 @@ namespace WellaRio
         
         public void add_SendChannelListEvent(_DLGUBaseOpenApiEvents_SendChannelListEventEventHandler value)
         {
-            bool tmp = false;
+            bool lockTaken = false;
             try {
-                System.Threading.Monitor.Enter(this, ref tmp);
+                System.Threading.Monitor.Enter(this, ref lockTaken);
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
                 }
-                _DLGUBaseOpenApiEvents_SinkHelper tmp2 = new _DLGUBaseOpenApiEvents_SinkHelper();
-                int tmp3 = 0;
-                this.m_ConnectionPoint.Advise(tmp2, out tmp3);
-                tmp2.m_dwCookie = tmp3;
-                tmp2.m_SendChannelListEventDelegate = value;
-                this.m_aEventSinkHelpers.Add(tmp2);
+                _DLGUBaseOpenApiEvents_SinkHelper sinkHelper = new _DLGUBaseOpenApiEvents_SinkHelper();
+                int cookie = 0;
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_SendChannelListEventDelegate = value;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally {
-                if (tmp) {
+                if (lockTaken) {
                     System.Threading.Monitor.Exit(this);
                 }
             }
@@ -381,20 +381,20 @@ namespace WellaRio
         
         public void remove_SendChannelListEvent(_DLGUBaseOpenApiEvents_SendChannelListEventEventHandler value)
         {
-            bool tmp = false;
+            bool lockTaken = false;
             try {
-                System.Threading.Monitor.Enter(this, ref tmp);
+                System.Threading.Monitor.Enter(this, ref lockTaken);
                 if ((this.m_aEventSinkHelpers != null)) {
-                    int tmp2 = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers.Count;
                     int i = 0;
-                    if ((0 < tmp2)) {
+                    if ((0 < count)) {
                         do {
-                            _DLGUBaseOpenApiEvents_SinkHelper tmp3 = ((_DLGUBaseOpenApiEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
-                            if (((tmp3.m_SendChannelListEventDelegate != null) 
-                                        && tmp3.m_SendChannelListEventDelegate.Equals(value))) {
+                            _DLGUBaseOpenApiEvents_SinkHelper sinkHelper = ((_DLGUBaseOpenApiEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
+                            if (((sinkHelper.m_SendChannelListEventDelegate != null) 
+                                        && sinkHelper.m_SendChannelListEventDelegate.Equals(value))) {
                                 this.m_aEventSinkHelpers.RemoveAt(i);
-                                this.m_ConnectionPoint.Unadvise(tmp3.m_dwCookie);
-                                if ((tmp2 <= 1)) {
+                                this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+                                if ((count <= 1)) {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                     this.m_ConnectionPoint = null;
                                     this.m_aEventSinkHelpers = null;
@@ -403,12 +403,12 @@ namespace WellaRio
                             }
                             i = (i + 1);
                         }
-                        while ((i < tmp2));
+                        while ((i < count));
                     }
                 }
             }
             finally {
-                if (tmp) {
+                if (lockTaken) {
                     System.Threading.Monitor.Exit(this);
                 }
             }
@@ -416,21 +416,21 @@ namespace WellaRio
         
         public void add_SendChannelOutEvent(_DLGUBaseOpenApiEvents_SendChannelOutEventEventHandler value)
         {
-            bool tmp = false;
+            bool lockTaken = false;
             try {
-                System.Threading.Monitor.Enter(this, ref tmp);
+                System.Threading.Monitor.Enter(this, ref lockTaken);
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
                 }
-                _DLGUBaseOpenApiEvents_SinkHelper tmp2 = new _DLGUBaseOpenApiEvents_SinkHelper();
-                int tmp3 = 0;
-                this.m_ConnectionPoint.Advise(tmp2, out tmp3);
-                tmp2.m_dwCookie = tmp3;
-                tmp2.m_SendChannelOutEventDelegate = value;
-                this.m_aEventSinkHelpers.Add(tmp2);
+                _DLGUBaseOpenApiEvents_SinkHelper sinkHelper = new _DLGUBaseOpenApiEvents_SinkHelper();
+                int cookie = 0;
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_SendChannelOutEventDelegate = value;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally {
-                if (tmp) {
+                if (lockTaken) {
                     System.Threading.Monitor.Exit(this);
                 }
             }
@@ -438,20 +438,20 @@ namespace WellaRio
         
         public void remove_SendChannelOutEvent(_DLGUBaseOpenApiEvents_SendChannelOutEventEventHandler value)
         {
-            bool tmp = false;
+            bool lockTaken = false;
             try {
-                System.Threading.Monitor.Enter(this, ref tmp);
+                System.Threading.Monitor.Enter(this, ref lockTaken);
                 if ((this.m_aEventSinkHelpers != null)) {
-                    int tmp2 = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers.Count;
                     int i = 0;
-                    if ((0 < tmp2)) {
+                    if ((0 < count)) {
                         do {
-                            _DLGUBaseOpenApiEvents_SinkHelper tmp3 = ((_DLGUBaseOpenApiEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
-                            if (((tmp3.m_SendChannelOutEventDelegate != null) 
-                                        && tmp3.m_SendChannelOutEventDelegate.Equals(value))) {
+                            _DLGUBaseOpenApiEvents_SinkHelper sinkHelper = ((_DLGUBaseOpenApiEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
+                            if (((sinkHelper.m_SendChannelOutEventDelegate != null) 
+                                        && sinkHelper.m_SendChannelOutEventDelegate.Equals(value))) {
                                 this.m_aEventSinkHelpers.RemoveAt(i);
-                                this.m_ConnectionPoint.Unadvise(tmp3.m_dwCookie);
-                                if ((tmp2 <= 1)) {
+                                this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+                                if ((count <= 1)) {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                     this.m_ConnectionPoint = null;
                                     this.m_aEventSinkHelpers = null;
@@ -460,12 +460,12 @@ namespace WellaRio
                             }
                             i = (i + 1);
                         }
-                        while ((i < tmp2));
+                        while ((i < count));
                     }
                 }
             }
             finally {
-                if (tmp) {
+                if (lockTaken) {
                     System.Threading.Monitor.Exit(this);
                 }
             }
@@ -473,21 +473,21 @@ namespace WellaRio
         
         public void add_SendNetworkErrorEvent(_DLGUBaseOpenApiEvents_SendNetworkErrorEventEventHandler value)
         {
-            bool tmp = false;
+            bool lockTaken = false;
             try {
-                System.Threading.Monitor.Enter(this, ref tmp);
+                System.Threading.Monitor.Enter(this, ref lockTaken);
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
                 }
-                _DLGUBaseOpenApiEvents_SinkHelper tmp2 = new _DLGUBaseOpenApiEvents_SinkHelper();
-                int tmp3 = 0;
-                this.m_ConnectionPoint.Advise(tmp2, out tmp3);
-                tmp2.m_dwCookie = tmp3;
-                tmp2.m_SendNetworkErrorEventDelegate = value;
-                this.m_aEventSinkHelpers.Add(tmp2);
+                _DLGUBaseOpenApiEvents_SinkHelper sinkHelper = new _DLGUBaseOpenApiEvents_SinkHelper();
+                int cookie = 0;
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_SendNetworkErrorEventDelegate = value;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally {
-                if (tmp) {
+                if (lockTaken) {
                     System.Threading.Monitor.Exit(this);
                 }
             }
@@ -495,20 +495,20 @@ namespace WellaRio
         
         public void remove_SendNetworkErrorEvent(_DLGUBaseOpenApiEvents_SendNetworkErrorEventEventHandler value)
         {
-            bool tmp = false;
+            bool lockTaken = false;
             try {
-                System.Threading.Monitor.Enter(this, ref tmp);
+                System.Threading.Monitor.Enter(this, ref lockTaken);
                 if ((this.m_aEventSinkHelpers != null)) {
-                    int tmp2 = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers.Count;
                     int i = 0;
-                    if ((0 < tmp2)) {
+                    if ((0 < count)) {
                         do {
-                            _DLGUBaseOpenApiEvents_SinkHelper tmp3 = ((_DLGUBaseOpenApiEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
-                            if (((tmp3.m_SendNetworkErrorEventDelegate != null) 
-                                        && tmp3.m_SendNetworkErrorEventDelegate.Equals(value))) {
+                            _DLGUBaseOpenApiEvents_SinkHelper sinkHelper = ((_DLGUBaseOpenApiEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
+                            if (((sinkHelper.m_SendNetworkErrorEventDelegate != null) 
+                                        && sinkHelper.m_SendNetworkErrorEventDelegate.Equals(value))) {
                                 this.m_aEventSinkHelpers.RemoveAt(i);
-                                this.m_ConnectionPoint.Unadvise(tmp3.m_dwCookie);
-                                if ((tmp2 <= 1)) {
+                                this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+                                if ((count <= 1)) {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                     this.m_ConnectionPoint = null;
                                     this.m_aEventSinkHelpers = null;
@@ -517,12 +517,12 @@ namespace WellaRio
                             }
                             i = (i + 1);
                         }
-                        while ((i < tmp2));
+                        while ((i < count));
                     }
                 }
             }
             finally {
-                if (tmp) {
+                if (lockTaken) {
                     System.Threading.Monitor.Exit(this);
                 }
             }
@@ -530,21 +530,21 @@ namespace WellaRio
         
         public void add_SendLoginResultEvent(_DLGUBaseOpenApiEvents_SendLoginResultEventEventHandler value)
         {
-            bool tmp = false;
+            bool lockTaken = false;
             try {
-                System.Threading.Monitor.Enter(this, ref tmp);
+                System.Threading.Monitor.Enter(this, ref lockTaken);
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
                 }
-                _DLGUBaseOpenApiEvents_SinkHelper tmp2 = new _DLGUBaseOpenApiEvents_SinkHelper();
-                int tmp3 = 0;
-                this.m_ConnectionPoint.Advise(tmp2, out tmp3);
-                tmp2.m_dwCookie = tmp3;
-                tmp2.m_SendLoginResultEventDelegate = value;
-                this.m_aEventSinkHelpers.Add(tmp2);
+                _DLGUBaseOpenApiEvents_SinkHelper sinkHelper = new _DLGUBaseOpenApiEvents_SinkHelper();
+                int cookie = 0;
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_SendLoginResultEventDelegate = value;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally {
-                if (tmp) {
+                if (lockTaken) {
                     System.Threading.Monitor.Exit(this);
                 }
             }
@@ -552,20 +552,20 @@ namespace WellaRio
         
         public void remove_SendLoginResultEvent(_DLGUBaseOpenApiEvents_SendLoginResultEventEventHandler value)
         {
-            bool tmp = false;
+            bool lockTaken = false;
             try {
-                System.Threading.Monitor.Enter(this, ref tmp);
+                System.Threading.Monitor.Enter(this, ref lockTaken);
                 if ((this.m_aEventSinkHelpers != null)) {
-                    int tmp2 = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers.Count;
                     int i = 0;
-                    if ((0 < tmp2)) {
+                    if ((0 < count)) {
                         do {
-                            _DLGUBaseOpenApiEvents_SinkHelper tmp3 = ((_DLGUBaseOpenApiEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
-                            if (((tmp3.m_SendLoginResultEventDelegate != null) 
-                                        && tmp3.m_SendLoginResultEventDelegate.Equals(value))) {
+                            _DLGUBaseOpenApiEvents_SinkHelper sinkHelper = ((_DLGUBaseOpenApiEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
+                            if (((sinkHelper.m_SendLoginResultEventDelegate != null) 
+                                        && sinkHelper.m_SendLoginResultEventDelegate.Equals(value))) {
                                 this.m_aEventSinkHelpers.RemoveAt(i);
-                                this.m_ConnectionPoint.Unadvise(tmp3.m_dwCookie);
-                                if ((tmp2 <= 1)) {
+                                this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+                                if ((count <= 1)) {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                     this.m_ConnectionPoint = null;
                                     this.m_aEventSinkHelpers = null;
@@ -574,12 +574,12 @@ namespace WellaRio
                             }
                             i = (i + 1);
                         }
-                        while ((i < tmp2));
+                        while ((i < count));
                     }
                 }
             }
             finally {
-                if (tmp) {
+                if (lockTaken) {
                     System.Threading.Monitor.Exit(this);
                 }
             }
@@ -587,21 +587,21 @@ namespace WellaRio
         
         public void add_SendCommandResultEvent(_DLGUBaseOpenApiEvents_SendCommandResultEventEventHandler value)
         {
-            bool tmp = false;
+            bool lockTaken = false;
             try {
-                System.Threading.Monitor.Enter(this, ref tmp);
+                System.Threading.Monitor.Enter(this, ref lockTaken);
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
                 }
-                _DLGUBaseOpenApiEvents_SinkHelper tmp2 = new _DLGUBaseOpenApiEvents_SinkHelper();
-                int tmp3 = 0;
-                this.m_ConnectionPoint.Advise(tmp2, out tmp3);
-                tmp2.m_dwCookie = tmp3;
-                tmp2.m_SendCommandResultEventDelegate = value;
-                this.m_aEventSinkHelpers.Add(tmp2);
+                _DLGUBaseOpenApiEvents_SinkHelper sinkHelper = new _DLGUBaseOpenApiEvents_SinkHelper();
+                int cookie = 0;
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_SendCommandResultEventDelegate = value;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally {
-                if (tmp) {
+                if (lockTaken) {
                     System.Threading.Monitor.Exit(this);
                 }
             }
@@ -609,20 +609,20 @@ namespace WellaRio
         
         public void remove_SendCommandResultEvent(_DLGUBaseOpenApiEvents_SendCommandResultEventEventHandler value)
         {
-            bool tmp = false;
+            bool lockTaken = false;
             try {
-                System.Threading.Monitor.Enter(this, ref tmp);
+                System.Threading.Monitor.Enter(this, ref lockTaken);
                 if ((this.m_aEventSinkHelpers != null)) {
-                    int tmp2 = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers.Count;
                     int i = 0;
-                    if ((0 < tmp2)) {
+                    if ((0 < count)) {
                         do {
-                            _DLGUBaseOpenApiEvents_SinkHelper tmp3 = ((_DLGUBaseOpenApiEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
-                            if (((tmp3.m_SendCommandResultEventDelegate != null) 
-                                        && tmp3.m_SendCommandResultEventDelegate.Equals(value))) {
+                            _DLGUBaseOpenApiEvents_SinkHelper sinkHelper = ((_DLGUBaseOpenApiEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
+                            if (((sinkHelper.m_SendCommandResultEventDelegate != null) 
+                                        && sinkHelper.m_SendCommandResultEventDelegate.Equals(value))) {
                                 this.m_aEventSinkHelpers.RemoveAt(i);
-                                this.m_ConnectionPoint.Unadvise(tmp3.m_dwCookie);
-                                if ((tmp2 <= 1)) {
+                                this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+                                if ((count <= 1)) {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                     this.m_ConnectionPoint = null;
                                     this.m_aEventSinkHelpers = null;
@@ -631,12 +631,12 @@ namespace WellaRio
                             }
                             i = (i + 1);
                         }
-                        while ((i < tmp2));
+                        while ((i < count));
                     }
                 }
             }
             finally {
-                if (tmp) {
+                if (lockTaken) {
                     System.Threading.Monitor.Exit(this);
                 }
             }
@@ -647,21 +647,21 @@ namespace WellaRio
         /// </summary>
         public void add_SendEtcEvent(_DLGUBaseOpenApiEvents_SendEtcEventEventHandler value)
         {
-            bool tmp = false;
+            bool lockTaken = false;
             try {
-                System.Threading.Monitor.Enter(this, ref tmp);
+                System.Threading.Monitor.Enter(this, ref lockTaken);
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
                 }
-                _DLGUBaseOpenApiEvents_SinkHelper tmp2 = new _DLGUBaseOpenApiEvents_SinkHelper();
-                int tmp3 = 0;
-                this.m_ConnectionPoint.Advise(tmp2, out tmp3);
-                tmp2.m_dwCookie = tmp3;
-                tmp2.m_SendEtcEventDelegate = value;
-                this.m_aEventSinkHelpers.Add(tmp2);
+                _DLGUBaseOpenApiEvents_SinkHelper sinkHelper = new _DLGUBaseOpenApiEvents_SinkHelper();
+                int cookie = 0;
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_SendEtcEventDelegate = value;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally {
-                if (tmp) {
+                if (lockTaken) {
                     System.Threading.Monitor.Exit(this);
                 }
             }
@@ -673,20 +673,20 @@ namespace WellaRio
         /// </summary>
         public void remove_SendEtcEvent(_DLGUBaseOpenApiEvents_SendEtcEventEventHandler value)
         {
-            bool tmp = false;
+            bool lockTaken = false;
             try {
-                System.Threading.Monitor.Enter(this, ref tmp);
+                System.Threading.Monitor.Enter(this, ref lockTaken);
                 if ((this.m_aEventSinkHelpers != null)) {
-                    int tmp2 = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers.Count;
                     int i = 0;
-                    if ((0 < tmp2)) {
+                    if ((0 < count)) {
                         do {
-                            _DLGUBaseOpenApiEvents_SinkHelper tmp3 = ((_DLGUBaseOpenApiEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
-                            if (((tmp3.m_SendEtcEventDelegate != null) 
-                                        && tmp3.m_SendEtcEventDelegate.Equals(value))) {
+                            _DLGUBaseOpenApiEvents_SinkHelper sinkHelper = ((_DLGUBaseOpenApiEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
+                            if (((sinkHelper.m_SendEtcEventDelegate != null) 
+                                        && sinkHelper.m_SendEtcEventDelegate.Equals(value))) {
                                 this.m_aEventSinkHelpers.RemoveAt(i);
-                                this.m_ConnectionPoint.Unadvise(tmp3.m_dwCookie);
-                                if ((tmp2 <= 1)) {
+                                this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+                                if ((count <= 1)) {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                     this.m_ConnectionPoint = null;
                                     this.m_aEventSinkHelpers = null;
@@ -695,12 +695,12 @@ namespace WellaRio
                             }
                             i = (i + 1);
                         }
-                        while ((i < tmp2));
+                        while ((i < count));
                     }
                 }
             }
             finally {
-                if (tmp) {
+                if (lockTaken) {
                     System.Threading.Monitor.Exit(this);
                 }
             }
@@ -708,21 +708,21 @@ namespace WellaRio
         
         public void add_SendSMSEvent(_DLGUBaseOpenApiEvents_SendSMSEventEventHandler value)
         {
-            bool tmp = false;
+            bool lockTaken = false;
             try {
-                System.Threading.Monitor.Enter(this, ref tmp);
+                System.Threading.Monitor.Enter(this, ref lockTaken);
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
                 }
-                _DLGUBaseOpenApiEvents_SinkHelper tmp2 = new _DLGUBaseOpenApiEvents_SinkHelper();
-                int tmp3 = 0;
-                this.m_ConnectionPoint.Advise(tmp2, out tmp3);
-                tmp2.m_dwCookie = tmp3;
-                tmp2.m_SendSMSEventDelegate = value;
-                this.m_aEventSinkHelpers.Add(tmp2);
+                _DLGUBaseOpenApiEvents_SinkHelper sinkHelper = new _DLGUBaseOpenApiEvents_SinkHelper();
+                int cookie = 0;
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_SendSMSEventDelegate = value;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally {
-                if (tmp) {
+                if (lockTaken) {
                     System.Threading.Monitor.Exit(this);
                 }
             }
@@ -730,20 +730,20 @@ namespace WellaRio
         
         public void remove_SendSMSEvent(_DLGUBaseOpenApiEvents_SendSMSEventEventHandler value)
         {
-            bool tmp = false;
+            bool lockTaken = false;
             try {
-                System.Threading.Monitor.Enter(this, ref tmp);
+                System.Threading.Monitor.Enter(this, ref lockTaken);
                 if ((this.m_aEventSinkHelpers != null)) {
-                    int tmp2 = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers.Count;
                     int i = 0;
-                    if ((0 < tmp2)) {
+                    if ((0 < count)) {
                         do {
-                            _DLGUBaseOpenApiEvents_SinkHelper tmp3 = ((_DLGUBaseOpenApiEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
-                            if (((tmp3.m_SendSMSEventDelegate != null) 
-                                        && tmp3.m_SendSMSEventDelegate.Equals(value))) {
+                            _DLGUBaseOpenApiEvents_SinkHelper sinkHelper = ((_DLGUBaseOpenApiEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
+                            if (((sinkHelper.m_SendSMSEventDelegate != null) 
+                                        && sinkHelper.m_SendSMSEventDelegate.Equals(value))) {
                                 this.m_aEventSinkHelpers.RemoveAt(i);
-                                this.m_ConnectionPoint.Unadvise(tmp3.m_dwCookie);
-                                if ((tmp2 <= 1)) {
+                                this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+                                if ((count <= 1)) {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                     this.m_ConnectionPoint = null;
                                     this.m_aEventSinkHelpers = null;
@@ -752,12 +752,12 @@ namespace WellaRio
                             }
                             i = (i + 1);
                         }
-                        while ((i < tmp2));
+                        while ((i < count));
                     }
                 }
             }
             finally {
-                if (tmp) {
+                if (lockTaken) {
                     System.Threading.Monitor.Exit(this);
                 }
             }
@@ -765,21 +765,21 @@ namespace WellaRio
         
         public void add_SendPeerMsgEvent(_DLGUBaseOpenApiEvents_SendPeerMsgEventEventHandler value)
         {
-            bool tmp = false;
+            bool lockTaken = false;
             try {
-                System.Threading.Monitor.Enter(this, ref tmp);
+                System.Threading.Monitor.Enter(this, ref lockTaken);
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
                 }
-                _DLGUBaseOpenApiEvents_SinkHelper tmp2 = new _DLGUBaseOpenApiEvents_SinkHelper();
-                int tmp3 = 0;
-                this.m_ConnectionPoint.Advise(tmp2, out tmp3);
-                tmp2.m_dwCookie = tmp3;
-                tmp2.m_SendPeerMsgEventDelegate = value;
-                this.m_aEventSinkHelpers.Add(tmp2);
+                _DLGUBaseOpenApiEvents_SinkHelper sinkHelper = new _DLGUBaseOpenApiEvents_SinkHelper();
+                int cookie = 0;
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_SendPeerMsgEventDelegate = value;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally {
-                if (tmp) {
+                if (lockTaken) {
                     System.Threading.Monitor.Exit(this);
                 }
             }
@@ -787,20 +787,20 @@ namespace WellaRio
         
         public void remove_SendPeerMsgEvent(_DLGUBaseOpenApiEvents_SendPeerMsgEventEventHandler value)
         {
-            bool tmp = false;
+            bool lockTaken = false;
             try {
-                System.Threading.Monitor.Enter(this, ref tmp);
+                System.Threading.Monitor.Enter(this, ref lockTaken);
                 if ((this.m_aEventSinkHelpers != null)) {
-                    int tmp2 = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers.Count;
                     int i = 0;
-                    if ((0 < tmp2)) {
+                    if ((0 < count)) {
                         do {
-                            _DLGUBaseOpenApiEvents_SinkHelper tmp3 = ((_DLGUBaseOpenApiEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
-                            if (((tmp3.m_SendPeerMsgEventDelegate != null) 
-                                        && tmp3.m_SendPeerMsgEventDelegate.Equals(value))) {
+                            _DLGUBaseOpenApiEvents_SinkHelper sinkHelper = ((_DLGUBaseOpenApiEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
+                            if (((sinkHelper.m_SendPeerMsgEventDelegate != null) 
+                                        && sinkHelper.m_SendPeerMsgEventDelegate.Equals(value))) {
                                 this.m_aEventSinkHelpers.RemoveAt(i);
-                                this.m_ConnectionPoint.Unadvise(tmp3.m_dwCookie);
-                                if ((tmp2 <= 1)) {
+                                this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+                                if ((count <= 1)) {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                     this.m_ConnectionPoint = null;
                                     this.m_aEventSinkHelpers = null;
@@ -809,12 +809,12 @@ namespace WellaRio
                             }
                             i = (i + 1);
                         }
-                        while ((i < tmp2));
+                        while ((i < count));
                     }
                 }
             }
             finally {
-                if (tmp) {
+                if (lockTaken) {
                     System.Threading.Monitor.Exit(this);
                 }
             }
@@ -822,21 +822,21 @@ namespace WellaRio
         
         public void add_SendDtmfEvent(_DLGUBaseOpenApiEvents_SendDtmfEventEventHandler value)
         {
-            bool tmp = false;
+            bool lockTaken = false;
             try {
-                System.Threading.Monitor.Enter(this, ref tmp);
+                System.Threading.Monitor.Enter(this, ref lockTaken);
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
                 }
-                _DLGUBaseOpenApiEvents_SinkHelper tmp2 = new _DLGUBaseOpenApiEvents_SinkHelper();
-                int tmp3 = 0;
-                this.m_ConnectionPoint.Advise(tmp2, out tmp3);
-                tmp2.m_dwCookie = tmp3;
-                tmp2.m_SendDtmfEventDelegate = value;
-                this.m_aEventSinkHelpers.Add(tmp2);
+                _DLGUBaseOpenApiEvents_SinkHelper sinkHelper = new _DLGUBaseOpenApiEvents_SinkHelper();
+                int cookie = 0;
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_SendDtmfEventDelegate = value;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally {
-                if (tmp) {
+                if (lockTaken) {
                     System.Threading.Monitor.Exit(this);
                 }
             }
@@ -844,20 +844,20 @@ namespace WellaRio
         
         public void remove_SendDtmfEvent(_DLGUBaseOpenApiEvents_SendDtmfEventEventHandler value)
         {
-            bool tmp = false;
+            bool lockTaken = false;
             try {
-                System.Threading.Monitor.Enter(this, ref tmp);
+                System.Threading.Monitor.Enter(this, ref lockTaken);
                 if ((this.m_aEventSinkHelpers != null)) {
-                    int tmp2 = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers.Count;
                     int i = 0;
-                    if ((0 < tmp2)) {
+                    if ((0 < count)) {
                         do {
-                            _DLGUBaseOpenApiEvents_SinkHelper tmp3 = ((_DLGUBaseOpenApiEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
-                            if (((tmp3.m_SendDtmfEventDelegate != null) 
-                                        && tmp3.m_SendDtmfEventDelegate.Equals(value))) {
+                            _DLGUBaseOpenApiEvents_SinkHelper sinkHelper = ((_DLGUBaseOpenApiEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
+                            if (((sinkHelper.m_SendDtmfEventDelegate != null) 
+                                        && sinkHelper.m_SendDtmfEventDelegate.Equals(value))) {
                                 this.m_aEventSinkHelpers.RemoveAt(i);
-                                this.m_ConnectionPoint.Unadvise(tmp3.m_dwCookie);
-                                if ((tmp2 <= 1)) {
+                                this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+                                if ((count <= 1)) {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                     this.m_ConnectionPoint = null;
                                     this.m_aEventSinkHelpers = null;
@@ -866,12 +866,12 @@ namespace WellaRio
                             }
                             i = (i + 1);
                         }
-                        while ((i < tmp2));
+                        while ((i < count));
                     }
                 }
             }
             finally {
-                if (tmp) {
+                if (lockTaken) {
                     System.Threading.Monitor.Exit(this);
                 }
             }
@@ -883,21 +883,21 @@ namespace WellaRio
         /// </summary>
         public void add_SendCmdErrorEvent(_DLGUBaseOpenApiEvents_SendCmdErrorEventEventHandler value)
         {
-            bool tmp = false;
+            bool lockTaken = false;
             try {
-                System.Threading.Monitor.Enter(this, ref tmp);
+                System.Threading.Monitor.Enter(this, ref lockTaken);
                 if ((this.m_ConnectionPoint == null)) {
                     this.Init();
                 }
-                _DLGUBaseOpenApiEvents_SinkHelper tmp2 = new _DLGUBaseOpenApiEvents_SinkHelper();
-                int tmp3 = 0;
-                this.m_ConnectionPoint.Advise(tmp2, out tmp3);
-                tmp2.m_dwCookie = tmp3;
-                tmp2.m_SendCmdErrorEventDelegate = value;
-                this.m_aEventSinkHelpers.Add(tmp2);
+                _DLGUBaseOpenApiEvents_SinkHelper sinkHelper = new _DLGUBaseOpenApiEvents_SinkHelper();
+                int cookie = 0;
+                this.m_ConnectionPoint.Advise(sinkHelper, out cookie);
+                sinkHelper.m_dwCookie = cookie;
+                sinkHelper.m_SendCmdErrorEventDelegate = value;
+                this.m_aEventSinkHelpers.Add(sinkHelper);
             }
             finally {
-                if (tmp) {
+                if (lockTaken) {
                     System.Threading.Monitor.Exit(this);
                 }
             }
@@ -908,20 +908,20 @@ namespace WellaRio
         /// </summary>
         public void remove_SendCmdErrorEvent(_DLGUBaseOpenApiEvents_SendCmdErrorEventEventHandler value)
         {
-            bool tmp = false;
+            bool lockTaken = false;
             try {
-                System.Threading.Monitor.Enter(this, ref tmp);
+                System.Threading.Monitor.Enter(this, ref lockTaken);
                 if ((this.m_aEventSinkHelpers != null)) {
-                    int tmp2 = this.m_aEventSinkHelpers.Count;
+                    int count = this.m_aEventSinkHelpers.Count;
                     int i = 0;
-                    if ((0 < tmp2)) {
+                    if ((0 < count)) {
                         do {
-                            _DLGUBaseOpenApiEvents_SinkHelper tmp3 = ((_DLGUBaseOpenApiEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
-                            if (((tmp3.m_SendCmdErrorEventDelegate != null) 
-                                        && tmp3.m_SendCmdErrorEventDelegate.Equals(value))) {
+                            _DLGUBaseOpenApiEvents_SinkHelper sinkHelper = ((_DLGUBaseOpenApiEvents_SinkHelper)(this.m_aEventSinkHelpers[i]));
+                            if (((sinkHelper.m_SendCmdErrorEventDelegate != null) 
+                                        && sinkHelper.m_SendCmdErrorEventDelegate.Equals(value))) {
                                 this.m_aEventSinkHelpers.RemoveAt(i);
-                                this.m_ConnectionPoint.Unadvise(tmp3.m_dwCookie);
-                                if ((tmp2 <= 1)) {
+                                this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+                                if ((count <= 1)) {
                                     System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
                                     this.m_ConnectionPoint = null;
                                     this.m_aEventSinkHelpers = null;
@@ -930,12 +930,12 @@ namespace WellaRio
                             }
                             i = (i + 1);
                         }
-                        while ((i < tmp2));
+                        while ((i < count));
                     }
                 }
             }
             finally {
-                if (tmp) {
+                if (lockTaken) {
                     System.Threading.Monitor.Exit(this);
                 }
             }
@@ -973,13 +973,13 @@ namespace WellaRio
         /// </summary>
         public void Dispose()
         {
-            bool tmp = false;
+            bool lockTaken = false;
             try {
-                System.Threading.Monitor.Enter(this, ref tmp);
+                System.Threading.Monitor.Enter(this, ref lockTaken);
                 if ((this.m_ConnectionPoint != null)) {
                     if ((this.m_aEventSinkHelpers != null)) {
-                        foreach (_DLGUBaseOpenApiEvents_SinkHelper tmp2 in this.m_aEventSinkHelpers) {
-                            this.m_ConnectionPoint.Unadvise(tmp2.m_dwCookie);
+                        foreach (_DLGUBaseOpenApiEvents_SinkHelper sinkHelper in this.m_aEventSinkHelpers) {
+                            this.m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
                         }
                     }
                     System.Runtime.InteropServices.Marshal.ReleaseComObject(this.m_ConnectionPoint);
@@ -988,7 +988,7 @@ namespace WellaRio
                 }
             }
             finally {
-                if (tmp) {
+                if (lockTaken) {
                     System.Threading.Monitor.Exit(this);
                 }
             }
