@@ -557,16 +557,16 @@ Public Class frmMainMDI
                 ' The payload is key=value pairs joined by "&". Keys match case-insensitively and
                 ' only the div value is lowercased. A pair without "=" throws into the Catch,
                 ' which drops the connection.
-                For Each tmp In st.Split("&")
-                    Select Case tmp.Split("=")(0).ToLower
+                For Each strPair In st.Split("&")
+                    Select Case strPair.Split("=")(0).ToLower
                         Case "div".ToLower
-                            DIV = tmp.Split("=")(1).ToLower
+                            DIV = strPair.Split("=")(1).ToLower
                         Case "rcv".ToLower
-                            AUTHCODE = tmp.Split("=")(1)
+                            AUTHCODE = strPair.Split("=")(1)
                         Case "DateIdx".ToLower
-                            strDateIdx = tmp.Split("=")(1)
+                            strDateIdx = strPair.Split("=")(1)
                         Case "NoteMsgIdx".ToLower
-                            strNoteMsgIdx = tmp.Split("=")(1)
+                            strNoteMsgIdx = strPair.Split("=")(1)
                     End Select
                 Next
 
@@ -850,28 +850,28 @@ Public Class frmMainMDI
    
     '내정보
     Private Sub mnuMemberInfo_Click(sender As Object, e As EventArgs) Handles mnuMemberInfo.Click
-        Dim fndsd As New frmMemberInfo(0)
-        If fndsd.ShowDialog() = Windows.Forms.DialogResult.OK Then
+        Dim frmMemberInfo As New frmMemberInfo(0)
+        If frmMemberInfo.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
     End Sub
 
     '환경설정
     Private Sub mnuSysConfig_Click(sender As Object, e As EventArgs) Handles mnuSysConfig.Click
-        Dim fnds As New frmSysConfig
-        If fnds.ShowDialog() = Windows.Forms.DialogResult.OK Then
+        Dim frmSysConfig As New frmSysConfig
+        If frmSysConfig.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
     End Sub
     '메뉴분류관리
     Private Sub mnuMenuConfig_Click(sender As Object, e As EventArgs) Handles mnuMenuConfig.Click
-        Dim fndsd As New frmRecipeDivCfg("FoodDiv")
-        If fndsd.ShowDialog() = Windows.Forms.DialogResult.OK Then
+        Dim frmRecipeDivCfg As New frmRecipeDivCfg("FoodDiv")
+        If frmRecipeDivCfg.ShowDialog() = Windows.Forms.DialogResult.OK Then
         End If
     End Sub
     '프로그램 정보
     Private Sub mnuProgramInfo_Click(sender As Object, e As EventArgs) Handles mnuProgramInfo.Click
-        Dim fndsd As New frmProgramInfo
+        Dim frmProgramInfo As New frmProgramInfo
 
-        fndsd.ShowDialog()
+        frmProgramInfo.ShowDialog()
 
     End Sub
     '쪽지함
