@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports Quariza
 
 ''' <summary>
-''' 입고 내역 (frmDoOutputCart, issue 9) as the seeded user demo (shop 1) runs it: the list, a line changed or
+''' 입고 내역 (frmDoOutputCart) as the seeded user demo (shop 1) runs it: the list, a line changed or
 ''' deleted or asked to be changed (frmDoOutputCartModify), a claim with a photo (frmClaimReg), the three printed
 ''' documents, the list's export and the supply-confirmation workbook. Each test works on its own received order:
 ''' month partition 209912 (no seeded document uses it), lines around today, made anew before each test.

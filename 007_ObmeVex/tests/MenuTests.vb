@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports Quariza
 
 ''' <summary>
-''' The menu and recipe jobs (issue 10) through the program's own forms as the seeded user demo (site 1),
+''' The menu and recipe jobs through the program's own forms as the seeded user demo (site 1),
 ''' against the SQL Server stand-in. Seed (stubs/seed.sql, menus and recipes): meal times 조식/중식/석식, food
 ''' types 밥/국/반찬, site 1's recipes 흰밥 (백미) and 두부조림 (두부), site 2's public recipe 소불고기.
 ''' Each test plans its own day and names its own recipes, and clears them first.

@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports Quariza
 
 ''' <summary>
-''' The note alerts of the main window (issue 4), demo writing to demo2: a note pushed while the program runs
+''' The note alerts of the main window, demo writing to demo2: a note pushed while the program runs
 ''' pops up through frmMainMDI.fnSocketOpen/fnSocketDoRead (push server stand-in stubs/PushRelay), and a new
 ''' note found at the window's first activation opens at once.
 ''' </summary>

@@ -6,7 +6,7 @@ Imports System.Xml.Linq
 Imports Quariza
 
 ''' <summary>
-''' The start (issue 5) and the update check's hand-over (issue 16) as frmMainMDI runs them, as the multi-ID user
+''' The start and the update check's hand-over as frmMainMDI runs them, as the multi-ID user
 ''' center (shop 1, multi ID "center"; center2 is shop 101). The update check reads its files from a python3
 ''' http.server of the test's own. The update and settings checks run ObmeVex.exe itself from an install folder of
 ''' the test's own (the update check looks at the files beside the running exe), with a script in place of
