@@ -1,5 +1,5 @@
 ''' <summary>
-''' The quote and line-break texts DF.9.vb (HTML and Excel export) writes as DQ and CRLF.
+''' The quote and line-break texts DF.ExcelOutputHtmlApp.vb (HTML and Excel export) writes as DQ and CRLF.
 ''' </summary>
 Module mdTextConstants
 
