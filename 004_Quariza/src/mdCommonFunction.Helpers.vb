@@ -2,7 +2,7 @@ Imports System.Configuration
 Imports System.Data.SqlClient
 
 ''' <summary>
-''' Helpers that mdCommonFunction.2.vb calls (its SQL-injection filter, cookie and auth-code
+''' Helpers that mdCommonFunction.SystemAndExecution.vb calls (its SQL-injection filter, cookie and auth-code
 ''' encryption, procedure execution). The encryption runs on DF.fnGetEncryptAES / fnGetDecryptAES
 ''' with the key the program's .config gives under appSettings "AuthCodeKey"; without that key
 ''' every encrypt or decrypt fails, so no auth code passes.
