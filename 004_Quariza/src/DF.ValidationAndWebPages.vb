@@ -91,24 +91,24 @@ Partial Public Class DF
         mDate = fnGetDate(Jumin.Substring(0, 6))
         If mDate = CDate("00:00:00") Then Return False
 
-        Dim num2 As Integer = CInt(Jumin.Substring(0, 1)) * 2
-        Dim num3 As Integer = CInt(Jumin.Substring(1, 1)) * 3
-        Dim num4 As Integer = CInt(Jumin.Substring(2, 1)) * 4
-        Dim num5 As Integer = CInt(Jumin.Substring(3, 1)) * 5
-        Dim num6 As Integer = CInt(Jumin.Substring(4, 1)) * 6
-        Dim num7 As Integer = CInt(Jumin.Substring(5, 1)) * 7
-        Dim num8 As Integer = CInt(Jumin.Substring(6, 1)) * 8
-        Dim num9 As Integer = CInt(Jumin.Substring(7, 1)) * 9
-        Dim num10 As Integer = CInt(Jumin.Substring(8, 1)) * 2
-        Dim num11 As Integer = CInt(Jumin.Substring(9, 1)) * 3
-        Dim num12 As Integer = CInt(Jumin.Substring(10, 1)) * 4
-        Dim num13 As Integer = CInt(Jumin.Substring(11, 1)) * 5
-        Dim num14 As Integer = CInt(Jumin.Substring(12, 1))
-        Dim num15 As Integer = num2 + num3 + num4 + num5 + num6 + num7 + num8 + num9 + num10 + num11 + num12 + num13
-        Dim num16 As Integer = num15 Mod 11
-        num16 = (11 - num16) Mod 10
-        If num16 = 10 Then
-            num16 = 0
+        Dim intWeighted1 As Integer = CInt(Jumin.Substring(0, 1)) * 2
+        Dim intWeighted2 As Integer = CInt(Jumin.Substring(1, 1)) * 3
+        Dim intWeighted3 As Integer = CInt(Jumin.Substring(2, 1)) * 4
+        Dim intWeighted4 As Integer = CInt(Jumin.Substring(3, 1)) * 5
+        Dim intWeighted5 As Integer = CInt(Jumin.Substring(4, 1)) * 6
+        Dim intWeighted6 As Integer = CInt(Jumin.Substring(5, 1)) * 7
+        Dim intWeighted7 As Integer = CInt(Jumin.Substring(6, 1)) * 8
+        Dim intWeighted8 As Integer = CInt(Jumin.Substring(7, 1)) * 9
+        Dim intWeighted9 As Integer = CInt(Jumin.Substring(8, 1)) * 2
+        Dim intWeighted10 As Integer = CInt(Jumin.Substring(9, 1)) * 3
+        Dim intWeighted11 As Integer = CInt(Jumin.Substring(10, 1)) * 4
+        Dim intWeighted12 As Integer = CInt(Jumin.Substring(11, 1)) * 5
+        Dim intCheckDigit As Integer = CInt(Jumin.Substring(12, 1))
+        Dim intWeightedSum As Integer = intWeighted1 + intWeighted2 + intWeighted3 + intWeighted4 + intWeighted5 + intWeighted6 + intWeighted7 + intWeighted8 + intWeighted9 + intWeighted10 + intWeighted11 + intWeighted12
+        Dim intCheckExpected As Integer = intWeightedSum Mod 11
+        intCheckExpected = (11 - intCheckExpected) Mod 10
+        If intCheckExpected = 10 Then
+            intCheckExpected = 0
         End If
 
         Select Case (Jumin.Substring(6, 1))
@@ -126,7 +126,7 @@ Partial Public Class DF
                 Return False
         End Select
 
-        If num16 = num14 Then
+        If intCheckExpected = intCheckDigit Then
             Return True
         Else
             Return False

@@ -272,13 +272,13 @@ Public Class PriviNixCalendar
     ''' </summary>
     Private Sub fnInitCarendalDate()
         If blnFormLoadComplete = False Then Exit Sub
-        Dim Temp As Integer
+        Dim intStartOffset As Integer
         Dim k As Integer
         Dim l As Integer
         Dim k2 As Integer
         Dim Today As Date = Now, dayi As Integer
         Dim strHoliday As String()
-        Dim strTmp As String = ""
+        Dim strHolidayText As String = ""
         Dim sColor As Color = Color.Black
 
         Try
@@ -301,23 +301,23 @@ Public Class PriviNixCalendar
 
             k = 42
             ' The grid starts on the Sunday on or before the 1st, or a full week earlier when the
-            ' 1st is itself a Sunday. Example: if the 1st is a Wednesday, Weekday returns 4, Temp
+            ' 1st is itself a Sunday. Example: if the 1st is a Wednesday, Weekday returns 4, intStartOffset
             ' becomes -3, and the first cell is three days before the 1st.
             k2 = Weekday(New Date(dtCurrDate.Year, dtCurrDate.Month, 1), FirstDayOfWeek.Sunday)   '해당월 초 날짜 요일
-            Temp = -k2 + 1  '해당월에서 이전달의 것을 보여주려면 일수 구해야
-            If Temp = 0 Then Temp = -7  '-8이 월요일 -7이 일요일 로 해야됨
+            intStartOffset = -k2 + 1  '해당월에서 이전달의 것을 보여주려면 일수 구해야
+            If intStartOffset = 0 Then intStartOffset = -7  '-8이 월요일 -7이 일요일 로 해야됨
 
             Today = New Date(dtCurrDate.Year, dtCurrDate.Month, 1)
-            Today = Today.AddDays(Temp)
+            Today = Today.AddDays(intStartOffset)
             k2 = 1
             dtStartDate = Today
             For l = 1 To 42
                 ' The holiday text is a one-letter colour code followed by the label. Only the
                 ' code is mapped to a colour, and Substring(1) is passed on as the label.
-                strTmp = DF_DATE.fnGetHoliday(Today, False, False)
+                strHolidayText = DF_DATE.fnGetHoliday(Today, False, False)
                 If dtCurrDate.Month = Today.Month Then
-                    If strTmp.Length > 0 Then
-                        Select Case strTmp.Substring(0, 1)
+                    If strHolidayText.Length > 0 Then
+                        Select Case strHolidayText.Substring(0, 1)
                             Case "R"
                                 sColor = Color.OrangeRed
                             Case "G"
@@ -327,15 +327,15 @@ Public Class PriviNixCalendar
                             Case Else
                                 sColor = Color.Black
                         End Select
-                        ucCalendarDay(k2).fnSetDay(Today, Today.Day, strTmp.Substring(1), sColor)
+                        ucCalendarDay(k2).fnSetDay(Today, Today.Day, strHolidayText.Substring(1), sColor)
                     Else
                         ucCalendarDay(k2).fnSetDay(Today, Today.Day, "", Color.Black)
                     End If
                 Else
                     ' Days from the adjacent months are dimmed: red holidays turn pink and
                     ' everything else turns grey.
-                    If strTmp.Length > 0 Then
-                        Select Case strTmp.Substring(0, 1)
+                    If strHolidayText.Length > 0 Then
+                        Select Case strHolidayText.Substring(0, 1)
                             Case "R"
                                 sColor = Color.Pink
                             Case "G"
@@ -345,7 +345,7 @@ Public Class PriviNixCalendar
                             Case Else
                                 sColor = Color.Gray
                         End Select
-                        ucCalendarDay(k2).fnSetDay(Today, Today.Day, strTmp.Substring(1), sColor)
+                        ucCalendarDay(k2).fnSetDay(Today, Today.Day, strHolidayText.Substring(1), sColor)
                     Else
                         ucCalendarDay(k2).fnSetDay(Today, Today.Day, "", Color.Gray)
                     End If
@@ -363,9 +363,9 @@ Public Class PriviNixCalendar
             ' Entries are applied in order, one cell per entry, starting at cell dayi. An empty
             ' entry still moves on to the next cell. The loop stops after cell 42 (k), so any
             ' further entries are ignored.
-            For Each strTmp In strHoliday
-                If strTmp.Length > 0 Then
-                    Select Case strTmp.Substring(0, 1)
+            For Each strHolidayText In strHoliday
+                If strHolidayText.Length > 0 Then
+                    Select Case strHolidayText.Substring(0, 1)
                         Case "R"
                             sColor = Color.OrangeRed
                         Case "G"
@@ -375,10 +375,10 @@ Public Class PriviNixCalendar
                         Case Else
                             sColor = Color.Black
                     End Select
-                    ucCalendarDay(dayi).fnSetDay(dtCurrDate, dtCurrDate.Day, strTmp.Substring(1), sColor)
+                    ucCalendarDay(dayi).fnSetDay(dtCurrDate, dtCurrDate.Day, strHolidayText.Substring(1), sColor)
                 End If
 
-                Temp = Temp + 1
+                intStartOffset = intStartOffset + 1
                 dayi = dayi + 1
                 If dayi > k Then Exit For
             Next
@@ -794,8 +794,8 @@ Public Class PriviNixCalendar
     '출력:변환후의 년월일
     '처리:날짜차이를 이용해 변환
 
-    Dim strTmpDaydiff() As String
-    Dim strTmpSDay() As String
+    Dim aryDaydiff() As String
+    Dim arySDay() As String
 
     ''' <summary>
     ''' Converts a solar date to a lunar "yyyy-MM-dd" string by counting days from LvT and walking
@@ -808,7 +808,7 @@ Public Class PriviNixCalendar
         Dim sSumT As Long '양력날짜 총 일수(어느년도이전)
         Dim aDD() As Integer '년도별 음력 총 일수
         Dim k As Integer '배열 처리를 위해-기준이되는 일자
-        Dim itmp As Integer ' 처리를 위해-기준이되는 일
+        Dim intMonthIdx As Integer ' 처리를 위해-기준이되는 일
         Dim aSS As Integer
         Dim aTlv As Integer
         Dim aTyy As Integer
@@ -823,8 +823,8 @@ Public Class PriviNixCalendar
         ' next conversion.
         fninit_aDaydiff()
 
-        strTmpDaydiff = Split(strDaydiff, ",")
-        strTmpSDay = Split(strSDay, ",")
+        aryDaydiff = Split(strDaydiff, ",")
+        arySDay = Split(strSDay, ",")
 
 
         ' sSumT below is counted from 1 against this value. A solar date whose day count equals
@@ -835,9 +835,9 @@ Public Class PriviNixCalendar
         'sDT = 1840-12 - 25
         '윤년처리
         If fnDisYoon(intYear) = 1 Then
-            strTmpSDay(1) = 29
+            arySDay(1) = 29
         Else
-            strTmpSDay(1) = 28
+            arySDay(1) = 28
         End If
 
         '입력된 년을  1년 = 365를 기준으로 빼야하는 것
@@ -855,7 +855,7 @@ Public Class PriviNixCalendar
             ' calendar, so 0001-01-01 ends as day 1. Example for 2000: 1999*365 + 499 - 19 + 4 =
             ' 730119, and adding day 1 gives 730120. This loop then adds the full months before
             ' intMonth. For March it adds 31 + 28 or 29.
-            sDT = sDT + Int(strTmpSDay(k))
+            sDT = sDT + Int(arySDay(k))
         Next k
 
         '총 양력날짜 구하기
@@ -875,10 +875,10 @@ Public Class PriviNixCalendar
             aDD(k) = 0
 
             'k년에 대한 날짜차이
-            For itmp = 0 To 11
+            For intMonthIdx = 0 To 11
                 ' There is no Case Else. A code outside 1 to 6 reuses aSS from the previous month,
                 ' so codes must stay within 1 to 6.
-                Select Case CInt(strTmpDaydiff(k * 12 + itmp))
+                Select Case CInt(aryDaydiff(k * 12 + intMonthIdx))
                     Case 1 : aSS = 29 '평달
                     Case 2 : aSS = 30 '큰달
                     Case 3 : aSS = 58 '평달-큰달
@@ -887,7 +887,7 @@ Public Class PriviNixCalendar
                     Case 6 : aSS = 60 '큰달-큰달
                 End Select
                 aDD(k) = aDD(k) + aSS
-            Next itmp
+            Next intMonthIdx
         Next k
 
         ' Whole lunar years are subtracted until sSumT falls inside year aTlv. sSumT is then the
@@ -907,9 +907,9 @@ Public Class PriviNixCalendar
             ' Codes 1 and 2 are single months of code + 28 days, so 29 or 30. Codes 3 to 6 are a
             ' month followed by its leap month. The Select below gives the two lengths, and these
             ' add up to the aSS values used for aDD.
-            If Int(strTmpDaydiff(aTlv * 12 + aTyy)) <= 2 Then
+            If Int(aryDaydiff(aTlv * 12 + aTyy)) <= 2 Then
                 '평년
-                aSS = Int(strTmpDaydiff(aTlv * 12 + aTyy)) + 28
+                aSS = Int(aryDaydiff(aTlv * 12 + aTyy)) + 28
                 If sSumT > aSS Then
                     sSumT = sSumT - aSS
                     aTyy = aTyy + 1
@@ -918,7 +918,7 @@ Public Class PriviNixCalendar
                 End If
             Else
                 '윤달처리
-                Select Case CInt(strTmpDaydiff(aTlv * 12 + aTyy))
+                Select Case CInt(aryDaydiff(aTlv * 12 + aTyy))
                     Case 3
                         aTsha = 29
                         aTwol = 29
@@ -961,7 +961,7 @@ Public Class PriviNixCalendar
 
         ' G is the colour code and the rest is the label text.
         Const LF As String = "G(음)"
-        Dim strTmp As String = ""
+        Dim strMonthDay As String = ""
         Dim strSolLun As String = "" '음력 변환 날짜
         Dim strReturn As String = ""
 
@@ -1020,11 +1020,11 @@ Public Class PriviNixCalendar
 
         '+++++++++ 양력 메모 확인 ++++++++
         '양력계산
-        strTmp = FeteDate.ToString("MM-dd")
+        strMonthDay = FeteDate.ToString("MM-dd")
 
         ' Solar dates are checked after the lunar ones. A solar match therefore replaces any lunar
         ' label for the same day.
-        Select Case strTmp
+        Select Case strMonthDay
             Case "01-01" : strReturn = "R신정"
             Case "03-01" : strReturn = "R삼일절"
             Case "04-05" : strReturn = "B식목일"

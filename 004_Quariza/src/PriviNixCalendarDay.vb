@@ -181,12 +181,10 @@ Public Class PriviNixCalendarDay
             dtCurrDate = InCurrDate
             intSelDay = Days
             lblDays.Text = intSelDay.ToString
-            Dim aa As System.Drawing.Color
-            aa = HColor
             ' Black and Gray act as flags here. Black gives weekday colours and Gray gives pale
             ' weekday colours. Color equality also compares the name, so Color.FromArgb(0, 0, 0)
             ' does not match Color.Black and falls to Case Else.
-            Select Case aa
+            Select Case HColor
                 Case Drawing.Color.Black
                     ' This throws when Days is not a valid day of dtCurrDate's month. The Catch
                     ' then skips the Tag, holiday caption and background steps.
