@@ -36,7 +36,7 @@ Partial Public Class DF
             Dim r As Microsoft.Office.Interop.Excel.Range
             Dim myValues As Object(,)
             Dim row As DataRow
-            Dim tmpStr As String = ""
+            Dim strRowText As String = ""
             Dim emptyRowCount As Integer = 0
             Dim emptyColumnCount As Integer = 0
 
@@ -64,7 +64,7 @@ Partial Public Class DF
                             row = fnRtn.Tables(sheet.Name).NewRow
                             ErrPointName = rowIndex & "_B"
                             emptyColumnCount = 0
-                            tmpStr = ""
+                            strRowText = ""
                             '컬럼단위로
                             For columnIndex = 0 To r.Columns.Count - 1
                                 ErrPointName = rowIndex & "_" & columnIndex & "_1"
@@ -72,7 +72,7 @@ Partial Public Class DF
                                 ErrPointName = rowIndex & "_" & columnIndex & "_2"
                                 If row(columnIndex).ToString.Length > 0 Then
                                     emptyColumnCount = 0
-                                    tmpStr = tmpStr & row(columnIndex).ToString
+                                    strRowText = strRowText & row(columnIndex).ToString
                                 Else
                                     emptyColumnCount = emptyColumnCount + 1
                                 End If
@@ -85,7 +85,7 @@ Partial Public Class DF
                             ' A row counts as empty when none of its cells has text. The counter
                             ' is only reset by a non-empty row, so trailing empty rows of one
                             ' sheet carry over into the next sheet.
-                            If tmpStr.Length = 0 Then emptyRowCount = emptyRowCount + 1 Else emptyRowCount = 0
+                            If strRowText.Length = 0 Then emptyRowCount = emptyRowCount + 1 Else emptyRowCount = 0
                             ' On the 201st empty row in a row, reading of this sheet stops. The
                             ' empty rows already added stay in the table.
                             If emptyRowCount > 200 Then Exit For '연속적으로 빈 행이 200건 이상시 다음시트로 넘어감
@@ -241,7 +241,7 @@ Partial Public Class DF
                     binWrtr.Write(arrResultData)
                 End If
                 If blnDoubleHeaderTF Then
-                    Dim tmpColumnName As String = ""
+                    Dim strGroupName As String = ""
                     For i = 0 To TargetList.Columns.Count - 1
                         ' The exclusion test is a substring search, so a column is skipped when
                         ' its caption appears anywhere in strExcept. When strExcept is not empty,
@@ -253,11 +253,11 @@ Partial Public Class DF
                                 ' one group label over the first of them and blanks after it. For
                                 ' example, Sales_Q1, Sales_Q2, Cost gives Sales,,Cost here and
                                 ' Q1,Q2,Cost in the next header row.
-                                If tmpColumnName = TargetList.Columns(i).Text.Split(CChar("_"))(0) Then
+                                If strGroupName = TargetList.Columns(i).Text.Split(CChar("_"))(0) Then
                                     TitleStr = TitleStr & ","
                                 Else
-                                    tmpColumnName = TargetList.Columns(i).Text.Split(CChar("_"))(0)
-                                    TitleStr = TitleStr & tmpColumnName & ","
+                                    strGroupName = TargetList.Columns(i).Text.Split(CChar("_"))(0)
+                                    TitleStr = TitleStr & strGroupName & ","
                                 End If
                             End If
                         End If

@@ -24,7 +24,7 @@ Partial Public Class DF
             Dim objBr As System.IO.BinaryWriter
             Dim strDiv As String = "", strHeader As String = ""
             Dim bytOutput() As Byte
-            Dim intRowIdx As Integer = 0, intSameCount As Integer = 0, intTmpCount As Integer = 0
+            Dim intRowIdx As Integer = 0, intSameCount As Integer = 0, intHeaderDepth As Integer = 0
             Dim strMerger As String = "", strTmp As String = ""
             Dim intColumnWidth As Integer = 0
 
@@ -49,7 +49,7 @@ Partial Public Class DF
                 strHeader = ""
                 intRowIdx = 0
                 intSameCount = 0
-                intTmpCount = 0
+                intHeaderDepth = 0
                 strMerger = ""
                 strTmp = ""
                 intColumnWidth = 0
@@ -81,7 +81,7 @@ Partial Public Class DF
                             strHeader = dgvList.Columns(intIdx1).HeaderText
                             intColumnWidth = dgvList.Columns(intIdx1).Width
                             ' Number of header levels for this column, used for the rowspan below.
-                            intTmpCount = CType(strHeader.Split(CType("_", Char)).Length(), Integer)
+                            intHeaderDepth = strHeader.Split(CType("_", Char)).Length()
                             ' Each header text is split on "_" into one part per header row. A
                             ' column only takes part in rows up to its part count; the rows below
                             ' are covered by the rowspan of its last part.
@@ -109,14 +109,14 @@ Partial Public Class DF
                                     ' 3 header rows and a header of 2 parts, rowspan is 3 - 2 + 1
                                     ' = 2. A header with more parts than header rows gets no
                                     ' rowspan.
-                                    If (intHeaderRowCount - intTmpCount + 1) > 0 Then
-                                        strDiv &= "<th rowspan=" & CType(intHeaderRowCount - intTmpCount + 1, Integer) & " width=" & intColumnWidth & ">" & strMerger & "</th>" & vbCrLf
+                                    If (intHeaderRowCount - intHeaderDepth + 1) > 0 Then
+                                        strDiv &= "<th rowspan=" & intHeaderRowCount - intHeaderDepth + 1 & " width=" & intColumnWidth & ">" & strMerger & "</th>" & vbCrLf
                                     Else
                                         strDiv &= "<th>" & strMerger & "</th>" & vbCrLf
                                     End If
                                 Else
-                                    If (intHeaderRowCount - intTmpCount + 1) > 0 Then
-                                        strDiv &= "<th rowspan=" & intHeaderRowCount - intTmpCount + 1 & " colspan=" & intSameCount + 1 & ">" & strMerger & "</th>" & vbCrLf
+                                    If (intHeaderRowCount - intHeaderDepth + 1) > 0 Then
+                                        strDiv &= "<th rowspan=" & intHeaderRowCount - intHeaderDepth + 1 & " colspan=" & intSameCount + 1 & ">" & strMerger & "</th>" & vbCrLf
                                     Else
                                         strDiv &= "<th colspan=" & CType(intSameCount + 1, Integer) & ">" & strMerger & "</th>" & vbCrLf
                                     End If
@@ -236,7 +236,7 @@ Partial Public Class DF
             Dim objBr As System.IO.BinaryWriter
             Dim strDiv As String = "", strHeader As String = ""
             Dim bytOutput() As Byte
-            Dim intRowIdx As Integer = 0, intSameCount As Integer = 0, intTmpCount As Integer = 0
+            Dim intRowIdx As Integer = 0, intSameCount As Integer = 0, intHeaderDepth As Integer = 0
             Dim strMerger As String = "", strTmp As String = ""
             Dim intColumnWidth As Integer = 0
 
@@ -266,7 +266,7 @@ Partial Public Class DF
             strHeader = ""
             intRowIdx = 0
             intSameCount = 0
-            intTmpCount = 0
+            intHeaderDepth = 0
             strMerger = ""
             strTmp = ""
             intColumnWidth = 0
@@ -296,7 +296,7 @@ Partial Public Class DF
                     If dgvList.Columns(intIdx1).Width > 0 Then '' '프린터출력시
                         strHeader = dgvList.Columns(intIdx1).Text
                         intColumnWidth = dgvList.Columns(intIdx1).Width
-                        intTmpCount = CType(strHeader.Split(CType("_", Char)).Length(), Integer)
+                        intHeaderDepth = strHeader.Split(CType("_", Char)).Length()
                         If CType(strHeader.Split(CType("_", Char)).Length(), Integer) > intRowIdx Then
                             strMerger = strHeader.Split(CType("_", Char))(intRowIdx)
                             For intIdx2 As Integer = intIdx1 + 1 To dgvList.Columns.Count - 1
@@ -311,14 +311,14 @@ Partial Public Class DF
                             If intSameCount = 0 Then
                                 ' Same rowspan rule as the grid version: the last part of a header
                                 ' fills the remaining header rows.
-                                If (intHeaderRowCount - intTmpCount + 1) > 0 Then
-                                    strDiv &= "<th rowspan=" & CType(intHeaderRowCount - intTmpCount + 1, Integer) & " width=" & intColumnWidth & ">" & strMerger & "</th>" & vbCrLf
+                                If (intHeaderRowCount - intHeaderDepth + 1) > 0 Then
+                                    strDiv &= "<th rowspan=" & intHeaderRowCount - intHeaderDepth + 1 & " width=" & intColumnWidth & ">" & strMerger & "</th>" & vbCrLf
                                 Else
                                     strDiv &= "<th>" & strMerger & "</th>" & vbCrLf
                                 End If
                             Else
-                                If (intHeaderRowCount - intTmpCount + 1) > 0 Then
-                                    strDiv &= "<th rowspan=" & intHeaderRowCount - intTmpCount + 1 & " colspan=" & intSameCount + 1 & ">" & strMerger & "</th>" & vbCrLf
+                                If (intHeaderRowCount - intHeaderDepth + 1) > 0 Then
+                                    strDiv &= "<th rowspan=" & intHeaderRowCount - intHeaderDepth + 1 & " colspan=" & intSameCount + 1 & ">" & strMerger & "</th>" & vbCrLf
                                 Else
                                     strDiv &= "<th colspan=" & CType(intSameCount + 1, Integer) & ">" & strMerger & "</th>" & vbCrLf
                                 End If

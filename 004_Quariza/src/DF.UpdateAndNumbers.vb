@@ -533,36 +533,36 @@ Partial Public Class DF
     ''' </summary>
     ''' <param name="dblNumber">변환할 숫자</param>
     Public Shared Function fnFormatNumtoKor(dblNumber As Double) As String
-        Dim strTemp1 As String = ""
+        Dim strNumber As String = ""
         Dim strMok As String = ""
         Dim i As Integer
-        Dim intTemp As Integer
-        Dim blnTempCheck As Boolean = False
+        Dim intPointPos As Integer
+        Dim blnAddUnit As Boolean = False
         Dim blnIntTemp As Boolean = False
         Dim blnPoint As Boolean = False
         Dim intPoint As Integer
 
-        strTemp1 = CType(dblNumber, String)
-        intPoint = Len(strTemp1)
+        strNumber = CType(dblNumber, String)
+        intPoint = Len(strNumber)
         For i = intPoint To 1 Step -1
-            If Mid(strTemp1, intPoint - i + 1, 1) = "." Then
-                intTemp = i
+            If Mid(strNumber, intPoint - i + 1, 1) = "." Then
+                intPointPos = i
                 Exit For
             End If
         Next
 
         For i = intPoint To 1 Step -1
-            blnTempCheck = False
-            Select Case Mid(strTemp1, intPoint - i + 1, 1)
+            blnAddUnit = False
+            Select Case Mid(strNumber, intPoint - i + 1, 1)
                 Case "."
                     strMok = strMok & "."
                     blnPoint = True
                 Case "-"
                     strMok = strMok & "-"
                 Case Else
-                    If Val(Mid(strTemp1, intPoint - i + 1, 1)) <> 0 Then
-                        strMok = strMok & Mid("일이삼사오육칠팔구", Val(Mid(strTemp1, intPoint - i + 1, 1)), 1)
-                        Select Case (i - intTemp) Mod 4
+                    If Val(Mid(strNumber, intPoint - i + 1, 1)) <> 0 Then
+                        strMok = strMok & Mid("일이삼사오육칠팔구", Val(Mid(strNumber, intPoint - i + 1, 1)), 1)
+                        Select Case (i - intPointPos) Mod 4
                             Case 0
                                 strMok = strMok & "천"
                             Case 3
@@ -570,26 +570,26 @@ Partial Public Class DF
                             Case 2
                                 strMok = strMok & "십"
                         End Select
-                        blnTempCheck = True
+                        blnAddUnit = True
                     Else
                         If blnPoint Then
                             strMok = strMok & "영"
                         Else
-                            blnTempCheck = True
+                            blnAddUnit = True
                         End If
                     End If
 
-                    If blnTempCheck = True Then
-                        Select Case i - intTemp
+                    If blnAddUnit = True Then
+                        Select Case i - intPointPos
                             Case 13
                                 strMok = strMok & "조"
-                                blnTempCheck = False
+                                blnAddUnit = False
                             Case 9
                                 strMok = strMok & "억"
-                                blnTempCheck = False
+                                blnAddUnit = False
                             Case 5
                                 strMok = strMok & "만"
-                                blnTempCheck = False
+                                blnAddUnit = False
                         End Select
                     End If
             End Select
@@ -597,16 +597,16 @@ Partial Public Class DF
         Return strMok
     End Function
     Public Shared Function fnFormatInteger(Value As String) As Double
-        Dim strTmpVal As String
+        Dim strDigits As String
         Dim intReturn As Double = 0
         Try
-            strTmpVal = fnGetNumber(Value, True)
-            If strTmpVal.Length = 0 Then
+            strDigits = fnGetNumber(Value, True)
+            If strDigits.Length = 0 Then
                 intReturn = 0
-            ElseIf Not IsNumeric(strTmpVal) Then
+            ElseIf Not IsNumeric(strDigits) Then
                 intReturn = 0
             Else
-                intReturn = CDbl(strTmpVal)
+                intReturn = CDbl(strDigits)
             End If
         Catch ex As Exception
             intReturn = 0
