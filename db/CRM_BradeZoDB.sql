@@ -3,7 +3,7 @@
 CREATE DATABASE IF NOT EXISTS CRM_BradeZoDB CHARACTER SET utf8mb4 COLLATE utf8mb4_general_ci;
 USE CRM_BradeZoDB;
 
--- ================================================================ community board (007_ObmeVex frmCommunityList)
+-- ================================================================ community board (ObmeVex frmCommunityList)
 -- The board list's view of the boards and articles kept in CRM_FoodAdDB (see its community board section).
 USE CRM_BradeZoDB;
 DELIMITER //

@@ -22,7 +22,7 @@ END//
 
 DELIMITER ;
 
--- ================================================================ note box (006_LandeTra)
+-- ================================================================ note box (LandeTra)
 -- Notes between users (frmNoteMsgList/Send/View, frmNoteDeny; FUNC_INIT.fnSendMsg, fnCheckNewMsg). One row
 -- per receiver: a note to user 0 of a company goes to each of its users but the sender. The note's own file
 -- (FileRealName/FileUrl) and the list files (TB_Board_NoteMsg_File) are the attachments. Users, companies and
@@ -247,7 +247,7 @@ END//
 DELIMITER ;
 -- ================================================================ end of note box
 
--- ================================================================ community board (007_ObmeVex)
+-- ================================================================ community board (ObmeVex)
 -- Boards, their articles and comments, and reports of articles (frmArticleView, frmArticleWrite; the list,
 -- frmCommunityList, reads the same tables through CRM_BradeZoDB). A writer may hide the author on a board that
 -- allows it (AuthorHideTF): readers then see 익명. Deleting marks the row (DeleteTF).

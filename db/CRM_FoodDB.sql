@@ -150,7 +150,7 @@ END//
 
 DELIMITER ;
 
--- ================================================================ note box (006_LandeTra)
+-- ================================================================ note box (LandeTra)
 USE CRM_FoodDB;
 DELIMITER //
 
@@ -168,7 +168,7 @@ END//
 DELIMITER ;
 -- ================================================================ end of note box
 
--- ================================================================ list column sizes (004_Quariza frmVistaListSize)
+-- ================================================================ list column sizes (Quariza frmVistaListSize)
 USE CRM_FoodDB;
 DELIMITER //
 
@@ -197,7 +197,7 @@ END//
 DELIMITER ;
 -- ================================================================ end of list column sizes
 
--- ================================================================ account and session jobs (007_ObmeVex)
+-- ================================================================ account and session jobs (ObmeVex)
 -- Clock in/out (frmMemberAttendReg), my info and its password (frmMemberInfo), find ID / temporary password
 -- (frmMainLoginFindPWD), sign-up (frmMainUserReg: ID check, the new company's own data). A member's password
 -- (ProviderPwd) is the login password of the member's users, so a change sets both.
@@ -361,7 +361,7 @@ END//
 DELIMITER ;
 -- ================================================================ end of account and session jobs
 
--- ================================================================ inbound list, claims, printed statements (007 frmDoOutputCart)
+-- ================================================================ inbound list, claims, printed statements (ObmeVex frmDoOutputCart)
 -- Tables are created only when missing and then given the columns these jobs read, so a table another section
 -- made first (goods, orders) is shared. Keys: a document is (CompanyKey, DateIdx = yyyyMM of its date, Idx).
 -- An obtain (received order) line is versioned: DetailIdxPre is the line's chain, DetailIdx its version; a
@@ -778,7 +778,7 @@ END//
 DELIMITER ;
 -- ================================================================ end of inbound list, claims, printed statements
 
--- ================================================================ accounting and attendance (007 frmPayment, frmPayReg, frmMoneyInput, frmBudgetReg, frmRealStockReg, frmReportsList, frmReportsCloseReg, frmAttendReg, frmPhoneBookRegPopup)
+-- ================================================================ accounting and attendance (ObmeVex frmPayment, frmPayReg, frmMoneyInput, frmBudgetReg, frmRealStockReg, frmReportsList, frmReportsCloseReg, frmAttendReg, frmPhoneBookRegPopup)
 -- Sales lines, expenses, account titles, budgets, stock counts, outputs (closed sales) with their tax invoices and
 -- close records, the site's P&L and pay-rate settings, staff cards and their attendance. DateIdx is the row's
 -- date as yyyyMMdd. Procedures shared with other jobs (meal times, company settings, partners) are created only
@@ -1528,7 +1528,7 @@ END//
 DELIMITER ;
 -- ================================================================ end of accounting and attendance
 
--- ================================================================ menus and recipes (007 frmMenuManager2, frmSelectRecipe, frmRecipeSelect, frmRecipeReg, frmRecipeDivCfg, the two pickers, frmMenuManagerRegExcel)
+-- ================================================================ menus and recipes (ObmeVex frmMenuManager2, frmSelectRecipe, frmRecipeSelect, frmRecipeReg, frmRecipeDivCfg, the two pickers, frmMenuManagerRegExcel)
 -- A site (member) keeps its own food types (주/부식), meal times (급식종류), recipes with their ingredient lines,
 -- and a meal plan: one day row per site and date, one menu per day and meal time, its recipes (Detail) and
 -- their ingredient lines (DetailRecipe), which carry the matched goods, the order quantity and the order made.
@@ -2260,7 +2260,7 @@ END//
 DELIMITER ;
 -- ================================================================ end of menus and recipes
 
--- ================================================================ orders, goods, partners, workbook drafts (007)
+-- ================================================================ orders, goods, partners, workbook drafts (ObmeVex)
 -- Keys as in the shared tables: a document is (CompanyKey, DateIdx = yyyyMM of its date, Idx = the next number in
 -- that month); accepted lines are versioned (ValidTF marks the current version, BidModifyDiv 'D' a deleted line).
 -- Workbook drafts keep their own AUTO_INCREMENT keys.
@@ -3003,7 +3003,7 @@ END//
 DELIMITER ;
 -- ================================================================ end of orders, goods, partners, workbook drafts
 
--- ================================================================ P&L materials tab (007 frmReportsList)
+-- ================================================================ P&L materials tab (ObmeVex frmReportsList)
 -- The received-lines procedure of the inbound section above, as it stands, with the two things the P&L materials
 -- tab also needs: the @GroupDiv it sends ('' there; no line is filtered by it) and each line's goods TaxDiv.
 USE CRM_FoodDB;

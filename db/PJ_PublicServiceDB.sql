@@ -45,7 +45,7 @@ END//
 
 DELIMITER ;
 
--- ================================================================ update memo (004_Quariza frmShowUpdateMemo)
+-- ================================================================ update memo (Quariza frmShowUpdateMemo)
 USE PJ_PublicServiceDB;
 
 -- Release notes of a program, one row per update.
@@ -413,7 +413,7 @@ END//
 DELIMITER ;
 -- ================================================================ end of SMS, top-up and service-fee dialogs
 
--- ================================================================ sign-up (007_ObmeVex frmMainUserReg)
+-- ================================================================ sign-up (ObmeVex frmMainUserReg)
 -- The register of signed-up customer companies; each new company also gets its service account
 -- (TB_Company_Service, whose fee is paid up to the day of sign-up). The schools: see "program start".
 USE PJ_PublicServiceDB;
@@ -468,7 +468,7 @@ END//
 DELIMITER ;
 -- ================================================================ end of sign-up
 
--- ================================================================ program start: error reports, school search (007_ObmeVex)
+-- ================================================================ program start: error reports, school search (ObmeVex)
 USE PJ_PublicServiceDB;
 -- The sender the program builds is the form name plus the last frame of the stack trace, cut at .NET's
 -- "   at "; Mono writes "  at ", so the whole trace comes as the sender: the column and parameter take text.
@@ -505,7 +505,7 @@ END//
 DELIMITER ;
 -- ================================================================ end of program start: error reports, school search
 
--- ================================================================ address search (004_Quariza frmZipRoad)
+-- ================================================================ address search (Quariza frmZipRoad)
 USE PJ_PublicServiceDB;
 
 -- Addresses by postal code: the road-name address and the lot-number address of one building, and its name.

@@ -11,7 +11,7 @@ REPLACE INTO TB_User (UserIdx, CompanyKey, MemberIdx, UserID, UserPwd, UserName,
 VALUES (1, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 1, 'demo', MD5('demo1234'), '홍길동', '01012345678',
         'demo@example.com', '', '', 1, 1, 1, 0, 1, 0, 1);
 
--- ================================================================ note box (006_LandeTra)
+-- ================================================================ note box (LandeTra)
 -- A second shop and user to write notes to (ID demo2, password demo1234), and the push server: the
 -- stand-in stubs/PushRelay on 127.0.0.1:14350 with this push key.
 USE CRM_FoodDB;
@@ -37,7 +37,7 @@ REPLACE INTO CS_NOTICE (NoticeKey, ProgramCode, NoticeTF, NoticeTitle, NoticeCon
 VALUES (1, 'ObmeVex', 1, '문자 발송 안내', '문자를 보내려면 발신번호 관리에서 본인 확인과 발신번호 등록을 먼저 하여 주세요.', '2026-12-01');
 -- ================================================================ end of SMS, top-up and service-fee dialogs
 
--- ================================================================ inbound list, claims, printed statements (007 frmDoOutputCart)
+-- ================================================================ inbound list, claims, printed statements (ObmeVex frmDoOutputCart)
 -- The supplier's store (with its seal) that serves shop 1, five goods, one received order of this month for shop 1
 -- (lines three and two days ago, yesterday and in ten days), the default print forms #7 (transaction statement)
 -- and #22 (receiving inspection sheet), the order-cutoff settings and the web address of the file host.
@@ -91,7 +91,7 @@ VALUES ('', 7, 1, 'NO', 'No', 20, 2, 0, 1), ('', 7, 2, 'ReserveDate', '일자', 
        ('', 22, 9, 'DetailMemo', '검수 비고', 90, 1, 0, 1);
 -- ================================================================ end of inbound list, claims, printed statements
 
--- ================================================================ program start (007_ObmeVex)
+-- ================================================================ program start (ObmeVex)
 -- A multi-ID pair for 아이디 전환 (F10): center (the seed shop) and center2 (its own shop), password demo1234,
 -- both under the multi ID "center". The seed company's holidays (order calendar). No file is mandatory for
 -- ObmeVex (PJ_PublicServiceDB.TB_Program_Updater stays empty for it): the mandatory check ends the program when a
@@ -109,7 +109,7 @@ INSERT IGNORE INTO TB_Cfg_Holiday (CompanyKey, RegDate)
 VALUES ('0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', '2026-12-25'), ('0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', '2027-01-01');
 -- ================================================================ end of program start
 
--- ================================================================ account, session and community board (007_ObmeVex)
+-- ================================================================ account, session and community board (ObmeVex)
 -- Schools to sign up with (AddressIdx: Quariza's region codes, 155 서울 강서구, 36 경기 성남시); two boards, one
 -- allowing a hidden author, and a welcome article; two users for these jobs' tests and tries: acct6 (shop
 -- 601) and board13 (shop 1301), password demo1234.
@@ -137,7 +137,7 @@ VALUES (601, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 601, 'acct6', MD5('demo1234
         '', '', 0, 0, 0, 0, 0, 0, 1);
 -- ================================================================ end of account, session and community board
 
--- ================================================================ accounting and attendance (007)
+-- ================================================================ accounting and attendance (ObmeVex)
 -- The seed site (member 1) has business entity 1; the second site (member 2) has none, so its closing is refused.
 -- Two customers of site 1 with the meal time 중식, expense account titles (a group of three and a formula row summing
 -- the group by its name), the
@@ -168,7 +168,7 @@ REPLACE INTO TB_Goods (GoodsIdx, CompanyKey, GoodsCode, GoodsCompany, GoodsName,
 VALUES (1101, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 'G1101', '샘플식품', '쌀', '20kg', '포', '국산', 'D');
 -- ================================================================ end of accounting and attendance
 
--- ================================================================ menus and recipes (007 frmMenuManager2 and the recipe screens)
+-- ================================================================ menus and recipes (ObmeVex frmMenuManager2 and the recipe screens)
 -- Goods to match ingredients to, each site's meal times and food types, two recipes of the first site (본점) to plan
 -- meals with, and a public recipe of the second site (분점) for the first to find and copy. Ids from 9001 up (중식 shares the
 -- rows 1101/1102 the sales seed gives the two sites), so re-running puts the same rows back.
@@ -201,7 +201,7 @@ REPLACE INTO TB_Do_Recipe_Detail (DetailIdx, CompanyKey, RecipeIdx, GoodsIdx, Go
  (9012, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 9011, 0, 0.02, '양파', '', 'kg', '', 0, '');
 -- ================================================================ end of menus and recipes
 
--- ================================================================ orders, goods, partners (007)
+-- ================================================================ orders, goods, partners (ObmeVex)
 -- Goods groups and four goods of the ordering jobs (701 with a picture, served by the file-server stand-in from
 -- the address TB_Company.FileWebUrl; 704 stopped), and a partner of the demo shop (member 701) with its address,
 -- taking the meal time 중식. The company's ordering rules are the inbound section's (cut-off 17:00, auto-accept).
@@ -222,7 +222,7 @@ REPLACE INTO TB_Member_Agency (CompanyKey, MemberIdx, AgencyMemberIdx) VALUES ('
 REPLACE INTO TB_Member_TimeDiv (CompanyKey, TimeDivIdx, MemberIdx) VALUES ('0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 1101, 701);
 -- ================================================================ end of orders, goods, partners
 
--- ================================================================ accounting: a site without a business entity (007)
+-- ================================================================ accounting: a site without a business entity (ObmeVex)
 -- Site 1103 (user nostore, password demo1234) has no store set, so its closing is refused; it sells to customer 1101.
 USE CRM_FoodDB;
 REPLACE INTO TB_Member (MemberIdx, CompanyKey, MemberName, CompanyTitle, CompanyNickName, Process, StoreIdx)
@@ -235,7 +235,7 @@ REPLACE INTO TB_Member_Agency (CompanyKey, MemberIdx, AgencyMemberIdx) VALUES ('
 REPLACE INTO TB_Member_TimeDiv (CompanyKey, TimeDivIdx, MemberIdx) VALUES ('0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 1103, 1101);
 -- ================================================================ end of accounting: a site without a business entity
 
--- ================================================================ address search (004_Quariza frmZipRoad)
+-- ================================================================ address search (Quariza frmZipRoad)
 -- A few addresses to find by road name (세종대로, 판교역로), place (종로구, 삼평동) or building (시청).
 USE PJ_PublicServiceDB;
 REPLACE INTO TB_ZipRoad (ZipRoadIdx, ZipCode, RoadAddress, LotAddress, BuildingName) VALUES

@@ -1,7 +1,7 @@
 #!/usr/bin/env bash
 # Starts the update server stand-in: python3 -m http.server on 127.0.0.1:14398 serving stubs/update-server/root,
 # the files the code reads from its update hosts (updates.example, update-server.example):
-#   /Service/UpdateList/ProgramList.xml           program list the updater (005_JaldaNor) reads
+#   /Service/UpdateList/ProgramList.xml           program list the updater (JaldaNor) reads
 #   /Service/UpdateList/BrinetecProgramList.xml   program list the program side (Quariza DF.fnInitProgramUpdate) reads
 #   /Service/UpdateList/<code>/<code>.xml         each program's XML (ServerConfig, UpdateList) and, beside it, its files
 #   /traffic_check.xml                            traffic check before the program side's update check

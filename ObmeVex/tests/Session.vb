@@ -68,7 +68,7 @@ Public Class DialogGuard
 End Class
 
 ''' <summary>
-''' What every 007 test starts from: the program constants the start sets (ApplicationEvents) and a login
+''' What every ObmeVex test starts from: the program constants the start sets (ApplicationEvents) and a login
 ''' through the program's own frmMainLogin as a seeded user; and answers for the modal dialogs a job opens.
 ''' </summary>
 Public Module Session

@@ -82,7 +82,7 @@ namespace AxWellaRio.Tests
         }
 
         /// <summary>
-        /// The sink helpers of 002 and 003 pass each event, ref arguments included, to the delegate
+        /// The sink helpers of WellaRio and TASBASEOPENAPILib pass each event, ref arguments included, to the delegate
         /// set for it, and drop it when none is set.
         /// </summary>
         [Theory]

@@ -6,7 +6,7 @@ Imports LandeTra
 Imports Xunit
 
 ''' <summary>
-''' Quariza's grid dialogs, column layout, list and label printing, address search and upload, driven as 007's
+''' Quariza's grid dialogs, column layout, list and label printing, address search and upload, driven as ObmeVex's
 ''' screens drive them, on the Xvfb display against the stand-ins (stubs/start.sh, stubs/file-server/start.sh,
 ''' stubs/printer/setup.sh).
 ''' </summary>
@@ -133,7 +133,7 @@ Public Class GridPrintUploadTests
 
     <Fact>
     Public Sub ColumnLayoutSavedInItsDialogIsRestoredOnTheNextLoad()
-        ' 007's fnListSizeLoad: the layout of the company, user and member keys for this form and grid.
+        ' ObmeVex's fnListSizeLoad: the layout of the company, user and member keys for this form and grid.
         Dim strConnection As String = VARS_DBCONNECT.ConnectionStringFood()
         Using frmHost As New Form With {.Name = "frmQuarizaLayoutTest"}
             Dim dgv As UserGrid = fnGoodsGrid(frmHost)
@@ -165,7 +165,7 @@ Public Class GridPrintUploadTests
     End Sub
 
     ''' <summary>
-    ''' Prints 120 goods as 007's list screens do: the settings dialog, answered by fnSettings and accepted, then the
+    ''' Prints 120 goods as ObmeVex's list screens do: the settings dialog, answered by fnSettings and accepted, then the
     ''' preview, whose pages are counted by printing its document once more through a preview controller.
     ''' </summary>
     Private Shared Function fnPreviewPages(ByVal fnSettings As Action(Of Form), ByRef intPageCount As Integer) As Integer
@@ -263,7 +263,7 @@ Public Class GridPrintUploadTests
 
     <Fact>
     Public Sub AddressFoundByRoadNameFillsThePickedZipAndAddress()
-        ' As 007's partner and phone-book cards open it (road-name addresses), answered as the user does.
+        ' As ObmeVex's partner and phone-book cards open it (road-name addresses), answered as the user does.
         Using frmZip As New Quariza.frmZipRoad(VARS_DBCONNECT.ConnectionStringVitamin, "두탑Order", "", "", True, Nothing)
             Using New DialogAnswerer(Function(frm)
                                          If frm.Modal AndAlso frm.GetType().Name = "MessageBoxForm" Then Return Sub() frm.DialogResult = DialogResult.OK
