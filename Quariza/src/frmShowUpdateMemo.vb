@@ -1,6 +1,7 @@
 Public Class frmShowUpdateMemo
     Private strConnectionString As String = ""
     Private strProgramCode As String = ""
+    Private dtStartDate As Date = Now
     Private Sub fnUpdateInfo()
         Try
 
@@ -9,19 +10,22 @@ Public Class frmShowUpdateMemo
             dtDataTable = mdCommonFunction.fnGetExecProcSELECT(
                 False, False, strProgramCode, Me.Text, strConnectionString, "PJ_PublicServiceDB..USP_Program_UpdateMemo_SELECT_FOR_User",
                 {New SqlClient.SqlParameter("@ProgramCode", strProgramCode),
-                 New SqlClient.SqlParameter("@StartDate", Now)})
+                 New SqlClient.SqlParameter("@StartDate", dtStartDate)})
             Dim i As Integer = 0
             If dtDataTable.Rows.Count > 0 Then
                 For Each dr As DataRow In dtDataTable.Rows
                     ' Four line breaks separate entries; AppendText keeps earlier text, so each
                     ' call adds below it.
                     txtMemo.AppendText(dr.Item("EtcMemo").ToString + vbCrLf + vbCrLf + vbCrLf + vbCrLf)
+                    ' The More button reads on from the second before the oldest entry shown.
+                    dtStartDate = CDate(dr.Item("RegDate")).AddSeconds(-1)
                     i += 1
                 Next
             End If
             ' Ten or more rows shows the More button; no rows leaves i at 0 and hides it.
             If i >= 10 Then
                 btnMore.Visible = True
+                btnMore.Enabled = True
             Else
                 btnMore.Visible = False
             End If

@@ -18,14 +18,17 @@ Public Class SmsDialogTests
     Private Const ConnectionString As String = "Data Source=127.0.0.1,14330;Initial Catalog=PJ_PublicServiceDB;User ID=standin;Password=standin"
     Private Const ProgramCode As String = "QuarizaTests"
 
-    ' The test's own way to set a company's service account and to read the SMS queue of vendor messages (codes).
+    ' The test's own way to set a company's service account, to read the SMS queue of vendor messages (codes) and to
+    ' add a program's release notes.
     Private Shared ReadOnly arrScratchProcedures As String() = {
         "CREATE DATABASE IF NOT EXISTS QuarizaSmsTests",
         "CREATE OR REPLACE PROCEDURE QuarizaSmsTests.USP_Test_Company_SET(IN CompanyKey CHAR(36), IN RealName VARCHAR(50), IN SmsCharge INT, IN LimitDate DATETIME) " &
         "BEGIN REPLACE INTO PJ_PublicServiceDB.TB_Company_Service (CompanyKey, CompanyTitle, EmpName, EmpMobile, SmsCharge, PriceService, LimitDate, RealName, AuthDate, AuthMobile) " &
         "VALUES (CompanyKey, '테스트급식', '홍길동', '01012345678', SmsCharge, 30000, LimitDate, RealName, IF(RealName = '', NULL, NOW()), IF(RealName = '', '', '01012345678')); END",
         "CREATE OR REPLACE PROCEDURE QuarizaSmsTests.USP_Test_SOMQ_SELECT(IN Phone VARCHAR(20)) " &
-        "BEGIN SELECT q.Message FROM CO_SMS.TB_SOMQ q WHERE q.Phone = Phone ORDER BY q.SomqIdx DESC LIMIT 1; END"}
+        "BEGIN SELECT q.Message FROM CO_SMS.TB_SOMQ q WHERE q.Phone = Phone ORDER BY q.SomqIdx DESC LIMIT 1; END",
+        "CREATE OR REPLACE PROCEDURE QuarizaSmsTests.USP_Test_UpdateMemo_INSERT(IN ProgramCode VARCHAR(50), IN EtcMemo TEXT, IN RegDate DATETIME) " &
+        "BEGIN INSERT INTO PJ_PublicServiceDB.TB_Program_UpdateMemo (ProgramCode, EtcMemo, RegDate) VALUES (ProgramCode, EtcMemo, RegDate); END"}
 
     Private ReadOnly strCompanyKey As String = Guid.NewGuid().ToString()
     Private ReadOnly objForms As New List(Of Form)
@@ -177,6 +180,24 @@ Public Class SmsDialogTests
 
         Assert.False(frm.btnOk.Enabled)
         Assert.False(Find(Of TextBox)(frm, "txtContents").Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub MoreReleaseNotesReadOnPastTheFirstTen()
+        Dim strProgram = "NOTES" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        For i = 1 To 11
+            DF.fnGetExecProcScalar(False, ConnectionString, "test", "QuarizaSmsTests..USP_Test_UpdateMemo_INSERT",
+                                   New SqlParameter("@ProgramCode", strProgram), New SqlParameter("@EtcMemo", "note" & i & ";"),
+                                   New SqlParameter("@RegDate", Now.AddDays(i - 12)))
+        Next
+        Dim frm = Open(New frmShowUpdateMemo(ConnectionString, strProgram))
+        Dim btnMore = Find(Of Button)(frm, "btnMore")
+        Assert.True(btnMore.Enabled)
+
+        btnMore.PerformClick()
+
+        Assert.Equal(Enumerable.Range(1, 11).Reverse().Select(Function(i) "note" & i), Regex.Matches(Find(Of TextBox)(frm, "txtMemo").Text, "note\d+").Cast(Of Match).Select(Function(m) m.Value))
+        Assert.False(btnMore.Visible)
     End Sub
 
     <Fact>
