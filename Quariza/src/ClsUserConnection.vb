@@ -7,6 +7,7 @@ Public Class ClsUserConnection
     Private client As TcpClient
     Private readBuffer(READ_BUFFER_SIZE) As Byte
     Private strName As String, strIP As String
+    Private utf8Decoder As Decoder = Encoding.UTF8.GetDecoder()
 
 
     Public Sub New(ByVal client As TcpClient)
@@ -51,7 +52,9 @@ Public Class ClsUserConnection
                 bytesRead = client.GetStream.EndRead(ar)
             End SyncLock
 
-            Dim Data As String = Encoding.UTF8.GetString(readBuffer, 0, bytesRead)
+            Dim chars(utf8Decoder.GetCharCount(readBuffer, 0, bytesRead) - 1) As Char
+            utf8Decoder.GetChars(readBuffer, 0, bytesRead, chars, 0)
+            Dim Data As String = New String(chars)
             RaiseEvent LineReceived(Me, Data)
 
             ' The remote side closed the connection.
