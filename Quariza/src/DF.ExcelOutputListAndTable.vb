@@ -17,9 +17,9 @@ Partial Public Class DF
         Try
             Dim sfd As New SaveFileDialog()
             Dim appExcel As Microsoft.Office.Interop.Excel.Application
-            Dim sheetWork As Microsoft.Office.Interop.Excel.Worksheet
-            Dim bookWork As Microsoft.Office.Interop.Excel.Workbook
-            Dim rangeWork As Microsoft.Office.Interop.Excel.Range
+            Dim sheetWork As Microsoft.Office.Interop.Excel.Worksheet = Nothing
+            Dim bookWork As Microsoft.Office.Interop.Excel.Workbook = Nothing
+            Dim rangeWork As Microsoft.Office.Interop.Excel.Range = Nothing
             Dim intCol As Integer
             Dim intRow As Integer
             Dim intAdd As Integer
@@ -253,7 +253,7 @@ Partial Public Class DF
                     If fnGetSplit(strFileName, "."c, -1).ToUpper = "XLSX" Then
                         bookWork.SaveAs(strFileName)
                     Else
-                        bookWork.SaveAs(strFileName, Microsoft.Office.Interop.Excel.XlFileFormat.xlAddIn)
+                        bookWork.SaveAs(strFileName, Microsoft.Office.Interop.Excel.XlFileFormat.xlExcel8)
                     End If
                     bookWork.Close()
                     appExcel.Quit()
@@ -266,7 +266,14 @@ Partial Public Class DF
                     fnExcelOutputApp = True
                 Catch ex As Exception
                     fnExcelOutputApp = False
+                    Try
+                        If bookWork IsNot Nothing Then bookWork.Close(False)
+                    Catch
+                    End Try
                 End Try
+                rangeWork = Nothing
+                sheetWork = Nothing
+                bookWork = Nothing
                 ' After a failure Excel is still open; it is quit here so no hidden instance stays
                 ' running. On success appExcel is already Nothing.
                 If appExcel IsNot Nothing Then
@@ -293,7 +300,7 @@ Partial Public Class DF
         Dim blnReturn As Boolean = True
         Dim sfd As New SaveFileDialog()
 
-        strFileName = fnRemoveChar(strFileName, "_", "\/:;*?""<>|[]")
+        If blnDirectTF = False Then strFileName = fnRemoveChar(strFileName, "_", "\/:;*?""<>|[]")
 
         If strFileName.Length = 0 Then
             If blnOldVerExcelTF Then
@@ -310,17 +317,6 @@ Partial Public Class DF
         End If
         sfd.Filter = "Excel file (*.xls,*.xlsx)|*.xls;*.xlsx|All files (*.*)|*.*"
 
-        ' This checks the name as passed, before the dialog; with blnDirectTF True that is the
-        ' file written.
-        If System.IO.File.Exists(strFileName) Then
-            If blnExitsDelTF Then
-                '파일이 있으면 삭제
-                System.IO.File.Delete(strFileName)
-            Else
-                Return False
-            End If
-        End If
-
         ' HDR=YES makes the first sheet row hold the column names from CREATE TABLE.
         Dim strExcelProvider As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=""{0}"";Extended Properties='Excel 8.0; HDR={1}; IMEX={2}';Mode=ReadWrite|Share Deny None;Persist Security Info=False"
         Dim strExcelProvider2 As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=""{0}"";Extended Properties='Excel 12.0; HDR={1}; IMEX={2}';Mode=ReadWrite|Share Deny None;Persist Security Info=False"
@@ -336,6 +332,16 @@ Partial Public Class DF
         If blnDirectTF = False Then
             If sfd.ShowDialog() = DialogResult.OK Then
                 strFileName = sfd.FileName
+            Else
+                Return False
+            End If
+        End If
+
+        ' This checks the file written: the name chosen in the dialog, or the one passed with blnDirectTF True.
+        If System.IO.File.Exists(strFileName) Then
+            If blnExitsDelTF Then
+                '파일이 있으면 삭제
+                System.IO.File.Delete(strFileName)
             Else
                 Return False
             End If

@@ -13,6 +13,8 @@ Imports NPOI.XSSF.UserModel
 Public Enum XlFileFormat
     ' Excel's add-in format, a binary (Excel 97-2003) file.
     xlAddIn = 18
+    ' A binary (Excel 97-2003) workbook.
+    xlExcel8 = 56
 End Enum
 
 Public Class Application
@@ -103,11 +105,11 @@ Public Class Workbook
     End Property
 
     ' Without a format the workbook keeps the one it has (a new one: .xlsx), whatever the name's
-    ' extension, as in Excel. xlAddIn writes a binary workbook; Excel would also mark it an add-in.
+    ' extension, as in Excel. xlExcel8 and xlAddIn write a binary workbook; Excel would also mark the latter an add-in.
     ' Formula results are saved freshly worked out.
     Public Sub SaveAs(Filename As String, Optional FileFormat As Object = Nothing)
         If FileFormat IsNot Nothing Then
-            If CInt(FileFormat) <> XlFileFormat.xlAddIn Then Throw New NotSupportedException("FileFormat " & CInt(FileFormat))
+            If CInt(FileFormat) <> XlFileFormat.xlAddIn AndAlso CInt(FileFormat) <> XlFileFormat.xlExcel8 Then Throw New NotSupportedException("FileFormat " & CInt(FileFormat))
             If TypeOf Book IsNot HSSFWorkbook Then
                 Book = fnToBinary(Book)
                 dicStyle.Clear()
@@ -127,8 +129,8 @@ Public Class Workbook
         strFullName = Path.GetFullPath(Filename)
     End Sub
 
-    ' Closes without saving, as after DisplayAlerts = False.
-    Public Sub Close()
+    ' Closes without saving, as after DisplayAlerts = False or with SaveChanges False.
+    Public Sub Close(Optional SaveChanges As Object = Nothing)
         owner.lstOpen.Remove(Me)
     End Sub
 
