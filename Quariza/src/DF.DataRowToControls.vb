@@ -208,7 +208,7 @@ Partial Public Class DF
         Try
 
             If Not dritem Is Nothing Then
-                txtTarget.Value = CDec(fnFormatDate(CDate(dritem((txtTarget.Name.Substring(3, txtTarget.Name.Length - 3)).ToString).ToString)))
+                txtTarget.Value = CDec(dritem((txtTarget.Name.Substring(3, txtTarget.Name.Length - 3)).ToString))
                 Return Nothing
             Else
                 Return New SqlParameter("@" & (txtTarget.Name.Substring(3, txtTarget.Name.Length - 3)).ToString, txtTarget.Value)
