@@ -137,7 +137,7 @@ Partial Public Class DF
                 Else
                     strTempYear = "20" & strTempYear
                 End If
-                intAge = Now.Year - CInt(strTempYear)
+                intAge = intNowYear - CInt(strTempYear)
 
             Else
                 intAge = 0
@@ -286,6 +286,7 @@ Partial Public Class DF
                 End If
 
             End If
+            regStart.Close()
 
         Catch ex As Exception
             DF.fnMessageBox(DF.MessageType.MsgEtcInformation, "관리자권한으로 실행하세요.", "확인")
@@ -307,6 +308,7 @@ Partial Public Class DF
             ' returns False.
             regStart = My.Computer.Registry.LocalMachine.OpenSubKey(strSubkey, True)
             blnAutoStart = regStart.GetValue(strProgramName, "").ToString <> ""
+            regStart.Close()
         Catch ex As Exception
 
         End Try
@@ -328,8 +330,9 @@ Partial Public Class DF
 
             If InStr(subkey.ToUpper, dllName.ToUpper) > 0 Then
 
-                Dim key2 As RegistryKey = Registry.ClassesRoot.OpenSubKey(subkey _
-                          ).OpenSubKey("CLSID")
+                Dim key1 As RegistryKey = Registry.ClassesRoot.OpenSubKey(subkey)
+                Dim key2 As RegistryKey = key1.OpenSubKey("CLSID")
+                key1.Close()
 
                 If key2 IsNot Nothing Then
                     Dim values As String() = key2.GetValueNames()
@@ -339,11 +342,13 @@ Partial Public Class DF
                         If value = "" Then
 
                             Dim sldllPath As String = key2.GetValue("").ToString
+                            key2.Close()
 
                             Return sldllPath
                         End If
 
                     Next value
+                    key2.Close()
                 End If
             End If
         Next subkey
@@ -373,6 +378,8 @@ Partial Public Class DF
             While rd.Peek() >= 0
                 strResult = rd.ReadToEnd
             End While
+            rd.Close()
+            webResponse.Close()
         Catch ex As Exception
         End Try
 
@@ -389,9 +396,9 @@ Partial Public Class DF
     Public Shared Function fnFormatHtmlColor(ByVal col As String) As Color
         ' Inputs shorter than six characters are padded so the substring cannot fail. Alpha is
         ' forced to ff, so "336699" becomes opaque FF336699.
+        col = col.Replace("#", "")
         If col.Length < 6 Then col = col & "ffffff"
         col = col.Substring(0, 6)
-        col = col.Replace("#", "")
         Return Color.FromArgb(Convert.ToInt32("ff" & col, 16))
     End Function
     Public Shared Function fnGetShortUrl(ByVal strUrl As String) As String
