@@ -61,6 +61,9 @@ Partial Public Class DF
                 strReturn = dtDate.ToString("yyyy-MM-dd HH:mm:ss")
 
             Case DateFormat.yyyyMMdd_dw
+                strReturn = dtDate.ToString("yyyy-MM-dd") & "(" & fnFormatDateWeekday(dtDate, FormatWeek.Kor) & ")"
+
+            Case DateFormat.DateWeek_YY_MM_DD
                 strReturn = dtDate.ToString("yy-MM-dd") & "(" & fnFormatDateWeekday(dtDate, FormatWeek.Kor) & ")"
 
             Case DateFormat.MMdd_dw
@@ -525,7 +528,7 @@ Partial Public Class DF
         Dim pLast As String = ""
 
         Try
-            Number = fnGetNumber(Number, True)
+            Number = fnGetNumber(Number, True).Replace(".", "")
 
             If Number.Length = 0 Then
                 Return ""

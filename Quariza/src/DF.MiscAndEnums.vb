@@ -473,8 +473,8 @@ Partial Public Class DF
         ' Names the other parts use; each carries the format its callers show.
         yyyy_MM_dd_dot = 20
         YYYYMMDDahmmss = 21
+        DateWeek_YY_MM_DD = 22
         YYYYMMddHm02 = yyyyMMddHHmm
-        DateWeek_YY_MM_DD = yyyyMMdd_dw
         f2 = yyyyMMddHHmm
         fmLongDateTime = yyyyMMddHHmmss
         MMMddEd = MMdd_dw

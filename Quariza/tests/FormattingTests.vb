@@ -19,4 +19,11 @@ Public Class FormattingTests
         Assert.Equal("", DF.fnFormatAlg("99"))
     End Sub
 
+    <Fact>
+    Public Sub PhoneNumberWrittenWithDotsIsGroupedLikeOneWithHyphens()
+        ' The statements print the stored site and member phone numbers through this.
+        Assert.Equal("02-1234-5678", DF.fnFormatPhoneNumber("02.1234.5678"))
+        Assert.Equal("010-1234-5678", DF.fnFormatPhoneNumber("010.1234.5678"))
+    End Sub
+
 End Class
