@@ -238,8 +238,9 @@ Partial Public Class DF
             da.SelectCommand.CommandType = CommandType.StoredProcedure
 
             ' Every item must be a SqlParameter, or the loop throws InvalidCastException. Nothing
-            ' values are not turned into DBNull here, so such parameters are not sent.
+            ' values are turned into DBNull here, so such parameters are sent as SQL NULL.
             For Each p As SqlParameter In aryPara
+                If p.Value Is Nothing Then p.Value = DBNull.Value
                 da.SelectCommand.Parameters.Add(p)
             Next
 
@@ -444,6 +445,7 @@ Partial Public Class DF
             da.SelectCommand.CommandType = CommandType.StoredProcedure
 
             For Each p As SqlParameter In aryPara
+                If p.Value Is Nothing Then p.Value = DBNull.Value
                 da.SelectCommand.Parameters.Add(p)
             Next
 
@@ -619,7 +621,7 @@ Partial Public Class DF
 
             ' objResult is the last value ExecuteScalar returned before the failure, or 0 if no
             ' call completed.
-            Throw New Exception("fnGetExecProcScalar Error2-Result:" & objResult.ToString & vbNewLine & strProc & " " & strError & vbNewLine & ex.Message, ex)
+            Throw New Exception("fnGetExecProcScalar Error2-Result:" & Convert.ToString(objResult) & vbNewLine & strProc & " " & strError & vbNewLine & ex.Message, ex)
         Finally
             cn.Close()
         End Try
