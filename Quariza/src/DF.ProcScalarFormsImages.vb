@@ -68,6 +68,7 @@ Partial Public Class DF
             For Each sq As SqlParameter In aryParameter
                 ' The caller's SqlParameter objects are added themselves, so values assigned to
                 ' them in the row loop below reach this command.
+                If sq.Value Is Nothing Then sq.Value = DBNull.Value
                 cmd.Parameters.Add(sq)
             Next
             con.Open()
@@ -465,9 +466,9 @@ Partial Public Class DF
         Dim output As Byte() = Nothing
         Dim ms As New System.IO.MemoryStream()
 
-        ' File.Open with only a mode opens for read and write with no sharing. This happens
+        ' The file is opened for reading only and may stay open in other programs. This happens
         ' outside the Try, so an open failure is not wrapped.
-        Dim fs As FileStream = System.IO.File.Open(strFilePath, FileMode.Open)
+        Dim fs As FileStream = System.IO.File.Open(strFilePath, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
         Dim size As Integer = 0
 
         Try
@@ -478,7 +479,7 @@ Partial Public Class DF
                 ms.Write(array, 0, size)
             Loop While (size <> 0)
 
-            output = ms.GetBuffer()
+            output = ms.ToArray()
 
         Catch ex As Exception
             Throw New Exception(ex.Message, ex)
@@ -551,7 +552,7 @@ Partial Public Class DF
             picItem.Save(sTream, Imaging.ImageFormat.Jpeg)
 
             '넣어진 스트림 변수를 바이트변수에 넣음
-            Dim picIMage() As Byte = sTream.GetBuffer
+            Dim picIMage() As Byte = sTream.ToArray
 
             '스트림 변수를 닫는다.
             sTream.Close()
@@ -598,13 +599,15 @@ Partial Public Class DF
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Shared Function fnConvertImageSIze(ByVal strFileNameFrom As String, ByVal strFileNameTo As String, ByVal blnRateTF As Boolean, ByVal strDiv As String, ByVal intToSizeOrWidth As Integer, ByVal intToHeight As Integer) As String
+        Dim fs As FileStream = Nothing
+        Dim img As Image = Nothing
+        Dim newImg As Image = Nothing
         Try
-            Dim fs As New FileStream(strFileNameFrom, FileMode.Open, FileAccess.Read)
-            Dim img As Image = Image.FromStream(fs)
+            fs = New FileStream(strFileNameFrom, FileMode.Open, FileAccess.Read)
+            img = Image.FromStream(fs)
             Dim imgWidth As Integer = img.Width
             Dim imgHeight As Integer = img.Height
             Dim intRate As Integer = 1
-            fs.Close()    ' fs.dispose   안됨.
 
             If blnRateTF = True Then
                 ' For any other strDiv, intRate stays 1, so both sides are multiplied by
@@ -639,7 +642,7 @@ Partial Public Class DF
                 imgHeight = intToHeight
             End If
 
-            Dim newImg As Image = img.GetThumbnailImage(imgWidth, imgHeight, Nothing, Nothing)
+            newImg = img.GetThumbnailImage(imgWidth, imgHeight, Nothing, Nothing)
             Dim ImgCodecInfo As Imaging.ImageCodecInfo = GetEncoderInfo(Imaging.ImageFormat.Jpeg)
 
             'color depth parameter 
@@ -653,6 +656,9 @@ Partial Public Class DF
         Catch ex As Exception
             Throw New Exception("fnGetExecProcSELECT Error:" & ex.Message, ex)
         Finally
+            If newImg IsNot Nothing Then newImg.Dispose()
+            If img IsNot Nothing Then img.Dispose()
+            If fs IsNot Nothing Then fs.Close()    ' fs.dispose   안됨.
         End Try
     End Function
 
@@ -691,6 +697,7 @@ Partial Public Class DF
         ' The explicit width and height draw the image at its pixel size, whatever its stored
         ' resolution.
         g.DrawImage(img, 0, 0, img.Width, img.Height)
+        g.Dispose()
         img.Dispose()
         Return bmp
     End Function
