@@ -146,14 +146,16 @@ Partial Public Class DF
             request_UserValidReq.Method = "GET"
             request_UserValidReq.ContentType = "text/html"
 
-            Dim response_UserValidReq As Net.HttpWebResponse = CType(request_UserValidReq.GetResponse(), Net.HttpWebResponse)
+            Using response_UserValidReq As Net.HttpWebResponse = CType(request_UserValidReq.GetResponse(), Net.HttpWebResponse)
             Dim responseStream_UserValidReq As IO.Stream = response_UserValidReq.GetResponseStream()
-            Dim stRdr_UserValidReq As New IO.StreamReader(responseStream_UserValidReq, System.Text.Encoding.UTF8)
+            Using stRdr_UserValidReq As New IO.StreamReader(responseStream_UserValidReq, System.Text.Encoding.UTF8)
             While stRdr_UserValidReq.Peek() >= 0
 
                 strRawValue = stRdr_UserValidReq.ReadToEnd()
 
             End While
+            End Using
+            End Using
 
             If IsNumeric(strRawValue) Then
                 UserCheck = CInt(strRawValue)
@@ -235,7 +237,7 @@ Partial Public Class DF
             Return False
         ElseIf strText.Length > intMaxLength And intMaxLength > 0 Then
             If strMessageBox.Length > 0 Then
-                If intMinLength > 1 Then
+                If intMaxLength > 0 Then
                     MsgBox(strMessageBox & strParticle & " " & intMaxLength & "자 이하로 입력하여 주세요.",  MsgBoxStyle.Exclamation , "확인")
                 Else
                     MsgBox(strMessageBox & strParticle & " 입력하여 주세요.",  MsgBoxStyle.Exclamation , "확인")
@@ -388,7 +390,7 @@ Partial Public Class DF
                 Dim flags As Long = 0
                 Dim targetFrameName As String = ""
                 Dim postData As Object = System.Text.Encoding.ASCII.GetBytes(mSend)
-                Dim headers As String = ""
+                Dim headers As String = "Content-Type: application/x-www-form-urlencoded" & vbCrLf
                 If Referer.Length > 0 Then
                     headers = "Content-Type: application/x-www-form-urlencoded" & vbCrLf & "Referer: " & Referer & vbCrLf & "UserAgent: Mozilla/5.0 (Windows; U; Windows NT 6.1; ru; rv:1.9.2.3) Gecko/20100401 Firefox/4.0 (.NET CLR 3.5.30729)"
                 End If
@@ -409,7 +411,7 @@ Partial Public Class DF
             Dim iExplore = CreateObject("InternetExplorer.Application")
             Try
                 For Each mc As MyCode In pa
-                    mSend &= "&" & mc.fnText.Replace("&", "").Replace("=", "") & "=" & mc(0).ToString.Replace("&", "").Replace("=", "")
+                    mSend &= "&" & Uri.EscapeDataString(mc.fnText.Replace("&", "").Replace("=", "")) & "=" & Uri.EscapeDataString(mc(0).ToString.Replace("&", "").Replace("=", ""))
                 Next
                 mSend = mSend.TrimStart("&"c)
             Catch ex As Exception
