@@ -114,7 +114,7 @@ Partial Public Class DF
                                 ' form. Code 31 also accepts an empty value; code 3 does not.
                                 If dRow.Cells(item.fnText).Value IsNot Nothing AndAlso fnGetNumber(dRow.Cells(item.fnText).Value.ToString, True).Length >= 10 AndAlso fnGetNumber(dRow.Cells(item.fnText).Value.ToString, True).Length <= 15 AndAlso fnGetNumber(dRow.Cells(item.fnText).Value.ToString, True).Substring(0, 2) = "01" Then
                                     '전화번호 유효성검사
-                                    dRow.Cells(item.fnText).Value = fnGetNumber(dRow.Cells(item.fnText).Value.ToString, True)
+                                    dRow.Cells(item.fnText).Value = fnGetNumber(dRow.Cells(item.fnText).Value.ToString, True).Replace(".", "")
                                 ElseIf item(0) = 31 And (dRow.Cells(item.fnText).Value Is Nothing OrElse fnGetNumber(dRow.Cells(item.fnText).Value.ToString, True).Length = 0) Then
                                     '값이 없을 경우를 허용할때...
                                 Else
@@ -130,7 +130,7 @@ Partial Public Class DF
                                 ' 41 also accepts an empty value.
                                 If dRow.Cells(item.fnText).Value IsNot Nothing AndAlso fnGetNumber(dRow.Cells(item.fnText).Value.ToString, True).Length >= 8 AndAlso fnGetNumber(dRow.Cells(item.fnText).Value.ToString, True).Length <= 20 AndAlso dRow.Cells(item.fnText).Value.ToString.Substring(0, 1) = "0" Then
                                     '전화번호 유효성검사
-                                    dRow.Cells(item.fnText).Value = fnGetNumber(dRow.Cells(item.fnText).Value.ToString, True)
+                                    dRow.Cells(item.fnText).Value = fnGetNumber(dRow.Cells(item.fnText).Value.ToString, True).Replace(".", "")
                                 ElseIf item(0) = 41 And (dRow.Cells(item.fnText).Value Is Nothing OrElse fnGetNumber(dRow.Cells(item.fnText).Value.ToString, True).Length = 0) Then
                                     '값이 없을 경우를 허용할때...
                                 Else
@@ -414,8 +414,8 @@ Partial Public Class DF
                                     If dsTableCol.Tables(_strSheet).Columns(col).DataType.Name.ToUpper = "String".ToUpper Then
                                         For row = 0 To dsTableChk.Tables(_strSheet).Rows.Count - 1
                                             If dsTableChk.Tables(_strSheet).Rows(row)(col).ToString.Length > 0 AndAlso
-                                                    Not dsTableChk.Tables(_strSheet).Rows(row)(col).ToString = dsTableCol.Tables(_strSheet).Rows(row + 1)(col).ToString Then
-                                                dsTableCol.Tables(_strSheet).Rows(row + 1)(col) = dsTableChk.Tables(_strSheet).Rows(row)(col).ToString
+                                                    Not dsTableChk.Tables(_strSheet).Rows(row)(col).ToString = dsTableCol.Tables(_strSheet).Rows(row)(col).ToString Then
+                                                dsTableCol.Tables(_strSheet).Rows(row)(col) = dsTableChk.Tables(_strSheet).Rows(row)(col).ToString
                                             End If
                                         Next
                                     End If
@@ -427,8 +427,8 @@ Partial Public Class DF
                                 If dsTableChk.Tables(_strSheet).Columns(colname).DataType.Name.ToUpper = "String".ToUpper Then
                                     For row = 0 To dsTableChk.Tables(_strSheet).Rows.Count - 1
                                         If dsTableChk.Tables(_strSheet).Rows(row)(colname).ToString.Length > 0 AndAlso
-                                        dsTableCol.Tables(_strSheet).Rows(row + 1)(colname).ToString.Length = 0 Then
-                                            dsTableCol.Tables(_strSheet).Rows(row + 1)(colname) = dsTableChk.Tables(_strSheet).Rows(row)(colname).ToString
+                                        dsTableCol.Tables(_strSheet).Rows(row)(colname).ToString.Length = 0 Then
+                                            dsTableCol.Tables(_strSheet).Rows(row)(colname) = dsTableChk.Tables(_strSheet).Rows(row)(colname).ToString
                                         End If
                                     Next
                                 End If
