@@ -44,6 +44,7 @@ Partial Public Class DF
                 ' raises IOException, which the catch below reports.
                 objStream = New System.IO.FileStream(objSaveFileDialog.FileName, IO.FileMode.Create)
                 objBr = New System.IO.BinaryWriter(objStream)
+                Try
 
                 strDiv = ""
                 strHeader = ""
@@ -93,7 +94,7 @@ Partial Public Class DF
                                     ' example, headers "Sales_Q1" and "Sales_Q2" give one "Sales"
                                     ' cell with colspan 2 on row 0, then separate "Q1" and "Q2"
                                     ' cells on row 1.
-                                    If strMerger <> dgvList.Columns(intIdx2).HeaderText.Split(CType("_", Char))(intRowIdx) Then
+                                    If dgvList.Columns(intIdx2).HeaderText.Split(CType("_", Char)).Length <= intRowIdx OrElse strMerger <> dgvList.Columns(intIdx2).HeaderText.Split(CType("_", Char))(intRowIdx) Then
                                         Exit For
                                     Else
                                         intSameCount = intSameCount + 1
@@ -146,19 +147,21 @@ Partial Public Class DF
                     End If
                 Next
 
+                Finally
                 objBr.Close()
                 objStream.Close()
                 objStream.Dispose()
+                End Try
+
+                fnExcelOutputHtml = True
             End If
 
             objSaveFileDialog.Dispose()
-
-            fnExcelOutputHtml = True
         Catch ex As System.IO.IOException
             MsgBox("'" & strFileName & "' 파일은" & CRLF _
                   & "다른 프로세스에서 사용 중이므로 프로세스에서 액세스할 수 없습니다.", MsgBoxStyle.Exclamation)
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
         If fnExcelOutputHtml Then
@@ -196,7 +199,7 @@ Partial Public Class DF
                 ' an empty strExcept InStr returns 0 and no column is excluded.
                 If InStr(strExcept, TargetList.Columns(intColIdx).HeaderText) = 0 Then
                     '' Width가 0보다 크기때문에 크기가 0인 Column은 출력되지 않는다.
-                    If ((ZeroWidthExceptTF = False) Or (ZeroWidthExceptTF And TargetList.Columns(intColIdx).Width > 0)) And TargetList.Columns(intColIdx).Visible Then
+                    If ((ZeroWidthExceptTF = False) Or (ZeroWidthExceptTF And TargetList.Columns(intColIdx).Width > 0)) And TargetList.Columns(intColIdx).Visible And TargetList.Columns(intColIdx).Name <> "SelectTF" Then
                         ' Angle brackets are escaped so cell text is not read as markup.
                         ' Convert.ToString turns a Nothing value into an empty string.
                         strItem = "<td>" & Convert.ToString(dgvItem.Cells(intColIdx).Value).Replace("<", "&lt;").Replace(">", "&gt;") & "</td>"
@@ -261,6 +264,7 @@ Partial Public Class DF
 
             objStream = New System.IO.FileStream(strFileName, IO.FileMode.Create)
             objBr = New System.IO.BinaryWriter(objStream)
+            Try
 
             strDiv = ""
             strHeader = ""
@@ -300,7 +304,7 @@ Partial Public Class DF
                         If CType(strHeader.Split(CType("_", Char)).Length(), Integer) > intRowIdx Then
                             strMerger = strHeader.Split(CType("_", Char))(intRowIdx)
                             For intIdx2 As Integer = intIdx1 + 1 To dgvList.Columns.Count - 1
-                                If strMerger <> dgvList.Columns(intIdx2).Text.Split(CType("_", Char))(intRowIdx) Then
+                                If dgvList.Columns(intIdx2).Text.Split(CType("_", Char)).Length <= intRowIdx OrElse strMerger <> dgvList.Columns(intIdx2).Text.Split(CType("_", Char))(intRowIdx) Then
                                     Exit For
                                 Else
                                     intSameCount = intSameCount + 1
@@ -342,10 +346,12 @@ Partial Public Class DF
                 objBr.Write(fnExcelOutputHtmlRowData(dgvItem, dgvList, "", True))
             Next
 
+            Finally
             objBr.Close()
             objBr.Dispose()
             objStream.Close()
             objStream.Dispose()
+            End Try
 
             objSaveFileDialog.Dispose()
 
@@ -426,7 +432,7 @@ Partial Public Class DF
 
         Try
             Dim SaveFileDialog As New SaveFileDialog
-            Dim objXls As Microsoft.Office.Interop.Excel.Application
+            Dim objXls As Microsoft.Office.Interop.Excel.Application = Nothing
             Dim objSheets As Microsoft.Office.Interop.Excel.Worksheet
             Dim objBooks As Microsoft.Office.Interop.Excel.Workbook
             Dim objRange As Microsoft.Office.Interop.Excel.Range, objItems(,) As Object
@@ -535,7 +541,7 @@ Partial Public Class DF
                     If fnGetSplit(strFileName, CType(".", Char), -1).ToUpper = "XLSX" Then
                         objBooks.SaveAs(strFileName)
                     Else
-                        objBooks.SaveAs(strFileName, Microsoft.Office.Interop.Excel.XlFileFormat.xlAddIn)
+                        objBooks.SaveAs(strFileName, Microsoft.Office.Interop.Excel.XlFileFormat.xlExcel8)
                     End If
                     ' When shown, Excel stays open with the workbook for the user. Otherwise the
                     ' workbook is closed and Excel quits.
@@ -554,6 +560,12 @@ Partial Public Class DF
                 Catch ex As Exception
                     ' Any failure while driving Excel, including Excel not being installed,
                     ' returns False without a message.
+                    If objXls IsNot Nothing Then
+                        objXls.DisplayAlerts = False
+                        objXls.Quit()
+                        objXls = Nothing
+                        System.GC.Collect()
+                    End If
                     fnExcelOutputApp = False
                 End Try
             End If

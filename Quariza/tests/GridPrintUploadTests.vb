@@ -312,4 +312,20 @@ Public Class GridPrintUploadTests
         Assert.Equal(bytPicture, File.ReadAllBytes(strBack))
     End Sub
 
+    <Fact>
+    Public Sub ListWithTwoHeaderRowsIsExportedWhole()
+        ' A list exported as frmPrintPreview's Excel button does it, here with two header rows: 매출_1월 has a part on the second row, 비고 has none.
+        Dim lvList As New ListView
+        lvList.Columns.Add("매출_1월", 100)
+        lvList.Columns.Add("비고", 100)
+        lvList.Items.Add(New ListViewItem({"1,000", "완료"}))
+        Dim strFile As String = Path.Combine(Path.GetTempPath(), "List_" & Guid.NewGuid.ToString("N") & ".xls")
+        Try
+            Assert.True(DF.fnExcelOutputHtml(lvList, strFile, "매출", 2))
+            Assert.Contains("<td>완료</td>", System.Text.Encoding.GetEncoding(949).GetString(File.ReadAllBytes(strFile)))
+        Finally
+            File.Delete(strFile)
+        End Try
+    End Sub
+
 End Class
