@@ -459,7 +459,7 @@ Partial Public Class DF
                 End Using
             End Using
         Catch ex As Exception
-
+            Throw
         Finally
 
             If Not (rijAlg Is Nothing) Then
