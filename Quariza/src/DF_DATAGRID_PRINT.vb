@@ -132,8 +132,9 @@ ByVal AgreeTableTF As Boolean, ByVal pintHeaderRowCount As Integer, ByVal ParamA
 
     Private Sub InintPrint()
         Try
-            ' Last row index, which can be the new-entry placeholder that printing skips.
+            ' Last row index to print; the new-entry placeholder row, when shown, is left out.
             recNo = dgvList.Rows.Count - 1
+            If dgvList.NewRowIndex >= 0 Then recNo -= 1
 
             ' Page total for the "n / total" footer; e.g. recNo 44 (45 rows) with 20 per page
             ' gives Floor(2.2) + 1 = 3.
@@ -153,7 +154,6 @@ ByVal AgreeTableTF As Boolean, ByVal pintHeaderRowCount As Integer, ByVal ParamA
 
                     Throw New Exception("DF_DATAGRID_PRINT:InintPrint:0" & ex.Message & vbCrLf, ex)
                 End Try
-                Throw New Exception("DF_DATAGRID_PRINT:InintPrint:1" & ex.Message & vbCrLf, ex)
             End Try
 
 
@@ -241,6 +241,7 @@ ByVal AgreeTableTF As Boolean, ByVal pintHeaderRowCount As Integer, ByVal ParamA
         Dim pDialog As New PrintDialog
         Try
             Dim pdView As New PrintPreviewDialog
+            Dim icoView As System.Drawing.Icon = Nothing
             pd.DocumentName = strTitle.Trim
             pd.DefaultPageSettings.Landscape = bWayWidth
 
@@ -248,7 +249,8 @@ ByVal AgreeTableTF As Boolean, ByVal pintHeaderRowCount As Integer, ByVal ParamA
             Try
 
                 ' A missing or unreadable icon file is ignored and the preview opens without it.
-                pdView.Icon = New System.Drawing.Icon(Application.StartupPath & "\icon.ico")
+                icoView = New System.Drawing.Icon(Application.StartupPath & "\icon.ico")
+                pdView.Icon = icoView
             Catch ex As Exception
 
             End Try
@@ -256,10 +258,10 @@ ByVal AgreeTableTF As Boolean, ByVal pintHeaderRowCount As Integer, ByVal ParamA
             If bWayWidth Then
                 ' The hard margin is given in hundredths of an inch; multiplying by 0.254 converts
                 ' it to millimetres before it is subtracted from the start position.
-                XYPOS_X = CDbl(20) - (pd.DefaultPageSettings.HardMarginY * 0.254)
+                XYPOS_X = CDbl(20) - (pd.DefaultPageSettings.HardMarginX * 0.254)
                 XYPOS_Y = CDbl(25) - (pd.DefaultPageSettings.HardMarginY * 0.254)
             Else
-                XYPOS_X = CDbl(10) - (pd.DefaultPageSettings.HardMarginY * 0.254)
+                XYPOS_X = CDbl(10) - (pd.DefaultPageSettings.HardMarginX * 0.254)
                 XYPOS_Y = CDbl(35) - (pd.DefaultPageSettings.HardMarginY * 0.254)
 
             End If
@@ -270,6 +272,8 @@ ByVal AgreeTableTF As Boolean, ByVal pintHeaderRowCount As Integer, ByVal ParamA
             Dim result As DialogResult = pdView.ShowDialog
             If result = Windows.Forms.DialogResult.OK Then
             End If
+            pdView.Dispose()
+            If icoView IsNot Nothing Then icoView.Dispose()
         Catch ex As Exception
             Throw New Exception("DF_DATAGRID_PRINT:sbPrintDocument:1" & ex.Message & vbCrLf, ex)
         End Try
@@ -297,10 +301,10 @@ ByVal AgreeTableTF As Boolean, ByVal pintHeaderRowCount As Integer, ByVal ParamA
                 pDialog.Document = pd
 
                 If bWayWidth Then
-                    XYPOS_X = CDbl(20) - (pd.DefaultPageSettings.HardMarginY * 0.254)
+                    XYPOS_X = CDbl(20) - (pd.DefaultPageSettings.HardMarginX * 0.254)
                     XYPOS_Y = CDbl(25) - (pd.DefaultPageSettings.HardMarginY * 0.254)
                 Else
-                    XYPOS_X = CDbl(10) - (pd.DefaultPageSettings.HardMarginY * 0.254)
+                    XYPOS_X = CDbl(10) - (pd.DefaultPageSettings.HardMarginX * 0.254)
                     XYPOS_Y = CDbl(35) - (pd.DefaultPageSettings.HardMarginY * 0.254)
                 End If
 
@@ -310,10 +314,10 @@ ByVal AgreeTableTF As Boolean, ByVal pintHeaderRowCount As Integer, ByVal ParamA
             Else
 
                 If bWayWidth Then
-                    XYPOS_X = CDbl(20) - (pd.DefaultPageSettings.HardMarginY * 0.254)
+                    XYPOS_X = CDbl(20) - (pd.DefaultPageSettings.HardMarginX * 0.254)
                     XYPOS_Y = CDbl(25) - (pd.DefaultPageSettings.HardMarginY * 0.254)
                 Else
-                    XYPOS_X = CDbl(10) - (pd.DefaultPageSettings.HardMarginY * 0.254)
+                    XYPOS_X = CDbl(10) - (pd.DefaultPageSettings.HardMarginX * 0.254)
                     XYPOS_Y = CDbl(35) - (pd.DefaultPageSettings.HardMarginY * 0.254)
 
                 End If
@@ -341,6 +345,8 @@ ByVal AgreeTableTF As Boolean, ByVal pintHeaderRowCount As Integer, ByVal ParamA
                 blnGapTF = True
             End If
 
+
+            XYPOS_CENTER = XYPOS_X + sngWidth / 2
 
             ' From here all coordinates and pen widths are millimetres; fonts stay in points
             ' because they were created with GraphicsUnit.Point.
@@ -403,7 +409,7 @@ ByVal AgreeTableTF As Boolean, ByVal pintHeaderRowCount As Integer, ByVal ParamA
                                 strText = DF.fnFormatEnterRestore(strText)
                             End If
                             brushBack.Color = Color.Black
-                            brushText.Color = dgvList.Rows(currNo).Cells(i).Style.BackColor
+                            brushText.Color = dgvList.Rows(currNo).Cells(i).InheritedStyle.BackColor
 
                             ' strFormatAgin is shared by every cell, so its alignment is set for
                             ' each cell rather than carried over from the previous one.
@@ -415,7 +421,7 @@ ByVal AgreeTableTF As Boolean, ByVal pintHeaderRowCount As Integer, ByVal ParamA
                                 End If
                             Else
 
-                                Select Case dgvList.Rows(currNo).Cells(i).Style.Alignment
+                                Select Case dgvList.Rows(currNo).Cells(i).InheritedStyle.Alignment
                                     Case DataGridViewContentAlignment.TopCenter, _
                                       DataGridViewContentAlignment.MiddleCenter, _
                                      DataGridViewContentAlignment.BottomCenter
@@ -452,8 +458,9 @@ ByVal AgreeTableTF As Boolean, ByVal pintHeaderRowCount As Integer, ByVal ParamA
                                         ' Multi-line text is always drawn at 8 pt and wrapped
                                         ' within the cell rectangle.
                                         If InStr(strText, vbCrLf) > 0 Then
-                                            ev.Graphics.DrawString(strText, New Font("돋움체", 8, FontStyle.Regular, GraphicsUnit.Point), _
-                                                                   brushBack, r, strFormatAgin)
+                                            Using fntCell As New Font("돋움체", 8, FontStyle.Regular, GraphicsUnit.Point)
+                                                ev.Graphics.DrawString(strText, fntCell, brushBack, r, strFormatAgin)
+                                            End Using
                                         Else
                                             ' The font shrinks as the text gets long for its
                                             ' column, measured in bytes of the system default
@@ -462,14 +469,17 @@ ByVal AgreeTableTF As Boolean, ByVal pintHeaderRowCount As Integer, ByVal ParamA
                                             ' in 15 mm drop to 7 pt (15 > 12), and narrower
                                             ' columns get 6 pt.
                                             If sngTemp > System.Text.Encoding.Default.GetByteCount(strText) * 1.7 Then
-                                                ev.Graphics.DrawString(strText, New Font("돋움체", 8, FontStyle.Regular, GraphicsUnit.Point), _
-                                                                       brushBack, r, strFormatAgin)
+                                                Using fntCell As New Font("돋움체", 8, FontStyle.Regular, GraphicsUnit.Point)
+                                                    ev.Graphics.DrawString(strText, fntCell, brushBack, r, strFormatAgin)
+                                                End Using
                                             ElseIf sngTemp > System.Text.Encoding.Default.GetByteCount(strText) * 1.2 Then
-                                                ev.Graphics.DrawString(strText, New Font("돋움체", 7, FontStyle.Regular, GraphicsUnit.Point), _
-                                                            brushBack, r, strFormatAgin)
+                                                Using fntCell As New Font("돋움체", 7, FontStyle.Regular, GraphicsUnit.Point)
+                                                    ev.Graphics.DrawString(strText, fntCell, brushBack, r, strFormatAgin)
+                                                End Using
                                             Else
-                                                ev.Graphics.DrawString(strText, New Font("돋움체", 6, FontStyle.Regular, GraphicsUnit.Point), _
-                                                            brushBack, r, strFormatAgin)
+                                                Using fntCell As New Font("돋움체", 6, FontStyle.Regular, GraphicsUnit.Point)
+                                                    ev.Graphics.DrawString(strText, fntCell, brushBack, r, strFormatAgin)
+                                                End Using
 
                                             End If
 
@@ -490,6 +500,8 @@ ByVal AgreeTableTF As Boolean, ByVal pintHeaderRowCount As Integer, ByVal ParamA
 
 
                     Next
+                    brushText.Dispose()
+                    brushBack.Dispose()
 
                     ' Header, grid lines, frame and footer are drawn while handling the first row
                     ' of each page, after that row's cells. A page gets them only when at least
@@ -547,9 +559,9 @@ ByVal AgreeTableTF As Boolean, ByVal pintHeaderRowCount As Integer, ByVal ParamA
                                                     If sngTempWidthSum > System.Text.Encoding.Default.GetByteCount(StrPrevGroup) * 2 Then
                                                         ev.Graphics.DrawString(StrPrevGroup, fnt_Header, Brushes.Black, r, strCenter)
                                                     Else
-                                                        ev.Graphics.DrawString(StrPrevGroup, _
-                                                         New Font(fnt_Header.FontFamily, fnt_Header.Size - 2, fnt_Header.Style), _
-                                                                     Brushes.Black, r, strCenter)
+                                                        Using fntGroup As New Font(fnt_Header.FontFamily, fnt_Header.Size - 2, fnt_Header.Style)
+                                                            ev.Graphics.DrawString(StrPrevGroup, fntGroup, Brushes.Black, r, strCenter)
+                                                        End Using
                                                     End If
 
                                                     ev.Graphics.DrawLine(pen_Line, XYPOS_X + sngTempWidth, XYPOS_Y, XYPOS_X + sngTempWidth, _
@@ -583,9 +595,9 @@ ByVal AgreeTableTF As Boolean, ByVal pintHeaderRowCount As Integer, ByVal ParamA
                                         If sngTemp > System.Text.Encoding.Default.GetByteCount(strText) * 4 Then
                                             ev.Graphics.DrawString(strText, fnt_Header, Brushes.Black, r, strCenter)
                                         Else
-                                            ev.Graphics.DrawString(strText, _
-                                                                   New Font(fnt_Header.FontFamily, fnt_Header.Size - 2, fnt_Header.Style), _
-                                                                   Brushes.Black, r, strCenter)
+                                            Using fntHeaderSmall As New Font(fnt_Header.FontFamily, fnt_Header.Size - 2, fnt_Header.Style)
+                                                ev.Graphics.DrawString(strText, fntHeaderSmall, Brushes.Black, r, strCenter)
+                                            End Using
                                         End If
                                         ' Column dividers run from the header down to the bottom
                                         ' of the table.
@@ -611,9 +623,9 @@ ByVal AgreeTableTF As Boolean, ByVal pintHeaderRowCount As Integer, ByVal ParamA
                                         If sngTemp > System.Text.Encoding.Default.GetByteCount(strText) * 2 Then
                                             ev.Graphics.DrawString(strText, fnt_Header, Brushes.Black, r, strCenter)
                                         Else
-                                            ev.Graphics.DrawString(strText, _
-                                                                   New Font(fnt_Header.FontFamily, fnt_Header.Size - 3, FontStyle.Regular), _
-                                                                   Brushes.Black, r, strCenter)
+                                            Using fntHeaderSmall As New Font(fnt_Header.FontFamily, fnt_Header.Size - 3, FontStyle.Regular)
+                                                ev.Graphics.DrawString(strText, fntHeaderSmall, Brushes.Black, r, strCenter)
+                                            End Using
                                         End If
 
                                         ev.Graphics.DrawLine(pen_Line, XYPOS_X + sngTempWidth, XYPOS_Y, XYPOS_X + sngTempWidth, _
@@ -688,6 +700,7 @@ ByVal AgreeTableTF As Boolean, ByVal pintHeaderRowCount As Integer, ByVal ParamA
                 pageCount = 1
                 currNo = 0
                 recNo = dgvList.Rows.Count - 1
+                If dgvList.NewRowIndex >= 0 Then recNo -= 1
 
                 allCount = Math.Floor(recNo / PerLine) + 1
             End If
