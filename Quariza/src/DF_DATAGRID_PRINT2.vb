@@ -26,6 +26,8 @@ Public Class DF_DATAGRID_PRINT2
 
     Private sngItemHigh As Single
     Private sngItemHighHeader As Single
+    Private sngItemHighBase As Single
+    Private sngItemHighHeaderBase As Single
     Private blnFristColumnCenterTF As Boolean
     Private blnAgreeTableTF As Boolean
     Private strAgreeTableHeader As String
@@ -98,6 +100,8 @@ Public Class DF_DATAGRID_PRINT2
         strTailRight = pstrTailRight
         sngItemHigh = psngItemHigh
         sngItemHighHeader = psngItemHighHeader
+        sngItemHighBase = psngItemHigh
+        sngItemHighHeaderBase = psngItemHighHeader
         blnFristColumnCenterTF = pblnFristColumnCenterTF
         ' An approval table is printed only when a header string is given.
         blnAgreeTableTF = pstrAgreeTableHeader.Length > 0
@@ -118,8 +122,10 @@ Public Class DF_DATAGRID_PRINT2
         Dim blnIsNotPrint As Boolean = False
 
         Try
-            ' Last row index; the loops use <=, so all rows are covered.
+            ' Last row index; the loops use <=, so all rows are covered. The new-entry placeholder
+            ' row, when shown, is left out.
             intLineAll = dgvList.Rows.Count - 1
+            If dgvList.NewRowIndex >= 0 Then intLineAll -= 1
 
             '제목 높이 설정 
             sngTmepTitleHeight = 0
@@ -153,7 +159,6 @@ Public Class DF_DATAGRID_PRINT2
                 Catch ex1 As Exception
                     Throw New Exception(METHOD_NAME & ":0" & ex.Message & vbCrLf, ex)
                 End Try
-                Throw New Exception(METHOD_NAME & ":1" & ex.Message & vbCrLf, ex)
             End Try
             ' Widths are in mm, since pd_PrintPage draws with PageUnit Millimeter.
             pen_Header = New Pen(Color.Black, 0.4) : pen_Header.DashStyle = Drawing2D.DashStyle.Solid
@@ -172,7 +177,8 @@ Public Class DF_DATAGRID_PRINT2
                 blnIsNotPrint = fnGetNoPrintHaveTF(dgvList.Columns(intColCnt).Name)
 
                 If dgvList.Columns(intColCnt).Visible And Not dgvList.Columns(intColCnt).Name = "SelectTF" _
-                   And dgvList.Columns(intColCnt).Width > 10 And Not blnIsNotPrint Then
+                   And dgvList.Columns(intColCnt).Width > 10 And Not blnIsNotPrint _
+                   And Not dgvList.Columns(intColCnt).GetType.Name = "DataGridViewCheckBoxColumn" Then
                     intTotalWidth += CType(dgvList.Columns(intColCnt).Width, Integer)
                 ElseIf dgvList.Columns(intColCnt).Name.ToUpper = "SelectTF".ToUpper Then
                     intSelectTFIndex = intColCnt
@@ -208,7 +214,7 @@ Public Class DF_DATAGRID_PRINT2
                 ' HardMargin is in hundredths of an inch; * 0.254 gives mm. The page origin
                 ' already sits at the hard margin, so it is subtracted. A margin of 25 gives 6.35
                 ' mm and X = 15 - 6.35 = 8.65.
-                XYPOS_X = 15.0 - pd.DefaultPageSettings.HardMarginY * 0.254
+                XYPOS_X = 15.0 - pd.DefaultPageSettings.HardMarginX * 0.254
                 XYPOS_Y = 10.0 - pd.DefaultPageSettings.HardMarginY * 0.254
                 ' 133.5 and 95 are half the printable width (267 and 190 mm).
                 XYPOS_CENTER = 133.5 + XYPOS_X
@@ -216,7 +222,7 @@ Public Class DF_DATAGRID_PRINT2
                 sngTableWidth = A4_SIDE_LONG
             Else
                 intListToA4Rate = A4_SIDE_SHORT / intTotalWidth
-                XYPOS_X = 10 - pd.DefaultPageSettings.HardMarginY * 0.254
+                XYPOS_X = 10 - pd.DefaultPageSettings.HardMarginX * 0.254
                 XYPOS_Y = 15 - pd.DefaultPageSettings.HardMarginY * 0.254
                 XYPOS_CENTER = 95 + XYPOS_X
                 sngEndHeight = A4_SIDE_LONG
@@ -227,8 +233,11 @@ Public Class DF_DATAGRID_PRINT2
             ' add heights exactly as pd_PrintPage does, or the total will not match the pages
             ' printed.
             intPageCount = 1
+            intPageCurrent = 1
+            intLineCurrent = 0
             While intLineCurrent <= intLineAll
                 sngPosY = XYPOS_Y
+                blnFistTF = True
                 While sngPosY < sngEndHeight And intLineCurrent <= intLineAll
                     If intLineCurrent = 0 And intPageCurrent = 1 Then
 
@@ -242,8 +251,8 @@ Public Class DF_DATAGRID_PRINT2
                         End If
                     End If
 
-                    ' blnFistTF is local to this call, so header height is added only once, on the
-                    ' first page of the count.
+                    ' blnFistTF is set again for each page, so header height is added once per
+                    ' page, as pd_PrintPage draws it.
                     If blnFistTF Then
                         blnFistTF = False
                         sngPosY += sngItemHighHeader
@@ -305,17 +314,18 @@ Public Class DF_DATAGRID_PRINT2
                 blnWayWidth = frm.fnGetWayWidth
                 sngFontSize = frm.fnGetFontSize
 
-                ' The choice is applied to the current heights, so each accepted dialog scales
-                ' again. With 6 it goes 6 → 5.4 → 4.86.
+                ' The choice is applied to the heights given to the constructor, so accepting the
+                ' dialog again gives the same size.
                 Select Case frm.fnGetItemHeight
                     Case 6
-                        sngItemHigh = sngItemHigh * 0.9
-                        sngItemHighHeader -= 1
+                        sngItemHigh = sngItemHighBase * 0.9
+                        sngItemHighHeader = sngItemHighHeaderBase - 1
                     Case 8
-                        sngItemHigh = sngItemHigh
+                        sngItemHigh = sngItemHighBase
+                        sngItemHighHeader = sngItemHighHeaderBase
                     Case 10
-                        sngItemHigh = sngItemHigh * 1.2
-                        sngItemHighHeader += 1
+                        sngItemHigh = sngItemHighBase * 1.2
+                        sngItemHighHeader = sngItemHighHeaderBase + 1
                 End Select
 
                 blnAllTF = frm.fnGetAllTF
@@ -331,8 +341,10 @@ Public Class DF_DATAGRID_PRINT2
                 intAllPageTo = frm.fnGetAllPageTo
             Else
                 ' Cancelling the settings dialog prints nothing and leaves the settings unchanged.
+                frm.Dispose()
                 Return
             End If
+            frm.Dispose()
         End If
 
         Try
@@ -368,6 +380,7 @@ Public Class DF_DATAGRID_PRINT2
             ' The preview renders pages through pd_PrintPage, which moves the shared cursor
             ' fields.
             Dim rslt As DialogResult = ppd.ShowDialog
+            ppd.Dispose()
 
             If rslt = DialogResult.OK Then
             End If
@@ -404,10 +417,10 @@ Public Class DF_DATAGRID_PRINT2
         Try
             If isPrintSettingTF Then
                 If blnWayWidth Then
-                    XYPOS_X = 15.0 - pd.DefaultPageSettings.HardMarginY * 0.254
+                    XYPOS_X = 15.0 - pd.DefaultPageSettings.HardMarginX * 0.254
                     XYPOS_Y = 10.0 - pd.DefaultPageSettings.HardMarginY * 0.254
                 Else
-                    XYPOS_X = 10.0 - pd.DefaultPageSettings.HardMarginY * 0.254
+                    XYPOS_X = 10.0 - pd.DefaultPageSettings.HardMarginX * 0.254
                     XYPOS_Y = 15.0 - pd.DefaultPageSettings.HardMarginY * 0.254
                 End If
 
@@ -419,10 +432,10 @@ Public Class DF_DATAGRID_PRINT2
                 End If
             Else
                 If blnWayWidth Then
-                    XYPOS_X = 15.0 - pd.DefaultPageSettings.HardMarginY * 0.254
+                    XYPOS_X = 15.0 - pd.DefaultPageSettings.HardMarginX * 0.254
                     XYPOS_Y = 10.0 - pd.DefaultPageSettings.HardMarginY * 0.254
                 Else
-                    XYPOS_X = 10.0 - pd.DefaultPageSettings.HardMarginY * 0.254
+                    XYPOS_X = 10.0 - pd.DefaultPageSettings.HardMarginX * 0.254
                     XYPOS_Y = 15.0 - pd.DefaultPageSettings.HardMarginY * 0.254
                 End If
                 pd.Print()
@@ -562,6 +575,7 @@ Public Class DF_DATAGRID_PRINT2
                         sngItemWidthGap = 0
                         sngItemWidth = 0
                         sngEndWidth = 0
+                        intA4Right = 0
 
                         printRect = New RectangleF(XYPOS_X, sngPosY, sngTableWidth, sngItemHighHeader / intheaderSplitCount)         '레이블 출력 RECTANGLE(면적)
 
@@ -594,11 +608,12 @@ Public Class DF_DATAGRID_PRINT2
                                     sngEndWidth = sngItemWidth
                                     'Column이 멀티헤드[Desc18_Desc19].이면 합쳐서 출력
                                     For j As Integer = intDisptePosition + 1 To dgvList.Columns.Count - 1
-                                        If strTmpHeader <> dgvList.Columns(j).HeaderText.Split("_"c)(intHeaderRow) Then
+                                        If dgvList.Columns(j).HeaderText.Split("_"c).Length <= intHeaderRow OrElse strTmpHeader <> dgvList.Columns(j).HeaderText.Split("_"c)(intHeaderRow) Then
                                             Exit For
                                         End If
                                         sngEndWidth += dgvList.Columns(j).Width * intListToA4Rate
                                         intDispteHeader += 1
+                                        intA4Right += 1
                                     Next
 
                                     If sngEndWidth > 0 Then
@@ -611,7 +626,9 @@ Public Class DF_DATAGRID_PRINT2
                                         If sngEndWidth > System.Text.Encoding.Default.GetByteCount(strTmpHeader) * 2 Then
                                             ev.Graphics.DrawString(strTmpHeader, fnt_Header, Brushes.Black, printRect, strCenter)
                                         Else
-                                            ev.Graphics.DrawString(strTmpHeader, New Font(fnt_Header.FontFamily, fnt_Header.Size - 2, fnt_Header.Style), Brushes.Black, printRect, strCenter)
+                                            Using fntHeaderSmall As New Font(fnt_Header.FontFamily, fnt_Header.Size - 2, fnt_Header.Style)
+                                                ev.Graphics.DrawString(strTmpHeader, fntHeaderSmall, Brushes.Black, printRect, strCenter)
+                                            End Using
                                         End If
                                         ev.Graphics.DrawLine(pen_Line, printRect.X + printRect.Width, printRect.Y, printRect.X + printRect.Width, printRect.Y + printRect.Height)
                                         ev.Graphics.DrawLine(pen_Line, printRect.X, printRect.Y + printRect.Height - 0.3F, printRect.X + printRect.Width, printRect.Y + printRect.Height - 0.3F)
@@ -663,6 +680,8 @@ Public Class DF_DATAGRID_PRINT2
                             For intColSize As Integer = intDisptePosition + 1 To dgvList.Columns.Count - 1
                                 If dgvList.Rows(intLineCurrent).Cells(intColSize).Value Is vbNullChar Then
                                     sngItemWidth += dgvList.Columns(intColSize).Width
+                                    intDispte += 1
+                                    intA4Right += 1
                                 Else
                                     Exit For
                                 End If
@@ -688,7 +707,7 @@ Public Class DF_DATAGRID_PRINT2
 
                             ' An empty style colour reads as transparent black, so it is replaced
                             ' with solid black.
-                            If fsFore.Color = Color.FromArgb(0, 0, 0, 0) Then fsFore.Color = Color.Black
+                            If fsFore.Color.ToArgb = Color.FromArgb(0, 0, 0, 0).ToArgb Then fsFore.Color = Color.Black
 
                             Select Case dgvList.Columns(intDisptePosition).InheritedStyle.Alignment
                                 Case DataGridViewContentAlignment.MiddleCenter
@@ -712,18 +731,26 @@ Public Class DF_DATAGRID_PRINT2
                                 End If
 
                                 If InStr(strText, vbCrLf) > 0 Then
-                                    ev.Graphics.DrawString(strText, New Font("돋움체", sngFontSize, FontStyle.Regular, GraphicsUnit.Point), fsFore, printRect, strFormatAgin)
+                                    Using fntCell As New Font("돋움체", sngFontSize, FontStyle.Regular, GraphicsUnit.Point)
+                                        ev.Graphics.DrawString(strText, fntCell, fsFore, printRect, strFormatAgin)
+                                    End Using
                                 Else
                                     ' Single-line text shrinks by width per byte. With 10 bytes,
                                     ' full size needs more than 17 mm and one point smaller needs
                                     ' more than 12 mm; otherwise it is two points smaller. Text
                                     ' with vbCrLf always keeps full size.
                                     If sngItemWidth > System.Text.Encoding.Default.GetByteCount(strText) * 1.7 Then
-                                        ev.Graphics.DrawString(strText, New Font("돋움체", sngFontSize, FontStyle.Regular, GraphicsUnit.Point), fsFore, printRect, strFormatAgin)
+                                        Using fntCell As New Font("돋움체", sngFontSize, FontStyle.Regular, GraphicsUnit.Point)
+                                            ev.Graphics.DrawString(strText, fntCell, fsFore, printRect, strFormatAgin)
+                                        End Using
                                     ElseIf sngItemWidth > System.Text.Encoding.Default.GetByteCount(strText) * 1.2 Then
-                                        ev.Graphics.DrawString(strText, New Font("돋움체", sngFontSize - 1, FontStyle.Regular, GraphicsUnit.Point), fsFore, printRect, strFormatAgin)
+                                        Using fntCell As New Font("돋움체", sngFontSize - 1, FontStyle.Regular, GraphicsUnit.Point)
+                                            ev.Graphics.DrawString(strText, fntCell, fsFore, printRect, strFormatAgin)
+                                        End Using
                                     Else
-                                        ev.Graphics.DrawString(strText, New Font("돋움체", sngFontSize - 2, FontStyle.Regular, GraphicsUnit.Point), fsFore, printRect, strFormatAgin)
+                                        Using fntCell As New Font("돋움체", sngFontSize - 2, FontStyle.Regular, GraphicsUnit.Point)
+                                            ev.Graphics.DrawString(strText, fntCell, fsFore, printRect, strFormatAgin)
+                                        End Using
                                     End If
                                 End If
 
@@ -739,6 +766,8 @@ Public Class DF_DATAGRID_PRINT2
 
                     sngPosY = sngPosY + sngItemHigh
                 End If
+                fsBack.Dispose()
+                fsFore.Dispose()
                 intLineCurrent += 1
             End While
 

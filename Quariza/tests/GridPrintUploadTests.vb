@@ -165,13 +165,13 @@ Public Class GridPrintUploadTests
     End Sub
 
     ''' <summary>
-    ''' Prints 120 goods as ObmeVex's list screens do: the settings dialog, answered by fnSettings and accepted, then the
+    ''' Prints 120 goods (or intRows) as ObmeVex's list screens do: the settings dialog, answered by fnSettings and accepted, then the
     ''' preview, whose pages are counted by printing its document once more through a preview controller.
     ''' </summary>
-    Private Shared Function fnPreviewPages(ByVal fnSettings As Action(Of Form), ByRef intPageCount As Integer) As Integer
+    Private Shared Function fnPreviewPages(ByVal fnSettings As Action(Of Form), ByRef intPageCount As Integer, Optional ByVal intRows As Integer = 120) As Integer
         Using frmHost As New Form With {.Name = "frmPayment"}
             Dim dgv As UserGrid = fnGoodsGrid(frmHost)
-            dgv.DataSource = fnGoods(120)
+            dgv.DataSource = fnGoods(intRows)
             frmHost.Show()
 
             Dim prnGrid As New Quariza.DF_DATAGRID_PRINT2(frmHost.Name, dgv, "식자재 목록", "기준일 : 2026년12월1일~2026년12월15일", "", "", "", True, "", "", "출력일:2026년 12월 15일", 6.0F, 7.0F, True, "", 1, 0, "-1", "", "")
@@ -208,6 +208,18 @@ Public Class GridPrintUploadTests
         Dim intPages As Integer = fnPreviewPages(Sub(frm) fnControl(Of RadioButton)(frm, "rdoAll").Checked = True, intPageCount)
         Assert.Equal(5, intPages)
         Assert.Equal(5, intPageCount)
+    End Sub
+
+    <Theory>
+    <InlineData(112, 5)>
+    <InlineData(110, 4)>
+    Public Sub GridPrintTotalIsThePageCountPrinted(ByVal intRows As Integer, ByVal intExpected As Integer)
+        ' Every page repeats the column header, and the grid's empty new-entry row is no printed row: 112 rows take
+        ' two lines of a fifth page, 110 rows fill four pages exactly.
+        Dim intPageCount As Integer
+        Dim intPages As Integer = fnPreviewPages(Sub(frm) fnControl(Of RadioButton)(frm, "rdoAll").Checked = True, intPageCount, intRows)
+        Assert.Equal(intExpected, intPages)
+        Assert.Equal(intExpected, intPageCount)
     End Sub
 
     <Fact>
