@@ -348,7 +348,7 @@ Public Module DF_DATE
         ' The date part is set to 2000-01-01 so that results compare by time of day only.
         fnGetOneTime = CDate("2000-01-01" & " " & InDate.ToString("HH:mm:ss"))
         If fnGetOneTime.Hour < 4 Then
-            fnGetOneTime = InDate.AddDays(1)
+            fnGetOneTime = fnGetOneTime.AddDays(1)
         End If
     End Function
 
@@ -394,15 +394,15 @@ Public Module DF_DATE
                     ' non-numeric part, leaves the result False.
                     Select Case strBirthday.Split("/").Length
                         Case 3 : If IsNumeric(strBirthday.Split("/")(0)) And IsNumeric(strBirthday.Split("/")(1)) And IsNumeric(strBirthday.Split("/")(2)) Then '-- YYYY/M/d
-                                ' Today's lunar date comes from the current time minus 4 hours, so
-                                ' the day changes at 04:00 rather than midnight. The comparison
+                                ' The lunar date is taken from dtTargetDate, as in the solar
+                                ' branch. The comparison
                                 ' expects fnGetSol2Lun to return YYYY-MM-DD text.
-                                If CInt(strBirthday.Split("/")(1)) = CInt(fnGetSol2Lun(Now().AddHours(-4)).Split("-")(1)) And CInt(strBirthday.Split("/")(2)) = CInt(fnGetSol2Lun(Now().AddHours(-4)).Split("-")(2)) Then
+                                If CInt(strBirthday.Split("/")(1)) = CInt(fnGetSol2Lun(dtTargetDate).Split("-")(1)) And CInt(strBirthday.Split("/")(2)) = CInt(fnGetSol2Lun(dtTargetDate).Split("-")(2)) Then
                                     blnRtn = True
                                 End If
                             End If
                         Case 2 : If IsNumeric(strBirthday.Split("/")(0)) And IsNumeric(strBirthday.Split("/")(1)) Then
-                                If CInt(strBirthday.Split("/")(0)) = CInt(fnGetSol2Lun(Now().AddHours(-4)).Split("-")(1)) And CInt(strBirthday.Split("/")(1)) = CInt(fnGetSol2Lun(Now().AddHours(-4)).Split("-")(2)) Then
+                                If CInt(strBirthday.Split("/")(0)) = CInt(fnGetSol2Lun(dtTargetDate).Split("-")(1)) And CInt(strBirthday.Split("/")(1)) = CInt(fnGetSol2Lun(dtTargetDate).Split("-")(2)) Then
                                     blnRtn = True
                                 End If
                             End If
