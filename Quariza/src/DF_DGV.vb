@@ -137,6 +137,8 @@ Public Class DF_DGV
             ' Two-state only; DBNull is the value used for the indeterminate state.
             .ThreeState = False
             .IndeterminateValue = DBNull.Value
+            If pTrueValue.Length > 0 Then .TrueValue = pTrueValue
+            If pFalseValue.Length > 0 Then .FalseValue = pFalseValue
 
             .ReadOnly = pReadOnly
             .SortMode = pSortMode
