@@ -92,7 +92,7 @@ Public Class DF_DM_Label
         Try
 
             '출력조정 화면
-            Dim frmPrintLabel As frmLabelPrint = New frmLabelPrint
+            Using frmPrintLabel As frmLabelPrint = New frmLabelPrint
 
             If frmPrintLabel.ShowDialog = Windows.Forms.DialogResult.OK Then
 
@@ -114,7 +114,7 @@ Public Class DF_DM_Label
                 ' partial sheet are skipped.
                 intPageIndex = intStartIndex
 
-                Dim dlgPrint As New PrintPreviewDialog
+                Using dlgPrint As New PrintPreviewDialog
                 pd.DocumentName = strMeText.Trim
                 pd.DefaultPageSettings.Landscape = bInWayWidth
                 dlgPrint.Document = pd
@@ -136,10 +136,15 @@ Public Class DF_DM_Label
 
                 If strResult = Windows.Forms.DialogResult.OK Then
                 End If
+                End Using
 
             End If
+            End Using
         Catch ex As Exception
             Throw New Exception("DF_DM_Label:fnPrintDocument:1" & ex.Message & vbCrLf, ex)
+        Finally
+            pd.Dispose()
+            printDlg.Dispose()
         End Try
     End Sub
 
@@ -162,7 +167,7 @@ Public Class DF_DM_Label
         AddHandler pd.PrintPage, AddressOf pd_PrintPage
 
         Try
-            Dim frmPrintLabel As frmLabelPrint = New frmLabelPrint
+            Using frmPrintLabel As frmLabelPrint = New frmLabelPrint
             If frmPrintLabel.ShowDialog = Windows.Forms.DialogResult.OK Then
 
                 sngLabelSizeWidth = frmPrintLabel.fnGetSizeWidth
@@ -193,8 +198,12 @@ Public Class DF_DM_Label
                 End If
 
             End If
+            End Using
         Catch ex As Exception
             Throw New Exception("DF_DM_Label:sbPrintDocumentDirect:1" & ex.Message & vbCrLf, ex)
+        Finally
+            pd.Dispose()
+            pDialog.Dispose()
         End Try
     End Sub
 
@@ -267,6 +276,7 @@ Public Class DF_DM_Label
                         Case Else
                             ev.Graphics.DrawString(strText, fontBody, Brushes.Black, sngRtPrint, strCenter)
                     End Select
+                    fontBody.Dispose()
                     sngSectionHeight += (sngLabelSizeHeight * strMycode.fnText.Split(":")(k).Split(",")(0)) / sngSectionWidth
                 Next
 
