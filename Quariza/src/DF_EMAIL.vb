@@ -37,8 +37,9 @@ Public Class DF_EMAIL
                 Return fnSendMailCDO(strPopServerURL, intPort, strUserID, strUserPWD, strTo, strSender, strSubject, strBody, strAttach, strSenderName, strToName, strToAdd, blnEnableSsl)
             End If
 
-            Dim wwwMail As New MailMessage
-            With New SmtpClient(strPopServerURL, intPort)
+            Using wwwMail As New MailMessage
+            Using smtp As New SmtpClient(strPopServerURL, intPort)
+            With smtp
                 .DeliveryMethod = SmtpDeliveryMethod.Network
                 ' The Credentials set below replace default credentials in any case; Mono refuses True here
                 ' ("Default credentials are not supported"), so False.
@@ -90,6 +91,8 @@ Public Class DF_EMAIL
                 End If
 
             End With
+            End Using
+            End Using
         Catch ex As Exception
             ' Any other failure, including a rejected send, comes back as the exception message
             ' rather than being thrown.
@@ -154,6 +157,9 @@ Public Class DF_EMAIL
 
             msg.To = strToName & "<" & strTo & ">"
             msg.From = strSenderName & "<" & strSender & ">"
+            If strToAdd.Length > 0 Then
+                msg.BCC = strToAdd.Replace(";"c, ","c)
+            End If
             msg.Subject = strSubject
             msg.HTMLBody = strBody
             msg.BodyPart.Charset = "UTF-8"

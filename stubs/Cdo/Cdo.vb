@@ -89,6 +89,7 @@ Namespace CDO
         Public Property Configuration As IConfiguration = New Configuration()
         Public Property [To] As String = ""
         Public Property From As String = ""
+        Public Property BCC As String = ""
         Public Property Subject As String = ""
         Public Property HTMLBody As String = ""
         Public ReadOnly Property BodyPart As New BodyPart()
@@ -111,6 +112,9 @@ Namespace CDO
                 mail.From = New MailAddress(From)
                 For Each strTo In [To].Split(New Char() {","c, ";"c}, StringSplitOptions.RemoveEmptyEntries)
                     mail.To.Add(New MailAddress(strTo.Trim()))
+                Next
+                For Each strBcc In BCC.Split(New Char() {","c, ";"c}, StringSplitOptions.RemoveEmptyEntries)
+                    mail.Bcc.Add(New MailAddress(strBcc.Trim()))
                 Next
                 mail.Subject = Subject
                 mail.Body = HTMLBody
