@@ -111,16 +111,6 @@ Partial Public Class DF
 
         dlgSave.Filter = "Excel file (*.xls)|*.xls|All files (*.*)|*.*"
 
-        ' This check runs on the name as passed, before any dialog, so it only affects the direct
-        ' path. A file picked in the dialog is not deleted here.
-        If System.IO.File.Exists(strFileName) Then
-            If blnExitsDelTF Then
-                File.Delete(strFileName)
-            Else
-                Return False
-            End If
-        End If
-
         ' HDR=YES makes the first sheet row hold the column names. IMEX=0 opens the workbook for
         ' export rather than import. Jet 4.0 only handles the Excel 97-2003 .xls format; ACE 12.0
         ' is needed for newer formats.
@@ -141,6 +131,16 @@ Partial Public Class DF
         If Not blnDirectTF Then
             If dlgSave.ShowDialog = DialogResult.OK Then
                 strFileName = dlgSave.FileName
+            Else
+                Return False
+            End If
+        End If
+
+        ' This check runs on the file that is written: the name as passed on the direct path, the
+        ' file picked in the dialog otherwise.
+        If System.IO.File.Exists(strFileName) Then
+            If blnExitsDelTF Then
+                File.Delete(strFileName)
             Else
                 Return False
             End If
@@ -276,14 +276,6 @@ Partial Public Class DF
 
         dlgSave.Filter = "Excel file (*.xls,*.xlsx)|*.xls;*.xlsx|All files (*.*)|*.*"
 
-        If System.IO.File.Exists(strFileName) Then
-            If blnExitsDelTF Then
-                File.Delete(strFileName)
-            Else
-                Return False
-            End If
-        End If
-
         Dim OLEDB_CONN_STR_XLS As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=""{0}"";" _
                                             & "Extended Properties='Excel 8.0; HDR={1}; IMEX={2}';" _
                                             & "Mode=ReadWrite|Share Deny None;Persist Security Info=False"
@@ -300,6 +292,14 @@ Partial Public Class DF
             strFileName = dlgSave.FileName
         Else
             Return False
+        End If
+
+        If System.IO.File.Exists(strFileName) Then
+            If blnExitsDelTF Then
+                File.Delete(strFileName)
+            Else
+                Return False
+            End If
         End If
 
         Try
@@ -333,22 +333,25 @@ Partial Public Class DF
                         tableCreateCommand.Append(",")
                         tableInsertCommand.Append(",")
                     End If
-                    ' A header already found anywhere in the create text gets "1" appended, then
-                    ' "2". For example, three visible columns titled Qty become Qty, Qty1 and
-                    ' Qty2. The test is a substring match, so "Qty" after "TotalQty" is also
-                    ' suffixed.
-                    If InStr(tableCreateCommand.ToString(), TargetList.Columns(columnIndex).Text) = 0 Then
+                    ' A header already used as a column name gets "1" appended, then "2" or the
+                    ' next free number. For example, three visible columns titled Qty become Qty,
+                    ' Qty1 and Qty2.
+                    If InStr(tableInsertCommand.ToString(), "[" + TargetList.Columns(columnIndex).Text.Replace("'", "''").Replace(Chr(13) & Chr(10), "") + "]") = 0 Then
                         ' Line breaks in a header are removed so that the bracketed name stays on
                         ' one line.
                         tableCreateCommand.Append("[" + TargetList.Columns(columnIndex).Text.Replace("'", "''").Replace(Chr(13) & Chr(10), "") + "] text")
                         tableInsertCommand.Append("[" + TargetList.Columns(columnIndex).Text.Replace("'", "''").Replace(Chr(13) & Chr(10), "") + "]")
                     Else
-                        If InStr(tableCreateCommand.ToString(), TargetList.Columns(columnIndex).Text & "1") = 0 Then
+                        If InStr(tableInsertCommand.ToString(), "[" + TargetList.Columns(columnIndex).Text.Replace("'", "''").Replace(Chr(13) & Chr(10), "") + "1]") = 0 Then
                             tableCreateCommand.Append("[" + TargetList.Columns(columnIndex).Text.Replace("'", "''").Replace(Chr(13) & Chr(10), "") + "1] text")
                             tableInsertCommand.Append("[" + TargetList.Columns(columnIndex).Text.Replace("'", "''").Replace(Chr(13) & Chr(10), "") + "1]")
                         Else
-                            tableCreateCommand.Append("[" + TargetList.Columns(columnIndex).Text.Replace("'", "''").Replace(Chr(13) & Chr(10), "") + "2] text")
-                            tableInsertCommand.Append("[" + TargetList.Columns(columnIndex).Text.Replace("'", "''").Replace(Chr(13) & Chr(10), "") + "2]")
+                            Dim intDupNo As Integer = 2
+                            While InStr(tableInsertCommand.ToString(), "[" + TargetList.Columns(columnIndex).Text.Replace("'", "''").Replace(Chr(13) & Chr(10), "") + intDupNo.ToString() + "]") > 0
+                                intDupNo += 1
+                            End While
+                            tableCreateCommand.Append("[" + TargetList.Columns(columnIndex).Text.Replace("'", "''").Replace(Chr(13) & Chr(10), "") + intDupNo.ToString() + "] text")
+                            tableInsertCommand.Append("[" + TargetList.Columns(columnIndex).Text.Replace("'", "''").Replace(Chr(13) & Chr(10), "") + intDupNo.ToString() + "]")
                         End If
                     End If
                 End If
@@ -356,12 +359,12 @@ Partial Public Class DF
             Next
 
             Try
-                ' The sheet name is fixed. If CREATE fails, the error is swallowed and the inserts
-                ' below still target sheet1.
+                ' The sheet name is fixed. If CREATE fails, the error is passed on and no rows
+                ' are inserted.
                 sqlCmd = New OleDb.OleDbCommand("CREATE TABLE sheet1(" + tableCreateCommand.ToString + ")", cliCon)
                 sqlCmd.ExecuteNonQuery()
             Catch ex As Exception
-                strFilePath = strFilePath
+                Throw New Exception(ex.Message, ex)
             End Try
 
 
@@ -395,8 +398,8 @@ Partial Public Class DF
             Next
 
         Catch ex As Exception
-            ' Errors are swallowed, and the function still returns True.
-            strFilePath = strFilePath
+            ' Errors are not rethrown; the function returns False.
+            fnReturn = False
         Finally
             If cliCon IsNot Nothing Then cliCon.Close()
 
@@ -465,14 +468,6 @@ Partial Public Class DF
 
         dlgSave.Filter = "Excel file (*.xls)|*.xls|All files (*.*)|*.*"
 
-        If System.IO.File.Exists(strFileName) Then
-            If blnExitsDelTF Then
-                File.Delete(strFileName)
-            Else
-                Return False
-            End If
-        End If
-
         Dim OLEDB_CONN_STR_XLS As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=""{0}"";" _
                                            & "Extended Properties='Excel 8.0; HDR={1}; IMEX={2}';" _
                                            & "Mode=ReadWrite|Share Deny None;Persist Security Info=False"
@@ -486,6 +481,14 @@ Partial Public Class DF
         If Not blnDirectTF Then
             If dlgSave.ShowDialog = DialogResult.OK Then
                 strFileName = dlgSave.FileName
+            Else
+                Return False
+            End If
+        End If
+
+        If System.IO.File.Exists(strFileName) Then
+            If blnExitsDelTF Then
+                File.Delete(strFileName)
             Else
                 Return False
             End If
@@ -596,14 +599,6 @@ Partial Public Class DF
         End If
         dlgSave.Filter = "Excel file (*.xls)|*.xls|All files (*.*)|*.*"
 
-        If System.IO.File.Exists(strFileName) Then
-            If blnExitsDelTF Then
-                File.Delete(strFileName)
-            Else
-                Return False
-            End If
-        End If
-
         Dim OLEDB_CONN_STR_XLS As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=""{0}"";" _
                                             & "Extended Properties='Excel 8.0; HDR={1}; IMEX={2}';" _
                                             & "Mode=ReadWrite|Share Deny None;Persist Security Info=False"
@@ -618,6 +613,14 @@ Partial Public Class DF
             strFileName = dlgSave.FileName
         Else
             Return False
+        End If
+
+        If System.IO.File.Exists(strFileName) Then
+            If blnExitsDelTF Then
+                File.Delete(strFileName)
+            Else
+                Return False
+            End If
         End If
 
         Try
@@ -652,7 +655,7 @@ Partial Public Class DF
 
             Try
                 ' The sheet is named after the file name as passed, before cleaning.
-                sqlCmd = New OleDb.OleDbCommand("CREATE TABLE " + strOldFileName + "(" + tableCreateCommand.ToString + ")", cliCon)
+                sqlCmd = New OleDb.OleDbCommand("CREATE TABLE [" + strOldFileName + "] (" + tableCreateCommand.ToString + ")", cliCon)
                 sqlCmd.ExecuteNonQuery()
             Catch ex As Exception
             End Try
@@ -684,6 +687,7 @@ Partial Public Class DF
             Next
 
         Catch ex As Exception
+            fnReturn = False
         Finally
             If cliCon IsNot Nothing Then cliCon.Close()
 
