@@ -112,7 +112,7 @@ Public Class DF_LIST_PRINT
                    lvinListView As ListView, _
                    intPagePerLine As Integer, _
                    snItemHigh As Single)
-        Me.New(strInTitle, strInTargetDate, strInPrintDate, bInWayWidth, strInTail, "", lvinListView, intPagePerLine, snItemHigh, False, snItemHigh)
+        Me.New(strInTitle, strInTargetDate, strInPrintDate, bInWayWidth, strInTail, strInHeader, lvinListView, intPagePerLine, snItemHigh, False, snItemHigh)
     End Sub
 
     Public Sub New(strInTitle As String, _
@@ -126,7 +126,7 @@ Public Class DF_LIST_PRINT
                    snItemHigh As Single, _
                    FristColumnCenterTF As Boolean, _
                    ItemHighHeader As Single)
-        Me.New(strInTitle, strInTargetDate, strInPrintDate, bInWayWidth, strInTail, "", lvinListView, intPagePerLine, snItemHigh, False, snItemHigh, False)
+        Me.New(strInTitle, strInTargetDate, strInPrintDate, bInWayWidth, strInTail, strInHeader, lvinListView, intPagePerLine, snItemHigh, FristColumnCenterTF, ItemHighHeader, False)
 
     End Sub
 
@@ -190,7 +190,6 @@ Public Class DF_LIST_PRINT
                 Catch exa As Exception
                     Throw New Exception("DF_LIST_PRINT:InintPrint:0" & ex.Message & vbCrLf, ex)
                 End Try
-                Throw New Exception("DF_LIST_PRINT:InintPrint:1" & ex.Message & vbCrLf, ex)
             End Try
 
             '펜을 설정
@@ -261,9 +260,11 @@ Public Class DF_LIST_PRINT
 
         AddHandler doc.PrintPage, AddressOf pd_PrintPage
         Dim printDiag As New PrintDialog
+        Dim PreViewDiag As PrintPreviewDialog = Nothing
+        Dim icoPreview As Icon = Nothing
 
         Try
-            Dim PreViewDiag As New PrintPreviewDialog
+            PreViewDiag = New PrintPreviewDialog
 
             doc.DocumentName = strTitle.Trim
 
@@ -273,20 +274,21 @@ Public Class DF_LIST_PRINT
 
             Try
                 ' A missing or unreadable icon file is ignored and the preview still opens.
-                PreViewDiag.Icon = New Icon(Application.StartupPath() & "\icon.ico")
+                icoPreview = New Icon(Application.StartupPath() & "\icon.ico")
+                PreViewDiag.Icon = icoPreview
             Catch e As Exception
 
             End Try
 
             '귀를 제거
             If bWayWidth Then                             '반듯이
-                ' HardMarginY is in hundredths of an inch, and × 0.254 turns it into millimetres.
+                ' The hard margins are in hundredths of an inch, and × 0.254 turns them into millimetres.
                 ' Example: 25 → 6.35 mm, so X becomes 13.65. The result is always taken from the
                 ' fixed start values, so repeated calls do not accumulate.
-                XYPOS_X = 20 - doc.DefaultPageSettings.HardMarginY * 0.254           '출력의 시작x좌표
+                XYPOS_X = 20 - doc.DefaultPageSettings.HardMarginX * 0.254           '출력의 시작x좌표
                 XYPOS_Y = 25 - doc.DefaultPageSettings.HardMarginY * 0.254           '출력의 시작y좌표
             Else
-                XYPOS_X = 10 - doc.DefaultPageSettings.HardMarginY * 0.254         '출력의 시작x좌표
+                XYPOS_X = 10 - doc.DefaultPageSettings.HardMarginX * 0.254         '출력의 시작x좌표
                 XYPOS_Y = 35 - doc.DefaultPageSettings.HardMarginY * 0.254        '출력의 시작y좌표
             End If
 
@@ -304,6 +306,10 @@ Public Class DF_LIST_PRINT
         Catch ex As Exception
             Throw New Exception("DF_LIST_PRINT:sbPrintDocument:0" & ex.Message & vbCrLf, ex)
 
+        Finally
+            If PreViewDiag IsNot Nothing Then PreViewDiag.Dispose()
+            If icoPreview IsNot Nothing Then icoPreview.Dispose()
+            doc.Dispose()
         End Try
 
     End Sub
@@ -332,10 +338,10 @@ Public Class DF_LIST_PRINT
             If isPrintSettingTF Then
                 '귀를 제거
                 If bWayWidth Then                             '반듯이
-                    XYPOS_X = 20 - doc.DefaultPageSettings.HardMarginY * 0.254           '출력의 시작x좌표
+                    XYPOS_X = 20 - doc.DefaultPageSettings.HardMarginX * 0.254           '출력의 시작x좌표
                     XYPOS_Y = 25 - doc.DefaultPageSettings.HardMarginY * 0.254           '출력의 시작y좌표
                 Else
-                    XYPOS_X = 10 - doc.DefaultPageSettings.HardMarginY * 0.254         '출력의 시작x좌표
+                    XYPOS_X = 10 - doc.DefaultPageSettings.HardMarginX * 0.254         '출력의 시작x좌표
                     XYPOS_Y = 35 - doc.DefaultPageSettings.HardMarginY * 0.254        '출력의 시작y좌표
                 End If
 
@@ -346,10 +352,10 @@ Public Class DF_LIST_PRINT
             Else
 
                 If bWayWidth Then                             '반듯이
-                    XYPOS_X = 20 - doc.DefaultPageSettings.HardMarginY * 0.254           '출력의 시작x좌표
+                    XYPOS_X = 20 - doc.DefaultPageSettings.HardMarginX * 0.254           '출력의 시작x좌표
                     XYPOS_Y = 25 - doc.DefaultPageSettings.HardMarginY * 0.254           '출력의 시작y좌표
                 Else
-                    XYPOS_X = 10 - doc.DefaultPageSettings.HardMarginY * 0.254         '출력의 시작x좌표
+                    XYPOS_X = 10 - doc.DefaultPageSettings.HardMarginX * 0.254         '출력의 시작x좌표
                     XYPOS_Y = 35 - doc.DefaultPageSettings.HardMarginY * 0.254        '출력의 시작y좌표
                 End If
 
@@ -380,6 +386,8 @@ Public Class DF_LIST_PRINT
                 sngPrintGapY = ev.PageSettings.HardMarginY * 0.254
                 blnGapTF = True
             End If
+
+            XYPOS_CENTER = XYPOS_X + sngWidth / 2
 
             ev.Graphics.PageUnit = GraphicsUnit.Millimeter
 
@@ -471,19 +479,29 @@ Public Class DF_LIST_PRINT
                         ' 12 bytes (20.4) gives 8 pt, 20 bytes (34 / 24) gives 7 pt, 30 bytes
                         ' gives 6 pt.
                         If InStr(strText, vbCrLf) > 0 Then
-                            ev.Graphics.DrawString(strText, New System.Drawing.Font("돋움체", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point), brush_Fore, rectangle, strFormatAgin)
+                            Using fntCell As New System.Drawing.Font("돋움체", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point)
+                                ev.Graphics.DrawString(strText, fntCell, brush_Fore, rectangle, strFormatAgin)
+                            End Using
                         ElseIf sngXpos > System.Text.Encoding.Default.GetByteCount(strText) * 1.7 Then
-                            ev.Graphics.DrawString(strText, New System.Drawing.Font("돋움체", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point), brush_Fore, rectangle, strFormatAgin)
+                            Using fntCell As New System.Drawing.Font("돋움체", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point)
+                                ev.Graphics.DrawString(strText, fntCell, brush_Fore, rectangle, strFormatAgin)
+                            End Using
                         ElseIf sngXpos > System.Text.Encoding.Default.GetByteCount(strText) * 1.2 Then
-                            ev.Graphics.DrawString(strText, New System.Drawing.Font("돋움체", 7.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point), brush_Fore, rectangle, strFormatAgin)
+                            Using fntCell As New System.Drawing.Font("돋움체", 7.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point)
+                                ev.Graphics.DrawString(strText, fntCell, brush_Fore, rectangle, strFormatAgin)
+                            End Using
                         Else
-                            ev.Graphics.DrawString(strText, New System.Drawing.Font("돋움체", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point), brush_Fore, rectangle, strFormatAgin)
+                            Using fntCell As New System.Drawing.Font("돋움체", 6.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point)
+                                ev.Graphics.DrawString(strText, fntCell, brush_Fore, rectangle, strFormatAgin)
+                            End Using
                         End If
                         sngPricewidth += sngXpos
 
                     End If
 
                 Next
+                brush_Back.Dispose()
+                brush_Fore.Dispose()
 
                 ''각 부분의 높이
                 '머리부분
@@ -510,7 +528,9 @@ Public Class DF_LIST_PRINT
                             If (sngXpos > (System.Text.Encoding.Default.GetByteCount(lvList.Columns(i).Text)) * 2) Then
                                 ev.Graphics.DrawString(lvList.Columns(i).Text, fnt_Header, System.Drawing.Brushes.Black, rectangle, strCenter)
                             Else
-                                ev.Graphics.DrawString(lvList.Columns(i).Text, New System.Drawing.Font(fnt_Header.FontFamily, fnt_Header.Size - 2, fnt_Header.Style), System.Drawing.Brushes.Black, rectangle, strCenter)
+                                Using fntSmall As New System.Drawing.Font(fnt_Header.FontFamily, fnt_Header.Size - 2, fnt_Header.Style)
+                                    ev.Graphics.DrawString(lvList.Columns(i).Text, fntSmall, System.Drawing.Brushes.Black, rectangle, strCenter)
+                                End Using
                             End If
 
                             ' Draws the left edge of each visible column for the full table
