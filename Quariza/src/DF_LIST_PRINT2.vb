@@ -30,6 +30,8 @@ Public Class DF_LIST_PRINT2
     Private sngFontSize As Single = 8               '字體大小
     Private sngItemHigh As Single                   '列印項目高度
     Private sngItemHighHeader As Single             '標題列印項目高度
+    Private sngItemHighBase As Single
+    Private sngItemHighHeaderBase As Single
     Private blnFristColumnCenterTF As Boolean       '第一欄是否變更為中間
     Private blnAgreeTableTF As Boolean              '是否是處理意見欄
     Private strAgreeTableHeader As String           '處理意見欄表頭
@@ -97,7 +99,7 @@ Public Class DF_LIST_PRINT2
                 Else
                     intCount = strTitleCenter.Split(vbCrLf).Length
                 End If
-                If intCount < strTitleLeft.Split(vbCrLf).Length Then intCount = strTitleLeft.Split(vbCrLf).Length
+                If intCount < strTitleRight.Split(vbCrLf).Length Then intCount = strTitleRight.Split(vbCrLf).Length
                 ' Each note line reserves 5 mm, so a three-line note takes 15 mm.
                 sngTmepTitleHeight += intCount * 5
             End If
@@ -120,7 +122,6 @@ Public Class DF_LIST_PRINT2
                 Catch ex2 As Exception
                     Throw New Exception("DF_LIST_PRINT2:InintPrint:0" & ex1.Message & vbCrLf, ex1)
                 End Try
-                Throw New Exception("DF_LIST_PRINT2:InintPrint:1" & ex1.Message & vbCrLf, ex1)
             End Try
 
             pen_Header = New Pen(Drawing.Color.Black, 0.4)                                                       '表單欄位顏色
@@ -222,6 +223,8 @@ Public Class DF_LIST_PRINT2
         strTailRight = pstrTailRight
         sngItemHigh = psngItemHigh
         sngItemHighHeader = psngItemHighHeader
+        sngItemHighBase = psngItemHigh
+        sngItemHighHeaderBase = psngItemHighHeader
         blnFristColumnCenterTF = pblnFristColumnCenterTF
         ' A non-empty header turns the agreement table on; the header is split on commas when
         ' drawn.
@@ -265,18 +268,18 @@ Public Class DF_LIST_PRINT2
                 strTitleRight = frmPrintConfig1.fnGetPrintTitleRight()
                 blnWayWidth = frmPrintConfig1.fnGetWayWidth()
                 sngFontSize = frmPrintConfig1.fnGetFontSize()
-                ' Only 6 and 10 change the heights; 8 and any other value keep them. Each call
-                ' scales the current values, so opening the dialog again on the same object
-                ' compounds the change: 6 mm becomes 5.4, then 4.86.
+                ' The choice is applied to the heights given to the constructor, so accepting the
+                ' dialog again gives the same size.
                 Select Case frmPrintConfig1.fnGetItemHeight
                     Case 6
-                        sngItemHigh = sngItemHigh * 0.9
-                        sngItemHighHeader -= 1
+                        sngItemHigh = sngItemHighBase * 0.9
+                        sngItemHighHeader = sngItemHighHeaderBase - 1
                     Case 8
-                        sngItemHigh = sngItemHigh
+                        sngItemHigh = sngItemHighBase
+                        sngItemHighHeader = sngItemHighHeaderBase
                     Case 10
-                        sngItemHigh = sngItemHigh * 1.2
-                        sngItemHighHeader += 1
+                        sngItemHigh = sngItemHighBase * 1.2
+                        sngItemHighHeader = sngItemHighHeaderBase + 1
                 End Select
                 blnCheckOnly = Not frmPrintConfig1.fnGetAllTF
                 '********************************************************
@@ -286,6 +289,7 @@ Public Class DF_LIST_PRINT2
                 intAllPageTo = frmPrintConfig1.fnGetAllPageTo
                 '********************************************************
             End If
+            frmPrintConfig1.Dispose()
         End If
         Try
             Dim PrintPreviewDialog1 As PrintPreviewDialog = New PrintPreviewDialog()
@@ -324,6 +328,7 @@ Public Class DF_LIST_PRINT2
             Dim result As Windows.Forms.DialogResult = PrintPreviewDialog1.ShowDialog
             If result = Windows.Forms.DialogResult.OK Then
             End If
+            PrintPreviewDialog1.Dispose()
         Catch ex As Exception
             Throw New Exception("DF_LIST_PRINT2:fnPrintDocument:0" & ex.Message & vbCrLf, ex)
         End Try
@@ -391,6 +396,11 @@ Public Class DF_LIST_PRINT2
         AddHandler pd.PrintPage, AddressOf pd_PrintPage         '增加事件
         Return pd
     End Function
+    Private Sub sbDrawCellText(ByVal ev As System.Drawing.Printing.PrintPageEventArgs, ByVal strCellText As String, ByVal sngSize As Single, ByVal fntStyle As FontStyle, ByVal sibFore As SolidBrush, ByVal recCell As RectangleF, ByVal fmt As StringFormat)
+        Using fnt As New Font("돋움체", sngSize, fntStyle, GraphicsUnit.Point)
+            ev.Graphics.DrawString(strCellText, fnt, sibFore, recCell, fmt)
+        End Using
+    End Sub
     '取得總頁數
     Public ReadOnly Property fnGetPageCount() As Integer
         Get
@@ -469,7 +479,7 @@ Public Class DF_LIST_PRINT2
                         Else
                             intCount = strTitleCenter.Split(vbCrLf).Length
                         End If
-                        If intCount < strTitleLeft.Split(vbCrLf).Length Then intCount = strTitleLeft.Split(vbCrLf).Length
+                        If intCount < strTitleRight.Split(vbCrLf).Length Then intCount = strTitleRight.Split(vbCrLf).Length
                         rec = New RectangleF(XYPOS_X, sngPosY, sngTableWidth, intCount * 5)
                         ev.Graphics.DrawString(strTitleLeft, fnt_Header, Brushes.Black, rec, strNear)
                         aryFilePrint.Add(New MyCode("DrawString", intPageCurrent, strTitleLeft, fnt_Header, Brushes.Black, rec, strNear))
@@ -541,7 +551,9 @@ Public Class DF_LIST_PRINT2
                                                 ev.Graphics.DrawString(strOldHead, fnt_Header, Brushes.Black, rec, strCenter)
                                                 aryFilePrint.Add(New MyCode("DrawString", intPageCurrent, strOldHead, fnt_Header, Brushes.Black, rec, strCenter))
                                             Else
-                                                ev.Graphics.DrawString(strOldHead, New Font(fnt_Header.FontFamily, fnt_Header.Size - 2, fnt_Header.Style), Brushes.Black, rec, strCenter)
+                                                Using fntSmall As New Font(fnt_Header.FontFamily, fnt_Header.Size - 2, fnt_Header.Style)
+                                                    ev.Graphics.DrawString(strOldHead, fntSmall, Brushes.Black, rec, strCenter)
+                                                End Using
                                                 aryFilePrint.Add(New MyCode("DrawString", intPageCurrent, strOldHead, New Font(fnt_Header.FontFamily, fnt_Header.Size - 2, fnt_Header.Style), Brushes.Black, rec, strCenter))
                                             End If
                                             ev.Graphics.DrawLine(pen_Line, rec.X + rec.Width, rec.Y, rec.X + rec.Width, rec.Y + rec.Height)
@@ -565,7 +577,9 @@ Public Class DF_LIST_PRINT2
                                     ev.Graphics.DrawString(strText, fnt_Header, Brushes.Black, rec, strCenter)
                                     aryFilePrint.Add(New MyCode("DrawString", intPageCurrent, strText, fnt_Header, Brushes.Black, rec, strCenter))
                                 Else
-                                    ev.Graphics.DrawString(strText, New Font(fnt_Header.FontFamily, fnt_Header.Size - 2, fnt_Header.Style), Brushes.Black, rec, strCenter)
+                                    Using fntSmall As New Font(fnt_Header.FontFamily, fnt_Header.Size - 2, fnt_Header.Style)
+                                        ev.Graphics.DrawString(strText, fntSmall, Brushes.Black, rec, strCenter)
+                                    End Using
                                     aryFilePrint.Add(New MyCode("DrawString", intPageCurrent, strText, New Font(fnt_Header.FontFamily, fnt_Header.Size - 2, fnt_Header.Style), Brushes.Black, rec, strCenter))
                                 End If
                                 ev.Graphics.DrawLine(pen_Line, rec.X + rec.Width, rec.Y, rec.X + rec.Width, rec.Y + rec.Height)
@@ -585,7 +599,9 @@ Public Class DF_LIST_PRINT2
                                     ev.Graphics.DrawString(strText, fnt_Header, Brushes.Black, rec, strCenter)
                                     aryFilePrint.Add(New MyCode("DrawString", intPageCurrent, strText, fnt_Header, Brushes.Black, rec, strCenter))
                                 Else
-                                    ev.Graphics.DrawString(strText, New Font(fnt_Header.FontFamily, fnt_Header.Size - 2, fnt_Header.Style), Brushes.Black, rec, strCenter)
+                                    Using fntSmall As New Font(fnt_Header.FontFamily, fnt_Header.Size - 2, fnt_Header.Style)
+                                        ev.Graphics.DrawString(strText, fntSmall, Brushes.Black, rec, strCenter)
+                                    End Using
                                     aryFilePrint.Add(New MyCode("DrawString", intPageCurrent, strText, New Font(fnt_Header.FontFamily, fnt_Header.Size - 2, fnt_Header.Style), Brushes.Black, rec, strCenter))
                                 End If
                                 ev.Graphics.DrawLine(pen_Line, rec.X + rec.Width, rec.Y, rec.X + rec.Width, rec.Y + rec.Height)
@@ -708,7 +724,7 @@ Public Class DF_LIST_PRINT2
                             aryFilePrint.Add(New MyCode("FillRectangle", intPageCurrent, sib_back, rec.X + 0.1, rec.Y + 0.1, rec.Width - 0.2, rec.Height - 0.2))
                         End If
                         If InStr(strText, vbCrLf) > 0 Then
-                            ev.Graphics.DrawString(strText, New Font("돋움체", sngFontSize, intFontStyle, GraphicsUnit.Point), sib_fore, rec, strFormatAgin)             '文字置左
+                            sbDrawCellText(ev, strText, sngFontSize, intFontStyle, sib_fore, rec, strFormatAgin)             '文字置左
                             aryFilePrint.Add(New MyCode("DrawString", intPageCurrent, strText, New Font("돋움체", sngFontSize, intFontStyle, GraphicsUnit.Point), sib_fore, rec, strFormatAgin))             '文字置左
                         Else
                             ' The font size steps down in three stages by width. For a 10-byte
@@ -716,13 +732,13 @@ Public Class DF_LIST_PRINT2
                             ' mm uses one point less, and a narrower one uses two points less.
                             ' Text with line breaks skips this test and always keeps sngFontSize.
                             If sngPrintWidthPos > System.Text.Encoding.Default.GetByteCount(strText) * 1.7 Then
-                                ev.Graphics.DrawString(strText, New Font("돋움체", sngFontSize, intFontStyle, GraphicsUnit.Point), sib_fore, rec, strFormatAgin)              '文字置左
+                                sbDrawCellText(ev, strText, sngFontSize, intFontStyle, sib_fore, rec, strFormatAgin)              '文字置左
                                 aryFilePrint.Add(New MyCode("DrawString", intPageCurrent, strText, New Font("돋움체", sngFontSize, intFontStyle, GraphicsUnit.Point), sib_fore, rec, strFormatAgin))              '文字置左
                             ElseIf sngPrintWidthPos > System.Text.Encoding.Default.GetByteCount(strText) * 1.2 Then
-                                ev.Graphics.DrawString(strText, New Font("돋움체", sngFontSize - 1, intFontStyle, GraphicsUnit.Point), sib_fore, rec, strFormatAgin)      '文字置左
+                                sbDrawCellText(ev, strText, sngFontSize - 1, intFontStyle, sib_fore, rec, strFormatAgin)      '文字置左
                                 aryFilePrint.Add(New MyCode("DrawString", intPageCurrent, strText, New Font("돋움체", sngFontSize - 1, intFontStyle, GraphicsUnit.Point), sib_fore, rec, strFormatAgin))      '文字置左
                             Else
-                                ev.Graphics.DrawString(strText, New Font("돋움체", sngFontSize - 2, intFontStyle, GraphicsUnit.Point), sib_fore, rec, strFormatAgin)       '文字置左
+                                sbDrawCellText(ev, strText, sngFontSize - 2, intFontStyle, sib_fore, rec, strFormatAgin)       '文字置左
                                 aryFilePrint.Add(New MyCode("DrawString", intPageCurrent, strText, New Font("돋움체", sngFontSize - 2, intFontStyle, GraphicsUnit.Point), sib_fore, rec, strFormatAgin))       '文字置左
                             End If
                         End If
@@ -743,8 +759,8 @@ Public Class DF_LIST_PRINT2
                     ev.Graphics.DrawRectangle(pen_Header, XYPOS_X, XYPOS_Y + sngTmepTitleHeight, sngTableWidth, sngPosY - (XYPOS_Y + sngTmepTitleHeight))
                     aryFilePrint.Add(New MyCode("DrawRectangle", intPageCurrent, pen_Header, XYPOS_X, XYPOS_Y + sngTmepTitleHeight, sngTableWidth, sngPosY - (XYPOS_Y + sngTmepTitleHeight)))
                 Else
-                    ev.Graphics.DrawRectangle(pen_Header, XYPOS_X, XYPOS_Y + 8 + sngTmepTitleHeight, sngTableWidth, sngPosY - (XYPOS_Y + 8 + sngTmepTitleHeight))
-                    aryFilePrint.Add(New MyCode("DrawRectangle", intPageCurrent, pen_Header, XYPOS_X, XYPOS_Y + 8 + sngTmepTitleHeight, sngTableWidth, sngPosY - (XYPOS_Y + 8 + sngTmepTitleHeight)))
+                    ev.Graphics.DrawRectangle(pen_Header, XYPOS_X, XYPOS_Y + sngTmepTitleHeight, sngTableWidth, sngPosY - (XYPOS_Y + sngTmepTitleHeight))
+                    aryFilePrint.Add(New MyCode("DrawRectangle", intPageCurrent, pen_Header, XYPOS_X, XYPOS_Y + sngTmepTitleHeight, sngTableWidth, sngPosY - (XYPOS_Y + sngTmepTitleHeight)))
                 End If
             Else
                 ev.Graphics.DrawRectangle(pen_Header, XYPOS_X, XYPOS_Y, sngTableWidth, sngPosY - XYPOS_Y)
@@ -787,9 +803,7 @@ Public Class DF_LIST_PRINT2
                 ElseIf ev.PageSettings.PrinterSettings.ToPage = intPageCurrent Then
                     ev.HasMorePages = False
                     blnGapTF = False
-                    ' After a full run intPageCount is 0, so fnGetPageCount reports 0 until
-                    ' InintPrint runs again.
-                    intPageCount = 0
+                    ' intPageCount keeps its value, so a later run shows the same page total.
                     intPageCurrent = 1
                     intLineCurrent = 0
                 Else
@@ -810,7 +824,6 @@ Public Class DF_LIST_PRINT2
                 Else
                     ev.HasMorePages = False
                     blnGapTF = False
-                    intPageCount = 0
                     intPageCurrent = 1
                     intLineCurrent = 0
                 End If
