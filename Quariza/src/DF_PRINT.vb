@@ -206,11 +206,17 @@ Public Class DF_PRINT
 
                     '폰트 크기 맞추어서 그리기
                     If sngColumeWidth > System.Text.Encoding.Default.GetByteCount(strTitle) * 1.7 And sngRowHigh >= 5 Then
-                        ev.Graphics.DrawString(strTitle, New Font("굴림", 8 + sngFontSizePlus, FontStyle.Bold, GraphicsUnit.Point), Brushes.Black, rect, strCenter)
+                        Using fnt As New Font("굴림", 8 + sngFontSizePlus, FontStyle.Bold, GraphicsUnit.Point)
+                            ev.Graphics.DrawString(strTitle, fnt, Brushes.Black, rect, strCenter)
+                        End Using
                     ElseIf sngColumeWidth > System.Text.Encoding.Default.GetByteCount(strTitle) * 1.2 Then
-                        ev.Graphics.DrawString(strTitle, New Font("굴림", 7 + sngFontSizePlus, FontStyle.Bold, GraphicsUnit.Point), Brushes.Black, rect, strCenter)
+                        Using fnt As New Font("굴림", 7 + sngFontSizePlus, FontStyle.Bold, GraphicsUnit.Point)
+                            ev.Graphics.DrawString(strTitle, fnt, Brushes.Black, rect, strCenter)
+                        End Using
                     Else
-                        ev.Graphics.DrawString(strTitle, New Font("굴림", 6 + sngFontSizePlus, FontStyle.Bold, GraphicsUnit.Point), Brushes.Black, rect, strCenter)
+                        Using fnt As New Font("굴림", 6 + sngFontSizePlus, FontStyle.Bold, GraphicsUnit.Point)
+                            ev.Graphics.DrawString(strTitle, fnt, Brushes.Black, rect, strCenter)
+                        End Using
                     End If
 
                     ' The right edge of every column runs the full table height, header included.
@@ -301,13 +307,19 @@ Public Class DF_PRINT
                         If sngColumeWidth > System.Text.Encoding.Default.GetByteCount(strText) * 1.7 And sngRowHigh >= 5 Then
                             ' Body text uses the same width tests as the header, but at 8, 6 and 5
                             ' pt, and in a different typeface.
-                            ev.Graphics.DrawString(strText, New Font("돋움체", 8 + sngFontSizePlus, FontStyle.Regular, GraphicsUnit.Point), sb, rect, strim)
+                            Using fnt As New Font("돋움체", 8 + sngFontSizePlus, FontStyle.Regular, GraphicsUnit.Point)
+                                ev.Graphics.DrawString(strText, fnt, sb, rect, strim)
+                            End Using
                         ElseIf sngColumeWidth > System.Text.Encoding.Default.GetByteCount(strText) * 1.2 Then
-                            ev.Graphics.DrawString(strText, New Font("돋움체", 6 + sngFontSizePlus, FontStyle.Regular, GraphicsUnit.Point), sb, rect, strim)
+                            Using fnt As New Font("돋움체", 6 + sngFontSizePlus, FontStyle.Regular, GraphicsUnit.Point)
+                                ev.Graphics.DrawString(strText, fnt, sb, rect, strim)
+                            End Using
                         Else
 
                             '성명확인서인경우 2줄인경우가 있어서 이부분 수정함
-                            ev.Graphics.DrawString(strText, New Font("돋움체", 5 + sngFontSizePlus, FontStyle.Regular, GraphicsUnit.Point), sb, rect, strim)
+                            Using fnt As New Font("돋움체", 5 + sngFontSizePlus, FontStyle.Regular, GraphicsUnit.Point)
+                                ev.Graphics.DrawString(strText, fnt, sb, rect, strim)
+                            End Using
                         End If
 
                     End If
@@ -622,11 +634,15 @@ Public Class DF_PRINT
                 ' and X-15, and the last one ends at X. An empty list draws nothing.
                 recCen = New RectangleF(sngStartX - (intTotal - i) * intOneHeight, sngStartY, intOneHeight, 6)
 
-                ev.Graphics.DrawString(Str, New Font("돋움체", 8, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, recCen, strCenter)
+                Using fnt As New Font("돋움체", 8, FontStyle.Regular, GraphicsUnit.Point)
+                    ev.Graphics.DrawString(Str, fnt, Brushes.Black, recCen, strCenter)
+                End Using
 
-                ev.Graphics.DrawRectangle(New Pen(Color.Black, 0.1), recCen.X, recCen.Y, recCen.Width, recCen.Height)
-                ' Below each 6 mm header cell there is a 15 by 15 mm box for the signature.
-                ev.Graphics.DrawRectangle(New Pen(Color.Black, 0.1), recCen.X, recCen.Y + 6, recCen.Width, intOneHeight)
+                Using penBox As New Pen(Color.Black, 0.1)
+                    ev.Graphics.DrawRectangle(penBox, recCen.X, recCen.Y, recCen.Width, recCen.Height)
+                    ' Below each 6 mm header cell there is a 15 by 15 mm box for the signature.
+                    ev.Graphics.DrawRectangle(penBox, recCen.X, recCen.Y + 6, recCen.Width, intOneHeight)
+                End Using
 
 
                 i = i + 1
@@ -828,12 +844,12 @@ Public Class DF_PRINT
             '배경색
             For Each code As MyCode In aryTable
 
-                For intCol = 0 To code.fnText.Split("|"c).Length - 1
+                For intCol = 0 To code.fnText.Replace("!", "|").Split("|"c).Length - 1
 
                     strLine = code.fnText.Replace("!", "|")
-                    ' This counts the segment length of fnText, and "!" also splits columns, in
-                    ' the same way as strLine.
-                    sngColumnWidth = code.fnText.Split("|"c)(intCol).Length * sngCharWidth
+                    ' This counts the segment length of strLine, so "!" also splits columns, in
+                    ' the same way as the line pass.
+                    sngColumnWidth = strLine.Split("|"c)(intCol).Length * sngCharWidth
 
                     If IsNumeric(DF.fnGetNumber(strLine.Split("|"c)(intCol).Replace("-", ""), True)) Then
                         ' A segment that yields a number through DF.fnGetNumber makes that cell
@@ -1027,7 +1043,9 @@ Public Class DF_PRINT
 
                                 strOption = Nothing
 
-                                ev.Graphics.DrawString(strText, New Font(strFontName, sngFontSize, CType(intFontStyle, FontStyle), GraphicsUnit.Point), New SolidBrush(clFontColor), rect, strFormat)
+                                Using fntDraw As New Font(strFontName, sngFontSize, CType(intFontStyle, FontStyle), GraphicsUnit.Point), sbDraw As New SolidBrush(clFontColor)
+                                    ev.Graphics.DrawString(strText, fntDraw, sbDraw, rect, strFormat)
+                                End Using
                                 ' The record gets a new Font and Brush with the same settings as
                                 ' the ones drawn.
                                 aryFile.Add(New MyCode("DrawString", New Object() {intPageCurrent, strText, New Font(strFontName, sngFontSize, CType(intFontStyle, FontStyle), GraphicsUnit.Point), New SolidBrush(clFontColor), rect, strFormat}))
