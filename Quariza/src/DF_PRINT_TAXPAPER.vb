@@ -86,6 +86,7 @@ Public Class DF_PRINT_TAXPAPER
     End Structure
 
     Public Sub New(isInTaxPaper As Boolean)
+        isTaxPaper = isInTaxPaper
         Call InintPrint()
     End Sub
 
@@ -130,8 +131,9 @@ Public Class DF_PRINT_TAXPAPER
         AddHandler pd.PrintPage, AddressOf Me.pd_PrintPage
 
         '사용자의 뷰설정
+        Dim printpreview As New PrintPreviewDialog
+        Dim icoPreview As Icon = Nothing
         Try
-            Dim printpreview As New PrintPreviewDialog
             pd.DocumentName = "세금계산서 출력"
             pd.DefaultPageSettings.Landscape = False ' landscape mode
 
@@ -140,7 +142,8 @@ Public Class DF_PRINT_TAXPAPER
             Try
                 ' If the icon file is missing or invalid, the default icon stays and the preview
                 ' still opens.
-                printpreview.Icon = New Icon(Application.StartupPath & "\icon.ico")
+                icoPreview = New Icon(Application.StartupPath & "\icon.ico")
+                printpreview.Icon = icoPreview
             Catch ex As Exception
 
             End Try
@@ -151,6 +154,10 @@ Public Class DF_PRINT_TAXPAPER
             End If
         Catch ex As Exception
             Throw New Exception("DF_PRINT_TAXPAPER:sbPrintDocument:0" & ex.Message & vbCrLf + "", ex)
+        Finally
+            printpreview.Dispose()
+            If icoPreview IsNot Nothing Then icoPreview.Dispose()
+            pd.Dispose()
         End Try
     End Sub
 
@@ -762,7 +769,7 @@ Public Class DF_PRINT_TAXPAPER
             End If
 
             '비고
-            If intTarget = 3 OrElse (intTargetBigo = 1 And isTop = True) Or (intTargetBigo = 2 And isTop = False) Then
+            If intTargetBigo = 3 OrElse (intTargetBigo = 1 And isTop = True) Or (intTargetBigo = 2 And isTop = False) Then
                 '세금계산서/계산서 구분
                 If isTaxPaper = True Then
                     rct = New Rectangle(sng_X + 140, sng_Y + 9 + LEN_ItemHigh * 5 + 0.5, 20, LEN_ItemHigh - 1)
