@@ -50,6 +50,7 @@ Public Module DF_SOUND
             ' still read by the running loop on its later repeats.
             If PlayStatus Then
             Else
+                PlayStatus = True
                 t.Start()
             End If
         Catch SoundPlayException As System.Exception
@@ -60,8 +61,8 @@ Public Module DF_SOUND
         Try
             If PlayStatus Then
                 PlayStatus = False
-                Dim str As String = ""
-                PlaySound(str, SND_NOSTOP)
+                Dim str As String = Nothing
+                PlaySound(str, 0)
             End If
             RaiseEvent PlayerStop()
         Catch SoundStopException As System.Exception
@@ -74,6 +75,7 @@ Public Module DF_SOUND
             If IsSoundSupported() Then
                 PlayStatus = True
                 For i = 1 To intRepeatCount
+                    If Not PlayStatus Then Exit For
                     PlaySound(CurrentFileName, SND_FILENAME Or SND_NODEFAULT)
                 Next
             Else
