@@ -18,10 +18,10 @@ Public Class DF_WEB_DOWNLOADER
     Public Function fnDownLoad(ByVal SaveFile As String _
                                     , ByVal DownURL As String) As Integer
         Dim strFilePath As String = DownURL.Split("/"c)(DownURL.Split("/"c).Length - 1)
-        Dim strFileURL As String = DownURL.Replace(strFilePath, "")
+        Dim strFileURL As String = DownURL.Substring(0, DownURL.Length - strFilePath.Length)
 
         Dim strSaveFileName As String = SaveFile.Split("\"c)(SaveFile.Split("\"c).Length - 1)
-        Dim strSaveFilePath As String = SaveFile.Replace(strSaveFileName, "")
+        Dim strSaveFilePath As String = SaveFile.Substring(0, SaveFile.Length - strSaveFileName.Length)
 
         Return fnDownLoad(strSaveFilePath, strSaveFileName, strFileURL, strFilePath)
     End Function
@@ -32,15 +32,15 @@ Public Class DF_WEB_DOWNLOADER
                                     , ByVal DownFileName As String) As Integer
 
         Dim lstrCheck As String
+        Dim ldmeFS_SaveTo As FileStream = Nothing
+        Dim lsysWebResponse As WebResponse = Nothing
+        Dim lsysReadStream As Stream = Nothing   ' 파일을 읽어 드린다.
 
         Try
 
-            Dim ldmeFS_SaveTo As FileStream
             Dim lbytContent(BUFFERSIZE) As Byte 'Download 사이즈
             Dim lsysWebRequest As WebRequest
-            Dim lsysWebResponse As WebResponse
             Dim lngReadSize As Long = 0    ' 다운로드후 다 받았는지 확인하는 변수(파일 사이즈)
-            Dim lsysReadStream As Stream   ' 파일을 읽어 드린다.
             Dim lintReadFileSize As Integer = 0
 
             lstrCheck = ""
@@ -94,7 +94,13 @@ Public Class DF_WEB_DOWNLOADER
             System.Threading.Thread.Sleep(50)
 
         Catch ex As Exception
+            ' A file that broke off is deleted, so no caller keeps it as the downloaded one.
+            If ldmeFS_SaveTo IsNot Nothing Then ldmeFS_SaveTo.Close() : File.Delete(SaveFilePath & SaveFileName)
             Throw ex
+        Finally
+            If ldmeFS_SaveTo IsNot Nothing Then ldmeFS_SaveTo.Close()
+            If lsysReadStream IsNot Nothing Then lsysReadStream.Close()
+            If lsysWebResponse IsNot Nothing Then lsysWebResponse.Close()
         End Try
 
         ' Returns the bytes counted since the last refresh, which can include earlier downloads,
