@@ -22,6 +22,7 @@ Public Class ListViewColumnSorter
         Dim compareResult As Integer
         Dim x_sCount As Integer = 0
         Dim y_sCount As Integer = 0
+        Dim ColumnToSort As Integer = Me.ColumnToSort
         Try
             Dim listviewX As ListViewItem = CType(x, ListViewItem)
             Dim listviewY As ListViewItem = CType(y, ListViewItem)
@@ -40,7 +41,7 @@ Public Class ListViewColumnSorter
             End If
             x_sCount = listviewX.SubItems.Count
             y_sCount = listviewY.SubItems.Count
-            ' This resets the stored column to 0 for all later comparisons. If only one item lacks
+            ' This falls back to column 0 for this comparison only. If only one item lacks
             ' the column, the indexer throws and the error is rethrown below.
             If ColumnToSort > x_sCount - 1 And ColumnToSort > y_sCount - 1 Then
                 ColumnToSort = 0
@@ -50,9 +51,9 @@ Public Class ListViewColumnSorter
             ' "1,200" against "980" gives 1.
             If IsNumeric(listviewX.SubItems(ColumnToSort).Text.Replace(",", "").Replace("%", "")) And _
                 IsNumeric(listviewY.SubItems(ColumnToSort).Text.Replace(",", "").Replace("%", "")) Then
-                compareResult = IIf(CDbl(listviewX.SubItems(ColumnToSort).Text.Replace(",", "").Replace("%", "")) > CDbl(listviewY.SubItems(ColumnToSort).Text.Replace(",", "").Replace("%", "")), 1, -1)
+                compareResult = CDbl(listviewX.SubItems(ColumnToSort).Text.Replace(",", "").Replace("%", "")).CompareTo(CDbl(listviewY.SubItems(ColumnToSort).Text.Replace(",", "").Replace("%", "")))
             ElseIf IsDate(listviewX.SubItems(ColumnToSort).Text) And IsDate(listviewY.SubItems(ColumnToSort).Text) Then
-                compareResult = IIf(CDate(listviewX.SubItems(ColumnToSort).Text) > CDate(listviewY.SubItems(ColumnToSort).Text), 1, -1)
+                compareResult = CDate(listviewX.SubItems(ColumnToSort).Text).CompareTo(CDate(listviewY.SubItems(ColumnToSort).Text))
             Else
                 compareResult = ObjectCompare.Compare(listviewX.SubItems(ColumnToSort).Text, listviewY.SubItems(ColumnToSort).Text)
             End If
