@@ -14,7 +14,7 @@ Public Class PriviNixAddressIdx
    ''' <summary>
    ''' The province selected after every rebuild of the province list. fnSetAddress1 replaces it.
    ''' </summary>
-   Private strDefAddress1 As String = "전국"
+   Private strDefAddress1 As String = ""
 
    ''' <summary>
    ''' True offers 전국 at the top of the province list.
@@ -2315,7 +2315,7 @@ Public Class PriviNixAddressIdx
                    cboAddress1.Items.Add(New MyCode(strAddress1, strAddress1))
                End If
            Next
-           ' strDefAddress1 is reselected after every rebuild. It starts as 전국 and follows
+           ' strDefAddress1 is reselected after every rebuild. It starts as the 전국 entry's empty value and follows
            ' whatever fnSetAddress1 last stored, so turning fnSetAddress1AllTF on or off keeps
            ' the host's province.
            DF.fnSetComboIdx(cboAddress1, strDefAddress1, 0)
@@ -2343,10 +2343,11 @@ Public Class PriviNixAddressIdx
            cboAddressIdx.Items.Clear()
 
            ' An empty strAddress1 covers two cases: no province selected, and the 전국 entry, whose
-           ' value is the empty string. Either way the only entry is 전지역 with code 0, and no item
+           ' value is the empty string. Either way the only entry is 전지역 with code 0, and it
            ' is selected on this path.
            If strAddress1.Length = 0 Then
                cboAddressIdx.Items.Add(New MyCode("전지역", 0))
+               cboAddressIdx.SelectedIndex = 0
            Else
                ' The filter keeps one province and sorts by district name, so entries appear in
                ' name order whatever the table or code order is. The province name goes between
@@ -2539,6 +2540,7 @@ Public Class PriviNixAddressIdx
                ' repeat across provinces. 고성군 is code 3 in 강원 and 68 in 경남. 중구 exists in 대구, 대전,
                ' 부산, 서울, 울산 and 인천. With 경남 selected, 고성군 resolves to 68.
                For Each datarow As DataRow In dtAddress.Select("Address1='" & DF.fnComboData(cboAddress1, 0) & "' AND Address2='" & value & "'")
+                   strAddress1 = datarow("Address1")
                    intAddresIdx = datarow("AddressIdx")
                    ' At most one row can match within one province, so the loop stops at the
                    ' first one.
