@@ -140,7 +140,7 @@ Partial Public Class PriviNixButtonMini
     ''' 화면Load
     ''' </summary>
     Private Sub PriviNixButtonMini_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        If Buttons > 22 Then Buttons = 22
+        If Buttons > 23 Then Buttons = 23
 
         FormLoadComplete = True
 
@@ -228,7 +228,6 @@ Partial Public Class PriviNixButtonMini
 
         ' The pressed image stays until MouseUp puts back the normal one.
         Me.BackgroundImage = imgButtonsClick.Images(Buttons)
-        ButtonClick(sender, e)
     End Sub
 
     ''' <summary>

@@ -132,6 +132,33 @@ Public Class GridPrintUploadTests
     End Sub
 
     <Fact>
+    Public Sub MiniButtonPressedOnceRaisesOneClick()
+        Using frmHost As New Form
+            Dim btn As New UserMiniButton
+            frmHost.Controls.Add(btn)
+            frmHost.Show()
+            Dim intClicks As Integer = 0
+            AddHandler btn.Click, Sub() intClicks += 1
+            btn.Press()
+            Assert.Equal(1, intClicks)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A mini button (the grid filter's search, the address and company look-ups) pressed by the user.
+    ''' </summary>
+    Private Class UserMiniButton
+        Inherits Quariza.PriviNixButtonMini
+
+        Public Sub Press()
+            Dim mea As New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)
+            OnMouseDown(mea)
+            OnClick(mea)
+            OnMouseUp(mea)
+        End Sub
+    End Class
+
+    <Fact>
     Public Sub ColumnLayoutSavedInItsDialogIsRestoredOnTheNextLoad()
         ' ObmeVex's fnListSizeLoad: the layout of the company, user and member keys for this form and grid.
         Dim strConnection As String = VARS_DBCONNECT.ConnectionStringFood()
