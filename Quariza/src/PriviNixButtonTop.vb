@@ -74,15 +74,19 @@ Public Class PriviNixButtonTop
     ''' Each of these repaints so that OnPaint re-reads the cursor position and Focused state.
     ''' </summary>
     Protected Overrides Sub OnMouseEnter(ByVal e As EventArgs)
+            MyBase.OnMouseEnter(e)
             Me.Invalidate()
     End Sub
     Protected Overrides Sub OnMouseLeave(ByVal e As EventArgs)
+            MyBase.OnMouseLeave(e)
             Me.Invalidate()
     End Sub
     Protected Overrides Sub OnMouseMove(ByVal mevent As System.Windows.Forms.MouseEventArgs)
+            MyBase.OnMouseMove(mevent)
             Me.Invalidate()
     End Sub
     Protected Overrides Sub OnLostFocus(ByVal e As EventArgs)
+            MyBase.OnLostFocus(e)
             Me.Invalidate()
     End Sub
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
@@ -161,7 +165,7 @@ Public Class PriviNixButtonTop
                     rcInsideTop.X = rcInside.X + 1
                     rcInsideTop.Y = rcInside.Y + 1
                     rcInsideTop.Width = rcInside.Width - 1
-                    rcInsideTop.Height = rcInside.Height - 8
+                    rcInsideTop.Height = Math.Max(1, rcInside.Height - 8)
                     tempColor = Color.FromArgb(235, 250, 255)
                     brushInsideColor = New LinearGradientBrush(rcInsideTop, tempColor, Color.FromArgb(255, 255, 255), LinearGradientMode.Vertical)
                     penTopColor.Color = Color.FromArgb(182 + intSoftButtonStyle, 182 + intSoftButtonStyle, 182 + intSoftButtonStyle)
@@ -227,12 +231,16 @@ Public Class PriviNixButtonTop
 
             If Me.Enabled = True Then
                 If blnHot = True Or blnClick = True Then
-                    e.Graphics.DrawImage(fnSetImageHard(Me.Image), intImageX, intImageY, Me.Image.Width, Me.Image.Height)
+                    Using imgHard As Image = fnSetImageHard(Me.Image)
+                        e.Graphics.DrawImage(imgHard, intImageX, intImageY, Me.Image.Width, Me.Image.Height)
+                    End Using
                 Else
                     e.Graphics.DrawImage(Me.Image, intImageX, intImageY, Me.Image.Width, Me.Image.Height)
                 End If
             Else
-                e.Graphics.DrawImage(fnSetImageOpacity(Me.Image, 0.3), intImageX, intImageY, Me.Image.Width, Me.Image.Height)
+                Using imgOpacity As Image = fnSetImageOpacity(Me.Image, 0.3)
+                    e.Graphics.DrawImage(imgOpacity, intImageX, intImageY, Me.Image.Width, Me.Image.Height)
+                End Using
             End If
 
             ' GapImageX is added here as well as through intImageX, so the caption moves twice as
@@ -261,6 +269,10 @@ Public Class PriviNixButtonTop
 
         stringFormat.Dispose()
         brushForeColor.Dispose()
+        penBottomColor.Dispose()
+        penFocusColor.Dispose()
+        stringFormatLeft.Dispose()
+        brushForeColorFocus.Dispose()
     End Sub
 
     ''' <summary>
@@ -278,6 +290,8 @@ Public Class PriviNixButtonTop
             Dim iaAttributes As New ImageAttributes()
             iaAttributes.SetColorMatrix(cmxPic, ColorMatrixFlag.Default, ColorAdjustType.Bitmap)
             gDraw.DrawImage(img, New Rectangle(0, 0, bmp.Width, bmp.Height), 0, 0, img.Width, img.Height, GraphicsUnit.Pixel, iaAttributes)
+            iaAttributes.Dispose()
+            gDraw.Dispose()
         Catch ex As Exception
 
         End Try
@@ -300,6 +314,8 @@ Public Class PriviNixButtonTop
             Dim iaAttributes As New ImageAttributes()
             iaAttributes.SetColorMatrix(cmxPic, ColorMatrixFlag.Default, ColorAdjustType.Bitmap)
             gDraw.DrawImage(img, New Rectangle(0, 0, bmp.Width, bmp.Height), 0, 0, img.Width, img.Height, GraphicsUnit.Pixel, iaAttributes)
+            iaAttributes.Dispose()
+            gDraw.Dispose()
         Catch ex As Exception
 
         End Try
