@@ -85,9 +85,8 @@ Public Class PriviNixCalendarDay
     ''' 선택되지 않은 날짜의 배경색 설정
     ''' </summary>
     Public Sub fnSetUnSelectedDay()
-        ' Remove(7) keeps the first seven characters of the culture's short date. With a
-        ' yyyy-MM-dd pattern that is "yyyy-MM", so this tests for the same year and month as now.
-        If dtCurrDate.ToShortDateString.Remove(7) = Now().ToShortDateString.Remove(7) Then
+        ' This tests for the same year and month as now.
+        If dtCurrDate.Year = Now().Year AndAlso dtCurrDate.Month = Now().Month Then
 
             ' Moccasin marks today. The check uses Now, not dtToday.
             If intSelDay = Now().Day Then
