@@ -105,7 +105,7 @@ Partial Public Class PriviNixCalendarDayItem
 
     Private Sub lblItemName_MouseLeave(sender As Object, e As EventArgs) Handles lblItemName.MouseLeave
         lblItemName.ForeColor = clrItemColor
-        lblItemName.BackColor = System.Drawing.Color.White
+        lblItemName.BackColor = System.Drawing.Color.Transparent
     End Sub
 
     Private Sub lblItemName_DoubleClick(sender As Object, e As EventArgs) Handles lblItemName.DoubleClick
