@@ -68,7 +68,7 @@ Public Class PriviNixCheckList
                 For i As Integer = 0 To strCodeEtc.Length - 1
                     If MyCode.fnCtype(objFrm.Tag).fnCodeTable.Count < i + 1 Then
                         blnFind = False
-                        Exit Sub
+                        Exit For
                     Else
                         If MyCode.fnCtype(objFrm.Tag)(i + 1) <> strCodeEtc(i) Then
                             blnFind = False
@@ -84,6 +84,9 @@ Public Class PriviNixCheckList
         Next
     End Sub
     Public Sub fnSetClear()
+        Do While Me.pnContents.Controls.Count > 0
+            Me.pnContents.Controls(0).Dispose()
+        Loop
         Me.pnContents.Controls.Clear()
     End Sub
     Public Property fnSetEnterToTabTF() As Boolean
