@@ -57,9 +57,9 @@ Public Class PriviNixColorSelecter2
                 End If
             Else
                 ' Text that is neither three comma parts nor "#RRGGBB" is ignored. Substring(0, 1)
-                ' is still evaluated on empty text and throws. For example, "#FF8000" gives 255,
+                ' is evaluated only when the length is 7. For example, "#FF8000" gives 255,
                 ' 128, 0.
-                If value.Substring(0, 1) = "#" And value.Length = 7 Then
+                If value.Length = 7 AndAlso value.Substring(0, 1) = "#" Then
                     If Not Me.pnColor.BackColor = System.Drawing.Color.FromArgb(CInt("&H" & value.Substring(1, 2)), CInt("&H" & value.Substring(3, 2)), CInt("&H" & value.Substring(5, 2))) Then
                         Me.pnColor.BackColor = System.Drawing.Color.FromArgb(CInt("&H" & value.Substring(1, 2)), CInt("&H" & value.Substring(3, 2)), CInt("&H" & value.Substring(5, 2)))
                         RaiseEvent evColorChange(Me, Nothing)
