@@ -282,7 +282,6 @@ Public Class PriviNixDateTermPicker
 
 #Region "이벤트"
     Private Sub fnChangeViewTermButton()
-        fnViewTermStatusChange()
         If blnViewTermEnabledTF Then
             Me.btnViewTermTF.Visible = True
             If blnViewTermTF Then
@@ -296,6 +295,7 @@ Public Class PriviNixDateTermPicker
             ' Disabling the range feature also forces single-period mode.
             blnViewTermTF = False
         End If
+        fnViewTermStatusChange()
     End Sub
 
     Private Sub btnViewTermTF_Click(sender As System.Object, e As System.EventArgs) Handles btnViewTermTF.Click
@@ -436,7 +436,7 @@ Public Class PriviNixDateTermPicker
                 Case PreNextTermDiv.TermOneMonth
                     Me.dtpEndDate.Value = Me.dtpStartDate.Value
                 Case PreNextTermDiv.TermThreeMonth
-                    Me.dtpEndDate.Value = Me.dtpStartDate.Value.AddDays(2)
+                    Me.dtpEndDate.Value = Me.dtpStartDate.Value.AddMonths(2)
                 Case PreNextTermDiv.TermOneYear
                     Me.dtpEndDate.Value = Me.dtpStartDate.Value
             End Select
