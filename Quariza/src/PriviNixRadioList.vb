@@ -88,7 +88,7 @@ Public Class PriviNixRadioList
 
     ''' <summary>
     ''' Everything is unchecked first, so no match leaves nothing selected. When the Count check
-    ''' fails, the whole search stops.
+    ''' fails, that radio is skipped and the search goes on.
     ''' </summary>
     Public Sub fnSetCode(ByVal strCode0 As String, ByVal ParamArray strCodeEtc() As String)
         Dim blnFinded As Boolean = False
@@ -107,7 +107,7 @@ Public Class PriviNixRadioList
                 For intStep As Integer = 0 To strCodeEtc.Length - 1
                     If MyCode.fnCtype(rdoRadio.Tag).fnCodeTable.Count < intStep + 1 Then
                         blnFinded = False
-                        Exit Sub
+                        Exit For
                     ElseIf MyCode.fnCtype(rdoRadio.Tag)(intStep + 1) <> strCodeEtc(intStep) Then
                         blnFinded = False
                         Exit For
@@ -123,6 +123,9 @@ Public Class PriviNixRadioList
     End Sub
 
     Public Sub fnSetClear()
+        Do While pnContents.Controls.Count > 0
+            pnContents.Controls(0).Dispose()
+        Loop
         pnContents.Controls.Clear()
     End Sub
 
