@@ -496,7 +496,7 @@
     Protected Overrides Sub OnReadOnlyChanged(ByVal e As EventArgs)
         If Me.ReadOnly Then
             BackupForeColor = Me.ForeColor
-            Me.ForeColor = Color.Black
+            MyBase.ForeColor = Color.Black
         Else
             Me.ForeColor = BackupForeColor
         End If
