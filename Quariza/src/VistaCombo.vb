@@ -94,6 +94,8 @@ Imports System.Windows.Forms
 
             e.Graphics.FillRectangle(backBrush, e.Bounds.X + intTextLeft, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
             e.Graphics.DrawString(itemCode.ToString, Font, foreBrush, e.Bounds.X + intTextLeft, e.Bounds.Y)
+            backBrush.Dispose()
+            foreBrush.Dispose()
             e.DrawFocusRectangle()
         End If
     End Sub
