@@ -93,6 +93,9 @@ Public Class VistaFlatPanel
         End Get
         Set(ByVal value As Boolean)
             ' The setters here do not invalidate, so a change appears at the next paint.
+            If Not value AndAlso Me.Padding = New Padding(0, 24, 0, 0) Then
+                Me.Padding = New Padding(0)
+            End If
             blnTitleVisibleTF = value
         End Set
     End Property
@@ -144,7 +147,7 @@ Public Class VistaFlatPanel
         If intColorType = ColorType.SearchLeftBox Then
 
             e.Graphics.FillRectangle( _
-                New SolidBrush(Color.White), rect)
+                Brushes.White, rect)
 
             e.Graphics.DrawLine( _
                 penBorder, rect.X + rect.Width, rect.Y, _
@@ -165,11 +168,13 @@ Public Class VistaFlatPanel
 
 
 
+                b2.Dispose()
                 b2 = New Drawing2D.LinearGradientBrush(rectTop, colTable(3), colTable(2), Drawing2D.LinearGradientMode.Vertical)
             Else
                 ' A short panel shades only its upper half, at least 2 pixels. A 20-pixel-high
                 ' client gets a 10-pixel band.
                 rectTop = New Rectangle(rect.Location.X, rect.Location.Y, rect.Size.Width - 1, CInt(Math.Max(Math.Floor(ClientRectangle.Height / 2), 2)))
+                b2.Dispose()
                 b2 = New Drawing2D.LinearGradientBrush(rectTop, colTable(3), colTable(2), Drawing2D.LinearGradientMode.Vertical)
             End If
 
@@ -182,6 +187,7 @@ Public Class VistaFlatPanel
                     ' The 24-pixel top padding keeps docked child controls below the title strip.
                     Me.Padding = New Padding(0, 24, 0, 0)
                     rectTop = New Rectangle(rect.Location.X, rect.Location.Y, rect.Size.Width - 1, 24)
+                    b2.Dispose()
                     b2 = New Drawing2D.LinearGradientBrush(rectTop, colTable(4), colTable(2), Drawing2D.LinearGradientMode.Vertical)
 
                     e.Graphics.FillRectangle(b2, rectTop)
@@ -207,6 +213,8 @@ Public Class VistaFlatPanel
         b.Dispose()
         b2.Dispose()
         b3.Dispose()
+        b4.Dispose()
+        sf2.Dispose()
         penBorder.Dispose()
         penLight.Dispose()
 
