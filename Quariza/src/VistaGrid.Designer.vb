@@ -9,7 +9,13 @@ Partial Class VistaGrid
     ''' <param name="disposing">관리 리소스 해제여부 설정, 종료자에서 호출되면 운영 리소스만 해제한다.</param>
     ''' <remarks></remarks>
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        MyBase.Dispose(disposing)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
     End Sub
 
     'Windows Form 디자이너에 필요합니다.
