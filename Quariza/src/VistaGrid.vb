@@ -114,10 +114,11 @@ Public Class VistaGrid
                                 For Each dgvRow As DataGridViewRow In Me.Rows
                                     If Not dgvRow.IsNewRow Then
                                         If Not dgvRow.Cells(dgvColumn.Name).Value Is Nothing AndAlso Not dgvRow.Cells(dgvColumn.Name).Value Is DBNull.Value Then
-                                            ' Unlike the formats below, there is no IsDate test
-                                            ' here. A value that will not convert to DateTime
-                                            ' throws and ends up in the wrapped exception.
-                                            dgvRow.Cells(dgvColumn.Name).Value = DF.fnFormatDate(CType(dgvRow.Cells(dgvColumn.Name).Value, DateTime))
+                                            ' As with the formats below, a value that is not a
+                                            ' date is left as it is.
+                                            If IsDate(dgvRow.Cells(dgvColumn.Name).Value) Then
+                                                dgvRow.Cells(dgvColumn.Name).Value = DF.fnFormatDate(CType(dgvRow.Cells(dgvColumn.Name).Value, DateTime))
+                                            End If
                                         End If
                                     End If
                                 Next
@@ -411,8 +412,10 @@ Public Class VistaGrid
             blnSortingTF = False
             sbFullRowSelected()
         Catch ex As Exception
+            blnSortingTF = False
+            Return False
         End Try
-        ' Always returns True; exceptions are swallowed.
+        ' Returns True unless an exception was caught, in which case False is returned.
         Return True
     End Function
 
@@ -623,7 +626,7 @@ Public Class VistaGrid
             If aryColor.Count = 0 Or Not aryColor.Count = Me.ColumnCount Then
                 aryColor.Clear()
                 For i As Integer = 0 To Me.Columns.Count - 1
-                    aryColor.Add(New MyCode("", {Color.Black, Color.White}))
+                    aryColor.Add(New MyCode("", {Color.White, Color.Black}))
                 Next
             End If
 
@@ -682,7 +685,7 @@ Public Class VistaGrid
         MyBase.OnColumnRemoved(e)
         ' Removing the check column drops all check tracking and frees the slot for the next
         ' check-box column.
-        If e.Column.Index = intCheckedIndex Then
+        If intCheckedIndex >= 0 AndAlso e.Column.CellTemplate.GetType().Name = "DataGridViewCheckBoxCell" Then
             htCheckItem.Clear()
             intCheckedIndex = -1
         End If
@@ -995,14 +998,14 @@ Public Class VistaGrid
             Else
                 Dim FindForm As New frmVistaGridFilter(Me, e.ColumnIndex, dtColumnData)
                 ' Keeps the filter form inside the working area with a 20 px margin. Example:
-                ' width 1920, form 300, cursor X 1800 gives 2100 > 1920, so X becomes 1600.
-                If Windows.Forms.Cursor.Position.X + FindForm.Size.Width > Screen.GetWorkingArea(Cursor.Position).Width Then
-                    pos.X = Screen.GetWorkingArea(Cursor.Position).Width - FindForm.Size.Width - 20
+                ' right edge 1920, form 300, cursor X 1800 gives 2100 > 1920, so X becomes 1600.
+                If Windows.Forms.Cursor.Position.X + FindForm.Size.Width > Screen.GetWorkingArea(Cursor.Position).Right Then
+                    pos.X = Screen.GetWorkingArea(Cursor.Position).Right - FindForm.Size.Width - 20
                 Else
                     pos.X = Windows.Forms.Cursor.Position.X
                 End If
-                If System.Windows.Forms.Cursor.Position.Y + FindForm.Size.Height > Screen.GetWorkingArea(Cursor.Position).Height Then
-                    pos.Y = Screen.GetWorkingArea(Cursor.Position).Height - FindForm.Size.Height - 20
+                If System.Windows.Forms.Cursor.Position.Y + FindForm.Size.Height > Screen.GetWorkingArea(Cursor.Position).Bottom Then
+                    pos.Y = Screen.GetWorkingArea(Cursor.Position).Bottom - FindForm.Size.Height - 20
                 Else
                     pos.Y = Windows.Forms.Cursor.Position.Y
                 End If
@@ -1078,7 +1081,9 @@ Public Class VistaGrid
 
 
         ElseIf Me.intRedraw = 0 Then
-            dataGridView1_Paint_Do(New Windows.Forms.PaintEventArgs(Me.CreateGraphics, Me.DisplayRectangle))
+            Using g As Graphics = Me.CreateGraphics()
+                dataGridView1_Paint_Do(New Windows.Forms.PaintEventArgs(g, Me.DisplayRectangle))
+            End Using
             Me.intRedraw -= 1
         End If
     End Sub
@@ -1128,7 +1133,9 @@ Public Class VistaGrid
                     rectHeader = Me.GetCellDisplayRectangle(col.Index, -1, True)
                     ' Every header is filled grey first; levels a column does not have keep this
                     ' grey.
-                    e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(213, 213, 213)), rectHeader)
+                    Using brHeader As New SolidBrush(Color.FromArgb(213, 213, 213))
+                        e.Graphics.FillRectangle(brHeader, rectHeader)
+                    End Using
                 Next
 
                 For hi = 0 To hiMax - 1
@@ -1174,8 +1181,10 @@ Public Class VistaGrid
                         If isRowKey Then
                             isFirst = True
                             If strHeaderName.Split("_").Length > hi Then
-                                e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(247, 248, 250)), rectHeader)
-                                e.Graphics.DrawString(strHeaderName.Split("_")(hi), Me.ColumnHeadersDefaultCellStyle.Font, New SolidBrush(Color.Black), rectHeader, sf)
+                                Using brLevel As New SolidBrush(Color.FromArgb(247, 248, 250))
+                                    e.Graphics.FillRectangle(brLevel, rectHeader)
+                                End Using
+                                e.Graphics.DrawString(strHeaderName.Split("_")(hi), Me.ColumnHeadersDefaultCellStyle.Font, Brushes.Black, rectHeader, sf)
                             End If
                         End If
 
@@ -1184,6 +1193,7 @@ Public Class VistaGrid
                 Next
             Catch ex As Exception
             Finally
+                sf.Dispose()
             End Try
         End If
     End Sub
@@ -1409,8 +1419,9 @@ Public Class VistaGrid
                 End If
             End If
         Catch ex As Exception
-            ' Errors are kept in strString and not reported.
+            ' Errors are kept in strString and passed on to the caller.
             strString = ex.Message
+            Throw
         End Try
     End Sub
 #Region "팝업 메뉴"
@@ -1477,8 +1488,12 @@ Public Class VistaGrid
         ' The XML file is used when there is no connection string or XML mode is on. Otherwise the
         ' settings dialog opens, and OK reloads the layout from the database.
         If strConnectionString = "" Or blnListSizeSaveXMLTF Then
-            fnSaveListViewColumnSize()
-            mdCommonFunction.fnMessageBox(DF.MessageType.MsgCompliteModify, "")
+            Try
+                fnSaveListViewColumnSize()
+                mdCommonFunction.fnMessageBox(DF.MessageType.MsgCompliteModify, "")
+            Catch ex As Exception
+                MsgBox(ex.ToString)
+            End Try
         Else
             Dim oForm As New frmVistaListSize(Me, strFindForm, strConnectionString, strCompanyKey, strKey1, strKey2, strKey3)
             Select Case oForm.ShowDialog()
@@ -1569,6 +1584,7 @@ Public Class VistaGrid
         Catch ex As Exception
             Throw ex
         Finally
+            blnFilterUseTF = True
         End Try
     End Sub
 
@@ -1696,7 +1712,7 @@ Public Class VistaGrid
             .DefaultCellStyle.Alignment = pAlignment
             ' A width of 0 adds a bound but hidden column.
             .Visible = pWith > 0
-            .MaxInputLength = 100
+            .MaxInputLength = MaxInputLength
 
             .Tag = New MyCode("1", pTextFormat)
         End With
