@@ -114,7 +114,7 @@ Public Class VistaList
 
         '2014.02.04 추가
         '팝메뉴 초기화
-        PopMenu.Items.AddRange({MenuItemTop, MenuItemLine1, MenuItem1, MenuItem2, MenuItem3, MenuItemLine2, MenuItem4, MenuItem5, MenuItemLine2, MenuItem6})
+        PopMenu.Items.AddRange({MenuItemTop, MenuItemLine1, MenuItem1, MenuItem2, MenuItem3, MenuItemLine2, MenuItem4, MenuItem5, MenuItemLine3, MenuItem6})
 
         '팝메뉴 이벤트
         AddHandler PopMenu.Opened, AddressOf OnPopMenuOpen '메뉴 열기전 이벤트
@@ -440,6 +440,7 @@ Public Class VistaList
                 ' Rows hidden by the filter or by the hide menu are kept in this list so they can
                 ' be put back.
                 Me.lvHideList = New VistaList
+                intFilterColumnIndex = -1
             End If
         End Set
     End Property
@@ -549,16 +550,16 @@ Public Class VistaList
             '팝창
             Dim lvForm As frmVistaListFilter = New frmVistaListFilter(Me, e.Column, Me.dtColumnData)
 
-            ' The popup is pulled back inside the working area. For example, a width of 1920, a
+            ' The popup is pulled back inside the working area. For example, a right edge of 1920, a
             ' form width of 300 and cursor X 1800 give X = 1920 - 300 - 20 = 1600.
-            If Cursor.Position.X + lvForm.Size.Width > Screen.GetWorkingArea(Cursor.Position).Width Then
-                p.X = Screen.GetWorkingArea(Cursor.Position).Width - lvForm.Size.Width - 20
+            If Cursor.Position.X + lvForm.Size.Width > Screen.GetWorkingArea(Cursor.Position).Right Then
+                p.X = Screen.GetWorkingArea(Cursor.Position).Right - lvForm.Size.Width - 20
             Else
                 p.X = Cursor.Position.X
             End If
 
-            If Cursor.Position.Y + lvForm.Size.Height > Screen.GetWorkingArea(Cursor.Position).Height Then
-                p.Y = Screen.GetWorkingArea(Cursor.Position).Height - lvForm.Size.Height - 20
+            If Cursor.Position.Y + lvForm.Size.Height > Screen.GetWorkingArea(Cursor.Position).Bottom Then
+                p.Y = Screen.GetWorkingArea(Cursor.Position).Bottom - lvForm.Size.Height - 20
             Else
                 p.Y = Cursor.Position.Y
             End If
@@ -637,7 +638,7 @@ Public Class VistaList
         End If
 
         If blnFilterUseTF = True Then
-            fnSetFilterData()
+            fnSetFilterData(intFilterColumnIndex)
         End If
 
         ' The flag must be cleared before fnRefreshListData, or the refresh stops after raising
@@ -674,10 +675,11 @@ Public Class VistaList
 
     '2014.05.13 리스트 칼럼 사이즈 자동조절
     Private Sub fnCalculateColumnSize(ByVal blnReloadTF As Boolean, ByVal intCOlumnIndex As Integer)
-        ' MaxColumnWidth is zeroed on every call and only the reload path totals it again.
+        ' The reload path, also taken while MaxColumnWidth is still zero, totals it again, and a
+        ' single column change adjusts it by that column's difference.
         ' OnSizeChanged scales columns only while it is above zero.
-        MaxColumnWidth = 0
-        If blnReloadTF = True Then
+        If blnReloadTF = True OrElse MaxColumnWidth = 0 Then
+            MaxColumnWidth = 0
             htColumnWidth.Clear()
             For Each col As ColumnHeader In Me.Columns
                 MaxColumnWidth += col.Width
@@ -689,6 +691,7 @@ Public Class VistaList
             ' Only the one changed column's stored width and display index are updated; unknown
             ' columns are ignored.
             If htColumnWidth.ContainsKey(Me.Columns(intCOlumnIndex).Index.ToString) Then
+                MaxColumnWidth += Me.Columns(intCOlumnIndex).Width - MyCode.fnCtype(htColumnWidth(Me.Columns(intCOlumnIndex).Index.ToString))(0)
                 MyCode.fnCtype(htColumnWidth(Me.Columns(intCOlumnIndex).Index.ToString))(0) = Me.Columns(intCOlumnIndex).Width
                 MyCode.fnCtype(htColumnWidth(Me.Columns(intCOlumnIndex).Index.ToString))(1) = Me.Columns(intCOlumnIndex).DisplayIndex
             End If
@@ -940,6 +943,8 @@ Public Class VistaList
             ' never creates it.
             If System.IO.File.Exists(XmlFileName) = True Then
                 If dsFormSize.Tables.Count > 0 Then
+                    dsFormSize.Clear()
+                    dsFormSize.ReadXml(XmlFileName)
                     Dim ColWidth As String = ""
 
                     SearchCondition = "FormName='" & strFindForm & "' AND ListName='" & Me.Name & "'"
@@ -1072,6 +1077,7 @@ Public Class VistaList
 
     Dim dtColumnData As DataTable
     Dim IdxData() As Integer
+    Private intFilterColumnIndex As Integer = -1
 
     ''' <summary>
     ''' The filter flag is turned off while rows move so that EndUpdate below does not rebuild the
@@ -1129,13 +1135,15 @@ Public Class VistaList
             EndUpdate()
 
             blnFilterUseTF = True
+            intFilterColumnIndex = intColumnIndex
             Call fnSetFilterData(intColumnIndex)
 
             RaiseEvent evFliterComplite(Me, New EventArgs)
         Catch ex As Exception
             Throw ex
         Finally
-
+            If BeginUpdateTF Then EndUpdate()
+            blnFilterUseTF = True
         End Try
 
     End Sub
@@ -1156,6 +1164,7 @@ Public Class VistaList
 
                 For Each lvi As ListViewItem In Me.Items
 
+                    If i >= lvi.SubItems.Count Then Continue For
                     Data(0) = i
                     Data(1) = lvi.SubItems(i).Text
 
@@ -1187,6 +1196,7 @@ Public Class VistaList
                 ' appears on a visible row keeps ViewTF True, and only its Count grows.
                 For Each lvi As ListViewItem In Me.lvHideList.Items
 
+                    If intExceptColumn >= lvi.SubItems.Count Then Continue For
                     Data(0) = intExceptColumn
                     Data(1) = lvi.SubItems(intExceptColumn).Text
 
