@@ -116,6 +116,8 @@ Public Class clSearchListView
 
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        pnlContainer.ScrollControlIntoView(txtKeyword(intColumnCount))
+        If intColumnCount >= 0 Then
+            pnlContainer.ScrollControlIntoView(txtKeyword(intColumnCount))
+        End If
     End Sub
 End Class
