@@ -58,20 +58,26 @@ Partial Public Class frm0AllControl
                 Dim varCol As Integer = 0
                 Dim startCol As Integer = 0
                 If dgv.SelectedCells.Count > 0 Then
-                    ' The first entry of SelectedCells is the anchor for both row and column.
-                    ' Nothing checks that it is the top-left cell of the selection.
+                    ' The smallest row and column among the selected cells are the anchor,
+                    ' which is the top-left cell of the selection.
                     varRow = dgv.SelectedCells(0).RowIndex
                     startCol = dgv.SelectedCells(0).ColumnIndex
+                    For Each oCell As DataGridViewCell In dgv.SelectedCells
+                        varRow = Math.Min(varRow, oCell.RowIndex)
+                        startCol = Math.Min(startCol, oCell.ColumnIndex)
+                    Next
                 Else
                     Exit Sub
                 End If
                 s = Clipboard.GetText
                 ' The clipboard text is split on the first character of vbCrLf, the carriage
                 ' return. Each later piece keeps a leading line feed, which Trim removes. Example:
-                ' a paste starting at row 3 with 4 pieces into a grid of 5 rows gives 7 > 6, so 1
-                ' row is added.
-                If varRow + s.Split(vbCrLf).Length > dgv.Rows.Count + 1 Then
-                    dgv.Rows.Add(varRow + s.Split(vbCrLf).Length - dgv.Rows.Count - 1)
+                ' a paste starting at row 3 with 4 pieces, the last one blank, into a grid of 5
+                ' rows gives 7 > 6, so 1 row is added.
+                Dim pieceCount As Integer = s.Split(vbCrLf).Length
+                If s.Split(vbCrLf)(pieceCount - 1).Trim.Length > 0 Then pieceCount += 1
+                If varRow + pieceCount > dgv.Rows.Count + 1 Then
+                    dgv.Rows.Add(varRow + pieceCount - dgv.Rows.Count - 1)
                 End If
                 ' A trailing newline gives an empty last piece. Blank pieces write nothing but
                 ' still advance varRow, so the row count above includes them.
