@@ -41,9 +41,11 @@ Public Class frm0ParentsMdiChildNew
     Private Sub frm0MdiChild_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Try
 
-            ' Saving only happens when the file already exists and was read in Load; otherwise
-            ' nothing is written.
+            ' Saving only happens when the file already exists; it is read again here so other
+            ' forms' saved rows are kept. Otherwise nothing is written.
             If IO.File.Exists(XmlFileName) = True Then
+                dsFormSize = New DataSet("FormConfig")
+                dsFormSize.ReadXml(XmlFileName)
 
                 '폼 사이즈 및 최대화 정보를 Xml 파일에 기록합니다.
                 If Me.WindowState = FormWindowState.Maximized Then
@@ -51,12 +53,13 @@ Public Class frm0ParentsMdiChildNew
                 Else
                     dsFormSize.Tables("MaxForm").Rows(0).Item(0) = 0
                     Dim rowNewForm As DataRow = dsFormSize.Tables("FormSize").NewRow
+                    Dim rctBounds As Rectangle = If(Me.WindowState = FormWindowState.Minimized, Me.RestoreBounds, Me.Bounds)
                     With rowNewForm
                         .Item("FormName") = Me.Name
-                        .Item("LocationX") = Me.Location.X
-                        .Item("LocationY") = Me.Location.Y
-                        .Item("SizeWidth") = Me.Size.Width
-                        .Item("SizeHeight") = Me.Size.Height
+                        .Item("LocationX") = rctBounds.X
+                        .Item("LocationY") = rctBounds.Y
+                        .Item("SizeWidth") = rctBounds.Width
+                        .Item("SizeHeight") = rctBounds.Height
                     End With
 
                     dsFormSize.Tables("FormSize").Rows.Add(rowNewForm)
