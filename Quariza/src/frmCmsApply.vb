@@ -102,10 +102,11 @@ Public Class frmCmsApply
     End Sub
 
     Private Sub btnPhone_Click(sender As System.Object, e As System.EventArgs) Handles btnPhone.Click
-        Dim frm As New frmMobileAuth(strConnectionString, Me.Icon, "", "", "1500-0000", "", "CO_SMS..SP_SOMQ_SEND", "")
-        If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
-            txtCmsMobile.Text = frm.fnGetMobile()
-        End If
+        Using frm As New frmMobileAuth(strConnectionString, Me.Icon, "", "", "1500-0000", "", "CO_SMS..SP_SOMQ_SEND", "")
+            If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
+                txtCmsMobile.Text = frm.fnGetMobile()
+            End If
+        End Using
     End Sub
 
     Private Function fnSave() As Boolean
@@ -137,10 +138,10 @@ Public Class frmCmsApply
                 New System.Data.SqlClient.SqlParameter("@OwnerNumber", strOwnerNumber)))
 
             If intNewKey > 0 Then
-                ' fnReturn is only set after the SMS call. An exception there makes fnSave report
-                ' failure even though the insert already ran.
-                DF_SMS.fnSmsSend_Admin(strConnectionString, Me.Text, "01000000000", "[두손ERP] 자동이체신청 - " & txtCompanyTitle.Text & "(" & strCompanyKey & ")")
+                ' fnReturn is set before the SMS call. An exception there is reported, but fnSave
+                ' still reports success because the insert already ran.
                 fnReturn = True
+                DF_SMS.fnSmsSend_Admin(strConnectionString, Me.Text, "01000000000", "[두손ERP] 자동이체신청 - " & txtCompanyTitle.Text & "(" & strCompanyKey & ")")
             Else
                 fnReturn = False
             End If
