@@ -97,7 +97,7 @@ Partial Class frmFaxSendRe
         Me.txtFaxTitle.fnSetBackColorChange = True
         Me.txtFaxTitle.fnSetEnterToTabTF = False
         Me.txtFaxTitle.fnTextDefault = "팩스 문서 제목"
-        Me.txtFaxTitle.ImeMode = System.Windows.Forms.ImeMode.Disable
+        Me.txtFaxTitle.ImeMode = System.Windows.Forms.ImeMode.Hangul
         Me.txtFaxTitle.Location = New System.Drawing.Point(16, 64)
         Me.txtFaxTitle.MaxLength = 20
         Me.txtFaxTitle.Name = "txtFaxTitle"
