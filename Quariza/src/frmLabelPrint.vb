@@ -81,8 +81,11 @@ Public Class frmLabelPrint
 
         If blnFormLoadComplete = False Then Return False
 
-        ' A zero size returns before the division, and the counts keep their previous values.
-        If txtSizeWidth.fnMoneyValue = 0 Or txtSizeHeight.fnMoneyValue = 0 Then Return False
+        ' A zero size returns before the division, with the total at 0 so that OK refuses it.
+        If txtSizeWidth.fnMoneyValue = 0 Or txtSizeHeight.fnMoneyValue = 0 Then
+            txtCountAll.fnSetMoneyValue = 0
+            Return False
+        End If
 
         ' The total stays 0 until both counts are found, so OK refuses a sheet on which no label fits.
         txtCountAll.fnSetMoneyValue = 0
@@ -166,7 +169,7 @@ Public Class frmLabelPrint
 
 
         '사용자정의의 경우 사용자 설정값에서 라벨 사이즈 값을 읽어옴
-        If My.Settings.SET_LablePrint_String.Split(",").Length > 5 Then
+        If My.Settings.SET_LablePrint_String.Split(",").Length > 5 And cboLabel.SelectedIndex = 0 Then
             Dim strLabelInfo As String = My.Settings.SET_LablePrint_String
             ' This runs after the selection, so the saved custom values replace the fields the
             ' change handler filled.

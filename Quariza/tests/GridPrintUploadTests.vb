@@ -301,6 +301,24 @@ Public Class GridPrintUploadTests
     End Sub
 
     <Fact>
+    Public Sub LabelSizeClearedToZeroIsRefused()
+        ' Once the sheet's layout is shown, the user clears the label width: OK must refuse the zero size.
+        Using frmLabel As New Quariza.frmLabelPrint
+            Using New DialogAnswerer(Function(frm)
+                                         If frm.Modal AndAlso frm.GetType().Name = "MessageBoxForm" Then Return Sub() frm.DialogResult = DialogResult.OK
+                                         If frm IsNot frmLabel Then Return Nothing
+                                         Return Sub()
+                                                    fnControl(Of TextBox)(frm, "txtSizeWidth").Text = "0"
+                                                    fnControl(Of Button)(frm, "btnOK").PerformClick()
+                                                    If frm.DialogResult <> DialogResult.OK Then frm.DialogResult = DialogResult.Cancel
+                                                End Sub
+                                     End Function)
+                Assert.Equal(DialogResult.Cancel, frmLabel.ShowDialog())
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AddressFoundByRoadNameFillsThePickedZipAndAddress()
         ' As ObmeVex's partner and phone-book cards open it (road-name addresses), answered as the user does.
         Using frmZip As New Quariza.frmZipRoad(VARS_DBCONNECT.ConnectionStringVitamin, "두탑Order", "", "", True, Nothing)
