@@ -53,6 +53,7 @@ Public Class frmMobileAuth
             If RemaindSecond = 0 Then
                 Timer_1000.Stop()
                 RemaindSecond = 180
+                SendAuthNumberTF = False
                 MsgBox("인증번호 입력 시간 초과하였습니다.", MsgBoxStyle.Exclamation)
                 txtPhone.Enabled = True
                 btnAuthSend.Enabled = True
@@ -88,7 +89,7 @@ Public Class frmMobileAuth
             End If
         End If
         '-----------------------------------------------------------------------------------------------------------------------------------'
-        If AuthNumber = txtAuth.Text Then
+        If SendAuthNumberTF AndAlso AuthNumber = txtAuth.Text Then
             Timer_1000.Stop()
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Else
@@ -145,6 +146,7 @@ Public Class frmMobileAuth
             End If
             Me.AcceptButton = btnOk
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
     '-----------------------------------------------------------------------------------------------------------------------------------'
