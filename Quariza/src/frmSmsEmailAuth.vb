@@ -135,6 +135,7 @@ Public Class frmSmsEmailAuth
                         txtAuthNum.Focus()
 
                     Case Else
+                        Call fnMessageBox(DF.MessageType.MsgEtcExclamation, "저장하지 못했습니다. 관리자에게 문의하세요.")
                 End Select
 
             Else
