@@ -323,7 +323,7 @@ Partial Class frmSmsRechargeAdd
         Me.txtReqUserName.fnSetBackColorChange = True
         Me.txtReqUserName.fnSetEnterToTabTF = False
         Me.txtReqUserName.fnTextDefault = ""
-        Me.txtReqUserName.ImeMode = System.Windows.Forms.ImeMode.Disable
+        Me.txtReqUserName.ImeMode = System.Windows.Forms.ImeMode.Hangul
         Me.txtReqUserName.Location = New System.Drawing.Point(104, 185)
         Me.txtReqUserName.MaxLength = 20
         Me.txtReqUserName.Name = "txtReqUserName"
