@@ -177,7 +177,7 @@ Partial Class frmSmsSend
         Me.txtUserName.fnSetBackColorChange = True
         Me.txtUserName.fnSetEnterToTabTF = False
         Me.txtUserName.fnTextDefault = "이름"
-        Me.txtUserName.ImeMode = System.Windows.Forms.ImeMode.Disable
+        Me.txtUserName.ImeMode = System.Windows.Forms.ImeMode.Hangul
         Me.txtUserName.Location = New System.Drawing.Point(96, 9)
         Me.txtUserName.MaxLength = 20
         Me.txtUserName.Name = "txtUserName"
