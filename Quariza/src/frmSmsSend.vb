@@ -313,7 +313,7 @@ Public Class frmSmsSend
         ' not appear during load.
         blnFormLoadComplete = True
         ' This runs after the sender check and sets the same controls again, so when a company row
-        ' is found its result decides their final state.
+        ' is found it can disable them; it re-enables them only when a sender number exists.
         sbUpdateInfo_Company()
         sbUpdateList_Message()
     End Sub
@@ -342,13 +342,17 @@ Public Class frmSmsSend
                         btnAttachImage.Visible = False
                         btnUserNameAuth.Visible = True
                     Else
-                        txtContents.Text = ""
-                        txtContents.Enabled = True
-                        btnSpCharAdd.Enabled = True
-                        btnAttachImage.Enabled = True
-                        btnSaveCurrentMessage.Enabled = True
-                        btnSaveMessageRemove.Enabled = True
-                        btnOk.Enabled = True
+                        If ucSender.Text.Length > 0 Then
+                            If txtContents.Enabled = False Then
+                                txtContents.Text = ""
+                            End If
+                            txtContents.Enabled = True
+                            btnSpCharAdd.Enabled = True
+                            btnAttachImage.Enabled = True
+                            btnSaveCurrentMessage.Enabled = True
+                            btnSaveMessageRemove.Enabled = True
+                            btnOk.Enabled = True
+                        End If
                         btnSpCharAdd.Visible = True
                         btnAttachImage.Visible = True
                         btnUserNameAuth.Visible = False
@@ -436,8 +440,12 @@ Public Class frmSmsSend
                     Else
                         MsgBox("이미지 업로드에 실패하여, 메시지 전송이 취소되었습니다.", MsgBoxStyle.Exclamation)
                     End If
+                    frmUpload.Dispose()
                 Catch ex As Exception
                     fnErrorReportQuariZa(Me.Text, ex)
+                Finally
+                    txtMmsFileRemove.Enabled = True
+                    pbUpload.Visible = False
                 End Try
 
             Else
@@ -536,9 +544,10 @@ Public Class frmSmsSend
                                     ' The Tag type decides where macro values come from: a
                                     ' DataGridViewRow from fnSetGridView, or the source
                                     ' ListViewItem from fnSetListView. Rows added by sbUserAdd
-                                    ' have no Tag, and this line reads it whenever lvMacro has
-                                    ' items.
-                                    If LVI.Tag.GetType.ToString = "System.Windows.Forms.DataGridViewRow" Then
+                                    ' have no Tag and get empty macro values.
+                                    If LVI.Tag Is Nothing Then
+                                        strMacroValue = ""
+                                    ElseIf LVI.Tag.GetType.ToString = "System.Windows.Forms.DataGridViewRow" Then
                                         If CType(LVI.Tag, DataGridViewRow).Cells(CType(LVIMacro.Tag, Integer)).Value Is Nothing Then
                                             strMacroValue = ""
                                         Else
@@ -637,22 +646,26 @@ Public Class frmSmsSend
         Try
             If OpenFileDialog1.ShowDialog = DialogResult.OK Then
 
-                Dim input As Stream = OpenFileDialog1.OpenFile()
+                Using input As Stream = OpenFileDialog1.OpenFile()
 
-                ' The limit is 200 * 1000 = 200,000 bytes, slightly under 200 KiB (204,800).
-                If input.Length > 200 * 1000 Then
-                    MsgBox("이미지 파일의 크기는 200KB 보다 작아야 합니다.", MsgBoxStyle.Exclamation)
-                    Exit Sub
-                End If
+                    ' The limit is 200 * 1000 = 200,000 bytes, slightly under 200 KiB (204,800).
+                    If input.Length > 200 * 1000 Then
+                        MsgBox("이미지 파일의 크기는 200KB 보다 작아야 합니다.", MsgBoxStyle.Exclamation)
+                        Exit Sub
+                    End If
 
-                pnlMmsImage.Visible = True
-                picMmsImage.Image = System.Drawing.Image.FromStream(input)
-                input.Close()
+                    pnlMmsImage.Visible = True
+                    Using imgSource As System.Drawing.Image = System.Drawing.Image.FromStream(input)
+                        picMmsImage.Image = New Bitmap(imgSource)
+                    End Using
+                    input.Close()
+                End Using
 
                 txtMmsFileName.Text = OpenFileDialog1.SafeFileName
                 ' The full local path is kept. It marks the message as MMS and is the upload
                 ' source.
                 strMmsFileName = OpenFileDialog1.FileName
+                sbContentsLengthCal()
 
             End If
         Catch ex As Exception
@@ -668,6 +681,7 @@ Public Class frmSmsSend
             picMmsImage.Image = Nothing
             txtMmsFileName.Text = ""
             strMmsFileName = ""
+            sbContentsLengthCal()
         Catch ex As Exception
             fnErrorReportQuariZa(Me.Text, ex)
         End Try
@@ -866,8 +880,8 @@ Public Class frmSmsSend
                 intSmsByteCount += 34
             End If
 
-            ' strMmsFileName is set or cleared by the attach and remove handlers, which do not
-            ' call this method, so the label follows on the next text or advert change.
+            ' strMmsFileName is set or cleared by the attach and remove handlers, which call this
+            ' method, so the label follows at once.
             If strMmsFileName.Length > 0 Then
                 txtSmsDiv.Text = "멀티미디어 메시지(MMS)"
             Else

@@ -183,6 +183,15 @@ Public Class SmsDialogTests
     End Sub
 
     <Fact>
+    Public Sub WithoutSenderNumberNothingCanBeWrittenOrSent()
+        SetCompany("홍길동", 1000, Today.AddMonths(1))
+        Dim frm = OpenSmsSend(Recipients("김영희", "01012345679"), "")
+
+        Assert.False(frm.btnOk.Enabled)
+        Assert.False(Find(Of TextBox)(frm, "txtContents").Enabled)
+    End Sub
+
+    <Fact>
     Public Sub MoreReleaseNotesReadOnPastTheFirstTen()
         Dim strProgram = "NOTES" & Guid.NewGuid().ToString("N").Substring(0, 8)
         For i = 1 To 11
