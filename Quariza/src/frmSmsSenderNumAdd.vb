@@ -228,6 +228,7 @@ Public Class frmSmsSenderNumAdd
             If intRemaindTime = 0 Then
                 Timer_1000.Stop()
                 MsgBox("입력 가능한 시간을 초과하였습니다.", vbOKOnly + MsgBoxStyle.Exclamation)
+                rdoPhoneDiv.Enabled = True
                 txtPhone.Enabled = True
                 btnSendAuthNum.Enabled = True
                 Me.btnOk.Enabled = False
