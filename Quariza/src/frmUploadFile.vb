@@ -187,7 +187,7 @@ Public Class frmUploadFile
                         ' Splits the server path: strLogTemp keeps the folder part and item 0
                         ' keeps the last segment. For example, "a\b\x.txt" gives folder "a/b" and
                         ' name "x.txt".
-                        strLogTemp = strLogTemp.Replace(strLogTemp.Split("/")(strLogTemp.Split("/").Length - 1), "")
+                        strLogTemp = strLogTemp.Substring(0, strLogTemp.LastIndexOf("/") + 1)
                         OneFile(0) = OneFile(0).ToString.Split("/")(OneFile(0).ToString.Split("/").Length - 1)
 
                         strLogTemp = strLogTemp.TrimStart("/")
@@ -201,8 +201,8 @@ Public Class frmUploadFile
                         End If
 
                         ' If the change did not reach base/folder, each folder segment is created
-                        ' and entered in turn. Leading slashes are ignored in the comparison.
-                        If ("/" & ftpWorkDir & "/" & strLogTemp).TrimStart("/") <> ftp.WorkDir.TrimStart("/") Then
+                        ' and entered in turn. Leading and trailing slashes are ignored in the comparison.
+                        If ("/" & ftpWorkDir & "/" & strLogTemp).Trim("/") <> ftp.WorkDir.Trim("/") Then
 
                             For k As Integer = 0 To strLogTemp.Split("/").Length - 1
 
