@@ -75,7 +75,7 @@ Public Class frmVistaGridFilter
             End If
 
 
-            If lvList.Items.Count > 0 Then
+            If strKeyword.Length = 0 AndAlso lvList.Items.Count > 0 Then
                 lvList.Items(0).Checked = CheckAll
             End If
 
@@ -172,7 +172,7 @@ Public Class frmVistaGridFilter
         ' ItemCheck also fires while fnUpdateList sets Checked on each new item, so the select-all
         ' cascade is skipped until the first fill is done.
         If blnFormLoadedTF = False Then Exit Sub
-        If e.Index = 0 Then
+        If e.Index = 0 AndAlso lvList.Items(0).Text = "(모두선택)" Then
             lvList.BeginUpdate()
             For Index As Integer = 1 To lvList.Items.Count - 1
                 ' ItemCheck runs before the change is applied, so CurrentValue is the old state: a

@@ -132,6 +132,26 @@ Public Class GridPrintUploadTests
     End Sub
 
     <Fact>
+    Public Sub ValueUntickedAfterAKeywordSearchInTheFilterLeavesTheOtherFound()
+        Using frmHost As New Form With {.Name = "frmGoodsSearch", .Size = New Size(600, 300)}
+            Dim dgv As UserGrid = fnGoodsGrid(frmHost)
+            dgv.fnUseFilterTF = True
+            dgv.AllowUserToAddRows = False
+            dgv.DataSource = New DataView(fnGoods(4), "", "Price DESC", DataViewRowState.CurrentRows)
+            frmHost.Show()
+
+            ' The name filter searched for "배추" lists 배추 and 배추김치; unticking 배추 keeps 배추김치.
+            dgv.ClickHeader(dgv.Columns("GoodsName").Index)
+            Dim frmFilter As Quariza.frmVistaGridFilter = Application.OpenForms.OfType(Of Quariza.frmVistaGridFilter)().Single()
+            fnControl(Of TextBox)(frmFilter, "txtKeyword").Text = "배추"
+            CType(fnControl(Of Control)(frmFilter, "btnSearch").Controls.Find("btnHiddenButton", True)(0), Button).PerformClick()
+            fnControl(Of ListView)(frmFilter, "lvList").Items.Cast(Of ListViewItem)().Single(Function(item) item.Text = "배추").Checked = False
+            fnControl(Of Button)(frmFilter, "btnOK").PerformClick()
+            Assert.Equal({"배추김치"}, fnNames(dgv, True))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub MiniButtonPressedOnceRaisesOneClick()
         Using frmHost As New Form
             Dim btn As New UserMiniButton
