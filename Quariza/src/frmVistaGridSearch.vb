@@ -58,8 +58,8 @@ Public Class frmVistaGridSearch
 
             Else
 
-                intColumnStart = 0
-                intColumnEnd = lvTarget.Columns.Count - 1
+                intColumnStart = If(intStep > 0, 0, lvTarget.Columns.Count - 1)
+                intColumnEnd = If(intStep > 0, lvTarget.Columns.Count - 1, 0)
 
                 If intStep > 0 Then
                     If lvTarget.SelectedRows.Count > 0 Then
