@@ -5,6 +5,7 @@ Public Class frmVistaListFilter
     Private dtColumnData As DataTable
 
     Private blnFormLoadedTF As Boolean = False
+    Private blnSelectAllTF As Boolean = False
     Private Sub fnUpdateList(Optional ByVal strKeyword As String = "")
         Dim blnAL As Boolean '(빈값)추가 되었는지
         Dim blnALC As Boolean '(빈값)체크 되었는지
@@ -15,6 +16,7 @@ Public Class frmVistaListFilter
             Me.Cursor = Cursors.WaitCursor
             lvList.BeginUpdate()
             lvList.Items.Clear()
+            blnSelectAllTF = (strKeyword.Length = 0)
 
             If strKeyword.Length = 0 Then
                 '(모두선택)
@@ -151,7 +153,7 @@ Public Class frmVistaListFilter
         ' fill has finished.
         If blnFormLoadedTF = False Then Exit Sub
         ' Index 0 is the select-all entry only when the list was built without a keyword.
-        If e.Index = 0 Then
+        If e.Index = 0 AndAlso blnSelectAllTF Then
             lvList.BeginUpdate()
             For I As Integer = 1 To lvList.Items.Count - 1 Step 1
                 ' ItemCheck is raised before the change, so CurrentValue is the old state: a
