@@ -84,4 +84,38 @@ Public Class AutoUpdaterTests
         Assert.Equal("server", File.ReadAllText(Path.Combine(strInstall, "Newer.txt")))
         Assert.Equal("server", File.ReadAllText(Path.Combine(strInstall, "Current.txt")))
     End Sub
+
+    <Fact>
+    Public Sub DownloadBrokenOffKeepsTheInstalledFile()
+        ' The same folder served by a server whose connection breaks off inside Newer.txt.
+        Dim listener As New TcpListener(Net.IPAddress.Loopback, 0)
+        listener.Start()
+        Dim intPort As Integer = CType(listener.LocalEndpoint, Net.IPEndPoint).Port
+        listener.Stop()
+        Dim strScript As String = "import http.server as h, sys" & vbLf &
+            "class H(h.SimpleHTTPRequestHandler):" & vbLf &
+            "  protocol_version = 'HTTP/1.1'" & vbLf &
+            "  def do_GET(s):" & vbLf &
+            "    if not s.path.endswith('Newer.txt'): return super().do_GET()" & vbLf &
+            "    s.send_response(200); s.send_header('Transfer-Encoding', 'chunked'); s.end_headers(); s.wfile.write(b'400\r\nser'); s.close_connection = True" & vbLf &
+            "h.ThreadingHTTPServer(('127.0.0.1', int(sys.argv[1])), lambda *a: H(*a, directory=sys.argv[2])).serve_forever()"
+        File.WriteAllText(Path.Combine(strWeb, "ProgramList.xml"), "<ProgramList><Project><ProgramCode>Kitchen</ProgramCode><ProjectTitle>Kitchen</ProjectTitle><XmlAddress>http://127.0.0.1:" & intPort & "/Kitchen.xml</XmlAddress></Project></ProgramList>")
+        Using psBroken As Process = Process.Start(New ProcessStartInfo("python3", "-c """ & strScript & """ " & intPort & " """ & strWeb & """") With {.UseShellExecute = False})
+            For i As Integer = 1 To 50
+                Try
+                    Using client As New TcpClient("127.0.0.1", intPort)
+                    End Using
+                    Exit For
+                Catch ex As SocketException
+                    Threading.Thread.Sleep(200)
+                End Try
+            Next
+            Try
+                Assert.Equal("started -login", RunUpdater("Kitchen Kitchen.exe -login"))
+            Finally
+                psBroken.Kill()
+            End Try
+        End Using
+        Assert.Equal("local", File.ReadAllText(Path.Combine(strInstall, "Newer.txt")))
+    End Sub
 End Class
