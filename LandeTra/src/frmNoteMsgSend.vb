@@ -121,20 +121,21 @@ Public Class frmNoteMsgSend
             If intMessageCount > 0 Then
                 '첨부 파일 확인
                 If aryFileList.Count > 0 Then
-                    Dim file As New frmUploadFile(aryFileList, _
-                                                  ftpHostNameWEB, ftpUserNameWEB, ftpPasswordWEB, ftpPortWEB, _
-                                                  "/service/weldero/msg/", "A")
-                    ' Any result other than OK counts as an upload failure, and the dialog stays
-                    ' open.
-                    If file.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                    Else
-                        blnSendAttachFile = False
-                    End If
+                    Using file As New frmUploadFile(aryFileList, _
+                                                    ftpHostNameWEB, ftpUserNameWEB, ftpPasswordWEB, ftpPortWEB, _
+                                                    "/service/weldero/msg/", "A")
+                        ' Any result other than OK counts as an upload failure.
+                        If file.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                        Else
+                            blnSendAttachFile = False
+                        End If
+                    End Using
                 End If
 
                 If blnSendAttachFile = False Then
                     Cursor = Cursors.Default
                     fnMessageBox(MessageType.Exclamation, "첨부파일 전송중 오류가 발생 했습니다.")
+                    Me.DialogResult = Windows.Forms.DialogResult.OK
                 Else
                     fnShowMsg("쪽지가 전송되었습니다.")
                     Me.DialogResult = Windows.Forms.DialogResult.OK

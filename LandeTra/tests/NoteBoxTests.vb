@@ -130,6 +130,28 @@ Public Class NoteBoxTests
     End Sub
 
     <Fact>
+    Public Sub FailedUploadStillEndsTheSendSoOkCannotSendAgain()
+        Dim strFile = IO.Path.GetTempFileName()
+        Dim intPort = VARS_DBCONNECT.ftpPortWEB
+        VARS_DBCONNECT.ftpPortWEB = 1   ' the file server cannot be reached
+        Dim frmSend = Open(New frmNoteMsgSend(CompanyKey, 2, "김영희", False))
+        Find(Of VistaBox)(frmSend, "txtNoteMsg").Text = "견적서 첨부"
+        Dim dgvGoods = Find(Of DataGridView)(frmSend, "dgvGoods")
+        dgvGoods.Rows(dgvGoods.Rows.Add(1)).SetValues("제외", "견적서.txt", strFile)
+        ' Cancels the upload dialog if it is still up and closes the error box.
+        Dim timer As New Timer With {.Interval = 200}
+        AddHandler timer.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList.ForEach(Sub(f) f.DialogResult = DialogResult.Cancel)
+        timer.Start()
+        Try
+            frmSend.btnOk.PerformClick()
+        Finally
+            timer.Stop()
+            VARS_DBCONNECT.ftpPortWEB = intPort
+        End Try
+        Assert.Equal(DialogResult.OK, frmSend.DialogResult)
+    End Sub
+
+    <Fact>
     Public Sub NewNoteFoundAtStartOpensReadAndShowsReadInTheSendersBox()
         FUNC_INIT.fnSendMsg("A0", "회의 10시", CompanyKey, 2, "김영희", False, "", New ArrayList, False, Now)
 
