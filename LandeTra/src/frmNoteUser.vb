@@ -113,7 +113,7 @@ Public Class frmNoteUser
 
                     ' With exactly one match the dialog returns that user at once, without waiting
                     ' for the user to choose.
-                    btnSelect.PerformClick()
+                    Call btnSelect_Click(btnSelect, EventArgs.Empty)
                 ElseIf lvList.Items.Count = 0 Then
                     txtKeyword.Focus()
                 ElseIf lvList.Items.Count > 1 Then
