@@ -306,7 +306,7 @@ Public Class clsPrintCartCustom
             dlg = New frmPrintPreview(pd.DocumentName, pd, intPageCount)
             dlg.fnSetWidthTF = bInWayWidth
 
-            ' Errors from the preview dialog are dropped. strOutputDiv changes only when the
+            ' Errors from the preview dialog go to the caller. strOutputDiv changes only when the
             ' dialog returns OK.
             Try
 
@@ -316,10 +316,14 @@ Public Class clsPrintCartCustom
                     strOutputDiv = dlg.fnGetOutputDiv
                 End If
             Catch ex As Exception
-
+                Throw
             End Try
         Catch ex As Exception
             Throw New Exception("clsPrintCartCustom:fnPrintDocument:0" & ex.Message & vbCrLf & "", ex)
+        Finally
+            RemoveHandler pd.PrintPage, AddressOf pd_PrintPage_Deal
+            If dlg IsNot Nothing Then dlg.Dispose()
+            pd.Dispose()
         End Try
     End Sub
 
@@ -636,7 +640,7 @@ Public Class clsPrintCartCustom
                             rectBounds = New RectangleF(XYPOS_X + ((A4_PRINT_WIDTH / intDanCount) * intDanIndex) + sngPosX1, sngPosY, sngPosX, sngItemHighHeader)
                             ev.Graphics.DrawLine(pen_Line, rectBounds.X, rectBounds.Y, rectBounds.X + rectBounds.Width, rectBounds.Y)
                             aryFile.Add(New MyCode("DrawLine", _
-                                New Object() {intPageCountAll, pen_Line, rectBounds.X, rectBounds.Y + rectBounds.Height - 0.4F, rectBounds.X + rectBounds.Width, rectBounds.Y + rectBounds.Height - 0.4F}))
+                                New Object() {intPageCountAll, pen_Line, rectBounds.X, rectBounds.Y, rectBounds.X + rectBounds.Width, rectBounds.Y}))
                             ev.Graphics.DrawString(strText, fnt_Header, Brushes.Black, rectBounds, strAlign)
                             aryFile.Add(New MyCode("DrawString", New Object() {intPageCountAll, strText, fnt_Header, Brushes.Black, rectBounds, strAlign}))
                             If drPrintCartInfo("LineTF") = True Then
@@ -861,12 +865,24 @@ Public Class clsPrintCartCustom
                 intDanIndex = 0
                 strKeyPaging = ""
                 strKeyGroup = ""
+                aryFile = New ArrayList
             End If
 
         Catch ex As Exception
             FUNC_REPORT.fnErrorReport(ex)
             ev.HasMorePages = False
             blnGapTF = False
+
+            intPageCountAll = 1
+            intNo = 1
+            intPageCount = 1
+            intPageCurrent = 1
+            intLineCurrent = 0
+            intDataRowIndex = 0
+            intDanIndex = 0
+            strKeyPaging = ""
+            strKeyGroup = ""
+            aryFile = New ArrayList
         End Try
 
     End Sub
