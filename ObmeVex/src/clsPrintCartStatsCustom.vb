@@ -353,12 +353,16 @@ Public Class clsPrintCartStatsCustom
                     strOutputDiv = dlg.fnGetOutputDiv
                 End If
             Catch ex As Exception
-
+                Throw
             End Try
 
         Catch ex As Exception
 
             Throw New Exception("DF_LIST_PRINT2:fnPrintDocument:0" & ex.Message & Chr(13) & Chr(10) & "", ex)
+        Finally
+            RemoveHandler pd.PrintPage, AddressOf pd_PrintPage_Deal
+            If dlg IsNot Nothing Then dlg.Dispose()
+            pd.Dispose()
         End Try
 
     End Sub
@@ -654,7 +658,7 @@ Public Class clsPrintCartStatsCustom
                             aryMakeText.Clear()
 
                             aryMakeText.Add(New MyCode("6|--|-------------", 1, strTemp1, "공" & vbCrLf & vbCrLf & vbCrLf & vbCrLf & "급" & vbCrLf & vbCrLf & vbCrLf & vbCrLf & "자", strTemp1, "등록" & vbCrLf & "번호",
-                                                 "M;C;" & strFontName & ";14;1;-1;-16777216;", DF.fnFormatCompanyNO(drMemberInfo("StoreCompanyNumber").ToString())))
+                                                 "M;C;" & strFontName & ";14;1;-1;-16777216;", DF.fnFormatCompanyNO(drMemberInfo("MemberCompaNo").ToString())))
                             aryMakeText.Add(New MyCode("o|--|-------|--|----", 1, strTemp1, "", strTemp1, "상호", strTemp2, drMemberInfo("MemberCompanyTitle").ToString, strTemp1, "성명", strTemp2, drMemberInfo("CompanyOwner").ToString))
                             aryMakeText.Add(New MyCode("o|--|-------------", 1, strTemp1, "", strTemp1, "주소", strTemp2, drMemberInfo("MemberAddress1").ToString & " " & drMemberInfo("MemberAddress2").ToString))
                             aryMakeText.Add(New MyCode("o|--|------|--|-----", 1, strTemp1, "", strTemp1, "업태", strTemp2, drMemberInfo("MemberCondition").ToString, strTemp2, "종목", strTemp1, drMemberInfo("MemberItem").ToString))
@@ -785,7 +789,7 @@ Public Class clsPrintCartStatsCustom
                                 ' with the physical page; both must change together or fax and
                                 ' file output will differ from print.
                                 ev.Graphics.FillRectangle(brushEdge, CType(rect.X + 0.1, Single), CType(rect.Y + 0.1, Single), CType(rect.Width - 0.2, Single), CType(rect.Height - 0.2, Single))
-                                aryFile.Add(New MyCode("FillRectangle", intPageCountAll, brushEdge, rect.X + 0.1, rect.Y + 0.1, rect.Width - 0.2, rect.Height - 0.2))
+                                aryFile.Add(New MyCode("FillRectangle", intPageCountAll, New SolidBrush(brushEdge.Color), rect.X + 0.1, rect.Y + 0.1, rect.Width - 0.2, rect.Height - 0.2))
                                 ev.Graphics.DrawString(strText, fnt_Header, Brushes.Black, rect, strCenter)
                                 aryFile.Add(New MyCode("DrawString", intPageCountAll, strText, fnt_Header, Brushes.Black, rect, strCenter))
                                 ev.Graphics.DrawLine(penMaker, CType(rect.X + rect.Width, Single), CType(rect.Y, Single), CType(rect.X + rect.Width, Single), CType(rect.Y + rect.Height, Single))
@@ -1086,6 +1090,7 @@ Public Class clsPrintCartStatsCustom
 
                 intPageCountAll = 1
                 intDataRowIndex = 0
+                aryFile = New ArrayList
             End If
 
         Catch ex As Exception
@@ -1097,6 +1102,20 @@ Public Class clsPrintCartStatsCustom
             blnGapTF = False
             dlg.fnSetTotalPage = intPageCountAll
 
+            intGoodsTotalA = 0
+            intGoodsTotalD = 0
+            intGoodsCountSum = 0
+            intGoodsCount = 0
+            intPageCount = 1
+            intPageCurrent = 1
+            intLineCurrent = 0
+            intDanIndex = 0
+            intPageCountAll = 1
+            intDataRowIndex = 0
+            aryFile = New ArrayList
+        Finally
+            g.Dispose()
+            img.Dispose()
         End Try
 
     End Sub
@@ -1151,7 +1170,7 @@ Public Class clsPrintCartStatsCustom
 
                         If clBackColor.Color.ToArgb() <> Color.White.ToArgb() Then
                             ev.Graphics.FillRectangle(clBackColor, CType(rect.X + 0.1, Single), CType(rect.Y + 0.1, Single), CType(rect.Width - 0.2, Single), CType(rect.Height - 0.2, Single))
-                            aryFile.Add(New MyCode("FillRectangle", intPageCountAll, clBackColor, rect.X + 0.1, rect.Y + 0.1, rect.Width - 0.2, rect.Height - 0.2))
+                            aryFile.Add(New MyCode("FillRectangle", intPageCountAll, New SolidBrush(clBackColor.Color), rect.X + 0.1, rect.Y + 0.1, rect.Width - 0.2, rect.Height - 0.2))
                         End If
                         fnt = fnt_Contents1
                         ev.Graphics.DrawString(strText, fnt, clForeColor, rect, strAlign)
