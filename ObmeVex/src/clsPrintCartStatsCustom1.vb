@@ -304,6 +304,9 @@ Public Class clsPrintCartStatsCustom1
                 End If
             Catch ex As Exception
 
+            Finally
+                dlg.Dispose()
+                pd.Dispose()
             End Try
         Catch ex As Exception
             Throw New Exception("DF_LIST_PRINT2:fnPrintDocument:0" & ex.Message & vbCrLf & "", ex)
@@ -522,7 +525,7 @@ Public Class clsPrintCartStatsCustom1
 
                             aryMyCode.Clear()
                             '두번째 테이블: 거래처 정보
-                            aryMyCode.Add(New MyCode("6|--|-------------", {1, strMyCode1, "공" & vbCrLf & vbCrLf & vbCrLf & vbCrLf & "급" & vbCrLf & vbCrLf & vbCrLf & vbCrLf & "자", strMyCode1, "등록" & vbCrLf & "번호", "M;C;" & strFontName & ";14;1;-1;-16777216;", DF.fnFormatCompanyNO(drMemberInfo("StoreCompanyNumber").ToString)}))
+                            aryMyCode.Add(New MyCode("6|--|-------------", {1, strMyCode1, "공" & vbCrLf & vbCrLf & vbCrLf & vbCrLf & "급" & vbCrLf & vbCrLf & vbCrLf & vbCrLf & "자", strMyCode1, "등록" & vbCrLf & "번호", "M;C;" & strFontName & ";14;1;-1;-16777216;", DF.fnFormatCompanyNO(drMemberInfo("MemberCompaNo").ToString)}))
                             aryMyCode.Add(New MyCode("o|--|-------|--|----", {1, strMyCode1, "", strMyCode1, "상호", strMyCode2, drMemberInfo("MemberCompanyTitle").ToString, strMyCode1, "성명", strMyCode2, drMemberInfo("CompanyOwner").ToString}))
                             aryMyCode.Add(New MyCode("o|--|-------------", {1, strMyCode1, "", strMyCode1, "주소", strMyCode2, drMemberInfo("MemberAddress1").ToString & " " & drMemberInfo("MemberAddress2").ToString}))
                             aryMyCode.Add(New MyCode("o|--|------|--|-----", {1, strMyCode1, "", strMyCode1, "업태", strMyCode2, drMemberInfo("MemberCondition").ToString, strMyCode2, "종목", strMyCode1, drMemberInfo("MemberItem").ToString}))
@@ -616,7 +619,7 @@ Public Class clsPrintCartStatsCustom1
                                 ev.Graphics.FillRectangle(pbrush1, CSng(rect.X + 0.1), CSng(rect.Y + 0.1), CSng(rect.Width - 0.2), CSng(rect.Height - 0.2))
                                 ' Header cells are recorded with the sheet number so a replay puts
                                 ' them on the same page.
-                                aryFile.Add(New MyCode("FillRectangle", {intPageCountAll, pbrush1, CSng(rect.X + 0.1), CSng(rect.Y + 0.1), CSng(rect.Width - 0.2), CSng(rect.Height - 0.2)}))
+                                aryFile.Add(New MyCode("FillRectangle", {intPageCountAll, New SolidBrush(pbrush1.Color), CSng(rect.X + 0.1), CSng(rect.Y + 0.1), CSng(rect.Width - 0.2), CSng(rect.Height - 0.2)}))
                                 '제목항목 그리기
                                 ev.Graphics.DrawString(strText, fnt_Header, Brushes.Black, rect, strCenter)
                                 aryFile.Add(New MyCode("DrawString", {intPageCountAll, strText, fnt_Header, Brushes.Black, rect, strCenter}))
@@ -886,7 +889,9 @@ Public Class clsPrintCartStatsCustom1
                 intDanIndex = 0                     '단번호 초기화
                 intPageCountAll = 1                 '페이지 번호를 전체출력번호로 바꾸어준다
                 intDataRowIndex = 0               '라인 시작번호 초기화
+                aryFile = New ArrayList
             End If
+            g.Dispose() : imgPrintImage.Dispose()
         Catch ex As Exception
             '에러메세지 출력화면
             fnErrorReport(ex)
