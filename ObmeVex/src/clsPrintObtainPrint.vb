@@ -174,7 +174,7 @@ Public Class clsPrintObtainPrint
     ''' <summary>
     ''' The preview renders every page first, and on OK the same document is printed again. This
     ''' relies on the state reset at the end of the last page. Errors while the preview is open are
-    ''' ignored.
+    ''' reported.
     ''' </summary>
     Public Sub fnPrintDocument()
         Dim pd As New PrintDocument()
@@ -199,9 +199,13 @@ Public Class clsPrintObtainPrint
                     pd.Print()
                 End If
             Catch ex As Exception
+                FUNC_REPORT.fnErrorReport(ex)
             End Try
         Catch ex As Exception
             Throw New Exception("DF_LIST_PRINT2:fnPrintDocument:0" & ex.Message & vbNewLine, ex)
+        Finally
+            printPreview.Dispose()
+            pd.Dispose()
         End Try
     End Sub
 
@@ -673,6 +677,8 @@ Public Class clsPrintObtainPrint
                         sngPositionX += sngItemWidth
                     End If
                 Next
+                brsBack.Dispose()
+                brsFore.Dispose()
                 sngPosY += sngItemHigh
                 intLineCurrent += 1
                 intDataRowIndex += 1
@@ -727,6 +733,11 @@ Public Class clsPrintObtainPrint
             FUNC_REPORT.fnErrorReport(ex)
             ev.HasMorePages = False
             intPageCountAll = 1
+            intPrintAryIndex = 0
+            intPageCurrent = 1
+        Finally
+            grpTmp.Dispose()
+            bitTmp.Dispose()
         End Try
     End Sub
     Public Property fnGetOutputDiv() As String
