@@ -13,6 +13,8 @@ Public Class frmAccountNameSearch
         Dim rowIndex As Integer = 0
         Try
             Cursor = Cursors.WaitCursor
+            dgvList.Rows.Clear()
+            intAccountIdx = 0
             dtDataTable = fnGetExecProcSELECT(Me.Text, "USP_Money_Account_SELECT_FOR_SearchOrder" _
                         , New SqlClient.SqlParameter("@CompanyKey", VAR_COMPANY_KEY) _
                         , New SqlClient.SqlParameter("@MemberIdx", VAR_MEMBER_Idx) _
