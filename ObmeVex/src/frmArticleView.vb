@@ -9,6 +9,8 @@ Public Class frmArticleView
     Private strCompanyKey As String = ""
     Private intUserIdx As Integer = 0
     Private blnAuthorHideTF As Boolean = False
+    Private szArticleInfo As Size
+    Private szForm As Size
 
     ''' <summary>
     ''' Only the index is stored here. Nothing is queried until Load.
@@ -21,6 +23,8 @@ Public Class frmArticleView
     End Sub
 
     Private Sub frmArticleView_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        szArticleInfo = pnlArticleInfo.Size
+        szForm = Me.Size
         updatelist_article()
     End Sub
 
@@ -48,6 +52,8 @@ Public Class frmArticleView
                     ' the 360-pixel post panel.
                     If CBool(dr.Item("CommentTF")) = True Then
                         pnlComment.Visible = True
+                        pnlArticleInfo.Size = szArticleInfo
+                        Me.Size = szForm
                     Else
                         pnlComment.Visible = False
                         pnlArticleInfo.Size = New Size(680, 360)
