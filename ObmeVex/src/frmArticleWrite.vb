@@ -9,6 +9,7 @@ Public Class frmArticleWrite
 
 #Region "지역변수"
     Dim intArticleIdx As Int32 = 0
+    Dim blnAuthorHideLocked As Boolean = False
 #End Region
 
 #Region "컨스트럭션"
@@ -63,6 +64,7 @@ Public Class frmArticleWrite
                     ' cannot be unchecked while editing.
                     If chkAuthorHideTF.Checked Then
                         chkAuthorHideTF.Enabled = False
+                        blnAuthorHideLocked = True
                     End If
 
                 Next
@@ -156,7 +158,9 @@ Public Class frmArticleWrite
 
             Dim oCode As MyCode = MyCode.fnCtype(cboBoardCode.SelectedItem)
 
-            If oCode.fnCode("AuthorHideTF") Then
+            If blnAuthorHideLocked Then
+                ' A post saved with the author hidden keeps the locked, checked box.
+            ElseIf oCode.fnCode("AuthorHideTF") Then
                 chkAuthorHideTF.Enabled = True
             Else
                 ' If the category does not allow the option, it is also cleared so it is never
