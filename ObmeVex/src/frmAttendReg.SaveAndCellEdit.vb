@@ -103,7 +103,7 @@ Partial Public Class frmAttendReg
                             ' A second record with code "B" is added for the end time whatever the
                             ' start entry was, so a filled row saves two records and a start-only
                             ' row saves one.
-                            If dgvItem.Cells(EndTime.Index).Value.Length > 0 Then
+                            If dgvItem.Cells(EndTime.Index).Value IsNot Nothing AndAlso dgvItem.Cells(EndTime.Index).Value.Length > 0 Then
                                 strWorkDiv = "B"
                                 dtWorkDate = CDate(fnFormatDate(dgvItem.Cells(DoDate.Index).Value) & " " & dgvItem.Cells(EndTime.Index).Value)
                                 alList.Add(New Quariza.MyCode("", _
@@ -248,7 +248,7 @@ Partial Public Class frmAttendReg
                                     ' A bare day from 1 to 31 takes the year and month of the
                                     ' search start date, so typing "15" gives the 15th of that
                                     ' month.
-                                    If IsNumeric(.Cells(e.ColumnIndex).Value) AndAlso .Cells(e.ColumnIndex).Value > 0 AndAlso .Cells(e.ColumnIndex).Value < 32 AndAlso IsDate(Now.ToString("yyyy-MM-") & .Cells(e.ColumnIndex).Value.ToString) Then
+                                    If IsNumeric(.Cells(e.ColumnIndex).Value) AndAlso .Cells(e.ColumnIndex).Value > 0 AndAlso .Cells(e.ColumnIndex).Value < 32 AndAlso IsDate(dtpSearchDoDate.fnGetStartDate.ToString("yyyy-MM-") & .Cells(e.ColumnIndex).Value.ToString) Then
                                         dtTodo = dtpSearchDoDate.fnGetStartDate.ToString("yyyy-MM-") & .Cells(e.ColumnIndex).Value.ToString
                                     End If
                                 End If
@@ -319,6 +319,7 @@ Partial Public Class frmAttendReg
                             Else
                                 .Cells(PayDivText.Index).Value = strBeginText
                             End If
+                            frmAllDay.Dispose()
                             blnEmpMove = True
                         End If
 
