@@ -147,7 +147,7 @@ Partial Public Class frmAttendReg
 
     ''' <summary>
     ''' Fills TimeTerm, TimeBasic, TimeOT and TimeNight for one row from its start and end times.
-    ''' Both times are placed on the row's date.
+    ''' Both times are placed on the row's date; an end earlier than the start moves to the next day.
     ''' </summary>
     Private Sub fnEndUpdateTime(dgvItem As DataGridViewRow, dtTargetDate As Date)
         Try
@@ -171,6 +171,7 @@ Partial Public Class frmAttendReg
 
                         dtStartTime = CDate(dtTargetDate.ToString("yyyy-MM-dd") & " " & .Cells(Me.StartTime.Index).Value)
                         dtEndTime = CDate(dtTargetDate.ToString("yyyy-MM-dd") & " " & .Cells(Me.EndTime.Index).Value)
+                        If dtEndTime < dtStartTime Then dtEndTime = dtEndTime.AddDays(1)
                         '근무시간
                         tsDateTerm = dtEndTime.Subtract(dtStartTime)
                         fltTimeTerm = fnFormatInteger(fnFormatComma(tsDateTerm.TotalHours, 1, False, False))
@@ -252,7 +253,7 @@ Partial Public Class frmAttendReg
                                 If Windows.Forms.Clipboard.GetText Is Nothing = False _
                                 AndAlso dgvList.Columns(dgvCell.ColumnIndex).Visible = True _
                                 AndAlso dgvList.Columns(dgvCell.ColumnIndex).ReadOnly = False AndAlso dgvCell.ReadOnly = False Then
-                                    strValue = Windows.Forms.Clipboard.GetText
+                                    strValue = Windows.Forms.Clipboard.GetText.Trim
                                     ' This list is rebuilt for every pasted cell with the same
                                     ' result each time. Every selected row is marked changed
                                     ' before any value is written.
@@ -274,6 +275,7 @@ Partial Public Class frmAttendReg
                                                 fnEndUpdateTimeA(dgvList.Rows(dgvCell.RowIndex))
                                             End If
                                         Case Me.TimeBasic.Index, Me.TimeOT.Index, Me.TimeNight.Index, Me.TimeWeek.Index, Me.TimeEtc.Index
+                                            dgvCell.Value = strValue
                                             If dgvList.Rows(dgvCell.RowIndex).Cells(Me.PayDiv.Index).Value = "A" _
                                             AndAlso Not Me.PriceEtc.Index = dgvCell.ColumnIndex Then
                                                 fnEndUpdateTimeA(dgvList.Rows(dgvCell.RowIndex))
@@ -298,6 +300,7 @@ Partial Public Class frmAttendReg
                                             '해당동일계산
                                             fnEndUpdateEndTime(dgvList.Rows(dgvCell.RowIndex), dtDoDate, strValue)
                                             fnEndUpdateTime(dgvList.Rows(dgvCell.RowIndex), dtDoDate)
+                                            blnDataChaged = True
                                         Case Else
                                             '이외 처리없음
                                     End Select
@@ -375,6 +378,7 @@ Partial Public Class frmAttendReg
                                                                 '해당동일계산
                                                                 fnEndUpdateEndTime(dgvList.Rows(.Index), dtDoDate, strValue)
                                                                 fnEndUpdateTime(dgvList.Rows(.Index), dtDoDate)
+                                                                blnDataChaged = True
                                                             Case Else
                                                                 '이외 처리없음
                                                         End Select
@@ -385,9 +389,9 @@ Partial Public Class frmAttendReg
                                                 ' After each field, the target moves on to the next
                                                 ' visible, writable column, so hidden or read-only
                                                 ' columns do not use up a clipboard field.
-                                                For intInd As Integer = intTargetColumnIndex + 1 To dgvList.ColumnCount - 1
+                                                For intInd As Integer = intTargetColumnIndex + 1 To dgvList.ColumnCount
                                                     intTargetColumnIndex = intInd
-                                                    If dgvList.Columns(intTargetColumnIndex).Visible = True AndAlso dgvList.Columns(intTargetColumnIndex).ReadOnly = False Then
+                                                    If intTargetColumnIndex < dgvList.ColumnCount AndAlso dgvList.Columns(intTargetColumnIndex).Visible = True AndAlso dgvList.Columns(intTargetColumnIndex).ReadOnly = False Then
                                                         Exit For
                                                     End If
                                                 Next
@@ -457,6 +461,7 @@ Partial Public Class frmAttendReg
                                         '해당동일계산
                                         fnEndUpdateEndTime(dgvList.Rows(dgvCell.RowIndex), dtDoDate, "")
                                         fnEndUpdateTime(dgvList.Rows(dgvCell.RowIndex), dtDoDate)
+                                        blnDataChaged = True
                                     Case Else
                                         '이외 처리없음
                                 End Select
