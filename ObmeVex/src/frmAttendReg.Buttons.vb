@@ -9,7 +9,7 @@ Partial Public Class frmAttendReg
     Private Sub btnParentDelete_Click(sender As Object, e As EventArgs) Handles btnParentDelete.Click
         If Not fnMessageBox(MessageType.TYPE2, "") Then Exit Sub
         Dim dr As DataRow
-        Dim irow As Integer = Me.dgvList.CurrentCell.RowIndex
+        Dim irow As Integer = If(Me.dgvList.CurrentCell Is Nothing, -1, Me.dgvList.CurrentCell.RowIndex)
         Dim PhoneBookName As String = ""
         Try
             ' Walks the rows from the last to the first, so RemoveAt(i) never shifts a row that is

@@ -135,6 +135,27 @@ Public Class AttendanceTests
     End Sub
 
     <Fact>
+    Public Sub TwoSavedDaysDeletedOneAfterTheOther()
+        Dim frm = SheetWithNewStaff("삭제", #2026-05-04#, #2026-05-05#, 10000)
+        Dim dgv = Find(Of DataGridView)(frm, "dgvList")
+        Find(Of CheckBox)(frm, "chkAllDateTF").Checked = True
+        Edit(frm, RowOf(dgv, "2026-05-04"), "StartTime", "9")
+        Edit(frm, RowOf(dgv, "2026-05-05"), "StartTime", "9")
+        Find(Of Button)(frm, "btnParentSave").PerformClick()
+        Find(Of Button)(frm, "btnParentRefresh").PerformClick()
+        For Each strDate In {"2026-05-04", "2026-05-05"}
+            RowOf(dgv, strDate).Cells("SelectTF").Value = True
+            Answer(DialogResult.Yes)
+            Find(Of Button)(frm, "btnParentDelete").PerformClick()
+        Next
+        Assert.Equal(0, DF.fnGetExecProcSELECT(False, VARS_DBCONNECT.ConnectionStringFood(), "test", "USP_PhoneBook_Attend_SELECT_FOR_Reg",
+                                               New SqlParameter("@CompanyKey", VAR_COMPANY_KEY), New SqlParameter("@MemberIdx", VAR_MEMBER_Idx),
+                                               New SqlParameter("@StartDate", #2026-05-01#), New SqlParameter("@EndDate", #2026-06-01#),
+                                               New SqlParameter("@Keyword", Find(Of VistaBox)(frm, "txtKeyword").Text)).Rows.Cast(Of DataRow).Count(Function(r) CInt(r("AttendIdx")) > 0))
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub HourlyRateSavedOnTheCardGivesThePayOfSavedDays()
         Dim frm = SheetWithNewStaff("시급", #2026-12-14#, #2026-12-14#, 0)
         Dim dgv = Find(Of DataGridView)(frm, "dgvList")
