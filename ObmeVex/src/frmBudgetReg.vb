@@ -756,7 +756,7 @@ Public Class frmBudgetReg
                         For Each strArrayColAccountGroup As String In strAccountSumText.Replace("-", "+-").Split("+")        ' "-"를 "+-"로 바꿔 주어야 의도한대로 처리
                             For Each rGroup As DataGridViewRow In dgvGoods.Rows
                                 If rGroup.Cells(AccountIdx.Index).Value > 0 Then
-                                    If strArrayColAccountGroup.Replace("-", "") = rGroup.Cells(AccountGroup.Index).Value.ToString Then
+                                    If strArrayColAccountGroup <> "" AndAlso strArrayColAccountGroup.Replace("-", "") = rGroup.Cells(AccountGroup.Index).Value.ToString Then
                                         aryRows.Add(New MyCode(strArrayColAccountGroup, rGroup.Index))
                                     End If
                                 End If
