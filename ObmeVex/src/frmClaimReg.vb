@@ -126,10 +126,11 @@ Public Class frmClaimReg
                     End If
                     ' Checked again because the download may not have produced the file.
                     If System.IO.File.Exists(".\Image\" & strKey & "." & strtempFileName) = True Then
-                        Dim fs As New System.IO.FileStream(".\Image\" & strKey & "." & strtempFileName, IO.FileMode.Open, IO.FileAccess.Read)
-                        Dim img As Image = Image.FromStream(fs)
-                        imgReturn = img
-                        fs.Close()
+                        Using fs As New System.IO.FileStream(".\Image\" & strKey & "." & strtempFileName, IO.FileMode.Open, IO.FileAccess.Read)
+                            Using img As Image = Image.FromStream(fs)
+                                imgReturn = New Bitmap(img)
+                            End Using
+                        End Using
                     End If
                 Catch ex As Exception
                     FUNC_REPORT.fnErrorReport(Me.Text, ex)
@@ -167,9 +168,9 @@ Public Class frmClaimReg
                     strImageFile1 = dtRow("Image1").ToString
                     strImageFile2 = dtRow("Image2").ToString
                     strImageFile3 = dtRow("Image3").ToString
-                    picPartImage1.Image = fnUpdateInfoImage(intDateidx & "_" & intClaimIdx.ToString & "_1", dtRow("Image1").ToString, CDate(dtRow("EditDate")))
-                    picPartImage2.Image = fnUpdateInfoImage(intDateidx & "_" & intClaimIdx.ToString & "_2", dtRow("Image2").ToString, CDate(dtRow("EditDate")))
-                    picPartImage3.Image = fnUpdateInfoImage(intDateidx & "_" & intClaimIdx.ToString & "_3", dtRow("Image3").ToString, CDate(dtRow("EditDate")))
+                    picPartImage1.Image = fnUpdateInfoImage("o" & intObtainDateIdx & "_" & intObtainIdx & "_" & intObtainDetailIdx & "_1", dtRow("Image1").ToString, CDate(dtRow("EditDate")))
+                    picPartImage2.Image = fnUpdateInfoImage("o" & intObtainDateIdx & "_" & intObtainIdx & "_" & intObtainDetailIdx & "_2", dtRow("Image2").ToString, CDate(dtRow("EditDate")))
+                    picPartImage3.Image = fnUpdateInfoImage("o" & intObtainDateIdx & "_" & intObtainIdx & "_" & intObtainDetailIdx & "_3", dtRow("Image3").ToString, CDate(dtRow("EditDate")))
                     intOrderDateIdx = CInt(dtRow("OrderDateIdx"))
                     intOrderIdx = CInt(dtRow("OrderIdx"))
                     intOrderDetailIdx = CInt(dtRow("OrderDetailIdx"))
@@ -297,10 +298,12 @@ Public Class frmClaimReg
                     End If
                     If aryList_ScatchFtp.Count > 0 Then
                         Dim frmFtpClaim = New frmUploadFile(aryList_ScatchFtp, VARS_DBCONNECT.ftpHostNameWEB, VARS_DBCONNECT.ftpUserNameWEB, VARS_DBCONNECT.ftpPasswordWEB, VARS_DBCONNECT.ftpPortWEB, "/service/weldero/claim/", "A")
-                        ' The dialog's result is not checked, so the claim counts as saved even if
-                        ' uploads fail.
-                        If frmFtpClaim.ShowDialog = Windows.Forms.DialogResult.OK Then
+                        ' If the uploads do not finish, the save is reported as failed.
+                        If frmFtpClaim.ShowDialog <> Windows.Forms.DialogResult.OK Then
+                            blnRtn = False
+                            fnMessageBox(DF.MessageType.Err, "이미지 업로드 실패")
                         End If
+                        frmFtpClaim.Dispose()
                     End If
                 Case Else
                     fnMessageBox(DF.MessageType.Err, drResult.Item("ErrorMessage"))
@@ -372,7 +375,7 @@ Public Class frmClaimReg
             Exit Sub
         End If
         ' Built before the save, so the log records the keys as they were when OK was pressed.
-        Dim strMsg As String = intIdx & "/" & txtCompanyNickNameOut.Text & "/" & txtCompanyNickNameIn.Text & "/" & txtGoodsName.Text & "/" & txtReserveDate.Text & "/" & txtObtainGoodsPrice.Text & "/" & DF.fnFormatDate(dtDoDate) & "/" & intObtainDateIdx & "/" & intObtainIdx & "/" & intObtainDetailIdx
+        Dim strMsg As String = intIdx & "/" & txtCompanyNickNameOut.Text & "/" & txtCompanyNickNameIn.Text & "/" & txtGoodsName.Text & "/" & txtReserveDate.Text & "/" & txtObtainGoodsPrice.Text & "/" & DF.fnFormatDate(dtpDoDate.Value) & "/" & intObtainDateIdx & "/" & intObtainIdx & "/" & intObtainDetailIdx
         If fnSave() = True Then
             If blnInsert = True Then '등록 
                 DF.fnShowMsg(DF.MessageList.InfoInsert)
@@ -402,7 +405,7 @@ Public Class frmClaimReg
         ' Nothing is sent unless the user confirms.
         If fnMessageBox(DF.MessageType.Delete, "") = False Then Exit Sub
         Dim drResult As DataRow
-        Dim strMsg As String = intIdx & "/" & txtCompanyNickNameOut.Text & "/" & txtCompanyNickNameIn.Text & "/" & txtGoodsName.Text & "/" & txtReserveDate.Text & "/" & txtObtainGoodsPrice.Text & "/" & DF.fnFormatDate(dtDoDate) & "/" & intObtainDateIdx & "/" & intObtainIdx & "/" & intObtainDetailIdx
+        Dim strMsg As String = intIdx & "/" & txtCompanyNickNameOut.Text & "/" & txtCompanyNickNameIn.Text & "/" & txtGoodsName.Text & "/" & txtReserveDate.Text & "/" & txtObtainGoodsPrice.Text & "/" & DF.fnFormatDate(dtpDoDate.Value) & "/" & intObtainDateIdx & "/" & intObtainIdx & "/" & intObtainDetailIdx
         Try
             drResult = fnGetExecProcDataRow(Me.Text, "USP_Do_Claim_DELETE", _
                                            New System.Data.SqlClient.SqlParameter("@CompanyKey", VAR_COMPANY_KEY), _
