@@ -214,12 +214,13 @@ Public Class frmCommunityList
         Try
 
             ' Zero asks for a new article. The list reloads only when the dialog returns OK.
-            Dim frmNew As New frmArticleWrite(0)
-            If frmNew.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            Using frmNew As New frmArticleWrite(0)
+                If frmNew.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
-                updatelist_article()
+                    updatelist_article()
 
-            End If
+                End If
+            End Using
 
 
         Catch ex As Exception
@@ -232,8 +233,9 @@ Public Class frmCommunityList
     Private Sub btnParentPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnParentPrint.Click
         Try
 
-            Dim frmMsgList As New LandeTra.frmNoteMsgList
-            frmMsgList.ShowDialog()
+            Using frmMsgList As New LandeTra.frmNoteMsgList
+                frmMsgList.ShowDialog()
+            End Using
 
 
         Catch ex As Exception
