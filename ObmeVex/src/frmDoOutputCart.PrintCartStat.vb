@@ -419,6 +419,7 @@ Partial Public Class frmDoOutputCart
             FUNC_REPORT.fnErrorReport(Me.Text, ex)
 
         Finally
+            Me.Cursor = Cursors.Default
             listView.EndUpdate()
 
         End Try
