@@ -102,10 +102,10 @@ Partial Public Class frmDoOutputCart
                 strLoc = "2"
                 appRangeOrg = appWorksheet.UsedRange
 
-                ' Visits cells from A1 to one column and one row past the used range's size,
+                ' Visits cells from A1 to one column and one row past the used range's end,
                 ' column by column.
-                For intX As Integer = 1 To appRangeOrg.Columns.Count + 1
-                    For intY As Integer = 1 To appRangeOrg.Rows.Count + 1
+                For intX As Integer = 1 To appRangeOrg.Column + appRangeOrg.Columns.Count
+                    For intY As Integer = 1 To appRangeOrg.Row + appRangeOrg.Rows.Count
                         appRange = appWorksheet.Cells(intY, intX)
                         strText = appRange.Value
                         If strText Is Nothing Then strText = ""

@@ -354,6 +354,19 @@ Public Class Range
         End Get
     End Property
 
+    ' The number of the range's first row and first column.
+    Public ReadOnly Property Row As Integer
+        Get
+            Return Row1
+        End Get
+    End Property
+
+    Public ReadOnly Property Column As Integer
+        Get
+            Return Column1
+        End Get
+    End Property
+
     Public ReadOnly Property Rows As Range
         Get
             Return New Range(owner, Row1, Column1, Row2, Column2, CountBy.Rows)
