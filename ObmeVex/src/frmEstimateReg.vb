@@ -773,6 +773,7 @@ Public Class frmEstimateReg
             Select Case MsgBox("저장되지 않은 정보가 있습니다. 저장하시겠습니까?", MsgBoxStyle.Question + MsgBoxStyle.YesNoCancel)
                 Case MsgBoxResult.Yes
                     btnParentSave.PerformClick()
+                    If blnModifyTF = True Then e.Cancel = True
                 Case MsgBoxResult.Cancel
                     e.Cancel = True
             End Select
@@ -800,6 +801,7 @@ Public Class frmEstimateReg
             Select Case MsgBox("저장되지 않은 정보가 있습니다. 저장하시겠습니까?", MsgBoxStyle.Question + MsgBoxStyle.YesNoCancel)
                 Case MsgBoxResult.Yes
                     btnParentSave.PerformClick()
+                    If blnModifyTF = True Then Exit Sub
                 Case MsgBoxResult.Cancel
                     Exit Sub
             End Select
@@ -823,7 +825,7 @@ Public Class frmEstimateReg
 
     ''' <summary>
     ''' This handler and lvList_SelectedIndexChanged both handle lvList.SelectedIndexChanged, so one
-    ''' selection runs fnUpdateInfo in each. Only this one sets strEstimateStatus and the delete
+    ''' selection runs fnUpdateInfo in each unless unsaved edits are kept. Only this one sets strEstimateStatus and the delete
     ''' button caption, and only this one recalculates the totals.
     ''' </summary>
     Private Sub lvEstimate_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvList.SelectedIndexChanged
@@ -834,6 +836,7 @@ Public Class frmEstimateReg
         End If
 
         Try
+            If blnModifyTF = True And btnParentSave.Enabled = True Then Exit Sub
             Dim lvListItem As VistaList = CType(sender, VistaList)
             lvListItem.fnCurrentListItemKey = MyCode.fnCtype(lvListItem.SelectedItems(0).Tag).fnText
             intEstimateIdx = MyCode.fnCtype(lvListItem.SelectedItems(0).Tag).fnCode("EstimateIdx")
@@ -900,6 +903,7 @@ Public Class frmEstimateReg
             Select Case MsgBox("저장되지 않은 정보가 있습니다. 저장하시겠습니까?", MsgBoxStyle.Question + MsgBoxStyle.YesNoCancel)
                 Case MsgBoxResult.Yes
                     btnParentSave.PerformClick()
+                    If blnModifyTF = True Then Exit Sub
                 Case MsgBoxResult.Cancel
                     Exit Sub
             End Select
@@ -916,6 +920,7 @@ Public Class frmEstimateReg
             Select Case MsgBox("저장되지 않은 정보가 있습니다. 저장하시겠습니까?", MsgBoxStyle.Question + MsgBoxStyle.YesNoCancel)
                 Case MsgBoxResult.Yes
                     btnParentSave.PerformClick()
+                    If blnModifyTF = True Then Exit Sub
                 Case MsgBoxResult.Cancel
                     Exit Sub
             End Select
@@ -1103,6 +1108,7 @@ Public Class frmEstimateReg
 
             If frmSelectDt.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 intEstimateIdx = 0
+                intDateIdx = 0
                 ' The copy is a new order: it has no accepted order of its own to replace.
                 intObtainDateIdx = 0
                 intObtainIdx = 0

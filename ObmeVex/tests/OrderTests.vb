@@ -258,6 +258,21 @@ Public Class OrderTests
     End Sub
 
     <Fact>
+    Public Sub ClassicOrderRefusedOnClosingStaysOpenWithItsLine()
+        Assert.True(LogIn())
+        Dim frm = OpenClassic()
+        ' A count of 0 is refused by the save; closing asks to save (Yes), the refusal is shown and the window stays.
+        AddClassicLine(frm, "햇양파", "0")
+        Dim lstSeen = Reply(DialogResult.Yes, intCount:=2)
+        frm.Close()
+        Assert.Contains(lstSeen, Function(s) s.Contains("수량을 0일수 없습니다"))
+        Assert.False(frm.IsDisposed)
+        Assert.Equal(1, Find(Of ucGoodsList)(frm, "UcGoodsList1").fnGetDGV.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+        Reply(DialogResult.No)
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub PartnerIsFoundPickedAndRegisteredWithItsMap()
         Assert.True(LogIn())
         ' 발주처: the partner search from 발주등록 finds the seeded partner and hands it back.
