@@ -259,9 +259,10 @@ Partial Public Class frmEstimateReg2 : Inherits frm1MdiChildParentNew
                 ' Only rows that passed the filter add to the total. The sum is an Integer, so a
                 ' total above 2,147,483,647 throws and lands in the Catch.
                 GoodsPrice = GoodsPrice + dtDataRow.Item("GoodsPrice")
+                intRowIdx += 1
             Next
 
-            lblText3.Text = "품목 " & fnFormatComma(dtDataTable.Rows.Count, 2) & "건"
+            lblText3.Text = "품목 " & fnFormatComma(intRowIdx, 2) & "건"
             lblText4.Text = "합계 " & fnFormatComma(GoodsPrice, 0) & "원"
 
         Catch ex As Exception
