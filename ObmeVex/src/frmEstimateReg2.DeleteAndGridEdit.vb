@@ -136,9 +136,9 @@ Partial Public Class frmEstimateReg2
             End If
         Next
         For Each dgRow As DataGridViewRow In dgvGoods.Rows
-            ' Any row with OutputTF set blocks the whole cancellation, whether or not it is
-            ' selected, visible or holds a product.
-            If dgRow.Cells(OutputTF.Index).Value IsNot Nothing Then
+            ' A selected, visible row holding a product with OutputTF set blocks the whole
+            ' cancellation.
+            If dgRow.Cells(OutputTF.Index).Value IsNot Nothing AndAlso dgRow.Cells(GoodsIdx.Index).Value IsNot Nothing AndAlso dgRow.Visible = True AndAlso dgRow.Cells(SelectTF.Index).Value = True Then
                 If dgRow.Cells(OutputTF.Index).Value <> "" Then
                     Call fnMessageBox(MessageType.Exclamation, "취소할 상품을 확인하세요. 선택된 상품이 없습니다.")
                     Return False
