@@ -82,8 +82,8 @@ Partial Public Class frmEstimateReg2
                     Exit Sub
                 End If
             Else
-                If dgvGoods.CurrentRow.Cells(GoodsName.Index).Value.ToString.Length = 0 And dgvGoods.CurrentRow.Cells(ObtainIdx.Index).Value = 0 Then
-                    If dgvGoods.CurrentRow.Cells(GoodsIdx.Index).Value > 0 Then
+                If dgvGoods.CurrentRow.Cells(GoodsName.Index).Value.ToString.Length = 0 Then
+                    If dgvGoods.CurrentRow.Cells(GoodsIdx.Index).Value > 0 And dgvGoods.CurrentRow.Cells(ObtainIdx.Index).Value = 0 Then
                         Call fnEndUpdateMatchingDelete()
                         Exit Sub
                     Else
@@ -110,7 +110,7 @@ Partial Public Class frmEstimateReg2
     Private Sub fnEndUpdateMatchingDelete()
 
         ' If the user declines, the row keeps its match unchanged.
-        If fnMessageBox(DF.MessageType.MSG_MATCHING_DELETE, "") = False Then Exit Sub
+        If fnMessageBox(DF.MessageType.MSG_MATCHING_DELETE, "") = False Then dgvGoods.CurrentRow.Cells(GoodsName.Index).Value = strBeginText : Exit Sub
 
         Try
 
@@ -300,11 +300,11 @@ Partial Public Class frmEstimateReg2
                                         ' when they are visible and editable.
                                         Select Case cel.ColumnIndex
                                             Case EstimateTitle.Index, EtcMemo.Index, TargetName.Index
-                                                cel.Value = Clipboard.GetText
-                                                strCellString = Clipboard.GetText
+                                                cel.Value = Clipboard.GetText.Trim
+                                                strCellString = Clipboard.GetText.Trim
                                             Case SchoolNickName.Index
-                                                cel.Value = Clipboard.GetText
-                                                strCellString = Clipboard.GetText
+                                                cel.Value = Clipboard.GetText.Trim
+                                                strCellString = Clipboard.GetText.Trim
                                         End Select
                                     End If
                                 End If
@@ -363,6 +363,7 @@ Partial Public Class frmEstimateReg2
                                                 ' display order that is visible and editable. A
                                                 ' field that lands on an editable column outside the
                                                 ' four is consumed but not written.
+                                                blnFindDispIdxTF = False
                                                 For i As Integer = intCurColDispIdx + 1 To dgvGoods.ColumnCount - 1
                                                     blnFindDispIdxTF = False
                                                     For k As Integer = 0 To dgvGoods.ColumnCount - 1
@@ -377,6 +378,7 @@ Partial Public Class frmEstimateReg2
                                                     Next
                                                     If blnFindDispIdxTF = True Then Exit For
                                                 Next
+                                                If blnFindDispIdxTF = False Then intPasteColIndex = dgvGoods.ColumnCount
 
                                             End With
                                         Next
