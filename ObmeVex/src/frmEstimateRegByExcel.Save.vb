@@ -11,7 +11,7 @@ Partial Public Class frmEstimateRegByExcel
         Dim intDetailCount As Integer = 0
         Dim intMatchCount As Integer = 0
         Dim fltCount As Double = 0
-        Dim intPriceOrder As Integer = 0
+        Dim intPriceOrder As Double = 0
 
         ' A zero order key means there is no saved order to load. The inputs are cleared and the
         ' date key reset so a save creates a new header.
@@ -44,7 +44,7 @@ Partial Public Class frmEstimateRegByExcel
             End If
             dtDataTable = fnGetExecProcSELECT(Me.Text, "USP_Do_OrderExcel_Detail_SELECT", New SqlParameter("@CompanyKey", VAR_COMPANY_KEY), New SqlParameter("@DateIdx", intDateIdx), New SqlParameter("@OrderExcelIdx", intOrderExcelIdx), New SqlParameter("@MemberIdx", VAR_MEMBER_Idx))
 
-            Dim intPriceSum As Integer = 0
+            Dim intPriceSum As Double = 0
             Dim intRowIdx As Integer = 0
 
             dgvBidDetail.Rows.Clear()
@@ -86,16 +86,14 @@ Partial Public Class frmEstimateRegByExcel
                         End Select
                     Next
                 End With
-                ' These totals use count times price without the unit exchange ratio, so they can
-                ' differ from the GoodsPrice column. For count 3, price 1000, X 1 and D 2, the
-                ' grid shows 1500 but 3000 is added here.
-                intPriceSum = intPriceSum + (drTemp("GoodsCount") * drTemp("GoodsPriceShow"))
+                ' This total uses count times exchanged price, matching the GoodsPrice column.
+                ' For count 3, price 1000, X 1 and D 2, 1500 is added here.
+                intPriceSum = intPriceSum + (drTemp("GoodsCount") * drTemp("GoodsPriceShow") * drTemp("BidUnitExchangeX") / drTemp("BidUnitExchangeD"))
                 intDetailCount = intDetailCount + 1
                 fltCount = fltCount + drTemp("GoodsCount")
-                ' Assigning the Double product to an Integer rounds it, and a total beyond the
-                ' Integer range throws an OverflowException. That exception goes to fnErrorReport,
-                ' and the status boxes are then left unchanged.
-                intPriceOrder = intPriceOrder + (drTemp("GoodsCount") * drTemp("GoodsPriceShow"))
+                ' 주문금액 is the sheet's count times its order price, as 적용 fills it, kept as a
+                ' Double so fractional amounts are not rounded.
+                intPriceOrder = intPriceOrder + (drTemp("GoodsCount") * drTemp("GoodsPriceOrder"))
             Next
             ' txtStaPriceOrder and txtStaCountSum are the sources of @TotPrice and @TotCount at
             ' save time.

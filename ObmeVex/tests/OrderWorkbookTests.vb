@@ -57,6 +57,29 @@ Public Class OrderWorkbookTests
     End Function
 
     <Fact>
+    Public Sub ReopenedDraftShowsTheSheetsOrderAmount()
+        Assert.True(LogIn())
+        ' A draft as 저장 writes it: one line of 4 at the sheet's price of 3,000, matched to 햇양파 (2,500) in halves (X 1, D 2).
+        Dim P = Function(strName As String, value As Object) New SqlClient.SqlParameter(strName, value)
+        Dim drDraft = DF.fnGetExecProcSELECT(False, VARS_DBCONNECT.ConnectionStringFood, "OrderWorkbookTests", "USP_Do_OrderExcel_INSERT", {
+            P("@CompanyKey", VAR_COMPANY_KEY), P("@DateIdx", 0), P("@OrderExcelIdx", 0), P("@DoDate", Now), P("@OrderExcelTitle", "T8 draft " & Now.Ticks),
+            P("@EtcMemo", ""), P("@ServingCount", 0), P("@MemberIdx", VAR_MEMBER_Idx), P("@TotPrice", 12000), P("@TotTax", 0), P("@TotCount", 4),
+            P("@GroupDiv", "A")}).Rows(0)
+        DF.fnGetExecProcSELECT(False, VARS_DBCONNECT.ConnectionStringFood, "OrderWorkbookTests", "USP_Do_OrderExcel_Detail_INSERT", {
+            P("@CompanyKey", VAR_COMPANY_KEY), P("@DateIdx", drDraft("DateIdx")), P("@OrderExcelIdx", drDraft("Idx")), P("@DetailIdx", 0),
+            P("@ReserveDate", Today.AddDays(7)), P("@GoodsPriceShow", 3000), P("@GoodsCount", 4), P("@GoodsIdx", 701), P("@DetailMemo", ""),
+            P("@FoodGroup", ""), P("@FoodName", ""), P("@GoodsName", "양파"), P("@GoodsStd", "1kg"), P("@UnitText", "kg"), P("@Nation", ""),
+            P("@GoodsCompany", ""), P("@GoodsCode", ""), P("@GoodsMemo", ""), P("@SchoolName", ""), P("@MemberName", ""), P("@UnitExchangeX", 1),
+            P("@UnitExchangeD", 2), P("@UnitExchangeText", "/2")})
+
+        ' Reopened, 주문금액 is the sheet's 4 × 3,000, as 적용 showed it.
+        Dim frm As New frmEstimateRegByExcel(CInt(drDraft("DateIdx")), CInt(drDraft("Idx")))
+        frm.Show()
+        Assert.Equal(12000D, CDec(Find(Of Quariza.VistaBox)(frm, "txtStaPriceOrder").fnMoneyValue))
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub WorkbookIsMatchedSavedAsDraftAndOrdered()
         Assert.True(LogIn())
         Dim dtDay = Today.AddDays(7)
