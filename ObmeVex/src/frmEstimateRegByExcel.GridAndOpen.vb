@@ -62,7 +62,7 @@ Partial Public Class frmEstimateRegByExcel
                     dgvBidDetail.CurrentRow.Cells(ModifyTF.Index).Value = True
                 Case GoodsName.Index
                     ' An unchanged name does not trigger matching again.
-                    If dgvBidDetail.CurrentRow.Cells("GoodsName").Value.ToString = strBeginText Then
+                    If dgvBidDetail.CurrentRow.Cells("GoodsName").Value IsNot Nothing AndAlso dgvBidDetail.CurrentRow.Cells("GoodsName").Value.ToString = strBeginText Then
                         Exit Sub
                     ElseIf dgvBidDetail.CurrentRow.Cells("GoodsName").Value Is Nothing Then
                         ' Clearing the name removes an existing match. If there was no match, the
@@ -340,10 +340,10 @@ Partial Public Class frmEstimateRegByExcel
                         intGoodsPrice = intGoodsPrice + CInt(Math.Round(.Cells(PriceExchange.Index).Value * .Cells(GoodsCount.Index).Value))
                         If .Cells(Unit.Index).Value.ToString.Length > 0 And .Cells(UnitText.Index).Value.ToString.Length > 0 Then
                             ' Here the unit comparison ignores case, unlike the detail pane.
-                            If .Cells(Unit.Index).Value.ToString.ToLower <> .Cells(UnitText.Index).Value.ToString.ToLower Then .Cells(UnitText.Index).Style.ForeColor = Color.Orange
+                            If .Cells(Unit.Index).Value.ToString.ToLower <> .Cells(UnitText.Index).Value.ToString.ToLower Then .Cells(UnitText.Index).Style.ForeColor = Color.Orange Else .Cells(UnitText.Index).Style.ForeColor = Color.Empty
                         End If
                         If .Cells(GoodsPriceOrder.Index).Value.ToString.Length > 0 Then
-                            If fnGetNumber(.Cells(GoodsPriceOrder.Index).Value.ToString, True) <> fnGetNumber(.Cells(PriceExchange.Index).Value.ToString, True) Then .Cells(GoodsPriceOrder.Index).Style.ForeColor = Color.Orange
+                            If fnGetNumber(.Cells(GoodsPriceOrder.Index).Value.ToString, True) <> fnGetNumber(.Cells(PriceExchange.Index).Value.ToString, True) Then .Cells(GoodsPriceOrder.Index).Style.ForeColor = Color.Orange Else .Cells(GoodsPriceOrder.Index).Style.ForeColor = Color.Empty
                         End If
                     End With
                 Else
@@ -421,6 +421,7 @@ Partial Public Class frmEstimateRegByExcel
         Finally
             ' The wait cursor is restored even when loading fails or the dialog is cancelled.
             Me.Cursor = Cursors.Default
+            open1.Dispose()
         End Try
     End Sub
     Private Sub btnPreView_Click(sender As Object, e As EventArgs) Handles btnPreView.Click
