@@ -55,7 +55,7 @@ Partial Public Class frmEstimateRegByExcel
                 If dgv.Cells(intCountedIndex).Value Is Nothing Then Continue For
                 If dgv.Cells(intCountedIndex).Value.ToString = "" Then Continue For
                 '-- 숫자로 구성된 셀을 찾으면, 이전 셀을 취한다.
-                If IsNumeric(dgv.Cells(intCountedIndex).Value.ToString.Replace(",", "")) And dgv.Index >= 1 Then
+                If IsNumeric(dgv.Cells(intCountedIndex).Value.ToString.Replace(",", "").Replace("원", "")) And dgv.Index >= 1 Then
                     If dgvExcel.Rows(dgv.Index - 1).Cells(intCountedIndex).Value Is Nothing Then
                         Continue For
                     Else
@@ -231,7 +231,7 @@ Partial Public Class frmEstimateRegByExcel
                         If dgvColumn.Rows(0).Cells("SchoolName").Value <> "" Then
                             ' The school mapping is kept only when its header cell contains one of
                             ' the SchoolName aliases, and is cleared otherwise.
-                            If IsNumeric(dgvColumn.Rows(0).Cells("SchoolName").Value) AndAlso CInt(dgvColumn.Rows(0).Cells("SchoolName").Value) < dgvExcel.Columns.Count Then
+                            If IsNumeric(dgvColumn.Rows(0).Cells("SchoolName").Value) AndAlso CInt(dgvColumn.Rows(0).Cells("SchoolName").Value) <= dgvExcel.Columns.Count Then
                                 blnFound = False
                                 If InStr(dgvExcel.Rows(intHeaderRowFrom).Cells(CInt(dgvColumn.Rows(0).Cells("SchoolName").Value) - 1).Value.ToString, "학교") > 0 Then
                                     blnFound = True
