@@ -61,13 +61,13 @@ Partial Public Class frmEstimateRegByExcel
                             '>>>>>일별 목록표
                             blnDayTableTF = True
                             dtpTartgetMonth.Visible = True
-                            For intj = CInt(columnFromTo.Split("~")(0)) - 1 To CInt(columnFromTo.Split("~")(1)) - 1
+                            For intj = CInt(columnFromTo.Split("~")(0)) - 1 To Math.Min(CInt(columnFromTo.Split("~")(1)) - 1, dgvExcel.Columns.Count - 1)
                                 dayString = "2000-01-01"
                                 ' The header row index comes from the previous preview, because
                                 ' the header row is only located further down. Until that row is
                                 ' known, every day column is named "day_XXX", and save skips those
                                 ' columns.
-                                If intHeaderRowFrom >= 0 Then
+                                If intHeaderRowFrom >= 0 AndAlso intHeaderRowFrom < dgvExcel.Rows.Count Then
                                     columnDayValue = dgvExcel.Rows(intHeaderRowFrom).Cells(intj).Value.ToString
                                     columnDayValue = columnDayValue.Replace("/", "-").Replace("년", "-").Replace("월", "-").Replace("일", "-").Replace(".", "-")
                                     ' Text longer than five characters is read as a full date.
@@ -111,8 +111,8 @@ Partial Public Class frmEstimateRegByExcel
                         If IsNumeric(columnDate) = True Then
                             ' Only an unclaimed column is renamed, so the first field mapped to a
                             ' column keeps it.
-                            If dgvExcel.Columns(CInt(columnDate) - 1).Name.Split(":")(0) = "COL" Then
-                                If CInt(columnDate) - 1 < dgvExcel.Columns.Count Then
+                            If CInt(columnDate) - 1 < dgvExcel.Columns.Count Then
+                                If dgvExcel.Columns(CInt(columnDate) - 1).Name.Split(":")(0) = "COL" Then
                                     dgvExcel.Columns(CInt(columnDate) - 1).HeaderText = "(" & CInt(columnDate) & ")" & dgvColumn.Columns(inti).HeaderText
                                     ' The column takes the field's property name, and later code
                                     ' finds cells by that name.
@@ -200,11 +200,11 @@ Partial Public Class frmEstimateRegByExcel
                     ' holds the day dates, and data starts on the row after it. If no row matches,
                     ' the previous header index stays.
                     columnFromTo = CStr(dgvColumn.Rows(0).Cells(0).Value)
-                    If IsNumeric(columnFromTo.Split("~")(0)) = True AndAlso CInt(columnFromTo.Split("~")(0)) < dgvExcel.Columns.Count Then
+                    If IsNumeric(columnFromTo.Split("~")(0)) = True AndAlso CInt(columnFromTo.Split("~")(0)) <= dgvExcel.Columns.Count Then
                         'GoodsName일수도 GoodsCount일수도 있다.
                         For inti = 0 To dgvExcel.Rows.Count - 1
                             If dgvExcel.Rows(inti).IsNewRow = False Then
-                                If dgvExcel.Rows(inti).Cells("GoodsName").Value.ToString.Length > 0 And (IsDate(dgvExcel.Rows(inti).Cells(CInt(columnFromTo.Split("~")(0))).Value.ToString) = True Or IsNumeric(dgvExcel.Rows(inti).Cells(CInt(columnFromTo.Split("~")(0))).Value.ToString) = True) Then
+                                If dgvExcel.Rows(inti).Cells("GoodsName").Value.ToString.Length > 0 And (IsDate(dgvExcel.Rows(inti).Cells(CInt(columnFromTo.Split("~")(0)) - 1).Value.ToString) = True Or IsNumeric(dgvExcel.Rows(inti).Cells(CInt(columnFromTo.Split("~")(0)) - 1).Value.ToString) = True) Then
                                     intHeaderRowFrom = inti
                                     Exit For
                                 End If
@@ -317,7 +317,7 @@ Partial Public Class frmEstimateRegByExcel
         If fnDataVelidate() = False Then Return
         Dim rowIndex, cnt, recordCnt As Integer
         Dim countSum As Double
-        Dim priceSum As Integer
+        Dim priceSum As Double
         cnt = 0
         recordCnt = 0
         countSum = 0
@@ -431,10 +431,10 @@ Partial Public Class frmEstimateRegByExcel
                                         .Cells(MemberName.Index).Value = fnGetGirdValue("MemberName", inti, "")
                                         .Cells(GoodsPriceShow.Index).Value = 0
                                         .Cells(GoodsPrice.Index).Value = 0
-                                        If IsNumeric(DF.fnGetNumber(fnGetGirdValue("GoodsCount", inti, ""), True)) = True Then
-                                            countSum += CDbl(DF.fnGetNumber(fnGetGirdValue("GoodsCount", inti, ""), True))
+                                        If IsNumeric(DF.fnGetNumber(dgvExcel.Rows(inti).Cells(columnValue.Name).Value.ToString, True)) = True Then
+                                            countSum += CDbl(DF.fnGetNumber(dgvExcel.Rows(inti).Cells(columnValue.Name).Value.ToString, True))
                                             If IsNumeric(DF.fnGetNumber(fnGetGirdValue("GoodsPriceOrder", inti, ""), True)) = True Then
-                                                priceSum += CDbl(DF.fnGetNumber(fnGetGirdValue("GoodsPriceOrder", inti, ""), True)) * CDbl(DF.fnGetNumber(fnGetGirdValue("GoodsCount", inti, ""), True))
+                                                priceSum += CDbl(DF.fnGetNumber(fnGetGirdValue("GoodsPriceOrder", inti, ""), True)) * CDbl(DF.fnGetNumber(dgvExcel.Rows(inti).Cells(columnValue.Name).Value.ToString, True))
                                             End If
                                         End If
                                         cnt += 1
