@@ -116,7 +116,7 @@ Partial Public Class frmEstimateRegByExcel
 
     ' 선택한 행의 상품 검색 후 매칭
     Private Sub sbMatching(strKeyword As String)
-        If Me.dgvBidDetail.CurrentRow.Index < 0 Then
+        If Me.dgvBidDetail.CurrentRow Is Nothing OrElse Me.dgvBidDetail.CurrentRow.Index < 0 Then
             MsgBox("매칭 대상 식품을 선택하여 주세요.", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
@@ -134,7 +134,7 @@ Partial Public Class frmEstimateRegByExcel
         Dim sngCount As Single = 0
         Dim intPrice As Integer = 0
         Try
-            dtReserve = CDate(dgvBidDetail.CurrentRow.Cells(Me.ReserveDate.Index).Value)
+            If IsDate(dgvBidDetail.CurrentRow.Cells(Me.ReserveDate.Index).Value) = True Then dtReserve = CDate(dgvBidDetail.CurrentRow.Cells(Me.ReserveDate.Index).Value) Else dtReserve = dtpDoDate.Value.AddMonths(1)
             sngCount = CSng(DF.fnGetNumber(CStr(dgvBidDetail.CurrentRow.Cells(Me.GoodsCount.Index).Value), True))
             If dgvBidDetail.CurrentRow.Cells(Me.SchoolName.Index).Value IsNot Nothing Then strSchoolName = dgvBidDetail.CurrentRow.Cells(Me.SchoolName.Index).Value.ToString()
 
@@ -275,7 +275,7 @@ Partial Public Class frmEstimateRegByExcel
 
 
     Private Sub btnMatchingDelete_Click(sender As Object, e As EventArgs) Handles btnMatchingDelete.Click
-        If Me.dgvBidDetail.CurrentRow.Index < 0 Then
+        If Me.dgvBidDetail.CurrentRow Is Nothing OrElse Me.dgvBidDetail.CurrentRow.Index < 0 Then
             MsgBox("매칭 삭제 대상 식품을 선택하여 주세요.", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
@@ -314,7 +314,7 @@ Partial Public Class frmEstimateRegByExcel
 
     ' 행 삭제 버튼 클릭
     Private Sub btnRowDelete_Click(sender As Object, e As EventArgs) Handles btnRowDelete.Click
-        If Me.dgvBidDetail.CurrentRow.Index < 0 Then
+        If Me.dgvBidDetail.CurrentRow Is Nothing OrElse Me.dgvBidDetail.CurrentRow.Index < 0 Then
             MsgBox("삭제할 식품을 선택하여 주세요.", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
