@@ -226,7 +226,7 @@ Public Class OrderTests
 
         ' 발주 복사: the delivery day is picked in frmSelectDate; saving makes a second order.
         Reply(DialogResult.OK, Function(f)
-                                   If TypeOf f Is frmSelectDate Then Find(Of DateTimePicker)(f, "dtpDate").Value = DeliveryDay.AddDays(1)
+                                   If TypeOf f Is frmSelectDate Then Find(Of DateTimePicker)(f, "dtpDate").Value = NextOpenDay(DeliveryDay.AddDays(1))
                                    Return True
                                End Function, intCount:=2)
         Find(Of Button)(frm, "btnCopy").PerformClick()
