@@ -208,7 +208,7 @@ Public Class frmMainUserReg
     End Sub
 
     Private Sub btnPhone_Click(sender As Object, e As EventArgs) Handles btnPhone.Click
-        Dim frmReturn As Quariza.frmMobileAuth = New Quariza.frmMobileAuth(VARS_DBCONNECT.ConnectionStringVitamin(), Me.Icon,
+        Using frmReturn As Quariza.frmMobileAuth = New Quariza.frmMobileAuth(VARS_DBCONNECT.ConnectionStringVitamin(), Me.Icon,
                                              mdGlobalVars.VAR_PROGRAM_TITLE, mdGlobalVars.VAR_PROGRAM_CODE, mdGlobalVars.VAR_PROGRAM_CENTER_TEL,
                                              "",
                                              "CO_SMS..SP_SOMQ_SEND",
@@ -220,6 +220,7 @@ Public Class frmMainUserReg
                 txtMobile.fnSetNumber = frmReturn.fnGetMobile
                 txtEmail.Focus()
         End Select
+        End Using
     End Sub
 
     Private Sub btnSchoolSearch_Click(sender As Object, e As EventArgs) Handles btnSchoolSearch.Click
