@@ -221,6 +221,8 @@ Partial Public Class frmAttendReg
                                     ' Shown as hours with two decimals: 09:00 to 18:30 gives 9.5,
                                     ' displayed as 9.50.
                                     dtsNow = CDate(dr.Item("AttendTimeEnd")).Subtract(CDate(dr.Item("AttendTime")))
+                                    ' An end saved on the start's date but earlier than the start is past midnight.
+                                    If dtsNow.Ticks < 0 Then dtsNow = dtsNow.Add(TimeSpan.FromDays(1))
                                     dgvRow.Cells(dgvColumn.Index).Value = DF.fnFormatComma(dtsNow.TotalHours, 2, False, False)
                                 Else
                                     dgvRow.Cells(dgvColumn.Index).Value = ""

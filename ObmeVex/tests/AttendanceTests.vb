@@ -135,6 +135,20 @@ Public Class AttendanceTests
     End Sub
 
     <Fact>
+    Public Sub ShiftPastMidnightCountsItsHoursAndReloadsWithThem()
+        Dim frm = SheetWithNewStaff("야간", #2026-04-06#, #2026-04-06#, 10000)
+        Dim dgv = Find(Of DataGridView)(frm, "dgvList")
+        Edit(frm, RowOf(dgv, "2026-04-06"), "StartTime", "18")
+        Edit(frm, RowOf(dgv, "2026-04-06"), "EndTime", "2")
+        ' 18 to 2 is 8 hours, 7 basic after the break, 4 of them at night (22 to 2).
+        Assert.Equal({"8", "7", "4"}, {"TimeTerm", "TimeBasic", "TimeNight"}.Select(Function(c) CStr(RowOf(dgv, "2026-04-06").Cells(c).Value)).ToArray())
+        Find(Of Button)(frm, "btnParentSave").PerformClick()
+        Find(Of Button)(frm, "btnParentRefresh").PerformClick()
+        Assert.Equal("8", RowOf(dgv, "2026-04-06").Cells("TimeTerm").Value)
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub TwoSavedDaysDeletedOneAfterTheOther()
         Dim frm = SheetWithNewStaff("삭제", #2026-05-04#, #2026-05-05#, 10000)
         Dim dgv = Find(Of DataGridView)(frm, "dgvList")
