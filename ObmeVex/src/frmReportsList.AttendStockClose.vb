@@ -113,6 +113,7 @@ Partial Public Class frmReportsList
                                 ' The raw span without the rest hour. For example, 09:00 to 18:00
                                 ' shows 9.00, while the checked basic becomes 8.
                                 tsTime = CDate(drRow.Item("AttendTimeEnd")).Subtract(CDate(drRow.Item("AttendTime")))
+                                If tsTime.Ticks < 0 Then tsTime = tsTime.Add(TimeSpan.FromDays(1))
                                 dgRow.Cells(dgCol.Index).Value = fnFormatComma(tsTime.TotalHours, 2)
                             Else
                                 dgRow.Cells(dgCol.Index).Value = ""
