@@ -830,6 +830,7 @@ Public Class frmGoodsSearch
 
                                     dgRow = Nothing
                                 End If
+                                ftpWeb.Dispose()
                             End If
 
                         Else
