@@ -173,7 +173,8 @@ Public Class MenuTests
 
     ''' <summary>
     ''' Answers the next modal windows one after another, each with its own result and action (as Session.Answer
-    ''' does for one); returns the texts of the windows answered.
+    ''' does for one); returns the texts of the windows answered. A window that has set its own result (the recipe
+    ''' picker saving a new dish by itself) is closing and is left alone.
     ''' </summary>
     Private Shared Function AnswerInOrder(ParamArray steps As Tuple(Of DialogResult, Action(Of Form))()) As List(Of String)
         Dim lstSeen As New List(Of String)
@@ -184,7 +185,7 @@ Public Class MenuTests
         AddHandler timer.Tick, Sub()
                                    If intGeneration <> DialogGuard.Generation Then timer.Stop() : Return
                                    For Each frm As Form In Application.OpenForms
-                                       If frm.Modal AndAlso frm.Visible AndAlso Not frm.IsDisposed AndAlso frm IsNot frmLast Then
+                                       If frm.Modal AndAlso frm.Visible AndAlso Not frm.IsDisposed AndAlso frm IsNot frmLast AndAlso frm.DialogResult = DialogResult.None Then
                                            lstSeen.Add(DialogGuard.Describe(frm))
                                            frmLast = frm
                                            steps(intStep).Item2?.Invoke(frm)
