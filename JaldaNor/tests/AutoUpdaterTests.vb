@@ -41,6 +41,11 @@ Public Class AutoUpdaterTests
         Process.Start("chmod", "+x """ & Path.Combine(strInstall, "Kitchen.exe") & """").WaitForExit()
 
         psServer = Process.Start(New ProcessStartInfo("python3", "-m http.server " & intPort & " --bind 127.0.0.1 --directory """ & strWeb & """") With {.UseShellExecute = False, .RedirectStandardError = True, .RedirectStandardOutput = True})
+        WaitForServer(intPort)
+    End Sub
+
+    ' Waits until a server answers on the port (at most 10 s).
+    Private Shared Sub WaitForServer(intPort As Integer)
         For i As Integer = 1 To 50
             Try
                 Using client As New TcpClient("127.0.0.1", intPort)
@@ -101,15 +106,7 @@ Public Class AutoUpdaterTests
             "h.ThreadingHTTPServer(('127.0.0.1', int(sys.argv[1])), lambda *a: H(*a, directory=sys.argv[2])).serve_forever()"
         File.WriteAllText(Path.Combine(strWeb, "ProgramList.xml"), "<ProgramList><Project><ProgramCode>Kitchen</ProgramCode><ProjectTitle>Kitchen</ProjectTitle><XmlAddress>http://127.0.0.1:" & intPort & "/Kitchen.xml</XmlAddress></Project></ProgramList>")
         Using psBroken As Process = Process.Start(New ProcessStartInfo("python3", "-c """ & strScript & """ " & intPort & " """ & strWeb & """") With {.UseShellExecute = False})
-            For i As Integer = 1 To 50
-                Try
-                    Using client As New TcpClient("127.0.0.1", intPort)
-                    End Using
-                    Exit For
-                Catch ex As SocketException
-                    Threading.Thread.Sleep(200)
-                End Try
-            Next
+            WaitForServer(intPort)
             Try
                 Assert.Equal("started -login", RunUpdater("Kitchen Kitchen.exe -login"))
             Finally
