@@ -856,16 +856,7 @@ Public Class clsPrintCartCustom
                 dlg.fnSetFilePrint = aryFile
                 dlg.fnSetPrintGapx(sngPrintGapX, sngPrintGapY)
 
-                intPageCountAll = 1
-                intNo = 1
-                intPageCount = 1
-                intPageCurrent = 1
-                intLineCurrent = 0
-                intDataRowIndex = 0
-                intDanIndex = 0
-                strKeyPaging = ""
-                strKeyGroup = ""
-                aryFile = New ArrayList
+                sbResetPaging()
             End If
 
         Catch ex As Exception
@@ -873,18 +864,25 @@ Public Class clsPrintCartCustom
             ev.HasMorePages = False
             blnGapTF = False
 
-            intPageCountAll = 1
-            intNo = 1
-            intPageCount = 1
-            intPageCurrent = 1
-            intLineCurrent = 0
-            intDataRowIndex = 0
-            intDanIndex = 0
-            strKeyPaging = ""
-            strKeyGroup = ""
-            aryFile = New ArrayList
+            sbResetPaging()
         End Try
 
+    End Sub
+
+    ''' <summary>
+    ''' Puts the paging state back to its start: after the last page, and after a page that failed, so the next run starts afresh.
+    ''' </summary>
+    Private Sub sbResetPaging()
+        intPageCountAll = 1
+        intNo = 1
+        intPageCount = 1
+        intPageCurrent = 1
+        intLineCurrent = 0
+        intDataRowIndex = 0
+        intDanIndex = 0
+        strKeyPaging = ""
+        strKeyGroup = ""
+        aryFile = New ArrayList
     End Sub
 
     ''' <summary>

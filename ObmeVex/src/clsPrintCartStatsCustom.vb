@@ -1079,18 +1079,7 @@ Public Class clsPrintCartStatsCustom
                 blnMakeLastLine = False
                 blnMakeLastSum = False
 
-                intGoodsTotalA = 0
-                intGoodsTotalD = 0
-                intGoodsCountSum = 0
-                intGoodsCount = 0
-                intPageCount = 1
-                intPageCurrent = 1
-                intLineCurrent = 0
-                intDanIndex = 0
-
-                intPageCountAll = 1
-                intDataRowIndex = 0
-                aryFile = New ArrayList
+                sbResetPaging()
             End If
 
         Catch ex As Exception
@@ -1102,22 +1091,30 @@ Public Class clsPrintCartStatsCustom
             blnGapTF = False
             dlg.fnSetTotalPage = intPageCountAll
 
-            intGoodsTotalA = 0
-            intGoodsTotalD = 0
-            intGoodsCountSum = 0
-            intGoodsCount = 0
-            intPageCount = 1
-            intPageCurrent = 1
-            intLineCurrent = 0
-            intDanIndex = 0
-            intPageCountAll = 1
-            intDataRowIndex = 0
-            aryFile = New ArrayList
+            sbResetPaging()
         Finally
             g.Dispose()
             img.Dispose()
         End Try
 
+    End Sub
+
+    ''' <summary>
+    ''' Puts the paging state back to its start: after the last page, and after a page that failed, so the next run starts afresh.
+    ''' </summary>
+    Private Sub sbResetPaging()
+        intGoodsTotalA = 0
+        intGoodsTotalD = 0
+        intGoodsCountSum = 0
+        intGoodsCount = 0
+        intPageCount = 1
+        intPageCurrent = 1
+        intLineCurrent = 0
+        intDanIndex = 0
+
+        intPageCountAll = 1
+        intDataRowIndex = 0
+        aryFile = New ArrayList
     End Sub
 
     ''' <summary>
