@@ -82,14 +82,15 @@ Public Class SmsDialogTests
     End Function
 
     ' Answers the modal windows that open next (MsgBox, question, dialog), one answer each in order, and notes
-    ' which kind of window each was.
+    ' which kind of window each was. A modal window that is hidden or already has its result (one left closing by an
+    ' earlier test) is not one of them.
     Private Sub Answer(ParamArray results() As DialogResult)
         Dim queResults As New Queue(Of DialogResult)(results)
         Dim frmLast As Form = Nothing
         Dim tmrWatch As New Timer With {.Interval = 150}
         AddHandler tmrWatch.Tick, Sub()
                                       For Each frm As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                          If frm.Modal AndAlso frm IsNot frmLast Then
+                                          If frm.Modal AndAlso frm.Visible AndAlso frm.DialogResult = DialogResult.None AndAlso frm IsNot frmLast Then
                                               frmLast = frm
                                               lstAnswered.Add(frm.GetType().Name)
                                               frm.DialogResult = queResults.Dequeue()
