@@ -498,7 +498,7 @@ Public Class frmGoodsSearch
                     ' A running download is not restarted. The next tick retries once the worker
                     ' is free.
                     If BackgroundWorker1.IsBusy Then Return
-                    BackgroundWorker1.RunWorkerAsync()
+                    BackgroundWorker1.RunWorkerAsync(New Object() {intGoodsIdx, strImage1, strImage2, strImage3, dtEditDate})
                 Else
                     intGoodsIdxTimer = intGoodsIdx
                 End If
@@ -512,9 +512,11 @@ Public Class frmGoodsSearch
         Try
             ' This downloads on the worker thread only. The PictureBoxes are filled in
             ' RunWorkerCompleted on the UI thread.
-            fnUpdateInfoImage(intGoodsIdx & "_1", strImage1, dtEditDate, True)
-            fnUpdateInfoImage(intGoodsIdx & "_2", strImage2, dtEditDate, True)
-            fnUpdateInfoImage(intGoodsIdx & "_3", strImage3, dtEditDate, True)
+            Dim arg As Object() = DirectCast(e.Argument, Object())
+            e.Result = arg
+            fnUpdateInfoImage(CInt(arg(0)).ToString & "_1", CStr(arg(1)), CDate(arg(4)), True)
+            fnUpdateInfoImage(CInt(arg(0)).ToString & "_2", CStr(arg(2)), CDate(arg(4)), True)
+            fnUpdateInfoImage(CInt(arg(0)).ToString & "_3", CStr(arg(3)), CDate(arg(4)), True)
         Catch ex As Exception
             Call fnErrorReport(Text, ex)
         Finally
@@ -523,7 +525,9 @@ Public Class frmGoodsSearch
     End Sub
     Private Sub BackgroundWorker1_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         Try
-            intGoodsIdxTimer = intGoodsIdx
+            Dim arg As Object() = DirectCast(e.Result, Object())
+            intGoodsIdxTimer = CInt(arg(0))
+            If intGoodsIdxTimer <> intGoodsIdx Then Return
             picPartImage1.Image = fnUpdateInfoImage(intGoodsIdx & "_1", strImage1, dtEditDate, False)
             picPartImage2.Image = fnUpdateInfoImage(intGoodsIdx & "_2", strImage2, dtEditDate, False)
             picPartImage3.Image = fnUpdateInfoImage(intGoodsIdx & "_3", strImage3, dtEditDate, False)
@@ -568,10 +572,10 @@ Public Class frmGoodsSearch
                     End If
                 Else
                     If File.Exists(".\Image\" & strKey & "." & strExt) Then
-                        Dim fs = New System.IO.FileStream(".\Image\" & strKey & "." & strExt, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-                        Dim img = Image.FromStream(fs)
-                        imReturn = img
-                        fs.Close()
+                        Using fs = New System.IO.FileStream(".\Image\" & strKey & "." & strExt, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+                            Dim img = Image.FromStream(fs)
+                            imReturn = img
+                        End Using
                     End If
                 End If
             Catch ex As Exception
@@ -606,7 +610,7 @@ Public Class frmGoodsSearch
         DF.fnExcelOutput(dgvGoods, Me.Text)
         fnAddWorking(Me.Text, WorkingLogDiv.Print, "엑셀출력")
     End Sub
-    Private Sub btnSearch_Click(sender As Object, e As EventArgs) Handles btnSearch.Click, txtCompanyKeyword.evKeyEnter, txtKeyword.evKeyEnter, txtKeyword2.evKeyEnter
+    Private Sub btnSearch_Click(sender As Object, e As EventArgs) Handles btnSearch.Click, txtCompanyKeyword.evKeyEnter, txtKeyword.evKeyEnter, txtKeyword2.evKeyEnter, txtKeywordExept.evKeyEnter, txtKeywordSynonym.evKeyEnter
         fnUpdateList()
     End Sub
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
