@@ -31,6 +31,7 @@ Public Class frmMainLoginFindPWD
         Catch ex As Exception
             fnErrorReport(Me.Text, ex)
         Finally
+            rand.Dispose()
             Me.Cursor = Cursors.Default
         End Try
 
