@@ -139,6 +139,9 @@ Public Class frmMainMDI
                                       New SqlClient.SqlParameter("@MemberIdx", VAR_MEMBER_Idx))
             ' fnSocketDoRead compares each message's rcv field with this value.
             VAR_USER_AUTHCODE = dr("CisoAuth")
+            ' bgwMemo may have pinged the push server before this, with no or the previous user's code;
+            ' this ping registers the connection under the new one.
+            FUNC_INIT.fnSendPushPC("ping", "", "", "", "", "", 0, 0)
 
 
             fnReturn = True
@@ -436,6 +439,7 @@ Public Class frmMainMDI
                                 menuItem.DoubleClickEnabled = True
                                 AddHandler menuItem.Click, AddressOf MenuItem_Click
                                 AddHandler menuItem.DoubleClick, AddressOf MenuItem_DoubleClick
+                                AddHandler ActivechildForm.FormClosed, AddressOf ChildForm_FormClosed
 
                                 mnuMainOpenWindows.Items.Add(menuItem)
                             End If
@@ -476,6 +480,20 @@ Public Class frmMainMDI
                 fnAddUniqueForm(Me, sender.Tag, "", False)
             End If
 
+        Catch ex As Exception
+            fnErrorReport(Me.Text, ex)
+        End Try
+    End Sub
+
+    Private Sub ChildForm_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs)
+        Try
+            Dim frmClosed As Form = DirectCast(sender, Form)
+            RemoveHandler frmClosed.FormClosed, AddressOf ChildForm_FormClosed
+            For intIdx As Integer = mnuMainOpenWindows.Items.Count - 1 To 0 Step -1
+                If mnuMainOpenWindows.Items(intIdx).Tag Is frmClosed Then
+                    mnuMainOpenWindows.Items(intIdx).Dispose()
+                End If
+            Next
         Catch ex As Exception
             fnErrorReport(Me.Text, ex)
         End Try
