@@ -101,7 +101,7 @@ Public Class frmMainUserReg
                 strTitle = "[예제솔루션] " + mdGlobalVars.VAR_PROGRAM_TITLE + " 회원 가입을 환영합니다."
 
                 strContents = "<strong>" + txtUserName.Text + "</strong>님께서는 " + Now.ToString("yyyy년 MM월 dd일") + "에 " + mdGlobalVars.VAR_PROGRAM_TITLE + " 회원으로 가입하셨습니다.<br><br>" + vbCrLf +
-                              "가입시 등록한 사용자 아이디는 <strong>" + txtUserID.Text + "</strong>이며, 비밀번호는 " + txtNewPWD1.Text.Substring(0, 2) + "로 시작합니다.<br><br>" + vbCrLf +
+                              "가입시 등록한 사용자 아이디는 <strong>" + txtUserID.Text + "</strong>입니다.<br><br>" + vbCrLf +
                               "최고의 품질과 서비스로 보답하는 예제솔루션이 되겠습니다.<br><br>" + vbCrLf +
                               "감사합니다."
 
