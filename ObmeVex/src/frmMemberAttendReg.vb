@@ -13,8 +13,9 @@ Partial Public Class frmMemberAttendReg
                 strDate = fnGetExecProcScalar(Me.Text, "USP_Member_Attend_SELECT_Modify", _
                                               New SqlClient.SqlParameter("@CompanyKey", VAR_COMPANY_KEY), _
                                               New SqlClient.SqlParameter("@MemberIdx", VAR_MEMBER_Idx))
-
+                If String.IsNullOrEmpty(strDate) Then strDate = "/"
             Catch ex As Exception
+                strDate = "/"
                 FUNC_REPORT.fnErrorReport(Me.Text, ex)
             End Try
         Finally
@@ -196,7 +197,7 @@ Partial Public Class frmMemberAttendReg
         cboAttendDiv.Enabled = rdoAttendDiv_C.Checked
 
         If rdoAttendDiv_B.Checked Then
-            txtAttendTime.Text = strDate.Split("/"c)(1)
+            If strDate.Split("/"c).Length > 1 Then txtAttendTime.Text = strDate.Split("/"c)(1) Else txtAttendTime.Text = ""
         Else
             txtAttendTime.Text = strDate.Split("/"c)(0)
         End If
