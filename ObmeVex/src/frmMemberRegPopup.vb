@@ -228,7 +228,7 @@ Public Class frmMemberRegPopup
 
     Private Sub btnZip_Click(sender As Object, e As EventArgs) Handles btnZip.Click
 
-        Dim frmNew As Quariza.frmZipRoad = New Quariza.frmZipRoad(VARS_DBCONNECT.ConnectionStringVitamin, mdGlobalVars.VAR_PROGRAM_TITLE, "", "", True, Me.Icon)
+        Using frmNew As Quariza.frmZipRoad = New Quariza.frmZipRoad(VARS_DBCONNECT.ConnectionStringVitamin, mdGlobalVars.VAR_PROGRAM_TITLE, "", "", True, Me.Icon)
         With frmNew
             If .ShowDialog = System.Windows.Forms.DialogResult.OK Then
                 Me.txtZip.Text = .fnGetZip
@@ -240,6 +240,7 @@ Public Class frmMemberRegPopup
                 Me.txtUptae.Focus()
             End If
         End With
+        End Using
     End Sub
 
 
