@@ -153,6 +153,7 @@ Public Class frmMemberSearch
         If frmPopup.ShowDialog() = Windows.Forms.DialogResult.OK Then
             fnUpdateList(lvList)
         End If
+        frmPopup.Dispose()
     End Sub
     Private Sub btnModify_Click(sender As Object, e As EventArgs) Handles btnModify.Click
         If lvList.fnValidListSelect(DF.ValidListItem.선택) = False Then Exit Sub
@@ -161,6 +162,7 @@ Public Class frmMemberSearch
         If frmPopup.ShowDialog() = Windows.Forms.DialogResult.OK Then
             fnUpdateList(lvList)
         End If
+        frmPopup.Dispose()
     End Sub
     ''' <summary>
     ''' 거래처 닉네임 반환
