@@ -68,9 +68,11 @@ Public Class frmMenuManager
                               New SqlParameter("@Keyword", txtKeyword.Text))
 
             If dtDataTable.Rows.Count > 0 Then
-                ' The sort keeps all recipe rows of one menu next to each other. That is why the
-                ' key check below can append each further recipe name to the cell already started,
-                ' instead of searching again.
+                ' The sort takes one food division over all dates before the next, so a menu's
+                ' food divisions fill rows one below another. Within a food division the recipe
+                ' rows of one menu stay next to each other. That is why the key check below can
+                ' append each further recipe name to the cell already started, instead of
+                ' searching again.
                 Dim dataRowTemp As DataRow() = dtDataTable.Select("", "TimeOrderNumber, TimeDivIdx, FoodDivOrderNumber, DoDate, DateIdx, MenuIdx, DetailIdx")
 
                 For i As Integer = 0 To dataRowTemp.Length - 1
@@ -348,6 +350,7 @@ Public Class frmMenuManager
         If dgvMenu.CurrentCell.Tag Is Nothing Then
             intDateIdx = 0
             intMenuIdx = 0
+            DF.fnSetComboIdx(cboTimeDivIdx, CStr(dgvMenu.Rows(dgvMenu.CurrentCell.RowIndex).Cells(TimeDivIdx.Index).Value), 0)
             fnUpdateInfo()
             DF.fnSetComboIdx(cboTimeDivIdx, CStr(dgvMenu.Rows(dgvMenu.CurrentCell.RowIndex).Cells(TimeDivIdx.Index).Value), 0)
         Else
@@ -410,7 +413,8 @@ Public Class frmMenuManager
                             If Not dgvDetail.Rows(e.RowIndex).IsNewRow Then
 
                                 If mdCommonFunction.fnMessageBox(DF.MessageType.AskDelete, "") Then
-                                    dgvDetail.Rows.RemoveAt(e.RowIndex)
+                                    Dim rowDelete As DataGridViewRow = dgvDetail.Rows(e.RowIndex)
+                                    Me.BeginInvoke(New MethodInvoker(Sub() If rowDelete.DataGridView IsNot Nothing Then dgvDetail.Rows.Remove(rowDelete)))
                                 Else
                                     .Cells(e.ColumnIndex).Value = strBeginText
                                 End If
@@ -477,6 +481,11 @@ Public Class frmMenuManager
 
                                 Finally
                                 End Try
+                                Dim rowEdit As DataGridViewRow = dgvDetail.Rows(e.RowIndex)
+                                Me.BeginInvoke(New MethodInvoker(Sub()
+                                                                     If rowEdit.DataGridView IsNot Nothing AndAlso Not rowEdit.IsNewRow Then dgvDetail.Rows.Remove(rowEdit)
+                                                                     fnUpdateMoney()
+                                                                 End Sub))
                             Else
                                 ' Picker cancelled, so the cell goes back to its text from before
                                 ' the edit.
@@ -683,6 +692,7 @@ Public Class frmMenuManager
 
             Finally
             End Try
+            fnUpdateMoney()
         End If
 
     End Sub
@@ -691,7 +701,7 @@ Public Class frmMenuManager
         If dgvDetail.CurrentCell Is Nothing Then
             mdCommonFunction.fnMessageBox(DF.MessageType.Run, "메뉴를 선택하세요.")
         Else
-            If mdCommonFunction.fnMessageBox(DF.MessageType.AskDelete, "") Then dgvDetail.Rows.RemoveAt(dgvDetail.CurrentCell.RowIndex)
+            If Not dgvDetail.Rows(dgvDetail.CurrentCell.RowIndex).IsNewRow AndAlso mdCommonFunction.fnMessageBox(DF.MessageType.AskDelete, "") Then dgvDetail.Rows.RemoveAt(dgvDetail.CurrentCell.RowIndex)
             fnUpdateMoney()
         End If
     End Sub
