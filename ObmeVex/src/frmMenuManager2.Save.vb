@@ -191,6 +191,7 @@ Partial Public Class frmMenuManager2
 
         If dgvList.Rows.Count = 0 Then
             fnMessageBox(MessageType.Alert, "메뉴를 추가하세요.")
+            Return False
         End If
 
         Try
@@ -213,6 +214,7 @@ Partial Public Class frmMenuManager2
 
         Catch ex As Exception
             fnErrorReport(Me.Text, ex)
+            fnDataVelidateMember = False
 
         Finally
         End Try
@@ -243,7 +245,7 @@ Partial Public Class frmMenuManager2
 
 
         Try
-            Dim frm As New frmEstimateRegTitle
+            Using frm As New frmEstimateRegTitle
             ' Cancelling the title dialog ends the function before anything is written, and it
             ' returns False.
             If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -251,6 +253,7 @@ Partial Public Class frmMenuManager2
             Else
                 Exit Function
             End If
+            End Using
 
             Cursor = Cursors.WaitCursor
 
