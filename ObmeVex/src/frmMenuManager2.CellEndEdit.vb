@@ -248,7 +248,7 @@ Partial Public Class frmMenuManager2
                     ' dataText, the text typed into the cell, is the picker's starting text.
                     Case TimeDIvName.Index
                         '- 식사시간구분명 체크
-                        Dim frm As New frmSelectTimeDIvName(dataText, False, False)
+                        Using frm As New frmSelectTimeDIvName(dataText, False, False)
                         If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                             dataText = frm.fnGetTimeDIvName()
                             ' RecipeIdx must hold a value here. If it is Nothing, ToString throws
@@ -276,7 +276,7 @@ Partial Public Class frmMenuManager2
 
                                     '단순 변경이 아니면
                                     If ((strBeginText <> dataText)) Then
-                                        .Cells(MenuIdx.Index).Value = 0
+                                        dgvList.Rows(iRow).Cells(MenuIdx.Index).Value = 0
                                     End If
 
                                 Else
@@ -293,10 +293,11 @@ Partial Public Class frmMenuManager2
                             .Cells(e.ColumnIndex).Value = strBeginText
                             Exit Select
                         End If
+                        End Using
 
                     Case FoodDIvName.Index
                         '- 식품구분명 체크
-                        Dim frm As New frmSelectFoodDIvName(dataText, False, False)
+                        Using frm As New frmSelectFoodDIvName(dataText, False, False)
                         If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                             dataText = frm.fnGetFoodDivName()
                             matchingText = .Cells(RecipeIdx.Index).Value.ToString
@@ -319,10 +320,11 @@ Partial Public Class frmMenuManager2
                             .Cells(e.ColumnIndex).Value = strBeginText
                             Exit Select
                         End If
+                        End Using
 
                     Case RecipeName.Index
                         ' The picker also gets this row's meal time index and date.
-                        Dim frm As New frmSelectRecipe(dataText, False, 0, .Cells(TimeDivIdx.Index).Value, "", .Cells(DoDate.Index).Value)
+                        Using frm As New frmSelectRecipe(dataText, False, 0, .Cells(TimeDivIdx.Index).Value, "", .Cells(DoDate.Index).Value)
 
                         If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                             '병합 현재행에 내역을 먼저입력하고 이후에 매칭되는 것을 한다.
@@ -459,6 +461,7 @@ Partial Public Class frmMenuManager2
                         Else
                             .Cells(e.ColumnIndex).Value = strBeginText
                         End If
+                        End Using
 
                     ' A cleared amount becomes 0, so fnUpdateMoney never reads Nothing.
                     Case GoodsCountOne.Index, GoodsPriceShowOrg.Index
