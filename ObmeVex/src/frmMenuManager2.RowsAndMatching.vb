@@ -29,7 +29,7 @@ Partial Public Class frmMenuManager2
     End Sub
 
     Private Sub sbMatching(ByVal strKeyword As String)
-        If dgvList.CurrentRow.Index < 0 Then MsgBox("매칭 대상 식품을 선택하여 주세요.", vbExclamation) : Exit Sub
+        If dgvList.CurrentRow Is Nothing OrElse dgvList.CurrentRow.Index < 0 Then MsgBox("매칭 대상 식품을 선택하여 주세요.", vbExclamation) : Exit Sub
 
         Dim dtDoDate As Date
         Dim strTempBid As String = ""
@@ -311,7 +311,7 @@ Partial Public Class frmMenuManager2
                     Select Case column.Index
                         Case SelectTF.Index
                             dgvRow.Cells(column.Index).Value = True
-                        Case FoodDIvName.Index, DetailMemo.Index, UnitExchangeText.Index, GoodsName.Index, GoodsStd.Index, OrderTF.Index, BidGoodsMemo.Index, BidGoodsName.Index, BidGoodsStd.Index, Unit.Index
+                        Case DetailMemo.Index, UnitExchangeText.Index, GoodsName.Index, GoodsStd.Index, OrderTF.Index, BidGoodsMemo.Index, BidGoodsName.Index, BidGoodsStd.Index, Unit.Index
                             dgvRow.Cells(column.Index).Value = ""
                         Case FoodDIvName.Index
                             If intFromColumn = BidGoodsName.Index Or intFromColumn = GoodsName.Index Or intFromColumn = GoodsCount.Index Then
@@ -384,7 +384,7 @@ Partial Public Class frmMenuManager2
                 ' Only checked, visible, committed rows are filled.
                 If dgvRow.IsNewRow = False AndAlso dgvRow.Visible AndAlso dgvRow.Cells(SelectTF.Index).Value = True Then
                     If dgvRow.Cells(GoodsCountExchange.Index).Value Is Nothing Then dgvRow.Cells(GoodsCountExchange.Index).Value = 0
-                    If dgvRow.Cells(GoodsCountExchange.Index).Value = "가능" Then
+                    If dgvRow.Cells(PointOrderTF.Index).Value IsNot Nothing AndAlso dgvRow.Cells(PointOrderTF.Index).Value.ToString = "가능" Then
                         dgvRow.Cells(GoodsCount.Index).Value = dgvRow.Cells(GoodsCountExchange.Index).Value
                     Else
                         ' The converted amount is rounded up to whole order units. Example: 2.3
