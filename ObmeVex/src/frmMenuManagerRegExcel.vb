@@ -153,10 +153,9 @@ Public Class frmMenuManagerRegExcel
                             End If
 
                             '세부급식 등록 (메뉴와 레서피는 1:N관계. 식단(레서피)는 세부급식에 종속적임)
-                            strSaveKey = fnFormatDate(DRow.Cells("DoDate").Value) + "/" & DRow.Cells("RecipeIdx").Value
-                            ' The key is date plus RecipeIdx without the time division, so a
-                            ' recipe in two time divisions on the same date is linked only to the
-                            ' menu met first.
+                            strSaveKey = fnFormatDate(DRow.Cells("DoDate").Value) + "/" & DRow.Cells("TimeDivIdx").Value & "/" & DRow.Cells("RecipeIdx").Value
+                            ' The key is date, TimeDivIdx and RecipeIdx, so a recipe in two time
+                            ' divisions on the same date is linked to each of those menus.
                             If hsMenuDetailRecipeAdd.ContainsKey(strSaveKey) = False Then
                                 aryParameter.Clear()
                                 aryParameter.Add(New SqlParameter("@CompanyKey", VAR_COMPANY_KEY))
@@ -298,7 +297,10 @@ Public Class frmMenuManagerRegExcel
             ' Without a time division column, one chosen division is applied to every row. The
             ' choice stays in the field for later runs.
             If dgvExcel.Columns.Contains("TimeDIvName") = False Then
-                fnMessageBox(Quariza.DF.MessageType.Notice_Yn, "시간구분이 포함되지않았습니다. 시간구분을 선택하시겠습니까?")
+                If fnMessageBox(Quariza.DF.MessageType.Notice_Yn, "시간구분이 포함되지않았습니다. 시간구분을 선택하시겠습니까?") = False Then
+                    blnReturn = False
+                    Exit Function
+                End If
                 Dim frmSelect As New frmSelectTimeDIvName("", False, False)
                 If frmSelect.ShowDialog = Windows.Forms.DialogResult.OK Then
                     Cursor = Cursors.WaitCursor
@@ -312,7 +314,10 @@ Public Class frmMenuManagerRegExcel
             ' The chosen name is also kept for the menu dialog, which is used when no food
             ' division column exists.
             If dgvExcel.Columns.Contains("FoodDIvName") = False Then
-                fnMessageBox(Quariza.DF.MessageType.Notice_Yn, "주/부식구분이 포함되지않았습니다. 주/부식구분을 선택하시겠습니까?")
+                If fnMessageBox(Quariza.DF.MessageType.Notice_Yn, "주/부식구분이 포함되지않았습니다. 주/부식구분을 선택하시겠습니까?") = False Then
+                    blnReturn = False
+                    Exit Function
+                End If
                 Dim frmSelect As New frmSelectFoodDIvName("", False, False)
                 If frmSelect.ShowDialog = Windows.Forms.DialogResult.OK Then
                     Cursor = Cursors.WaitCursor
@@ -586,9 +591,8 @@ Public Class frmMenuManagerRegExcel
 
                         End Select
                         dgvRow.Cells(strHeaderText).Value = strValueCode
-                        strValue = strValueCode
-                        ' strValue now holds the chosen name, so this loop updates only rows from
-                        ' here down whose trimmed text equals that name exactly, case included.
+                        ' strValue still holds the typed text, so this loop updates this row and
+                        ' the rows below whose trimmed, lower-cased text equals that text.
                         ' For menu names it ignores the division suffix, so every such row gets
                         ' this RecipeIdx whatever its time or food division.
                         For j As Integer = dgvRow.Index To dgvExcel.Rows.Count - 1
@@ -597,7 +601,7 @@ Public Class frmMenuManagerRegExcel
                                     dgvExcel.Rows(j).Cells(strHeaderText).Value.ToString.Trim = "" Then
 
                                 Else
-                                    If strValue = dgvExcel.Rows(j).Cells(strHeaderText).Value.ToString.Trim Then
+                                    If j = dgvRow.Index OrElse strValue = dgvExcel.Rows(j).Cells(strHeaderText).Value.ToString.Trim.ToLower Then
                                         Try
                                             If dgvRow.DataGridView.Columns.Contains(strHeaderIdx) Then dgvExcel.Rows(j).Cells(strHeaderIdx).Value = strSetCode
                                             dgvExcel.Rows(j).Cells(strHeaderText).Value = strValueCode
@@ -612,9 +616,9 @@ Public Class frmMenuManagerRegExcel
                 End If
             End If
         Catch ex As Exception
-            ' The exception is reported, but blnReturn stays True and validation moves on to the
-            ' next row.
+            ' The exception is reported and the row fails validation.
             FUNC_REPORT.fnErrorReport(Me.Text, ex)
+            blnReturn = False
         Finally
         End Try
 
@@ -676,11 +680,19 @@ Public Class frmMenuManagerRegExcel
                 ' is removed by the Trim on each cell. Tabs split the cells.
                 strCopyText = Clipboard.GetText
                 '행추가
-                If intStartRow + strCopyText.Split(vbCrLf).Length > dgvList.Rows.Count + 1 Then
-                    ' Rows are added so the pasted lines fit below the start row. Rows.Count
-                    ' includes the placeholder row, and a clipboard text ending in a line break
-                    ' yields one extra, empty part.
-                    dgvList.Rows.Add((intStartRow + strCopyText.Split(vbCrLf).Length) - dgvList.Rows.Count - 1)
+                ' Rows are added so the pasted lines fit below the start row in rows of their
+                ' own: Rows.Count includes the placeholder row, and a line break ending the
+                ' clipboard text adds no line.
+                Dim intAddCount As Integer = intStartRow + strCopyText.TrimEnd(vbCr, vbLf).Split(vbCrLf).Length - (dgvList.Rows.Count - 1)
+                If intAddCount > 0 AndAlso strCopyText.Trim <> "" Then
+                    If TypeOf dgvList.DataSource Is DataTable Then
+                        Dim dtBound As DataTable = CType(dgvList.DataSource, DataTable)
+                        For k As Integer = 1 To intAddCount
+                            dtBound.Rows.Add(dtBound.NewRow)
+                        Next
+                    Else
+                        dgvList.Rows.Add(intAddCount)
+                    End If
                 End If
 
                 Dim strRows() As String = strCopyText.Split(vbCrLf)
