@@ -1,9 +1,9 @@
 Imports Quariza
 
 Public Class frmMoneyInput
-    Dim dblTotalPrice As Integer = 0
+    Dim dblTotalPrice As Double = 0
     Dim strDate As String = ""
-    Dim dblTotalOutput As Integer = 0
+    Dim dblTotalOutput As Double = 0
 
 
     Dim drMemberInfo As DataRow = Nothing
@@ -39,6 +39,7 @@ Public Class frmMoneyInput
             dgvDetail.fnDataUpdateTF = True
             ' The total is reset on every refresh because it accumulates across rows.
             dblTotalOutput = 0
+            dblTotalPrice = 0
 
             ' Me. is required here because the local strDate declared above hides the field.
             Me.strDate = dtpDate.fnGetStartDate.ToString("yyyy-MM-dd") & "~" & dtpDate.fnGetEndDate.ToString("yyyy-MM-dd")
