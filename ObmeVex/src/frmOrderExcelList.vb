@@ -84,8 +84,8 @@ Public Class frmOrderExcelList
                         .Tag = New MyCode("", dr)
 
                         ' A null ReserveDate becomes an empty string, which CDate cannot convert,
-                        ' so the fill stops at that row.
-                        .SubItems.Add(DF.fnFormatDate(CDate(dr("ReserveDate").ToString)))
+                        ' so that cell is left empty.
+                        .SubItems.Add(If(String.IsNullOrEmpty(dr("ReserveDate").ToString), "", DF.fnFormatDate(CDate(dr("ReserveDate").ToString))))
                         .SubItems.Add(dr("GoodsCode").ToString)
                         .SubItems.Add(dr("BidGoodsName").ToString)
                         .SubItems.Add(dr("BidGoodsStd").ToString)
