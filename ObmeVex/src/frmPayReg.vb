@@ -204,6 +204,7 @@ Public Class frmPayReg
                 Else
                     GDRow.Cells(e.ColumnIndex).Value = strBginText
                 End If
+                frmAccountNameSearchForm.Dispose()
             Case TypeText.Index
                 ' Each entry is written as code;text. The code goes to the hidden BankType column
                 ' and the text to the visible one. Save falls back to E / 기타 from this list.
@@ -214,6 +215,7 @@ Public Class frmPayReg
                 Else
                     GDRow.Cells(e.ColumnIndex).Value = strBginText
                 End If
+                frmInputListForm.Dispose()
             Case ReceiptDivText.Index
                 If GDRow.Cells(GoodsPrice.Index).Value Is Nothing Then GDRow.Cells(GoodsPrice.Index).Value = 0
                 ' Codes A to G map to the receipt types in this order. Save and the GoodsPrice
@@ -223,11 +225,10 @@ Public Class frmPayReg
                     strChangeText = frmInputListForm.fnGetTarget
                     GDRow.Cells(e.ColumnIndex).Value = frmInputListForm.fnGetTarget
                     GDRow.Cells(ReceiptDiv.Index).Value = frmInputListForm.fnGetCode
-                    ' This branch matches on the display text, not the code, and only 세금계산서 and
-                    ' 계산서 change the tax. Picking any other receipt type keeps the current
-                    ' GoodsTax until the total is edited again.
+                    ' This branch matches on the display text, not the code. 계산서 carries no tax
+                    ' and every other receipt type takes total / 11, as in the GoodsPrice edit.
                     Select Case strChangeText
-                        Case "세금계산서"
+                        Case "현금영수증", "간이영수증", "지로영수증", "신용카드", "세금계산서", "기타"
                             GDRow.Cells(GoodsTax.Index).Value = fnFormatComma(fnFormatInteger(GDRow.Cells(GoodsPrice.Index).Value) / 11, 0, False, False)
                         Case "계산서"
                             GDRow.Cells(GoodsTax.Index).Value = 0
@@ -235,14 +236,14 @@ Public Class frmPayReg
                 Else
                     GDRow.Cells(e.ColumnIndex).Value = strBginText
                 End If
+                frmInputListForm.Dispose()
                 Call fnUpdateMoney()
             Case GoodsPrice.Index
                 If GDRow.Cells(e.ColumnIndex).Value Is Nothing Then GDRow.Cells(e.ColumnIndex).Value = 0
                 GDRow.Cells(e.ColumnIndex).Value = fnFormatComma(fnFormatInteger(GDRow.Cells(e.ColumnIndex).Value), 2, False, False)
-                ' Rows from fnAddNewRow hold "" here, not Nothing, so they skip this default. No
-                ' case below matches "", so their tax is left as it is. Save later fills in G /
-                ' 기타.
-                If GDRow.Cells(ReceiptDiv.Index).Value Is Nothing Then
+                ' Rows from fnAddNewRow hold "" here, not Nothing. Both get the G / 기타 default,
+                ' the same one Save uses, before the tax is worked out.
+                If GDRow.Cells(ReceiptDiv.Index).Value Is Nothing OrElse GDRow.Cells(ReceiptDiv.Index).Value.ToString = "" Then
                     GDRow.Cells(ReceiptDivText.Index).Value = "기타"
                     GDRow.Cells(ReceiptDiv.Index).Value = "G"
                 End If
