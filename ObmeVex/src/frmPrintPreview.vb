@@ -162,9 +162,9 @@ Public Class frmPrintPreview
             txtBody.Text = DocMemo
 
             If blnReceiverExist = False Then
-                ' This assigns rather than appends, so any numbers already typed in the box are
-                ' replaced by the member's fax.
-                txtFax.Text = vbCrLf & DF.fnFormatPhoneNumber(drMemberInfo("MemberFax"), True, False)
+                ' This appends, so any numbers already typed in the box are kept and the member's
+                ' fax is added after them.
+                txtFax.Text &= vbCrLf & DF.fnFormatPhoneNumber(drMemberInfo("MemberFax"), True, False)
                 txtFax.Text = txtFax.Text.TrimStart(vbCr)
                 ' Keyed by the digit-only number. A number already present keeps its first entry,
                 ' so a repeated call cannot add a duplicate key.
@@ -337,10 +337,14 @@ Public Class frmPrintPreview
                         Else
                             rePrint = New RectangleF(50, 1734, 1220, 20)
                         End If
-                        gr.DrawString(txtTailText.Text, New Font("굴림", 18.7, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, rePrint, sf)
+                        Using fontTail As New Font("굴림", 18.7, FontStyle.Regular, GraphicsUnit.Point)
+                            gr.DrawString(txtTailText.Text, fontTail, Brushes.Black, rePrint, sf)
+                        End Using
                     End If
 
                     imgResult.Save(strFileName, System.Drawing.Imaging.ImageFormat.Jpeg)
+                    gr.Dispose()
+                    imgResult.Dispose()
                     aryReturn.Add(strFileName)
 
                     intPageNumber = dbMn.fnCode(0)
@@ -388,6 +392,7 @@ Public Class frmPrintPreview
                             ' about 18.7 px at 80 DPI.
                             fontNew = New Font(fontOld.FontFamily, fontOld.Size * 1.87, fontOld.Style, GraphicsUnit.Point)
                             gr.DrawString(dbMn.fnCode(1).ToString, fontNew, CType(dbMn.fnCode(3), Brush), rePrint, CType(dbMn.fnCode(5), StringFormat))
+                            fontNew.Dispose()
 
                         Case "DrawLine"
                             p = CType(dbMn.fnCode(1), Pen)
@@ -439,9 +444,13 @@ Public Class frmPrintPreview
                 Else
                     rePrint = New RectangleF(50, 1734, 1220, 20)
                 End If
-                gr.DrawString(txtTailText.Text, New Font("굴림", 18.7, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, rePrint, sf)
+                Using fontTail As New Font("굴림", 18.7, FontStyle.Regular, GraphicsUnit.Point)
+                    gr.DrawString(txtTailText.Text, fontTail, Brushes.Black, rePrint, sf)
+                End Using
             End If
             imgResult.Save(strFileName, System.Drawing.Imaging.ImageFormat.Jpeg)
+            gr.Dispose()
+            imgResult.Dispose()
             aryReturn.Add(strFileName)
         Catch ex As Exception
             ' Any failure is reported and the list of files saved so far is still returned,
@@ -520,7 +529,9 @@ Public Class frmPrintPreview
                         Else
                             rePrint = New RectangleF(50, 1734, 1220, 20)
                         End If
-                        gr.DrawString(txtTailText.Text, New Font("굴림", 18.7, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, rePrint, sf)
+                        Using fontTail As New Font("굴림", 18.7, FontStyle.Regular, GraphicsUnit.Point)
+                            gr.DrawString(txtTailText.Text, fontTail, Brushes.Black, rePrint, sf)
+                        End Using
                     End If
 
 
@@ -528,6 +539,8 @@ Public Class frmPrintPreview
                     ' PNG keeps the page lossless inside the PDF, unlike the JPEG files made for
                     ' fax.
                     imgResult.Save(strm, System.Drawing.Imaging.ImageFormat.Png)
+                    gr.Dispose()
+                    imgResult.Dispose()
                     Dim xImg As PdfSharp.Drawing.XImage = PdfSharp.Drawing.XImage.FromStream(strm)
 
                     gfx.DrawImage(xImg, rect1)
@@ -574,6 +587,7 @@ Public Class frmPrintPreview
                             fontOld = CType(dbMn.fnCode(2), Font)
                             fontNew = New Font(fontOld.FontFamily, fontOld.Size * 1.87, fontOld.Style, GraphicsUnit.Point)
                             gr.DrawString(dbMn.fnCode(1).ToString, fontNew, CType(dbMn.fnCode(3), Brush), rePrint, CType(dbMn.fnCode(5), StringFormat))
+                            fontNew.Dispose()
 
                         Case "DrawLine"
                             p = CType(dbMn.fnCode(1), Pen)
@@ -613,11 +627,15 @@ Public Class frmPrintPreview
                 Else
                     rePrint = New RectangleF(50, 1734, 1220, 20)
                 End If
-                gr.DrawString(txtTailText.Text, New Font("굴림", 18.7, FontStyle.Regular, GraphicsUnit.Point), Brushes.Black, rePrint, sf)
+                Using fontTail As New Font("굴림", 18.7, FontStyle.Regular, GraphicsUnit.Point)
+                    gr.DrawString(txtTailText.Text, fontTail, Brushes.Black, rePrint, sf)
+                End Using
             End If
 
             Dim strm2 As System.IO.MemoryStream = New System.IO.MemoryStream()
             imgResult.Save(strm2, System.Drawing.Imaging.ImageFormat.Png)
+            gr.Dispose()
+            imgResult.Dispose()
             Dim xImg2 As PdfSharp.Drawing.XImage = PdfSharp.Drawing.XImage.FromStream(strm2)
             gfx.DrawImage(xImg2, rect1)
 
@@ -647,7 +665,7 @@ Public Class frmPrintPreview
                 Dim strNumber As String = arrFaxNumber(intI)
                 If strNumber.Length > 0 Then
                     For Each strReceiver As String In aryFax
-                        If strNumber = strReceiver Then
+                        If DF.fnGetNumber(strNumber, True) = strReceiver Then
                             blnReceiverExist = True
                             Exit For
                         End If
