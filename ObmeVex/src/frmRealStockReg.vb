@@ -252,7 +252,7 @@ Public Class frmRealStockReg
         Try
             ' Opens the goods search with the typed name and the end date of the selected period.
             ' Returns False when the dialog is cancelled or an error is reported.
-            Dim frmGoodsSearch As New frmGoodsSearch(strGoodsName, Me.dtpDate.fnGetEndDate, 100, "", False, False, False, False, False, Nothing, "")
+            Using frmGoodsSearch As New frmGoodsSearch(strGoodsName, Me.dtpDate.fnGetEndDate, 100, "", False, False, False, False, False, Nothing, "")
             If frmGoodsSearch.ShowDialog = Windows.Forms.DialogResult.OK Then
                 With drItem
                     .Cells(Me.GoodsIdx.Index).Value = frmGoodsSearch.fnGetGoodsIdx
@@ -280,6 +280,7 @@ Public Class frmRealStockReg
                 Call fnUpdateMoney()
                 blnSucess = True
             End If
+            End Using
         Catch ex As Exception
             FUNC_REPORT.fnErrorReport(Me.Text, ex)
         Finally
@@ -498,7 +499,7 @@ Public Class frmRealStockReg
             Dim arrParm As New ArrayList
             For Each drItem As DataGridViewRow In Me.dgvList.Rows
                 If CBool(drItem.Cells(Me.SelectTF.Index).Value) Then
-                    If drItem.Cells(Me.DateIdx.Index).Value > 0 Then
+                    If IsNumeric(drItem.Cells(Me.DateIdx.Index).Value) AndAlso drItem.Cells(Me.DateIdx.Index).Value > 0 Then
                         ' The entry order matches the parameters of USP_Do_Menu_Stock_DELETE:
                         ' CompanyKey, DateIdx, StockIdx, MemberIdx.
                         arrParm.Add(New Quariza.MyCode("", New Object() {mdGlobalVars.VAR_COMPANY_KEY, _
