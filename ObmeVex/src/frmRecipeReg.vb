@@ -71,10 +71,10 @@ Public Class frmRecipeReg
                         Call fnSetTextFromDataRow(dr, pnlinput)
 
                         '작성자가 아니면 수정못하게..
-                        If dr("MemberIdx") <> VAR_MEMBER_Idx Then
+                        If Not blnCopyTF AndAlso dr("MemberIdx") <> VAR_MEMBER_Idx Then
                             ' Nothing else in this form enables btnOK again. btnSave_Click cannot
                             ' fire while the button is disabled, so a recipe written by another
-                            ' member can be viewed but not saved.
+                            ' member can be viewed but not saved, except as a copy.
                             btnOK.Enabled = False
                         End If
 
@@ -130,6 +130,8 @@ Public Class frmRecipeReg
                         End If
 
                     Next
+
+                    Call fnUpdateMoney(False)
 
 
                 End If
