@@ -13,6 +13,8 @@ Public Class frmRecipeSelect
     Private intTimeDivIdx As Integer = 0
     Private strTimeDIvName As String = ""
 
+    Private blnTargetDateGiven As Boolean = False
+
     Private Sub fnUpdateList(lvListItem As Quariza.VistaList)
         If blnFormLoadComplete = False Then Exit Sub
         ' Stays -1 unless a row's key matches fnCurrentListItemKey.
@@ -142,13 +144,14 @@ Public Class frmRecipeSelect
     Public Sub New(DoDate As DateTime, ServingCount As Integer, Keyword As String)
         InitializeComponent()
         Me.dtpTargetDate.Value = DoDate
+        Me.blnTargetDateGiven = True
         Me.txtServingCount.fnSetMoneyValue = ServingCount
         Me.txtKeyword.Text = Keyword
     End Sub
 
     Private Sub frmLoad_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
-            Me.dtpTargetDate.Value = Now.AddDays(2)
+            If Me.blnTargetDateGiven = False Then Me.dtpTargetDate.Value = Now.AddDays(2)
             FUNC_SETCOMBO.fnSetComboProcess(Me.cboProcess, True)
             FUNC_SETCOMBO.fnSetComboFoodDivIdx(Me.cboFoodDivIdx, True)
             FUNC_SETCOMBO.fnSetComboTimeDivIdx(Me.cboTimeDivIdx, True)
