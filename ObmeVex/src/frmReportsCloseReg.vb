@@ -512,6 +512,7 @@ Public Class frmReportsCloseReg
                 Case GoodsPriceNon.Index, GoodsTax.Index
                     With Me.dgvList.Rows(e.RowIndex)
                         .Cells(GoodsPrice.Index).Value = fnFormatComma(fnFormatInteger(.Cells(GoodsPriceNon.Index).Value) + fnFormatInteger(.Cells(GoodsTax.Index).Value), 2)
+                        fnUpdateMoney()
                     End With
             End Select
 
