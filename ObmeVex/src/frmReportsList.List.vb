@@ -90,7 +90,7 @@ Partial Public Class frmReportsList
                         End If
 
                         ' D and E both write to the stock column, and E is entered negated. If a
-                        ' day has both, the one read last is kept.
+                        ' day has both, they are added together.
                         Select Case drRow.Item("Div")
                             Case "A"
                                 dgvRowA.Cells(chAPriceSell.Index).Value = DF.fnFormatComma(drRow.Item("GoodsPriceA"), 0, False, False)
@@ -102,9 +102,9 @@ Partial Public Class frmReportsList
                                 dgvRowA.Cells(chAPriceAttend.Index).Value = DF.fnFormatComma(drRow.Item("GoodsPriceA"), 0, False, False)
                                 dgvRowA.Cells(chAPriceAttendVat.Index).Value = DF.fnFormatComma(drRow.Item("GoodsPriceA") + drRow.Item("GoodsPriceB"), 0, False, False)
                             Case "D"
-                                dgvRowA.Cells(chAStockPrice.Index).Value = DF.fnFormatComma(drRow.Item("GoodsPriceA"), 0, False, False)
+                                dgvRowA.Cells(chAStockPrice.Index).Value = DF.fnFormatComma(DF.fnFormatInteger(dgvRowA.Cells(chAStockPrice.Index).Value) + drRow.Item("GoodsPriceA"), 0, False, False)
                             Case "E"
-                                dgvRowA.Cells(chAStockPrice.Index).Value = DF.fnFormatComma(-1 * drRow.Item("GoodsPriceA"), 0, False, False)
+                                dgvRowA.Cells(chAStockPrice.Index).Value = DF.fnFormatComma(DF.fnFormatInteger(dgvRowA.Cells(chAStockPrice.Index).Value) + -1 * drRow.Item("GoodsPriceA"), 0, False, False)
                         End Select
                     Next
 
