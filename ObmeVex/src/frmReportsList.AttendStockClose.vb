@@ -159,8 +159,8 @@ Partial Public Class frmReportsList
                 ' unless AttendDiv is "A" and AttendIdxEnd > 0, so leave and other attend kinds
                 ' are skipped.
                 If dgRow.Cells(attStartTime.Index).Value.ToString.Length > 0 AndAlso dgRow.Cells(attEndTime.Index).Value.ToString.Length > 0 Then
-                    If IsDate(dgRow.Cells(chADoDate.Index).Value.ToString & " " & dgRow.Cells(attStartTime.Index).Value) AndAlso
-                    IsDate(dgRow.Cells(chADoDate.Index).Value.ToString & " " & dgRow.Cells(attEndTime.Index).Value) Then
+                    If IsDate(dgRow.Cells(attDoDate.Index).Value.ToString & " " & dgRow.Cells(attStartTime.Index).Value) AndAlso
+                    IsDate(dgRow.Cells(attDoDate.Index).Value.ToString & " " & dgRow.Cells(attEndTime.Index).Value) Then
                         ' These totals live outside the loop and night hours are added up, so each
                         ' row must start again from zero.
                         fltTimeBasic = 0
@@ -492,6 +492,7 @@ Partial Public Class frmReportsList
 
         If dgvList.Rows.Count = 1 Then
             fnMessageBox(Quariza.DF.MessageType.OperationNotice, "메뉴를 추가하세요.")
+            blnResult = False
         End If
         Return blnResult
     End Function
