@@ -228,6 +228,7 @@ Partial Public Class frmReportsList
             Call fnUpdateList_Close(dgvClose, dtpSearchDoDate.fnGetStartDate, dtpSearchDoDate.fnGetEndDate)
 
         End If
+        frm.Dispose()
     End Sub
     Private Sub btnClose2_Click(sender As Object, e As EventArgs) Handles btnParentClose.Click
         Me.Close()
@@ -431,6 +432,7 @@ Partial Public Class frmReportsList
         '출하전산 삭제 여부 확인
         Dim intDeleteTargetCount As Integer = 0
         Dim dgvr As DataGridViewRow
+        Try
         ' The first pass counts selected visible rows and notes whether any selected row with an
         ' output has an invoice already sent. That decides which confirmation is shown.
         For Each dgvr In Me.dgvClose.Rows
@@ -464,6 +466,7 @@ Partial Public Class frmReportsList
         ' single call, and the other two are skipped.
         Dim ht As New Hashtable
         Dim drResult As DataRow = Nothing
+        intDeleteTargetCount = 0
         '계산서 취소
         For Each dgvr In Me.dgvClose.Rows
             If dgvr.IsNewRow Then Continue For
@@ -486,10 +489,9 @@ Partial Public Class frmReportsList
                                                                              New SqlParameter("@DateIdx", dgvr.Cells(FTaxDateIdx.Index).Value), _
                                                                              New SqlParameter("@Taxidx", dgvr.Cells(FTaxIdx.Index).Value))
                             ht.Add(strKey, New Quariza.MyCode("", drResult("Idx")))
-                            ' The count already holds the selected rows from the first pass, so it
-                            ' stays above zero whenever any row was selected. This happens
-                            ' whatever the calls return.
-                            intDeleteTargetCount += 1
+                            ' The count is reset before this pass and rises only for calls that
+                            ' return an Idx above zero.
+                            If drResult("Idx") > 0 Then intDeleteTargetCount += 1
                             ' Keys are collected only for the work log. "Del:" marks invoices that
                             ' were deleted rather than cancelled.
                             strTaxSend = strTaxSend & strKey & "|"
@@ -507,7 +509,7 @@ Partial Public Class frmReportsList
                                                                              New SqlParameter("@DateIdx", dgvr.Cells(FTaxDateIdx.Index).Value), _
                                                                              New SqlParameter("@Taxidx", dgvr.Cells(FTaxIdx.Index).Value))
                             ht.Add(strKey, New Quariza.MyCode("", drResult("Idx")))
-                            intDeleteTargetCount += 1
+                            If drResult("Idx") > 0 Then intDeleteTargetCount += 1
                             strTaxSend = strTaxSend & "Del:" & strKey & "|"
                         End If
                     End If
@@ -536,7 +538,7 @@ Partial Public Class frmReportsList
                                                                          New SqlParameter("@DateIdx", dgvr.Cells(FOutputDateIdx.Index).Value), _
                                                                          New SqlParameter("@OutputIdx", dgvr.Cells(FOutputIdx.Index).Value))
                         ht.Add(strKey, New Quariza.MyCode("", drResult("Idx")))
-                        intDeleteTargetCount += 1
+                        If drResult("Idx") > 0 Then intDeleteTargetCount += 1
                         strTaxSend = strTaxSend & strKey & "|"
                     Else
                         ' When the stored result for this output key is below zero, the row is
@@ -564,6 +566,11 @@ Partial Public Class frmReportsList
         Else
             mdCommonFunction.fnMessageBox(MessageType.notice, "삭제할 수 없습니다. 다시 시도하세요.")
         End If
+        Catch ex As Exception
+            fnErrorReport(Me.Text, ex)
+            If strTaxSend <> "" Then FUNC_REPORT.fnAddWorking(Me.Text, WorkingLogDiv.Delete, "마감삭제:" & strTaxSend)
+            btnParentRefresh.PerformClick()
+        End Try
     End Sub
 
 #End Region
