@@ -18,6 +18,7 @@ Public Class frmSelectFoodDIvName
 
     Dim blnAutoSaveTF As Boolean = False
     Dim blnSelectTF As Boolean = False
+    Dim blnInsertTF As Boolean = False
 
 #End Region
 
@@ -167,7 +168,7 @@ Public Class frmSelectFoodDIvName
                 rdoNew.Checked = True
                 ' Saves strKeyword as a new category without user input, and the dialog can close
                 ' during Load.
-                btnOK.PerformClick()
+                btnOK_Click(btnOK, EventArgs.Empty)
             Else
                 If blnSelectTF = False Then
                     fnUpdateList()
@@ -262,6 +263,7 @@ Public Class frmSelectFoodDIvName
             Select Case iResult
                 Case Is > 0
                     intFoodDivIdx = iResult
+                    blnInsertTF = True
                     strFoodDivName = txtFoodDivName.Text
 
 
@@ -338,7 +340,7 @@ Public Class frmSelectFoodDIvName
     ''' </summary>
     Public ReadOnly Property fnGetNewTF() As Boolean
         Get
-            Return rdoNew.Checked
+            Return blnInsertTF
         End Get
     End Property
 End Class
