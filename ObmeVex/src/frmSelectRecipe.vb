@@ -12,6 +12,7 @@ Public Class frmSelectRecipe
     Private intFoodDivIdx As Integer = 0
     Private strFoodDivName As String = ""
     Private intTimeDivIdx As Integer = 0
+    Private intCallerTimeDivIdx As Integer = 0
     Private strTimeDivName As String = ""
     Private dtTargetDate As DateTime
 
@@ -193,6 +194,7 @@ Public Class frmSelectRecipe
         blnAutoSaveTF = AutoSaveTF
         intFoodDivIdx = intTempFoodDivIdx
         intTimeDivIdx = intTempTimeDivIdx
+        intCallerTimeDivIdx = intTempTimeDivIdx
         dtTargetDate = TargetDate
         txtFoodDIvName.Text = FoodsDivText
     End Sub
@@ -212,7 +214,7 @@ Public Class frmSelectRecipe
             ' once, and the dialog closes if that save succeeds.
             If blnAutoSaveTF = True Then
                 rdoNew_TRUE.Checked = True
-                btnOK.PerformClick()
+                btnOK_Click(btnOK, EventArgs.Empty)
             Else
                 If blnSelectTF = False Then fnUpdateList(lvList)
             End If
@@ -273,9 +275,9 @@ Public Class frmSelectRecipe
                     intFoodDivIdx = MyCode.fnCtype(.SelectedItems(0).Tag).fnCode("FoodDivIdx")
                     strFoodDivName = MyCode.fnCtype(.SelectedItems(0).Tag).fnCode("FoodDIvName")
 
-                    ' Only filled from the recipe when the caller gave no time division. After the
-                    ' first selection fills it, the value is above 0, so later selections keep it.
-                    If intTimeDivIdx <= 0 Then
+                    ' Only filled from the recipe when the caller gave no time division, so each
+                    ' selection then replaces it with that recipe's own.
+                    If intCallerTimeDivIdx <= 0 Then
                         intTimeDivIdx = MyCode.fnCtype(.SelectedItems(0).Tag).fnCode("TimeDivIdx")
                         strTimeDivName = MyCode.fnCtype(.SelectedItems(0).Tag).fnCode("TimeDIvName")
                     End If
@@ -364,6 +366,8 @@ Public Class frmSelectRecipe
                 End Select
             Catch ex As Exception
                 fnErrorReport(Me.Text, ex)
+                btnOK.Enabled = True
+                Exit Sub
             Finally
                 Me.Cursor = Cursors.Default
             End Try
@@ -399,7 +403,7 @@ Public Class frmSelectRecipe
                     Select Case dtRow("Idx")
                         Case Is > 0
                             intRecipeIdx = dtRow("Idx")
-                            strRecipeName = txtRecipeName.Text
+                            strRecipeName = MyCode.fnCtype(lvList.SelectedItems(0).Tag).fnCode("RecipeName")
                             intFoodDivIdx = dtRow("FoodDivIdx")
                             strFoodDivName = txtFoodDIvName.Text
 
@@ -416,6 +420,8 @@ Public Class frmSelectRecipe
 
             Catch ex As Exception
                 fnErrorReport(Me.Text, ex)
+                btnOK.Enabled = True
+                Exit Sub
             Finally
                 Me.Cursor = Cursors.Default
             End Try
