@@ -134,7 +134,7 @@ Public Class frmSelectTimeDIvName
             If blnAutoSaveTF = True Then
                 rdoNew_TRUE.Checked = True
 
-                btnOK.PerformClick()
+                btnOK_Click(btnOK, EventArgs.Empty)
             Else
 
                 If blnSelectTF = False Then
@@ -263,6 +263,7 @@ Public Class frmSelectTimeDIvName
         If fnDataVelidate() = False Then
             btnOK.Enabled = True
         Else
+            rdoNew_TRUE.Checked = False
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
         End If
     End Sub
@@ -272,6 +273,7 @@ Public Class frmSelectTimeDIvName
                 btnOK.Enabled = True
                 Exit Sub
             End If
+            rdoNew_TRUE.Checked = False
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
         End If
     End Sub
