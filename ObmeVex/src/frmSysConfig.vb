@@ -38,7 +38,12 @@ Public Class frmSysConfig
 
         DF.fnSetAutoStart(mdGlobalVars.VAR_PROGRAM_CODE, chkAutoStart.Checked)
 
-        My.Computer.Registry.LocalMachine.CreateSubKey("")
+        Try
+            Using key As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.CreateSubKey("")
+            End Using
+        Catch ex As UnauthorizedAccessException
+        Catch ex As System.Security.SecurityException
+        End Try
 
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
     End Sub
