@@ -151,17 +151,18 @@ Module mdCommonFunction
     ''' </summary>
     Public Function fnConvertImageSIze(ByVal strFileNameFrom As String, ByVal strFileNameTo As String, ByVal intToSize As Integer) As Boolean
         Dim blnReturn As Boolean = False
+        Dim fsImage As System.IO.FileStream = Nothing
+        Dim Image As Image = Nothing
+        Dim newImage As Image = Nothing
         Try
             '파일 스트림 생성
-            Dim fsImage As New System.IO.FileStream(strFileNameFrom, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+            fsImage = New System.IO.FileStream(strFileNameFrom, System.IO.FileMode.Open, System.IO.FileAccess.Read)
             '이미지 생성
-            Dim Image As Image = System.Drawing.Image.FromStream(fsImage)
+            Image = System.Drawing.Image.FromStream(fsImage)
             '생성된 이미지의 너비, 높이 구하기
             Dim intNowWidth As Integer = Image.Width
             Dim intNowHeigth As Integer = Image.Height
             Dim intRetio As Integer = 1
-            '파일 스트림 닫기
-            fsImage.Close()
             If intNowWidth > intNowHeigth Then
                 intRetio = intNowWidth
             Else
@@ -171,7 +172,7 @@ Module mdCommonFunction
             intNowWidth = CInt(intToSize * intNowWidth / intRetio)
             intNowHeigth = CInt(intToSize * intNowHeigth / intRetio)
             '이미지 생성
-            Dim newImage As Image = Image.GetThumbnailImage(intNowWidth, intNowHeigth, Nothing, New IntPtr)
+            newImage = Image.GetThumbnailImage(intNowWidth, intNowHeigth, Nothing, New IntPtr)
             '이미지 포맷 설정
             Dim myImageCodecInfo As System.Drawing.Imaging.ImageCodecInfo
             myImageCodecInfo = GetEncoderInfo(System.Drawing.Imaging.ImageFormat.Jpeg)
@@ -187,6 +188,11 @@ Module mdCommonFunction
             blnReturn = True
         Catch ex As Exception
             Throw New Exception("fnGetExecProcSELECT Error:" + ex.Message, ex)
+        Finally
+            If newImage IsNot Nothing Then newImage.Dispose()
+            If Image IsNot Nothing Then Image.Dispose()
+            '파일 스트림 닫기
+            If fsImage IsNot Nothing Then fsImage.Close()
         End Try
         Return blnReturn
     End Function
@@ -587,10 +593,9 @@ Module mdCommonFunction
                 Next
             Next
             If aryList.Count > 0 Then
-                ' The last day has no later row to insert before, so it is appended here, and only
-                ' when that day had more than one row. Its amounts still reach the month and grand
-                ' totals, which are read from aryList.
-                If CType(aryList(aryList.Count - 1), Quariza.MyCode).fnCode(0) > 1 Then lvList.Items.Add(aryList(aryList.Count - 1).fnCode(1))
+                ' The last day has no later row to insert before, so it is appended here. Its
+                ' amounts also reach the month and grand totals, which are read from aryList.
+                If CType(aryList(aryList.Count - 1), Quariza.MyCode).fnCode(0) > 0 Then lvList.Items.Add(aryList(aryList.Count - 1).fnCode(1))
             End If
             'Sum Month
             If strDateName.Length > 0 Then
@@ -698,8 +703,8 @@ Module mdCommonFunction
             For intSumInx As Integer = 0 To intSumIndex.Length - 1
                 dblSum(intSumInx) = 0
             Next
-            ' The grand total sums the day subtotal rows, so it includes the last day even when
-            ' that day's row was not shown. The count column uses the number of source rows.
+            ' The grand total sums the day subtotal rows, so it includes the last day. The count
+            ' column uses the number of source rows.
             For Each clCode As Quariza.MyCode In aryList
                 liItem = clCode.fnCode(1)
                 For intSumInx As Integer = 0 To intSumIndex.Length - 1
@@ -1749,10 +1754,10 @@ Module mdCommonFunction
                     If intPreRow >= 0 Then
                         If Quariza.MyCode.fnCtype(lvCartList.Items(intPreRow).Tag).fnCode("GoodsIdx") = Quariza.MyCode.fnCtype(lvCartList.Items(intNowRow).Tag).fnCode("GoodsIdx") Then
                             For Each chItem As ColumnHeader In lvCartList.Columns
-                                Select Case chItem.Tag
+                                Select Case chItem.Name
                                     Case "GoodsCount", "GoodsCountOrg"
                                     Case Else
-                                        If IsDate(chItem.Tag) = False Then
+                                        If IsDate(chItem.Name) = False Then
                                             If lvCartList.Items(intPreRow).SubItems(chItem.Index).Text <> lvCartList.Items(intNowRow).SubItems(chItem.Index).Text Then
                                                 blnValid = False
                                                 Exit For
@@ -1765,11 +1770,11 @@ Module mdCommonFunction
                         End If
                         If blnValid Then
                             For Each chItem As ColumnHeader In lvCartList.Columns
-                                Select Case chItem.Tag
+                                Select Case chItem.Name
                                     Case "GoodsCount", "GoodsCountOrg"
                                         lvCartList.Items(intPreRow).SubItems(chItem.Index).Text = DF.fnFormatComma(DF.fnFormatInteger(lvCartList.Items(intPreRow).SubItems(chItem.Index).Text) + DF.fnFormatInteger(lvCartList.Items(intNowRow).SubItems(chItem.Index).Text), 2, False, True)
                                     Case Else
-                                        If IsDate(chItem.Tag) Then
+                                        If IsDate(chItem.Name) Then
                                             lvCartList.Items(intPreRow).SubItems(chItem.Index).Text = DF.fnFormatComma(DF.fnFormatInteger(lvCartList.Items(intPreRow).SubItems(chItem.Index).Text) + DF.fnFormatInteger(lvCartList.Items(intNowRow).SubItems(chItem.Index).Text), 2, False, True)
                                         End If
                                 End Select
