@@ -272,7 +272,9 @@ Public Class ucGoodsList
                     strTaxDiv = drItem.Cells("TaxDiv").Value
                     intRowCount += 1 'RowIndex + 1
                     If drItem.Cells("GoodsName").Value.ToString.Length > 0 Then
-                        dblGoodsPrice = drItem.Cells(GoodsPriceShow.Index).Value
+                        If IsNumeric(drItem.Cells(GoodsPriceShow.Index).Value) Then
+                            dblGoodsPrice = drItem.Cells(GoodsPriceShow.Index).Value
+                        End If
                         ' Unit price and quantity are shown with intUnderDotCount decimals. Line
                         ' sums always use 2.
                         drItem.Cells("GoodsPriceShow").Value = fnFormatComma(dblGoodsPrice, intUnderDotCount, False, False)
@@ -680,7 +682,13 @@ Public Class ucGoodsList
                         If strGoodsName.Length = 0 Then
                             If Not dgvGoods.Rows(e.RowIndex).IsNewRow Then
                                 If fnMessageBox(MessageType.Question, "삭제하시겠습니까?") Then
+                                    If (.Cells(DetailIdx.Index).Value IsNot Nothing) AndAlso (Not .Cells(DetailIdx.Index).Value Is System.DBNull.Value) AndAlso (.Cells(DetailIdx.Index).Value <> 0) Then
+                                        aryDeleteRow.Add(New MyCode("", .Cells(DetailIdx.Index).Value))
+                                    End If
                                     dgvGoods.Rows.RemoveAt(e.RowIndex)
+                                    fnUpdateMoney(False)
+                                    RaiseEvent evChangeData()
+                                    Exit Sub
                                 Else
                                     If strCurrentGoodsName.Length > 0 And .Cells("GoodsIdx").Value > 0 Then
                                         .Cells("GoodsName").Value = strCurrentGoodsName
@@ -802,7 +810,7 @@ Public Class ucGoodsList
             ' strErrVar records how far the method got, A before the dialog is built, B before it
             ' is shown and C after OK, and is passed to the error report.
             strErrVar = "A:" & strGoodsName & "/" & dtTargetDate.ToString & "/" & intGoodsCount.ToString & "/" & strGroupDiv.ToString & "/" & dtTargetDate.ToString
-            Dim frmSearch As New frmGoodsSearch(strGoodsName, dtTargetDate, intGoodsCount, strGroupDiv, _
+            Using frmSearch As New frmGoodsSearch(strGoodsName, dtTargetDate, intGoodsCount, strGroupDiv, _
                                         blnJobSatTF, blnJobSunTF, blnOrderSatTF, blnOrderSunTF, _
                                         blnOrderAfterTF, dtHoliday, dtOrderCloseTime)
             strErrVar = "B:" & strGoodsName & "/" & dtTargetDate.ToString & "/" & intGoodsCount.ToString & "/" & strGroupDiv.ToString & "/" & dtTargetDate.ToString
@@ -859,6 +867,7 @@ Public Class ucGoodsList
                 fnUpdateMoney(False)
                 blnResult = True
             End If
+            End Using
         Catch ex As Exception
             FUNC_REPORT.fnErrorReport(strMeText, ex, strErrVar)
         Finally
@@ -896,7 +905,7 @@ Public Class ucGoodsList
                 End If
             Next
             strErrVar = "A:" & dtTargetDate.ToString & "/" & intGoodsCount.ToString & "/" & strGroupDiv.ToString & "/" & dtTargetDate.ToString
-            Dim sfrmSearch As New frmGoodsSearch("", dtTargetDate, intGoodsCount, strGroupDiv, _
+            Using sfrmSearch As New frmGoodsSearch("", dtTargetDate, intGoodsCount, strGroupDiv, _
                                                  blnJobSatTF, blnJobSunTF, blnOrderSatTF, blnOrderSunTF, _
                                                  blnOrderAfterTF, dtHoliday, dtOrderCloseTime)
             strErrVar = "B:" & dtTargetDate.ToString & "/" & intGoodsCount.ToString & "/" & strGroupDiv.ToString & "/" & dtTargetDate.ToString
@@ -945,6 +954,7 @@ Public Class ucGoodsList
                     End If
                 Next
             End If
+            End Using
             fnUpdateMoney(False)
         Catch ex As Exception
             FUNC_REPORT.fnErrorReport(strMeText, ex, strErrVar)
