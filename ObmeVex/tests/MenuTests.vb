@@ -424,4 +424,58 @@ Public Class MenuTests
         Assert.Equal(200D, CDec(dtMenu.Rows(2)("ServingCount")))
     End Sub
 
+    <Fact>
+    Public Sub MenuWorkbookDishAtLunchAndDinnerOfOneDayGoesIntoBothMenus()
+        Dim dtDay = Today.AddDays(44)
+        ClearDay(dtDay)
+        DeleteRecipes("콩나물국%")
+        Dim strStamp = Now.ToString("HHmmssfff")
+        Dim strDay = dtDay.ToString("yyyy-MM-dd")
+        ' One dish served at 중식 and at 석식 of the same day.
+        Dim strFile = IO.Path.Combine(IO.Path.GetTempPath(), "menu2" & strStamp & ".xlsx")
+        Dim objExcel As Object = Activator.CreateInstance(System.Type.GetType("Microsoft.Office.Interop.Excel.Application, Microsoft.Office.Interop.Excel"))
+        Dim objBook As Object = objExcel.Workbooks.Add()
+        Dim objSheet As Object = objBook.ActiveSheet
+        Dim strRows = {"중식|국|" & strDay & "|콩나물국" & strStamp & "|콩나물||kg|0.05|200",
+                       "석식|국|" & strDay & "|콩나물국" & strStamp & "|콩나물||kg|0.05|150"}
+        For r As Integer = 0 To strRows.Length - 1
+            Dim strCells = strRows(r).Split("|"c)
+            For c As Integer = 0 To strCells.Length - 1
+                objSheet.Cells(r + 1, c + 1).Value = strCells(c)
+            Next
+        Next
+        objBook.SaveAs(strFile)
+        objBook.Close()
+
+        Dim frm = Open(New frmMenuManagerRegExcel)
+        AnswerInOrder([Step](DialogResult.OK, Sub(f)
+                                                  AllControls(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = strFile
+                                                  f.AcceptButton.PerformClick()
+                                              End Sub),
+                      [Step](DialogResult.No))
+        Find(Of Button)(frm, "btnOpen").PerformClick()
+        Dim dgvColumn = Find(Of DataGridView)(frm, "dgvColumn")
+        Dim strMapping = {"1", "2", "3", "4", "5", "6", "7", "", "8", "9", ""}
+        For j As Integer = 0 To strMapping.Length - 1
+            Type(dgvColumn, j, "ExcelColumn", strMapping(j))
+        Next
+
+        AnswerInOrder([Step](DialogResult.OK, Sub(f)
+                                                 Find(Of RadioButton)(f, "rdoNew_TRUE").Checked = True
+                                                 ClickOK(f)
+                                             End Sub),
+                      [Step](DialogResult.Yes), [Step](DialogResult.Yes), [Step](DialogResult.No))
+        Find(Of Button)(frm, "btnSave").PerformClick()
+        Dim dtUntil = Now.AddSeconds(30)
+        While frm.DialogResult <> DialogResult.OK AndAlso Now < dtUntil
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+
+        ' Each meal's menu holds the dish.
+        Dim dtMenu = Query("SELECT t.TimeDivName, r.RecipeName FROM TB_Do_Menu m JOIN TB_Do_Menu_Detail md ON md.MenuIdx = m.MenuIdx JOIN TB_Do_Recipe r ON r.RecipeIdx = md.RecipeIdx JOIN TB_Do_Recipe_TimeDiv t ON t.TimeDivIdx = m.TimeDivIdx WHERE m.MemberIdx = 1 AND m.DoDate = '" & strDay & "' ORDER BY t.OrderNumber")
+        Assert.Equal({"중식", "석식"}, dtMenu.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("TimeDivName"))))
+        Assert.All(dtMenu.Rows.Cast(Of DataRow), Sub(r) Assert.Equal("콩나물국" & strStamp, r("RecipeName")))
+    End Sub
+
 End Class
