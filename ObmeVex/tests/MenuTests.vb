@@ -478,4 +478,42 @@ Public Class MenuTests
         Assert.All(dtMenu.Rows.Cast(Of DataRow), Sub(r) Assert.Equal("콩나물국" & strStamp, r("RecipeName")))
     End Sub
 
+    <Fact>
+    Public Sub MenuWorkbookLinesPastedBelowTheSheetGetRowsOfTheirOwn()
+        Dim strStamp = Now.ToString("HHmmssfff")
+        Dim strDay = Today.AddDays(45).ToString("yyyy-MM-dd")
+        Dim strFile = IO.Path.Combine(IO.Path.GetTempPath(), "menu3" & strStamp & ".xlsx")
+        Dim objExcel As Object = Activator.CreateInstance(System.Type.GetType("Microsoft.Office.Interop.Excel.Application, Microsoft.Office.Interop.Excel"))
+        Dim objBook As Object = objExcel.Workbooks.Add()
+        Dim objSheet As Object = objBook.ActiveSheet
+        Dim strRows = {"중식|국|" & strDay & "|미역국|미역|건|kg||200",
+                       "중식|밥|" & strDay & "|흰밥|백미||kg||200"}
+        For r As Integer = 0 To strRows.Length - 1
+            Dim strCells = strRows(r).Split("|"c)
+            For c As Integer = 0 To strCells.Length - 1
+                objSheet.Cells(r + 1, c + 1).Value = strCells(c)
+            Next
+        Next
+        objBook.SaveAs(strFile)
+        objBook.Close()
+
+        Dim frm = Open(New frmMenuManagerRegExcel)
+        AnswerInOrder([Step](DialogResult.OK, Sub(f)
+                                                  AllControls(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = strFile
+                                                  f.AcceptButton.PerformClick()
+                                              End Sub),
+                      [Step](DialogResult.No))
+        Find(Of Button)(frm, "btnOpen").PerformClick()
+        Dim dgv = Find(Of DataGridView)(frm, "dgvExcel")
+
+        ' Three amounts copied from Excel (the copy ends in a line break) pasted from the first row: the third
+        ' gets a row of its own below the sheet's two.
+        Clipboard.SetText("0.01" & vbCrLf & "0.02" & vbCrLf & "0.03" & vbCrLf)
+        dgv.ClearSelection()
+        dgv.CurrentCell = dgv.Rows(0).Cells(7)
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dgv, {New KeyEventArgs(Keys.Control Or Keys.V)})
+        Dim lstRows = dgv.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToList
+        Assert.Equal({"0.01", "0.02", "0.03"}, lstRows.Select(Function(r) r.Cells(7).Value.ToString))
+    End Sub
+
 End Class
