@@ -195,6 +195,33 @@ Public Class AccountingTests
     End Sub
 
     <Fact>
+    Public Sub ExpenseTaxFollowsTheReceiptTypeOnANewRow()
+        Assert.True(LogIn())
+        Dim frm = Open(Of frmPayReg)("dtpDate", #2026-05-01#, #2026-05-01#)
+        Dim dgv = Find(Of DataGridView)(frm, "dgvList")
+        Find(Of Button)(frm, "btnParentInit").PerformClick()
+        Dim row = dgv.Rows(dgv.Rows.Count - 1)
+        ' No receipt type picked yet: the total takes the default 기타, which carries tax.
+        Edit(frm, row, "GoodsPrice", "11000")
+        Assert.Equal("G", row.Cells("ReceiptDiv").Value)
+        Assert.Equal("1,000", row.Cells("GoodsTax").Value)
+        ' 계산서 carries none; a card receipt carries it again.
+        Answer(DialogResult.OK, Sub(f)
+                                    Dim dgvList = Find(Of DataGridView)(f, "dgvList")
+                                    dgvList.CurrentCell = dgvList.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Target").Value) = "계산서").Cells("Target")
+                                    Find(Of Button)(f, "btnOK").PerformClick()
+                                End Sub)
+        Edit(frm, row, "ReceiptDivText", "계산서")
+        Assert.Equal("F", row.Cells("ReceiptDiv").Value)
+        Assert.Equal(0.0, DF.fnFormatInteger(CStr(row.Cells("GoodsTax").Value)))
+        Edit(frm, row, "ReceiptDivText", "신용카드")
+        Assert.Equal("D", row.Cells("ReceiptDiv").Value)
+        Assert.Equal("1,000", row.Cells("GoodsTax").Value)
+        dgv.Rows.Remove(row)
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub BudgetMonthSavedAndReloadedWithItsGroupAndFormulaRows()
         Assert.True(LogIn())
         Dim frm = Open(Of frmBudgetReg)("dtpSearchDoDate", #2026-06-01#, #2026-07-01#)
