@@ -285,6 +285,44 @@ Public Class AccountingTests
     End Sub
 
     <Fact>
+    Public Sub StockCountIsDeletedBesideACheckedUnsavedRow()
+        Assert.True(LogIn())
+        Dim frm = Open(Of frmRealStockReg)("dtpDate", #2026-07-02#, #2026-07-02#)
+        Find(Of Button)(frm, "btnParentRefresh").PerformClick()
+        Dim dgv = Find(Of DataGridView)(frm, "dgvList")
+        Answer(DialogResult.OK, Sub(f)
+                                    Find(Of VistaBox)(f, "txtKeyword").Text = "쌀"
+                                    f.GetType.GetMethod("btnSearch_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {f, EventArgs.Empty})
+                                    Dim dgvGoods = Find(Of DataGridView)(f, "dgvGoods")
+                                    Dim dtEnd = Now.AddSeconds(10)
+                                    While Not dgvGoods.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells("GoodsName").Value) = "쌀") AndAlso Now < dtEnd
+                                        Application.DoEvents()
+                                    End While
+                                    dgvGoods.CurrentCell = dgvGoods.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("GoodsName").Value) = "쌀").Cells("GoodsName")
+                                    Find(Of Button)(f, "btnOK").PerformClick()
+                                End Sub)
+        Find(Of Button)(frm, "btnParentInit").PerformClick()
+        Dim row = dgv.Rows(dgv.Rows.Count - 1)
+        Edit(frm, row, "GoodsCount", "3")
+        Edit(frm, row, "GoodsPriceShow", "52000")
+        row.Cells("SelectTF").Value = True
+        Answer(DialogResult.Yes, Nothing, 2)
+        Find(Of Button)(frm, "btnParentSave").PerformClick()
+        row = dgv.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("GoodsName").Value) = "쌀")
+        row.Cells("SelectTF").Value = True
+
+        ' A row added with its goods search cancelled stays, checked and never saved, beside the saved one.
+        Answer(DialogResult.Cancel)
+        Find(Of Button)(frm, "btnParentInit").PerformClick()
+        Assert.True(CBool(dgv.Rows(dgv.Rows.Count - 1).Cells("SelectTF").Value))
+        Dim lstSeen = Answer(DialogResult.Yes, Nothing, 2)
+        Find(Of Button)(frm, "btnParentDelete").PerformClick()
+        Assert.Contains(lstSeen, Function(s) s.Contains("1건의 정보가 변경되었습니다"))
+        Assert.DoesNotContain(dgv.Rows.Cast(Of DataGridViewRow), Function(r) CStr(r.Cells("GoodsName").Value) = "쌀")
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub PurchaseLedgerListsTheMonthWithItsRunningBalance()
         Assert.True(LogIn())
         Dim frm = Open(Of frmMoneyInput)("dtpDate", #2026-12-01#, #2026-12-01#)
