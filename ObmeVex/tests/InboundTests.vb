@@ -254,6 +254,20 @@ Public Class InboundTests
     End Sub
 
     <Fact>
+    Public Sub FaxNumberWrittenTwiceInThePreviewIsOneRecipient()
+        Dim strCount As String = Nothing
+        Drive(Of frmPrintPreview)(Sub(f)
+                                      Dim txtFax = Find(Of VistaBox)(f, "txtFax")
+                                      txtFax.Text = "02-123-4567" & vbCrLf & "02-123-4567"
+                                      f.GetType.GetMethod("txtFax_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, New Object() {txtFax, EventArgs.Empty})
+                                      strCount = Find(Of Label)(f, "txtReceiveInfo").Text
+                                      f.DialogResult = DialogResult.Cancel
+                                  End Sub)
+        Find(Of Button)(OpenList(), "btnParentPrint3").PerformClick()
+        Assert.Equal("1건", strCount)
+    End Sub
+
+    <Fact>
     Public Sub DeliveryNotePreviewsOnePagePerStoreAndDayAndPrintsToThePdfPrinter()
         Dim dtStart = Now.AddSeconds(-1)
         Dim frm = OpenList()
