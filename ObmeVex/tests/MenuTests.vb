@@ -319,6 +319,17 @@ Public Class MenuTests
     End Sub
 
     <Fact>
+    Public Sub RecipeOpenedShowsTheTotalsOfItsLines()
+        ' 흰밥: 쌀 0.1 at the goods' price.
+        Dim frm = Open(New frmRecipeReg(9001, False))
+        Dim dgv = Find(Of DataGridView)(frm, "dgvGoods")
+        Dim dblSum = dgv.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Sum(Function(r) DF.fnFormatInteger(CStr(r.Cells("GoodsPriceSum").Value)))
+        Assert.True(dblSum > 0)
+        Assert.Equal(dblSum, Find(Of VistaBox)(frm, "txtTotPrice").fnMoneyValue)
+        Assert.Equal(0.1, Find(Of VistaBox)(frm, "txtTotCount").fnMoneyValue)
+    End Sub
+
+    <Fact>
     Public Sub FoodTypeIsAddedAndDeletedInMenuSettingsAndAMealTimeMadeFromThePicker()
         Query("DELETE FROM TB_Do_Recipe_FoodDiv WHERE MemberIdx = 1 AND FoodDivName LIKE '후식%'")
         Dim strFood = "후식" & Now.ToString("HHmmssfff")
