@@ -323,6 +323,23 @@ Public Class AccountingTests
     End Sub
 
     <Fact>
+    Public Sub ProfitAndLossAddsTheStockCountsThatEndAndStartOnOneDay()
+        Assert.True(LogIn())
+        Dim strWhere = " FROM TB_Do_Menu_Stock WHERE MemberIdx = 1 AND EtcMemo = 'P&L same day'"
+        Query("DELETE" & strWhere)
+        ' One count's period ends on 08-15 (50,000 that day) and the next one's starts on it (20,000 taken off).
+        Query("INSERT INTO TB_Do_Menu_Stock (DateIdx, CompanyKey, MemberIdx, StartDate, EndDate, GoodsIdx, GoodsCount, GoodsPrice, EtcMemo) VALUES " &
+              "(20260801, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 1, '2026-08-01', '2026-08-16', 1101, 1, 50000, 'P&L same day'), " &
+              "(20260815, '0c6f3b52-5d1e-4c4b-9a57-2f0d8c1e7a01', 1, '2026-08-15', '2026-09-01', 1101, 1, 20000, 'P&L same day')")
+        Dim frmPL = Open(Of frmReportsList)("dtpSearchDoDate", #2026-08-01#, #2026-08-01#)
+        Find(Of Button)(frmPL, "btnParentRefresh").PerformClick()
+        Dim rowDay = Find(Of DataGridView)(frmPL, "dgvList").Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("chADoDate").Value) = "2026-08-15")
+        Assert.Equal("30,000", rowDay.Cells("chAStockPrice").Value)
+        frmPL.Close()
+        Query("DELETE" & strWhere)
+    End Sub
+
+    <Fact>
     Public Sub PurchaseLedgerListsTheMonthWithItsRunningBalance()
         Assert.True(LogIn())
         Dim frm = Open(Of frmMoneyInput)("dtpDate", #2026-12-01#, #2026-12-01#)
