@@ -263,6 +263,15 @@ Public Class MenuTests
     End Sub
 
     <Fact>
+    Public Sub RecipePickerReturnsTheDayItWasOpenedFor()
+        ' 메뉴관리 opens the picker with its menu's day and takes the day back on OK.
+        Using frmPick As New frmRecipeSelect(#2026-09-14#, 80, "두부조림")
+            Assert.Equal(DialogResult.OK, frmPick.ShowDialog())
+            Assert.Equal(#2026-09-14#, frmPick.fnGetTargetDate.Date)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AnotherSitesPublicRecipeIsNotDeleted()
         Dim strName = "타사 " & Now.ToString("HHmmssfff")
         Query("INSERT INTO TB_Do_Recipe (CompanyKey, MemberIdx, RecipeName, FoodDivIdx, TimeDivIdx, PublicTF) VALUES ('" & CompanyKey & "', 2, '" & strName & "', 9011, 1102, 1)")
