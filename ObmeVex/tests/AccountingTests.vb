@@ -143,6 +143,46 @@ Public Class AccountingTests
         frmSales.Close()
     End Sub
 
+    <Fact>
+    Public Sub ClosingWhoseOutputIsAlreadyGoneIsNotReportedDeleted()
+        Assert.True(LogIn())
+        Dim frmSales = OpenSales()
+        Assert.NotNull(Sell(frmSales, "2026-04-10"))
+        Dim frm As New frmReportsCloseReg(#2026-04-10#, #2026-04-10#)
+        frm.Show()
+        Find(Of DateTimePicker)(frm, "dtpDoDate").Value = #2026-04-10#
+        For Each r As DataGridViewRow In Find(Of DataGridView)(frm, "dgvList").Rows
+            r.Cells("SelectTF").Value = CStr(r.Cells("CompanyNickName").Value) = "샘플초교"
+        Next
+        Answer(DialogResult.Yes)
+        Find(Of Button)(frm, "btnOK").PerformClick()
+        Assert.Equal(DialogResult.OK, frm.DialogResult)
+
+        Dim frmPL = Open(Of frmReportsList)("dtpSearchDoDate", #2026-04-01#, #2026-04-01#)
+        Find(Of Button)(frmPL, "btnParentRefresh").PerformClick()
+        Dim dgvClose = Find(Of DataGridView)(frmPL, "dgvClose")
+        Dim lstClose = dgvClose.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow AndAlso r.Cells("FDoDate").Value IsNot Nothing AndAlso CStr(r.Cells("FDoDate").Value).StartsWith("2026-04-10")).ToList
+        Assert.NotEmpty(lstClose)
+        ' Another user deletes the closing first, so the output this list still shows is gone.
+        For Each r In lstClose
+            DF.fnGetExecProcDataRow(False, VARS_DBCONNECT.ConnectionStringFood(), "test", "USP_Do_Output_DELETE", New SqlParameter("@CompanyKey", VAR_COMPANY_KEY),
+                                    New SqlParameter("@DateIdx", r.Cells("FOutputDateIdx").Value), New SqlParameter("@OutputIdx", r.Cells("FOutputIdx").Value))
+        Next
+        For Each r As DataGridViewRow In dgvClose.Rows
+            r.Cells("FSelectTF").Value = lstClose.Contains(r)
+        Next
+        Dim btnDelete = Find(Of Button)(frmPL, "btnDeleteF")
+        Find(Of TabControl)(frmPL, "TabControl1").SelectedTab = Find(Of TabPage)(frmPL, "tpClose")
+        Dim lstSeen = Answer(DialogResult.Yes, intCount:=2)
+        btnDelete.PerformClick()
+        Assert.Contains(lstSeen, Function(s) s.Contains("삭제할 수 없습니다"))
+        frmPL.Close()
+
+        Find(Of Button)(frmSales, "btnParentRefresh").PerformClick()
+        DeleteSale(frmSales, "2026-04-10")
+        frmSales.Close()
+    End Sub
+
     ''' <summary>Picks the first line of a search or list dialog and presses its OK.</summary>
     Private Shared Sub PickFirst(f As Form)
         Dim dgv = Find(Of DataGridView)(f, "dgvList")
