@@ -220,6 +220,35 @@ Public Class OrderTests
     End Sub
 
     <Fact>
+    Public Sub ClassicOrderLineWhoseNameIsClearedIsDeletedOnSave()
+        Assert.True(LogIn())
+        Dim strTitle = "T7 cleared " & Now.Ticks
+        Dim frm = OpenClassic()
+        AddClassicLine(frm, "햇양파", "4")
+        AddClassicLine(frm, "진간장", "2")
+        Find(Of TextBox)(frm, "txtEstimateTitle").Text = strTitle
+        Find(Of Button)(frm, "btnParentSave").PerformClick()
+        SelectOrder(frm, strTitle)
+        Dim uc = Find(Of ucGoodsList)(frm, "UcGoodsList1")
+        Dim dgv = uc.fnGetDGV
+        Assert.Equal(2, dgv.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+
+        ' The first line's name cleared and 삭제 confirmed: the line goes, and the save deletes it from the order.
+        Reply(DialogResult.Yes)
+        TypeInto(uc, "dgvPlace_CellEndEdit", dgv.Rows(0), "GoodsName", "")
+        Assert.Equal(1, dgv.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
+        Find(Of Button)(frm, "btnParentSave").PerformClick()
+        Assert.Equal("703", CStr(StandInDb.Scalar("SELECT GROUP_CONCAT(d.GoodsIdx) FROM TB_Estimate e JOIN TB_Estimate_Detail d ON d.CompanyKey = e.CompanyKey AND d.DateIdx = e.DateIdx AND d.EstimateIdx = e.EstimateIdx WHERE e.EstimateTitle = '" & strTitle & "'")))
+        frm.Close()
+        frm = OpenClassic()
+        SelectOrder(frm, strTitle)
+        Reply(DialogResult.Yes)
+        Find(Of Button)(frm, "btnParentDelete").PerformClick()
+        Assert.Empty(Orders(strTitle))
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub ClassicOrderIsCopiedToAnotherDay()
         Dim strTitle = "T7 copy " & Now.Ticks
         Dim frm = SavedClassicOrder(strTitle, "진간장", "2")
