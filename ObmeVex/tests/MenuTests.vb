@@ -238,6 +238,25 @@ Public Class MenuTests
     End Sub
 
     <Fact>
+    Public Sub RecipePickedAfterTheFirstReturnsItsOwnMealTime()
+        DeleteRecipes("시간확인 %")
+        Dim strStamp = Now.ToString("HHmmssfff")
+        Query("INSERT INTO TB_Do_Recipe (CompanyKey, MemberIdx, RecipeName, FoodDivIdx, TimeDivIdx) VALUES ('" & CompanyKey & "', 1, '시간확인 " & strStamp & " 가', 9003, 9001), ('" & CompanyKey & "', 1, '시간확인 " & strStamp & " 나', 9003, 9003)")
+        ' The row's meal time is empty (0): the first recipe is selected on opening, the user then picks the other.
+        Dim frm = Open(New frmSelectRecipe("시간확인 " & strStamp, False, 0, 0, "", Today))
+        Dim lv = Find(Of ListView)(frm, "lvList")
+        Assert.Equal(2, lv.Items.Count)
+        lv.SelectedItems.Clear()
+        lv.Items(1).Selected = True
+        ClickOK(frm)
+        Assert.Equal(DialogResult.OK, frm.DialogResult)
+        Assert.Equal("시간확인 " & strStamp & " 나", frm.fnGetRecipeName)
+        Assert.Equal(9003, frm.fnGetTimeDivIdx)
+        Assert.Equal("석식", frm.fnGetTimeDIvName)
+        DeleteRecipes("시간확인 %")
+    End Sub
+
+    <Fact>
     Public Sub RecipeLibraryFindsByKeywordWithServingsAndDeletesTheCheckedOne()
         Dim strName = "삭제용 " & Now.ToString("HHmmssfff")
         Query("INSERT INTO TB_Do_Recipe (CompanyKey, MemberIdx, RecipeName, FoodDivIdx, TimeDivIdx) VALUES ('" & CompanyKey & "', 1, '" & strName & "', 9002, 1101)")
