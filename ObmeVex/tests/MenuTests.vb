@@ -257,6 +257,24 @@ Public Class MenuTests
     End Sub
 
     <Fact>
+    Public Sub PickersTellAListedRowTakenAfterNewEntryIsNotNew()
+        ' 신규입력 chosen, then a listed row taken with Enter in the grid (food type) or a double-click (meal time).
+        Dim frmFood = Open(New frmSelectFoodDIvName("밥", False, False))
+        Find(Of RadioButton)(frmFood, "rdoNew").Checked = True
+        frmFood.GetType.GetMethod("dgvGoods_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frmFood, {Find(Of DataGridView)(frmFood, "dgvList"), New KeyEventArgs(Keys.Enter)})
+        Assert.Equal(DialogResult.OK, frmFood.DialogResult)
+        Assert.Equal(9001, frmFood.fnGetFoodDivIdx)
+        Assert.False(frmFood.fnGetNewTF)
+
+        Dim frmTime = Open(New frmSelectTimeDIvName("석식", False, False))
+        Find(Of RadioButton)(frmTime, "rdoNew_TRUE").Checked = True
+        frmTime.GetType.GetMethod("dgvGoods_CellMouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frmTime, {Find(Of DataGridView)(frmTime, "dgvList"), New DataGridViewCellMouseEventArgs(0, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))})
+        Assert.Equal(DialogResult.OK, frmTime.DialogResult)
+        Assert.Equal(9003, frmTime.fnGetTimeDivIdx)
+        Assert.False(frmTime.fnGetNewTF)
+    End Sub
+
+    <Fact>
     Public Sub RecipeLibraryFindsByKeywordWithServingsAndDeletesTheCheckedOne()
         Dim strName = "삭제용 " & Now.ToString("HHmmssfff")
         Query("INSERT INTO TB_Do_Recipe (CompanyKey, MemberIdx, RecipeName, FoodDivIdx, TimeDivIdx) VALUES ('" & CompanyKey & "', 1, '" & strName & "', 9002, 1101)")
