@@ -176,6 +176,7 @@ Public Class frmPhoneBookRegPopup
             Me.txtAddress2.Text = f.fnGetAddress2
             Me.txtAddress2.Focus()
         End If
+        f.Dispose()
     End Sub
 
 
