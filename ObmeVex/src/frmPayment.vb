@@ -386,6 +386,7 @@ Public Class frmPayment
                 Call fnUpdateListLeft()
             End If
         End If
+        frm.Dispose()
     End Sub
     Private Sub btnMemberModify_Click(sender As Object, e As EventArgs) Handles btnMemberModify.Click
         Dim frm As frmMemberRegPopup
@@ -400,6 +401,7 @@ Public Class frmPayment
                 Call fnUpdateListLeft()
             End If
         End If
+        frm.Dispose()
     End Sub
     ''' <summary>
     ''' The button stays disabled until the save and reload finish, which blocks a second click.
