@@ -227,6 +227,35 @@ Public Class SessionStartTests
     End Sub
 
     <Fact>
+    Public Sub NoteToTheUserAfterAnIdChangePopsUp()
+        ' A push connection an earlier test left open is closed, so this window's bgwMemo opens its own.
+        LandeTra.mdGlobalVars.client?.Close()
+        FUNC_INIT.fnInitTcpClient(Nothing)
+        StartMain("center")
+        ' bgwMemo opens the push connection and registers it under center's auth code.
+        Dim dtUntil = Now.AddSeconds(10)
+        Do While Not FUNC_INIT.fnGetTcpClientTF() AndAlso Now < dtUntil
+            Application.DoEvents()
+        Loop
+        Assert.True(FUNC_INIT.fnGetTcpClientTF())
+        Dim mnuChangeID = DirectCast(DirectCast(Session.Find(Of MenuStrip)(frmMain, "mnuMainMenu").Items("mnuSys"), ToolStripMenuItem).DropDownItems("mnuChangeID"), ToolStripMenuItem)
+        Answer(DialogResult.OK, Sub(frm) LogInWith(frm, "center2"))
+        mnuChangeID.PerformClick()
+        Assert.Equal(101, VAR_MEMBER_Idx)
+
+        ' A note to center2 (FUNC_INIT.fnSendMsg pushes it to center2's auth code) pops up at once.
+        Assert.StartsWith("1" & vbTab, FUNC_INIT.fnSendMsg("A0", "ID 전환 뒤 알림", VAR_COMPANY_KEY, VAR_USER_Idx, VAR_USER_NAME, False, "", New ArrayList, False, Now))
+        dtUntil = Now.AddSeconds(5)
+        Do While Not Application.OpenForms.OfType(Of frmNoteMsgView).Any AndAlso Now < dtUntil
+            Application.DoEvents()
+        Loop
+        Dim frmView = Application.OpenForms.OfType(Of frmNoteMsgView).SingleOrDefault
+        Assert.NotNull(frmView)
+        Assert.Equal("ID 전환 뒤 알림", Session.Find(Of Control)(frmView, "txtNoteMsg").Text)
+        frmView.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub ExitAsksWritesTheWorkLogAndEndsTheSession()
         StartMain("center")
         Dim intUserIdx As Integer = VAR_USER_Idx
