@@ -287,12 +287,8 @@ Public Class AccountingTests
         frm.Close()
     End Sub
 
-    <Fact>
-    Public Sub StockCountEnteredThroughTheGoodsSearchAndSaved()
-        Assert.True(LogIn())
-        Dim frm = Open(Of frmRealStockReg)("dtpDate", #2026-07-01#, #2026-07-01#)
-        Find(Of Button)(frm, "btnParentRefresh").PerformClick()
-        Dim dgv = Find(Of DataGridView)(frm, "dgvList")
+    ''' <summary>Answers the next goods search: searches 쌀 and takes it.</summary>
+    Private Sub PickRiceInTheGoodsSearch()
         Answer(DialogResult.OK, Sub(f)
                                     Find(Of VistaBox)(f, "txtKeyword").Text = "쌀"
                                     f.GetType.GetMethod("btnSearch_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {f, EventArgs.Empty})
@@ -304,6 +300,15 @@ Public Class AccountingTests
                                     dgvGoods.CurrentCell = dgvGoods.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("GoodsName").Value) = "쌀").Cells("GoodsName")
                                     Find(Of Button)(f, "btnOK").PerformClick()
                                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StockCountEnteredThroughTheGoodsSearchAndSaved()
+        Assert.True(LogIn())
+        Dim frm = Open(Of frmRealStockReg)("dtpDate", #2026-07-01#, #2026-07-01#)
+        Find(Of Button)(frm, "btnParentRefresh").PerformClick()
+        Dim dgv = Find(Of DataGridView)(frm, "dgvList")
+        PickRiceInTheGoodsSearch()
         Find(Of Button)(frm, "btnParentInit").PerformClick()
         Dim row = dgv.Rows(dgv.Rows.Count - 1)
         Assert.Equal("쌀", row.Cells("GoodsName").Value)
@@ -330,17 +335,7 @@ Public Class AccountingTests
         Dim frm = Open(Of frmRealStockReg)("dtpDate", #2026-07-02#, #2026-07-02#)
         Find(Of Button)(frm, "btnParentRefresh").PerformClick()
         Dim dgv = Find(Of DataGridView)(frm, "dgvList")
-        Answer(DialogResult.OK, Sub(f)
-                                    Find(Of VistaBox)(f, "txtKeyword").Text = "쌀"
-                                    f.GetType.GetMethod("btnSearch_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {f, EventArgs.Empty})
-                                    Dim dgvGoods = Find(Of DataGridView)(f, "dgvGoods")
-                                    Dim dtEnd = Now.AddSeconds(10)
-                                    While Not dgvGoods.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells("GoodsName").Value) = "쌀") AndAlso Now < dtEnd
-                                        Application.DoEvents()
-                                    End While
-                                    dgvGoods.CurrentCell = dgvGoods.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("GoodsName").Value) = "쌀").Cells("GoodsName")
-                                    Find(Of Button)(f, "btnOK").PerformClick()
-                                End Sub)
+        PickRiceInTheGoodsSearch()
         Find(Of Button)(frm, "btnParentInit").PerformClick()
         Dim row = dgv.Rows(dgv.Rows.Count - 1)
         Edit(frm, row, "GoodsCount", "3")

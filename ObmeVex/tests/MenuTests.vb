@@ -59,6 +59,32 @@ Public Class MenuTests
         Find(Of Button)(frm, "btnOK").PerformClick()
     End Sub
 
+    ''' <summary>Writes the rows (cells split by |) to a workbook through the Excel stand-in and opens it in the menu
+    ''' workbook screen through 찾아보기: the file dialog takes the file's name; no automatic column guess.</summary>
+    Private Function OpenWorkbook(strName As String, strRows As String()) As frmMenuManagerRegExcel
+        Dim strFile = IO.Path.Combine(IO.Path.GetTempPath(), strName & ".xlsx")
+        Dim objExcel As Object = Activator.CreateInstance(System.Type.GetType("Microsoft.Office.Interop.Excel.Application, Microsoft.Office.Interop.Excel"))
+        Dim objBook As Object = objExcel.Workbooks.Add()
+        Dim objSheet As Object = objBook.ActiveSheet
+        For r As Integer = 0 To strRows.Length - 1
+            Dim strCells = strRows(r).Split("|"c)
+            For c As Integer = 0 To strCells.Length - 1
+                objSheet.Cells(r + 1, c + 1).Value = strCells(c)
+            Next
+        Next
+        objBook.SaveAs(strFile)
+        objBook.Close()
+
+        Dim frm = Open(New frmMenuManagerRegExcel)
+        AnswerInOrder([Step](DialogResult.OK, Sub(f)
+                                                  AllControls(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = strFile
+                                                  f.AcceptButton.PerformClick()
+                                              End Sub),
+                      [Step](DialogResult.No))
+        Find(Of Button)(frm, "btnOpen").PerformClick()
+        Return frm
+    End Function
+
     ''' <summary>
     ''' A day's lunch with 흰밥 and 두부조림 planned in 메뉴관리 from the recipes (their ingredient rows come in with
     ''' the goods matched), returned as the open screen.
@@ -416,30 +442,9 @@ Public Class MenuTests
         Dim strDay = dtDay.ToString("yyyy-MM-dd")
         ' A workbook made by hand (through the Excel stand-in): three ingredient rows of two new dishes, the
         ' amounts still empty.
-        Dim strFile = IO.Path.Combine(IO.Path.GetTempPath(), "menu" & strStamp & ".xlsx")
-        Dim objExcel As Object = Activator.CreateInstance(System.Type.GetType("Microsoft.Office.Interop.Excel.Application, Microsoft.Office.Interop.Excel"))
-        Dim objBook As Object = objExcel.Workbooks.Add()
-        Dim objSheet As Object = objBook.ActiveSheet
-        Dim strRows = {"중식|국|" & strDay & "|미역국" & strStamp & "|미역|건|kg||200",
-                       "중식|국|" & strDay & "|미역국" & strStamp & "|두부|부침용|모||200",
-                       "중식|반찬|" & strDay & "|호박볶음" & strStamp & "|애호박||개||200"}
-        For r As Integer = 0 To strRows.Length - 1
-            Dim strCells = strRows(r).Split("|"c)
-            For c As Integer = 0 To strCells.Length - 1
-                objSheet.Cells(r + 1, c + 1).Value = strCells(c)
-            Next
-        Next
-        objBook.SaveAs(strFile)
-        objBook.Close()
-
-        Dim frm = Open(New frmMenuManagerRegExcel)
-        ' 찾아보기: the file dialog takes the file's name; no automatic column guess, the columns are given.
-        AnswerInOrder([Step](DialogResult.OK, Sub(f)
-                                                  AllControls(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = strFile
-                                                  f.AcceptButton.PerformClick()
-                                              End Sub),
-                      [Step](DialogResult.No))
-        Find(Of Button)(frm, "btnOpen").PerformClick()
+        Dim frm = OpenWorkbook("menu" & strStamp, {"중식|국|" & strDay & "|미역국" & strStamp & "|미역|건|kg||200",
+                                                   "중식|국|" & strDay & "|미역국" & strStamp & "|두부|부침용|모||200",
+                                                   "중식|반찬|" & strDay & "|호박볶음" & strStamp & "|애호박||개||200"})
         Dim dgv = Find(Of DataGridView)(frm, "dgvExcel")
         Assert.Equal(3, dgv.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
         Dim dgvColumn = Find(Of DataGridView)(frm, "dgvColumn")
@@ -489,28 +494,8 @@ Public Class MenuTests
         Dim strStamp = Now.ToString("HHmmssfff")
         Dim strDay = dtDay.ToString("yyyy-MM-dd")
         ' One dish served at 중식 and at 석식 of the same day.
-        Dim strFile = IO.Path.Combine(IO.Path.GetTempPath(), "menu2" & strStamp & ".xlsx")
-        Dim objExcel As Object = Activator.CreateInstance(System.Type.GetType("Microsoft.Office.Interop.Excel.Application, Microsoft.Office.Interop.Excel"))
-        Dim objBook As Object = objExcel.Workbooks.Add()
-        Dim objSheet As Object = objBook.ActiveSheet
-        Dim strRows = {"중식|국|" & strDay & "|콩나물국" & strStamp & "|콩나물||kg|0.05|200",
-                       "석식|국|" & strDay & "|콩나물국" & strStamp & "|콩나물||kg|0.05|150"}
-        For r As Integer = 0 To strRows.Length - 1
-            Dim strCells = strRows(r).Split("|"c)
-            For c As Integer = 0 To strCells.Length - 1
-                objSheet.Cells(r + 1, c + 1).Value = strCells(c)
-            Next
-        Next
-        objBook.SaveAs(strFile)
-        objBook.Close()
-
-        Dim frm = Open(New frmMenuManagerRegExcel)
-        AnswerInOrder([Step](DialogResult.OK, Sub(f)
-                                                  AllControls(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = strFile
-                                                  f.AcceptButton.PerformClick()
-                                              End Sub),
-                      [Step](DialogResult.No))
-        Find(Of Button)(frm, "btnOpen").PerformClick()
+        Dim frm = OpenWorkbook("menu2" & strStamp, {"중식|국|" & strDay & "|콩나물국" & strStamp & "|콩나물||kg|0.05|200",
+                                                    "석식|국|" & strDay & "|콩나물국" & strStamp & "|콩나물||kg|0.05|150"})
         Dim dgvColumn = Find(Of DataGridView)(frm, "dgvColumn")
         Dim strMapping = {"1", "2", "3", "4", "5", "6", "7", "", "8", "9", ""}
         For j As Integer = 0 To strMapping.Length - 1
@@ -539,28 +524,8 @@ Public Class MenuTests
     Public Sub MenuWorkbookLinesPastedBelowTheSheetGetRowsOfTheirOwn()
         Dim strStamp = Now.ToString("HHmmssfff")
         Dim strDay = Today.AddDays(45).ToString("yyyy-MM-dd")
-        Dim strFile = IO.Path.Combine(IO.Path.GetTempPath(), "menu3" & strStamp & ".xlsx")
-        Dim objExcel As Object = Activator.CreateInstance(System.Type.GetType("Microsoft.Office.Interop.Excel.Application, Microsoft.Office.Interop.Excel"))
-        Dim objBook As Object = objExcel.Workbooks.Add()
-        Dim objSheet As Object = objBook.ActiveSheet
-        Dim strRows = {"중식|국|" & strDay & "|미역국|미역|건|kg||200",
-                       "중식|밥|" & strDay & "|흰밥|백미||kg||200"}
-        For r As Integer = 0 To strRows.Length - 1
-            Dim strCells = strRows(r).Split("|"c)
-            For c As Integer = 0 To strCells.Length - 1
-                objSheet.Cells(r + 1, c + 1).Value = strCells(c)
-            Next
-        Next
-        objBook.SaveAs(strFile)
-        objBook.Close()
-
-        Dim frm = Open(New frmMenuManagerRegExcel)
-        AnswerInOrder([Step](DialogResult.OK, Sub(f)
-                                                  AllControls(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = strFile
-                                                  f.AcceptButton.PerformClick()
-                                              End Sub),
-                      [Step](DialogResult.No))
-        Find(Of Button)(frm, "btnOpen").PerformClick()
+        Dim frm = OpenWorkbook("menu3" & strStamp, {"중식|국|" & strDay & "|미역국|미역|건|kg||200",
+                                                    "중식|밥|" & strDay & "|흰밥|백미||kg||200"})
         Dim dgv = Find(Of DataGridView)(frm, "dgvExcel")
 
         ' Three amounts copied from Excel (the copy ends in a line break) pasted from the first row: the third
