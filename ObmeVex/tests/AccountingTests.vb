@@ -94,6 +94,24 @@ Public Class AccountingTests
         frmSales.Close()
     End Sub
 
+    ''' <summary>Closes the sales of 샘플초교 in 마감입력 from the first day to the last, dated the first.</summary>
+    Private Sub CloseSchoolSales(dtFrom As Date, dtTo As Date)
+        Dim frm As New frmReportsCloseReg(dtFrom, dtTo)
+        frm.Show()
+        Find(Of DateTimePicker)(frm, "dtpDoDate").Value = dtFrom
+        For Each r As DataGridViewRow In Find(Of DataGridView)(frm, "dgvList").Rows
+            r.Cells("SelectTF").Value = CStr(r.Cells("CompanyNickName").Value) = "샘플초교"
+        Next
+        Answer(DialogResult.Yes)
+        Find(Of Button)(frm, "btnOK").PerformClick()
+        Assert.Equal(DialogResult.OK, frm.DialogResult)
+    End Sub
+
+    ''' <summary>The lines of the P&amp;L's close list dated the given day.</summary>
+    Private Shared Function ClosingLines(dgvClose As DataGridView, strDay As String) As List(Of DataGridViewRow)
+        Return dgvClose.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow AndAlso r.Cells("FDoDate").Value IsNot Nothing AndAlso CStr(r.Cells("FDoDate").Value).StartsWith(strDay)).ToList
+    End Function
+
     <Fact>
     Public Sub SalesClosedShownInTheProfitAndLossAndTheClosingDeleted()
         Assert.True(LogIn())
@@ -102,15 +120,7 @@ Public Class AccountingTests
         Find(Of RadioButton)(frmSales, "rdoTax_B").Checked = True
         Assert.NotNull(Sell(frmSales, "2026-04-09", "교직원"))
 
-        Dim frm As New frmReportsCloseReg(#2026-04-08#, #2026-04-09#)
-        frm.Show()
-        Find(Of DateTimePicker)(frm, "dtpDoDate").Value = #2026-04-08#
-        For Each r As DataGridViewRow In Find(Of DataGridView)(frm, "dgvList").Rows
-            r.Cells("SelectTF").Value = CStr(r.Cells("CompanyNickName").Value) = "샘플초교"
-        Next
-        Answer(DialogResult.Yes)
-        Find(Of Button)(frm, "btnOK").PerformClick()
-        Assert.Equal(DialogResult.OK, frm.DialogResult)
+        CloseSchoolSales(#2026-04-08#, #2026-04-09#)
 
         Dim frmPL = Open(Of frmReportsList)("dtpSearchDoDate", #2026-04-01#, #2026-04-01#)
         Find(Of Button)(frmPL, "btnParentRefresh").PerformClick()
@@ -118,7 +128,7 @@ Public Class AccountingTests
         Dim rowDay = dgvList.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("chADoDate").Value) = "2026-04-08")
         Assert.Equal("330,000", rowDay.Cells("chAPriceSell").Value)
         Dim dgvClose = Find(Of DataGridView)(frmPL, "dgvClose")
-        Dim lstClose = dgvClose.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow AndAlso r.Cells("FDoDate").Value IsNot Nothing AndAlso CStr(r.Cells("FDoDate").Value).StartsWith("2026-04-08")).ToList
+        Dim lstClose = ClosingLines(dgvClose, "2026-04-08")
         ' Each line of the closing shows its own sale: supply amount, tax, total and the price entered (교직원's with the tax on top).
         Assert.Equal({"330000 33000 363000 3300", "300000 30000 330000 3300"},
                      lstClose.Select(Function(r) String.Join(" ", {"FGoodsTaxNonOut", "FGoodsTaxOut", "FGoodsPriceOut", "FGoodsPriceShow"}.Select(Function(c) CDec(r.Cells(c).Value)))))
@@ -127,11 +137,7 @@ Public Class AccountingTests
         Next
         ' The 마감 tab, where the close list and its 삭제 are.
         Dim btnDelete = Find(Of Button)(frmPL, "btnDeleteF")
-        Dim ctl As Control = btnDelete
-        While Not TypeOf ctl Is TabPage
-            ctl = ctl.Parent
-        End While
-        Find(Of TabControl)(frmPL, "TabControl1").SelectedTab = DirectCast(ctl, TabPage)
+        Find(Of TabControl)(frmPL, "TabControl1").SelectedTab = Find(Of TabPage)(frmPL, "tpClose")
         Answer(DialogResult.Yes)
         btnDelete.PerformClick()
         Assert.DoesNotContain(dgvClose.Rows.Cast(Of DataGridViewRow), Function(r) r.Cells("FDoDate").Value IsNot Nothing AndAlso CStr(r.Cells("FDoDate").Value).StartsWith("2026-04-08"))
@@ -148,20 +154,12 @@ Public Class AccountingTests
         Assert.True(LogIn())
         Dim frmSales = OpenSales()
         Assert.NotNull(Sell(frmSales, "2026-04-10"))
-        Dim frm As New frmReportsCloseReg(#2026-04-10#, #2026-04-10#)
-        frm.Show()
-        Find(Of DateTimePicker)(frm, "dtpDoDate").Value = #2026-04-10#
-        For Each r As DataGridViewRow In Find(Of DataGridView)(frm, "dgvList").Rows
-            r.Cells("SelectTF").Value = CStr(r.Cells("CompanyNickName").Value) = "샘플초교"
-        Next
-        Answer(DialogResult.Yes)
-        Find(Of Button)(frm, "btnOK").PerformClick()
-        Assert.Equal(DialogResult.OK, frm.DialogResult)
+        CloseSchoolSales(#2026-04-10#, #2026-04-10#)
 
         Dim frmPL = Open(Of frmReportsList)("dtpSearchDoDate", #2026-04-01#, #2026-04-01#)
         Find(Of Button)(frmPL, "btnParentRefresh").PerformClick()
         Dim dgvClose = Find(Of DataGridView)(frmPL, "dgvClose")
-        Dim lstClose = dgvClose.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow AndAlso r.Cells("FDoDate").Value IsNot Nothing AndAlso CStr(r.Cells("FDoDate").Value).StartsWith("2026-04-10")).ToList
+        Dim lstClose = ClosingLines(dgvClose, "2026-04-10")
         Assert.NotEmpty(lstClose)
         ' Another user deletes the closing first, so the output this list still shows is gone.
         For Each r In lstClose

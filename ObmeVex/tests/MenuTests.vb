@@ -86,6 +86,25 @@ Public Class MenuTests
     End Function
 
     ''' <summary>
+    ''' 저장 on the menu workbook screen: the first new dish is made in the recipe picker (신규입력), the next ones
+    ''' added the same way without asking, then the rows are saved in the background. Returns the texts answered.
+    ''' </summary>
+    Private Shared Function SaveWorkbook(frm As frmMenuManagerRegExcel) As List(Of String)
+        Dim lstSeen = AnswerInOrder([Step](DialogResult.OK, Sub(f)
+                                                               Find(Of RadioButton)(f, "rdoNew_TRUE").Checked = True
+                                                               ClickOK(f)
+                                                           End Sub),
+                                    [Step](DialogResult.Yes), [Step](DialogResult.Yes), [Step](DialogResult.No))
+        Find(Of Button)(frm, "btnSave").PerformClick()
+        Dim dtUntil = Now.AddSeconds(30)
+        While frm.DialogResult <> DialogResult.OK AndAlso Now < dtUntil
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+        Return lstSeen
+    End Function
+
+    ''' <summary>
     ''' A day's lunch with 흰밥 and 두부조림 planned in 메뉴관리 from the recipes (their ingredient rows come in with
     ''' the goods matched), returned as the open screen.
     ''' </summary>
@@ -461,19 +480,7 @@ Public Class MenuTests
         GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dgv, {New KeyEventArgs(Keys.Control Or Keys.V)})
         Assert.Equal("0.1", dgv.Rows(2).Cells(7).Value.ToString)
 
-        ' 저장: the first new dish is made in the recipe picker (신규입력), the next one added the same way
-        ' without asking, then the rows are saved in the background.
-        Dim lstSeen = AnswerInOrder([Step](DialogResult.OK, Sub(f)
-                                                               Find(Of RadioButton)(f, "rdoNew_TRUE").Checked = True
-                                                               ClickOK(f)
-                                                           End Sub),
-                                    [Step](DialogResult.Yes), [Step](DialogResult.Yes), [Step](DialogResult.No))
-        Find(Of Button)(frm, "btnSave").PerformClick()
-        Dim dtUntil = Now.AddSeconds(30)
-        While frm.DialogResult <> DialogResult.OK AndAlso Now < dtUntil
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
+        Dim lstSeen = SaveWorkbook(frm)
         Assert.Contains(lstSeen, Function(s) s.Contains("저장하시겠습니까?"))
 
         Dim dtMenu = Query("SELECT r.RecipeName, f.FoodDivName, x.BidGoodsName, CAST(x.GoodsCountOne AS DOUBLE) AS GoodsCountOne, md.ServingCount FROM TB_Do_Menu m JOIN TB_Do_Menu_Detail md ON md.MenuIdx = m.MenuIdx JOIN TB_Do_Menu_DetailRecipe x ON x.DetailIdx = md.DetailIdx JOIN TB_Do_Recipe r ON r.RecipeIdx = md.RecipeIdx LEFT JOIN TB_Do_Recipe_FoodDiv f ON f.FoodDivIdx = r.FoodDivIdx WHERE m.MemberIdx = 1 AND m.DoDate = '" & strDay & "' ORDER BY x.RecipeDetailIdx")
@@ -502,17 +509,7 @@ Public Class MenuTests
             Type(dgvColumn, j, "ExcelColumn", strMapping(j))
         Next
 
-        AnswerInOrder([Step](DialogResult.OK, Sub(f)
-                                                 Find(Of RadioButton)(f, "rdoNew_TRUE").Checked = True
-                                                 ClickOK(f)
-                                             End Sub),
-                      [Step](DialogResult.Yes), [Step](DialogResult.Yes), [Step](DialogResult.No))
-        Find(Of Button)(frm, "btnSave").PerformClick()
-        Dim dtUntil = Now.AddSeconds(30)
-        While frm.DialogResult <> DialogResult.OK AndAlso Now < dtUntil
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        End While
+        SaveWorkbook(frm)
 
         ' Each meal's menu holds the dish.
         Dim dtMenu = Query("SELECT t.TimeDivName, r.RecipeName FROM TB_Do_Menu m JOIN TB_Do_Menu_Detail md ON md.MenuIdx = m.MenuIdx JOIN TB_Do_Recipe r ON r.RecipeIdx = md.RecipeIdx JOIN TB_Do_Recipe_TimeDiv t ON t.TimeDivIdx = m.TimeDivIdx WHERE m.MemberIdx = 1 AND m.DoDate = '" & strDay & "' ORDER BY t.OrderNumber")
