@@ -58,7 +58,7 @@ Module Common
                         If Trim(wkmoney) = "" Or wkmoney = "0" Then
                             Rtnmoney = "0"
                         Else
-                            Rtnmoney = Format(Val(wkmoney.Replace(",", "")), "#,##0").ToString
+                            Rtnmoney = Format(Val(wkmoney.Replace(",", "")), "#,##0")
                         End If
                     End If
                 Catch ex As Exception
