@@ -168,7 +168,7 @@ Public Class OrderTests
     <Fact>
     Public Sub ClassicOrderIsSavedAcceptedListedAndDeleted()
         Assert.True(LogIn())
-        Dim strTitle = "T7 classic " & Now.Ticks
+        Dim strTitle = "classic " & Now.Ticks
         Dim frm = OpenClassic()
         AddClassicLine(frm, "햇양파", "4")
         Assert.Equal("10,000", Find(Of ucGoodsList)(frm, "UcGoodsList1").fnGetDGV.Rows(0).Cells("GoodsPriceSum").Value)
@@ -190,7 +190,7 @@ Public Class OrderTests
 
     <Fact>
     Public Sub ClassicOrderLinesArePrintedAndExported()
-        Dim strTitle = "T7 print " & Now.Ticks
+        Dim strTitle = "print " & Now.Ticks
         Dim frm = SavedClassicOrder(strTitle, "햇양파", "4")
 
         ' 출력: the print settings (OK), then the preview of the order's lines.
@@ -222,7 +222,7 @@ Public Class OrderTests
     <Fact>
     Public Sub ClassicOrderLineWhoseNameIsClearedIsDeletedOnSave()
         Assert.True(LogIn())
-        Dim strTitle = "T7 cleared " & Now.Ticks
+        Dim strTitle = "cleared " & Now.Ticks
         Dim frm = OpenClassic()
         AddClassicLine(frm, "햇양파", "4")
         AddClassicLine(frm, "진간장", "2")
@@ -250,7 +250,7 @@ Public Class OrderTests
 
     <Fact>
     Public Sub ClassicOrderIsCopiedToAnotherDay()
-        Dim strTitle = "T7 copy " & Now.Ticks
+        Dim strTitle = "copy " & Now.Ticks
         Dim frm = SavedClassicOrder(strTitle, "진간장", "2")
 
         ' 발주 복사: the delivery day is picked in frmSelectDate; saving makes a second order.
@@ -312,7 +312,7 @@ Public Class OrderTests
         frm.Close()
 
         ' A new partner with its address and meal time; the map opens on that address.
-        Dim strName = "T7 거래처 " & Now.Ticks
+        Dim strName = "거래처 " & Now.Ticks
         Dim frmReg As New frmMemberRegPopup(0)
         frmReg.Show()
         Find(Of TextBox)(frmReg, "txtCompanyNickname").Text = strName
@@ -336,7 +336,7 @@ Public Class OrderTests
     <Fact>
     Public Sub OrderForAPartnerIsListedReopenedAndDeleted()
         Assert.True(LogIn())
-        Dim strTitle = "T7 partner " & Now.Ticks
+        Dim strTitle = "partner " & Now.Ticks
         Dim frm = OpenClassic()
         PickPartner(frm)
         AddClassicLine(frm, "햇양파", "4")
@@ -459,7 +459,7 @@ Public Class OrderTests
     <Fact>
     Public Sub NewLayoutOrderIsSavedAcceptedAndItsCountChanged()
         Assert.True(LogIn())
-        Dim strTitle = "T7 new " & Now.Ticks
+        Dim strTitle = "new " & Now.Ticks
         Dim frm = OpenNewLayoutWithSavedLine(strTitle)
 
         ' Listed again: the line is accepted (완료) at once, the company accepting its orders itself.
@@ -482,7 +482,7 @@ Public Class OrderTests
     <Fact>
     Public Sub NewLayoutChangeIsRequestedWhenTheCompanyDoesNotAccept()
         Assert.True(LogIn())
-        Dim strTitle = "T7 new req " & Now.Ticks
+        Dim strTitle = "new req " & Now.Ticks
         Dim frm = OpenNewLayoutWithSavedLine(strTitle)
         frm.Close()
         Const strRequests = "SELECT COUNT(*) FROM CRM_FoodDB.TB_Estimate WHERE CompanyKey = @CompanyKey AND DoDiv = 'K' AND EstimateTitle = '수정발주'"
@@ -522,7 +522,7 @@ Public Class OrderTests
         Assert.Equal({"백미 3", "두부 7.5"}, lines.Select(Function(r) r.Cells("GoodsName").Value & " " & r.Cells("GoodsCount").Value).ToArray())
 
         ' Saved as an order of two lines for the delivery day, then deleted again.
-        Dim strTitle = "T7 recipe " & Now.Ticks
+        Dim strTitle = "recipe " & Now.Ticks
         Find(Of TextBox)(frm, "txtEstimateTitle").Text = strTitle
         Find(Of Button)(frm, "btnParentSave").PerformClick()
         Assert.Single(Orders(strTitle))
