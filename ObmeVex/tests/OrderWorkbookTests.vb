@@ -62,7 +62,7 @@ Public Class OrderWorkbookTests
         ' A draft as 저장 writes it: one line of 4 at the sheet's price of 3,000, matched to 햇양파 (2,500) in halves (X 1, D 2).
         Dim P = Function(strName As String, value As Object) New SqlClient.SqlParameter(strName, value)
         Dim drDraft = DF.fnGetExecProcSELECT(False, VARS_DBCONNECT.ConnectionStringFood, "OrderWorkbookTests", "USP_Do_OrderExcel_INSERT", {
-            P("@CompanyKey", VAR_COMPANY_KEY), P("@DateIdx", 0), P("@OrderExcelIdx", 0), P("@DoDate", Now), P("@OrderExcelTitle", "T8 draft " & Now.Ticks),
+            P("@CompanyKey", VAR_COMPANY_KEY), P("@DateIdx", 0), P("@OrderExcelIdx", 0), P("@DoDate", Now), P("@OrderExcelTitle", "draft " & Now.Ticks),
             P("@EtcMemo", ""), P("@ServingCount", 0), P("@MemberIdx", VAR_MEMBER_Idx), P("@TotPrice", 12000), P("@TotTax", 0), P("@TotCount", 4),
             P("@GroupDiv", "A")}).Rows(0)
         DF.fnGetExecProcSELECT(False, VARS_DBCONNECT.ConnectionStringFood, "OrderWorkbookTests", "USP_Do_OrderExcel_Detail_INSERT", {
@@ -86,7 +86,7 @@ Public Class OrderWorkbookTests
         Do While dtDay.ToString("MM-dd") = "12-25" OrElse dtDay.ToString("MM-dd") = "01-01"
             dtDay = dtDay.AddDays(1)
         Loop
-        Dim strTitle = "T8 workbook " & Now.Ticks
+        Dim strTitle = "workbook " & Now.Ticks
         ' A name no draft has matched yet (a matched one is found again by 자동 매칭 next time).
         Dim strHandName = "한우불고기 " & Now.Ticks
 
