@@ -1,5 +1,5 @@
 -- CRM_FoodDB: the program's main (Food) database, MariaDB form of the SQL Server database the code calls.
--- Reached through the SQL Server stand-in (stubs/SqlServerStandIn). Conventions (shared/DESIGN.md): procedure
+-- Reached through the SQL Server stand-in (stubs/SqlServerStandIn). Conventions: procedure
 -- parameters are named as the callers send them, without @; result columns as the callers read them; a
 -- parameter that some callers leave out arrives as NULL and the procedure treats NULL as its default.
 CREATE DATABASE IF NOT EXISTS CRM_FoodDB CHARACTER SET utf8mb4 COLLATE utf8mb4_general_ci;
