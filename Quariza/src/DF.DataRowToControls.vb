@@ -139,14 +139,14 @@ Partial Public Class DF
             If Not dritem Is Nothing Then
                 ' Unlike the Label and custom text overloads, a missing column is skipped here
                 ' instead of throwing. A null column shows as "".
-                If dritem.Table.Columns.Contains((txtTarget.Name.Substring(3, txtTarget.Name.Length - 3)).ToString) Then
-                    txtTarget.Text = dritem((txtTarget.Name.Substring(3, txtTarget.Name.Length - 3)).ToString()).ToString
+                If dritem.Table.Columns.Contains(txtTarget.Name.Substring(3, txtTarget.Name.Length - 3)) Then
+                    txtTarget.Text = dritem(txtTarget.Name.Substring(3, txtTarget.Name.Length - 3)).ToString
                 End If
                 Return Nothing
             Else
                 ' The value is always the raw Text string, so an empty box sends "" rather than
                 ' DBNull.
-                Return New SqlParameter("@" & (txtTarget.Name.Substring(3, txtTarget.Name.Length - 3)).ToString, txtTarget.Text)
+                Return New SqlParameter("@" & txtTarget.Name.Substring(3, txtTarget.Name.Length - 3), txtTarget.Text)
             End If
 
         Catch ex As Exception
@@ -167,15 +167,15 @@ Partial Public Class DF
 
                 ' There is no column check here, so a missing column throws unless the caller
                 ' checked it first, as the Object overload does.
-                Dim StrTemp As String = dritem((txtTarget.Name.Substring(3, txtTarget.Name.Length - 3)).ToString()).ToString
+                Dim StrTemp As String = dritem(txtTarget.Name.Substring(3, txtTarget.Name.Length - 3)).ToString
                 ' The money setter is used only when the value is numeric. Other text, such as ""
                 ' from a null column, goes straight into Text.
                 If txtTarget.fnInputNumber = True And txtTarget.fnInputAutoComma = True And IsNumeric(StrTemp) Then
                     txtTarget.fnSetMoneyValue = StrTemp
                 Else
                     ' A null column is DBNull, not DateTime, so it takes the plain-text branch.
-                    If dritem((txtTarget.Name.Substring(3, txtTarget.Name.Length - 3)).ToString()).GetType Is GetType(System.DateTime) Then
-                        txtTarget.Text = fnFormatDate(CDate(dritem((txtTarget.Name.Substring(3, txtTarget.Name.Length - 3)).ToString())))
+                    If dritem(txtTarget.Name.Substring(3, txtTarget.Name.Length - 3)).GetType Is GetType(System.DateTime) Then
+                        txtTarget.Text = fnFormatDate(CDate(dritem(txtTarget.Name.Substring(3, txtTarget.Name.Length - 3))))
                     Else
                         txtTarget.Text = StrTemp
                     End If
@@ -185,9 +185,9 @@ Partial Public Class DF
                 If txtTarget.fnInputNumber = True And txtTarget.fnInputAutoComma = True Then
                     ' In money mode the parameter uses fnMoneyValue rather than the
                     ' comma-formatted Text.
-                    Return New SqlParameter("@" & (txtTarget.Name.Substring(3, txtTarget.Name.Length - 3)).ToString, txtTarget.fnMoneyValue)
+                    Return New SqlParameter("@" & txtTarget.Name.Substring(3, txtTarget.Name.Length - 3), txtTarget.fnMoneyValue)
                 Else
-                    Return New SqlParameter("@" & (txtTarget.Name.Substring(3, txtTarget.Name.Length - 3)).ToString, txtTarget.Text)
+                    Return New SqlParameter("@" & txtTarget.Name.Substring(3, txtTarget.Name.Length - 3), txtTarget.Text)
                 End If
 
             End If
@@ -208,10 +208,10 @@ Partial Public Class DF
         Try
 
             If Not dritem Is Nothing Then
-                txtTarget.Value = CDec(dritem((txtTarget.Name.Substring(3, txtTarget.Name.Length - 3)).ToString))
+                txtTarget.Value = CDec(dritem(txtTarget.Name.Substring(3, txtTarget.Name.Length - 3)))
                 Return Nothing
             Else
-                Return New SqlParameter("@" & (txtTarget.Name.Substring(3, txtTarget.Name.Length - 3)).ToString, txtTarget.Value)
+                Return New SqlParameter("@" & txtTarget.Name.Substring(3, txtTarget.Name.Length - 3), txtTarget.Value)
             End If
 
         Catch ex As Exception
@@ -230,10 +230,10 @@ Partial Public Class DF
         Try
 
             If Not dritem Is Nothing Then
-                txtTarget.Text = dritem((txtTarget.Name.Substring(3, txtTarget.Name.Length - 3)).ToString()).ToString
+                txtTarget.Text = dritem(txtTarget.Name.Substring(3, txtTarget.Name.Length - 3)).ToString
                 Return Nothing
             Else
-                Return New SqlParameter("@" & (txtTarget.Name.Substring(3, txtTarget.Name.Length - 3)).ToString, txtTarget.Text)
+                Return New SqlParameter("@" & txtTarget.Name.Substring(3, txtTarget.Name.Length - 3), txtTarget.Text)
             End If
 
         Catch ex As Exception
@@ -288,10 +288,10 @@ Partial Public Class DF
                 If orbool Then
                     ' The parameter name comes from the first button, so all buttons passed
                     ' together must share the same column prefix.
-                    Return New SqlParameter("@" & rdoTarget(0).Name.Split("_")(0).Substring(3, rdoTarget(0).Name.Split("_")(0).Length - 3).ToString, orValue)
+                    Return New SqlParameter("@" & rdoTarget(0).Name.Split("_")(0).Substring(3, rdoTarget(0).Name.Split("_")(0).Length - 3), orValue)
                 Else
                     ' When no button is checked, the parameter value is "", not DBNull.
-                    Return New SqlParameter("@" & rdoTarget(0).Name.Split("_")(0).Substring(3, rdoTarget(0).Name.Split("_")(0).Length - 3).ToString, strValue)
+                    Return New SqlParameter("@" & rdoTarget(0).Name.Split("_")(0).Substring(3, rdoTarget(0).Name.Split("_")(0).Length - 3), strValue)
                 End If
 
             End If
@@ -500,7 +500,7 @@ Partial Public Class DF
             If Not dritem Is Nothing Then
                 ' A null column gives "", so it unchecks the box. Only "FALSE", "0" and ""
                 ' uncheck, and anything else such as "1", "TRUE" or "N" checks it.
-                Select Case dritem((chkTarget.Name.Substring(3, chkTarget.Name.Length - 3)).ToString()).ToString().ToUpper
+                Select Case dritem(chkTarget.Name.Substring(3, chkTarget.Name.Length - 3)).ToString().ToUpper
                     Case "FALSE", "0", ""
                         chkTarget.Checked = False
                     Case Else
@@ -509,7 +509,7 @@ Partial Public Class DF
                 Return Nothing
             Else
                 ' The parameter is always a Boolean, whatever text form the column used when read.
-                Return New SqlParameter("@" & (chkTarget.Name.Substring(3, chkTarget.Name.Length - 3)).ToString, chkTarget.Checked)
+                Return New SqlParameter("@" & chkTarget.Name.Substring(3, chkTarget.Name.Length - 3), chkTarget.Checked)
             End If
 
         Catch ex As Exception
@@ -529,13 +529,13 @@ Partial Public Class DF
 
             If Not dritem Is Nothing Then
 
-                txtTarget.Text = dritem((txtTarget.Name.Substring(3, txtTarget.Name.Length - 3)).ToString()).ToString
+                txtTarget.Text = dritem(txtTarget.Name.Substring(3, txtTarget.Name.Length - 3)).ToString
                 Return Nothing
 
             Else
                 ' Reading copies the column into Text unchanged, but writing sends only
                 ' fnGetOnlyNumber.
-                Return New SqlParameter("@" & (txtTarget.Name.Substring(3, txtTarget.Name.Length - 3)).ToString, txtTarget.fnGetOnlyNumber)
+                Return New SqlParameter("@" & txtTarget.Name.Substring(3, txtTarget.Name.Length - 3), txtTarget.fnGetOnlyNumber)
             End If
 
         Catch ex As Exception
@@ -556,11 +556,11 @@ Partial Public Class DF
 
             If Not dritem Is Nothing Then
 
-                txtTarget.Text = dritem((txtTarget.Name.Substring(3, txtTarget.Name.Length - 3)).ToString()).ToString
+                txtTarget.Text = dritem(txtTarget.Name.Substring(3, txtTarget.Name.Length - 3)).ToString
                 Return Nothing
 
             Else
-                Return New SqlParameter("@" & (txtTarget.Name.Substring(3, txtTarget.Name.Length - 3)).ToString, txtTarget.Text)
+                Return New SqlParameter("@" & txtTarget.Name.Substring(3, txtTarget.Name.Length - 3), txtTarget.Text)
             End If
 
         Catch ex As Exception
@@ -582,11 +582,11 @@ Partial Public Class DF
 
                 ' The column must hold integer text, because an empty or null value makes CInt
                 ' throw.
-                txtTarget.fnSetColorArge = CInt(dritem((txtTarget.Name.Substring(3, txtTarget.Name.Length - 3)).ToString()).ToString)
+                txtTarget.fnSetColorArge = CInt(dritem(txtTarget.Name.Substring(3, txtTarget.Name.Length - 3)).ToString)
                 Return Nothing
 
             Else
-                Return New SqlParameter("@" & (txtTarget.Name.Substring(3, txtTarget.Name.Length - 3)).ToString, txtTarget.fnSetColorArge)
+                Return New SqlParameter("@" & txtTarget.Name.Substring(3, txtTarget.Name.Length - 3), txtTarget.fnSetColorArge)
             End If
 
         Catch ex As Exception
