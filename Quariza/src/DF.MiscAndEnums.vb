@@ -20,7 +20,7 @@ Partial Public Class DF
                 DF.fnSetComboIdx(cboTarget, dritem(cboTarget.Name.Substring(3, cboTarget.Name.Length - 3)).ToString, intCodeIndex)
                 Return Nothing
             Else
-                Return New SqlParameter("@" & cboTarget.Name.Substring(3, cboTarget.Name.Length - 3).ToString, MyCode.fnCtype(cboTarget).Item(intCodeIndex))
+                Return New SqlParameter("@" & cboTarget.Name.Substring(3, cboTarget.Name.Length - 3), MyCode.fnCtype(cboTarget).Item(intCodeIndex))
             End If
         Catch ex As Exception
             Throw New Exception("fnSetTextFromDataRow Error:" & ex.Message & vbCrLf & cboTarget.Name, ex)
@@ -33,12 +33,12 @@ Partial Public Class DF
             If Not dritem Is Nothing Then
                 ' A null or non-date cell leaves the picker's current value unchanged instead of
                 ' failing.
-                If IsDate(dritem(dtpTarget.Name.Substring(3, dtpTarget.Name.Length - 3).ToString).ToString) Then
-                    dtpTarget.Value = CDate(dritem(dtpTarget.Name.Substring(3, dtpTarget.Name.Length - 3).ToString).ToString)
+                If IsDate(dritem(dtpTarget.Name.Substring(3, dtpTarget.Name.Length - 3)).ToString) Then
+                    dtpTarget.Value = CDate(dritem(dtpTarget.Name.Substring(3, dtpTarget.Name.Length - 3)).ToString)
                 End If
                 Return Nothing
             Else
-                Return New SqlParameter("@" & dtpTarget.Name.Substring(3, dtpTarget.Name.Length - 3).ToString, dtpTarget.Value)
+                Return New SqlParameter("@" & dtpTarget.Name.Substring(3, dtpTarget.Name.Length - 3), dtpTarget.Value)
             End If
         Catch ex As Exception
             Throw New Exception("fnSetTextFromDataRow Error:" & ex.Message & vbCrLf & dtpTarget.Name, ex)
