@@ -241,7 +241,7 @@ Public Class MyCode
 
     Public Shared Function fnIsMyCode(ByVal obItem As Object) As Boolean
         ' Matches by type name, ignoring case. Nothing yields "Nothing" and returns False.
-        If TypeName(obItem).ToString.ToUpper = "MYCODE" Then
+        If TypeName(obItem).ToUpper = "MYCODE" Then
             Return True
         Else
             Return False
@@ -249,7 +249,7 @@ Public Class MyCode
     End Function
 
     Public Shared Function fnCtype(ByVal obItem As Object) As MyCode
-        If TypeName(obItem).ToString.ToUpper = "MYCODE" Then
+        If TypeName(obItem).ToUpper = "MYCODE" Then
             Return CType(obItem, MyCode)
         Else
             Return Nothing
@@ -259,7 +259,7 @@ Public Class MyCode
     Public Shared Function fnCtype(ByVal lvList As ListView) As MyCode
         ' Only the first selected item is examined.
         If lvList.SelectedItems.Count = 0 Then Return Nothing
-        If TypeName(lvList.SelectedItems(0).Tag).ToString.ToUpper = "MYCODE" Then
+        If TypeName(lvList.SelectedItems(0).Tag).ToUpper = "MYCODE" Then
             Return CType(lvList.SelectedItems(0).Tag, MyCode)
         Else
             Return Nothing
@@ -268,7 +268,7 @@ Public Class MyCode
 
     Public Shared Function fnCtype(ByVal cboCombo As ComboBox) As MyCode
         If cboCombo.SelectedIndex < 0 Then Return Nothing
-        If TypeName(cboCombo.SelectedItem).ToString.ToUpper = "MYCODE" Then
+        If TypeName(cboCombo.SelectedItem).ToUpper = "MYCODE" Then
             Return CType(cboCombo.SelectedItem, MyCode)
         Else
             Return Nothing
