@@ -29,7 +29,7 @@ Public Class MyCode
     ''' </summary>
     Public Sub New(ByVal Name As String, ByVal ParamArray pa() As Object)
         strText = Name
-        Dim strCodeIndex As Integer = 0
+        Dim intCodeIndex As Integer = 0
         Try
             Dim obCode As Object
             blnDataRowTF = False
@@ -37,9 +37,9 @@ Public Class MyCode
             aryItemItemIndex = New Hashtable
 
             For Each obCode In pa
-                aryItem.Add(strCodeIndex.ToString, obCode)
-                aryItemItemIndex.Add(strCodeIndex, strCodeIndex.ToString)
-                strCodeIndex = strCodeIndex + 1
+                aryItem.Add(intCodeIndex.ToString, obCode)
+                aryItemItemIndex.Add(intCodeIndex, intCodeIndex.ToString)
+                intCodeIndex = intCodeIndex + 1
             Next
         Catch ex As Exception
         Finally
