@@ -625,9 +625,9 @@ Partial Public Class DF
                         strValue = "0"
                     Else
                         If blnForeZero Then
-                            strValue = Format(Val(CDbl(intValue)), "#,##0." & StrDup(UnderDotCount, "0")).ToString
+                            strValue = Format(Val(CDbl(intValue)), "#,##0." & StrDup(UnderDotCount, "0"))
                         Else
-                            strValue = Format(Val(CDbl(intValue)), "#,##0." & StrDup(UnderDotCount, "#")).ToString
+                            strValue = Format(Val(CDbl(intValue)), "#,##0." & StrDup(UnderDotCount, "#"))
                         End If
                     End If
                 End If
