@@ -366,7 +366,7 @@ Partial Public Class DF
             Dim strDB As String = ""
             Dim tempstr() As String = strConnectString.Split(";")
             For Each conStr As String In tempstr
-                Select Case conStr.Split("=")(0).ToString.Trim.ToUpper
+                Select Case conStr.Split("=")(0).Trim.ToUpper
                     Case "USER ID"
                         strDB &= " -ID=" & conStr.Split("=")(1)
                     Case "PASSWORD"
