@@ -598,20 +598,20 @@ Partial Public Class DF
     End Function
     Public Shared Function fnFormatInteger(Value As String) As Double
         Dim strDigits As String
-        Dim intReturn As Double = 0
+        Dim dblReturn As Double = 0
         Try
             strDigits = fnGetNumber(Value, True)
             If strDigits.Length = 0 Then
-                intReturn = 0
+                dblReturn = 0
             ElseIf Not IsNumeric(strDigits) Then
-                intReturn = 0
+                dblReturn = 0
             Else
-                intReturn = CDbl(strDigits)
+                dblReturn = CDbl(strDigits)
             End If
         Catch ex As Exception
-            intReturn = 0
+            dblReturn = 0
         End Try
-        Return intReturn
+        Return dblReturn
     End Function
 #End Region
     Public Shared Function fnFormatComma(intValue As String, Optional UnderDotCount As Integer = 2, Optional blnForeZero As Boolean = False, Optional blnZeroToNull As Boolean = False) As String
