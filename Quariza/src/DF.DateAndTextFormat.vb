@@ -110,13 +110,13 @@ Partial Public Class DF
     ''' <param name="strSmall">비교날짜</param>
     ''' <returns>기준날짜 - 비교날짜</returns>
     Public Shared Function fnGetDateGap(ByVal strBig As String, ByVal strSmall As String) As Integer
-        Dim intBytes As Integer
+        Dim intDays As Integer
         Try
             If IsDate(strBig) And IsDate(strSmall) Then
                 ' Both values go through yyyy-MM-dd, which drops the time of day, so only calendar
                 ' days count. 01:00 on one day minus 23:00 the day before gives 1, not 0.
                 strBig = CDate(strBig).ToString("yyyy-MM-dd")
-                intBytes = CDate(strBig).Subtract(CDate(CDate(strSmall).ToString("yyyy-MM-dd"))).Days
+                intDays = CDate(strBig).Subtract(CDate(CDate(strSmall).ToString("yyyy-MM-dd"))).Days
             End If
 
         Catch ex As Exception
@@ -125,7 +125,7 @@ Partial Public Class DF
 
         ' Returns 0 when either string is not a date or the subtraction fails, so 0 does not prove
         ' the dates are equal.
-        Return intBytes
+        Return intDays
     End Function
 
     ''' <summary>
