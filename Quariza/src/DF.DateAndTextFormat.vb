@@ -362,16 +362,16 @@ Partial Public Class DF
     ''' </summary>
     Public Shared Function fnFormatDateWeekdayColor(ByVal intWeekNumber As Integer) As System.Drawing.Color
         ' Days other than Sunday and Saturday, and out-of-range numbers, stay black.
-        Dim intReturn As System.Drawing.Color = Color.Black
+        Dim colReturn As System.Drawing.Color = Color.Black
         Select Case intWeekNumber
             Case Weekdays.Sunday
-                intReturn = Color.OrangeRed
+                colReturn = Color.OrangeRed
 
             Case Weekdays.Saturday
-                intReturn = Color.DodgerBlue
+                colReturn = Color.DodgerBlue
         End Select
 
-        Return intReturn
+        Return colReturn
     End Function
 
     ''' <summary>
