@@ -86,7 +86,7 @@ Partial Public Class DF
                             ' Each header text is split on "_" into one part per header row. A
                             ' column only takes part in rows up to its part count; the rows below
                             ' are covered by the rowspan of its last part.
-                            If CType(strHeader.Split(CType("_", Char)).Length(), Integer) > intRowIdx Then
+                            If strHeader.Split(CType("_", Char)).Length() > intRowIdx Then
                                 strMerger = strHeader.Split(CType("_", Char))(intRowIdx)
                                 For intIdx2 As Integer = intIdx1 + 1 To dgvList.Columns.Count - 1
                                     ' Following columns whose part at this level equals the
@@ -119,7 +119,7 @@ Partial Public Class DF
                                     If (intHeaderRowCount - intHeaderDepth + 1) > 0 Then
                                         strDiv &= "<th rowspan=" & intHeaderRowCount - intHeaderDepth + 1 & " colspan=" & intSameCount + 1 & ">" & strMerger & "</th>" & vbCrLf
                                     Else
-                                        strDiv &= "<th colspan=" & CType(intSameCount + 1, Integer) & ">" & strMerger & "</th>" & vbCrLf
+                                        strDiv &= "<th colspan=" & intSameCount + 1 & ">" & strMerger & "</th>" & vbCrLf
                                     End If
                                 End If
                             End If
@@ -301,7 +301,7 @@ Partial Public Class DF
                         strHeader = dgvList.Columns(intIdx1).Text
                         intColumnWidth = dgvList.Columns(intIdx1).Width
                         intHeaderDepth = strHeader.Split(CType("_", Char)).Length()
-                        If CType(strHeader.Split(CType("_", Char)).Length(), Integer) > intRowIdx Then
+                        If strHeader.Split(CType("_", Char)).Length() > intRowIdx Then
                             strMerger = strHeader.Split(CType("_", Char))(intRowIdx)
                             For intIdx2 As Integer = intIdx1 + 1 To dgvList.Columns.Count - 1
                                 If dgvList.Columns(intIdx2).Text.Split(CType("_", Char)).Length <= intRowIdx OrElse strMerger <> dgvList.Columns(intIdx2).Text.Split(CType("_", Char))(intRowIdx) Then
@@ -324,7 +324,7 @@ Partial Public Class DF
                                 If (intHeaderRowCount - intHeaderDepth + 1) > 0 Then
                                     strDiv &= "<th rowspan=" & intHeaderRowCount - intHeaderDepth + 1 & " colspan=" & intSameCount + 1 & ">" & strMerger & "</th>" & vbCrLf
                                 Else
-                                    strDiv &= "<th colspan=" & CType(intSameCount + 1, Integer) & ">" & strMerger & "</th>" & vbCrLf
+                                    strDiv &= "<th colspan=" & intSameCount + 1 & ">" & strMerger & "</th>" & vbCrLf
                                 End If
                             End If
                         End If
