@@ -395,7 +395,7 @@ Partial Public Class DF
                 If InStr(strExcept, TargetList.Columns(intColIdx).Text) = 0 Then
                     '' Width가 0보다 크기때문에 크기가 0인 Column은 출력되지 않는다.
                     If ((ZeroWidthExceptTF = False) Or (ZeroWidthExceptTF And TargetList.Columns(intColIdx).Width > 0)) And TargetList.Columns(intColIdx).Width > 0 Then
-                        strItem = "<td>" & dgvItem.SubItems(intColIdx).Text.ToString().Replace("<", "&lt;").Replace(">", "&gt;") & "</td>"
+                        strItem = "<td>" & dgvItem.SubItems(intColIdx).Text.Replace("<", "&lt;").Replace(">", "&gt;") & "</td>"
                         strDiv &= strItem & vbCrLf
                     End If
                 End If
