@@ -221,11 +221,11 @@ Partial Public Class DF
     ''' <summary>
     ''' Html 형식으로 엑셀 출력(Grid Wrap처리)
     ''' </summary>
-    ''' <param name="dgvList">ListView</param>
+    ''' <param name="lvList">ListView</param>
     ''' <param name="strFileName">저장할 파일명(빈문자열을 전달하면 파일명을 물어보고 저장한 후 자동으로 열어준다)</param>
     ''' <returns>성공여부</returns>
     ''' <remarks>Html 형식으로 엑셀 출력(Grid Wrap처리)</remarks>
-    Public Shared Function fnExcelOutputHtml(ByVal dgvList As ListView, ByVal strFileName As String, _
+    Public Shared Function fnExcelOutputHtml(ByVal lvList As ListView, ByVal strFileName As String, _
                                                 Optional ByVal strTitle As String = "", _
                                                 Optional ByVal intHeaderRowCount As Integer = 0) As Boolean
 
@@ -293,18 +293,18 @@ Partial Public Class DF
             For intRowIdx = 0 To intHeaderRowCount - 1
                 strDiv &= "<tr>" & vbCrLf
 
-                For intIdx1 As Integer = 0 To dgvList.Columns.Count - 1
+                For intIdx1 As Integer = 0 To lvList.Columns.Count - 1
                     intSameCount = 0
                     ' ListView columns have no Visible flag, so a zero width is what hides a
                     ' column here and in the row data.
-                    If dgvList.Columns(intIdx1).Width > 0 Then '' '프린터출력시
-                        strHeader = dgvList.Columns(intIdx1).Text
-                        intColumnWidth = dgvList.Columns(intIdx1).Width
+                    If lvList.Columns(intIdx1).Width > 0 Then '' '프린터출력시
+                        strHeader = lvList.Columns(intIdx1).Text
+                        intColumnWidth = lvList.Columns(intIdx1).Width
                         intHeaderDepth = strHeader.Split(CType("_", Char)).Length()
                         If strHeader.Split(CType("_", Char)).Length() > intRowIdx Then
                             strMerger = strHeader.Split(CType("_", Char))(intRowIdx)
-                            For intIdx2 As Integer = intIdx1 + 1 To dgvList.Columns.Count - 1
-                                If dgvList.Columns(intIdx2).Text.Split(CType("_", Char)).Length <= intRowIdx OrElse strMerger <> dgvList.Columns(intIdx2).Text.Split(CType("_", Char))(intRowIdx) Then
+                            For intIdx2 As Integer = intIdx1 + 1 To lvList.Columns.Count - 1
+                                If lvList.Columns(intIdx2).Text.Split(CType("_", Char)).Length <= intRowIdx OrElse strMerger <> lvList.Columns(intIdx2).Text.Split(CType("_", Char))(intRowIdx) Then
                                     Exit For
                                 Else
                                     intSameCount = intSameCount + 1
@@ -342,8 +342,8 @@ Partial Public Class DF
 
             objBr.Write(bytOutput)
 
-            For Each dgvItem As ListViewItem In dgvList.Items
-                objBr.Write(fnExcelOutputHtmlRowData(dgvItem, dgvList, "", True))
+            For Each dgvItem As ListViewItem In lvList.Items
+                objBr.Write(fnExcelOutputHtmlRowData(dgvItem, lvList, "", True))
             Next
 
             Finally
