@@ -342,8 +342,8 @@ Partial Public Class DF
 
             objBr.Write(bytOutput)
 
-            For Each dgvItem As ListViewItem In lvList.Items
-                objBr.Write(fnExcelOutputHtmlRowData(dgvItem, lvList, "", True))
+            For Each lvItem As ListViewItem In lvList.Items
+                objBr.Write(fnExcelOutputHtmlRowData(lvItem, lvList, "", True))
             Next
 
             Finally
@@ -377,10 +377,10 @@ Partial Public Class DF
     '''<summary>
     '''ListViewRow의 Data를 반환
     ''' </summary>
-    ''' <param name="dgvItem">ListViewItem</param>
+    ''' <param name="lvItem">ListViewItem</param>
     ''' <param name="TargetList">해당 ListView</param>
     ''' <remarks>ListViewRow의 Data를 반환</remarks>
-    Private Shared Function fnExcelOutputHtmlRowData(ByVal dgvItem As ListViewItem, _
+    Private Shared Function fnExcelOutputHtmlRowData(ByVal lvItem As ListViewItem, _
                                                      ByVal TargetList As ListView, _
                                                      ByVal strExcept As String, ByVal ZeroWidthExceptTF As Boolean) As Byte()
 
@@ -395,7 +395,7 @@ Partial Public Class DF
                 If InStr(strExcept, TargetList.Columns(intColIdx).Text) = 0 Then
                     '' Width가 0보다 크기때문에 크기가 0인 Column은 출력되지 않는다.
                     If ((ZeroWidthExceptTF = False) Or (ZeroWidthExceptTF And TargetList.Columns(intColIdx).Width > 0)) And TargetList.Columns(intColIdx).Width > 0 Then
-                        strItem = "<td>" & dgvItem.SubItems(intColIdx).Text.Replace("<", "&lt;").Replace(">", "&gt;") & "</td>"
+                        strItem = "<td>" & lvItem.SubItems(intColIdx).Text.Replace("<", "&lt;").Replace(">", "&gt;") & "</td>"
                         strDiv &= strItem & vbCrLf
                     End If
                 End If
