@@ -393,7 +393,7 @@ Partial Public Class DF
             intPage = 0
 
             'INSERT INTO
-            For Each IAFDR As DataRow In dtTable.Rows
+            For Each drRow As DataRow In dtTable.Rows
                 BufferArray = New System.Text.StringBuilder
                 oCmd = New OleDb.OleDbCommand()
                 oCmd.Connection = conExcel
@@ -407,7 +407,7 @@ Partial Public Class DF
                     ' OLE DB binds "?" parameters by position, not by name, so they must be added
                     ' in the same column order as sinColInsert. A DBNull value becomes an empty
                     ' string through ToString.
-                    oCmd.Parameters.AddWithValue("@p" & oCmd.Parameters.Count.ToString, IAFDR(IAFDC.ColumnName).ToString)
+                    oCmd.Parameters.AddWithValue("@p" & oCmd.Parameters.Count.ToString, drRow(IAFDC.ColumnName).ToString)
                 Next
 
                 oCmd.CommandText = "INSERT INTO [" & strSheetName & intTab.ToString & "](" & sinColInsert.ToString & ") VALUES (" & BufferArray.ToString & ")"
