@@ -398,7 +398,7 @@ Partial Public Class DF
                 oCmd = New OleDb.OleDbCommand()
                 oCmd.Connection = conExcel
 
-                For Each IAFDC As DataColumn In dtTable.Columns
+                For Each dcColumn As DataColumn In dtTable.Columns
                     If BufferArray.Length > 0 Then
                         BufferArray.Append(",")
                     End If
@@ -407,7 +407,7 @@ Partial Public Class DF
                     ' OLE DB binds "?" parameters by position, not by name, so they must be added
                     ' in the same column order as sinColInsert. A DBNull value becomes an empty
                     ' string through ToString.
-                    oCmd.Parameters.AddWithValue("@p" & oCmd.Parameters.Count.ToString, drRow(IAFDC.ColumnName).ToString)
+                    oCmd.Parameters.AddWithValue("@p" & oCmd.Parameters.Count.ToString, drRow(dcColumn.ColumnName).ToString)
                 Next
 
                 oCmd.CommandText = "INSERT INTO [" & strSheetName & intTab.ToString & "](" & sinColInsert.ToString & ") VALUES (" & BufferArray.ToString & ")"
