@@ -9,7 +9,7 @@ Partial Public Class DF
     '--------------------------------------------------------------------------------------------------------------------------------------------
     'DB에서 불러온 테이블을 MS-Excel로 출력
     '--------------------------------------------------------------------------------------------------------------------------------------------
-    Public Shared Function fnExcelOutputApp(dgvList As VistaList, strFileName As String, blnShowTF As Boolean, strTitle As String) As Boolean
+    Public Shared Function fnExcelOutputApp(lvList As VistaList, strFileName As String, blnShowTF As Boolean, strTitle As String) As Boolean
         ' Stays False unless the workbook is saved; a cancelled dialog or any caught exception
         ' leaves it False.
         fnExcelOutputApp = False
@@ -58,14 +58,14 @@ Partial Public Class DF
                 Try
                     ' Only columns wider than zero are exported. Every loop below applies the same
                     ' test, so the array, strFormat and sheet columns stay aligned.
-                    For Each chHeader As System.Windows.Forms.ColumnHeader In dgvList.Columns
+                    For Each chHeader As System.Windows.Forms.ColumnHeader In lvList.Columns
                         If chHeader.Width > 0 Then
                             intCol = intCol + 1
                         End If
                     Next
                     ' VB bounds are upper bounds, so this is Count+1 rows by one column per
                     ' visible column; row 0 holds header texts and rows 1..Count the items.
-                    Dim bdaryOutput(dgvList.Items.Count, intCol - 1) As Object
+                    Dim bdaryOutput(lvList.Items.Count, intCol - 1) As Object
                     Dim strFormat(intCol - 1) As String
                     Dim blnNumber As Boolean = False
                     Dim blnDate As Boolean = False
@@ -83,7 +83,7 @@ Partial Public Class DF
                     ' intAdd.
                     If strTitle.Length > 0 Then
                         sheetWork.Range(sheetWork.Cells(1, 1), sheetWork.Cells(1, 1)).EntireRow.RowHeight = 30
-                        rangeWork = sheetWork.Range(sheetWork.Cells(1, 1), sheetWork.Cells(1, dgvList.Columns.Count))
+                        rangeWork = sheetWork.Range(sheetWork.Cells(1, 1), sheetWork.Cells(1, lvList.Columns.Count))
                         rangeWork.Merge()
                         rangeWork.Value = strTitle
                         intAdd = 1
@@ -91,7 +91,7 @@ Partial Public Class DF
 
                     '데이터 복사
                     intCol = 0
-                    For Each chHeader As System.Windows.Forms.ColumnHeader In dgvList.Columns
+                    For Each chHeader As System.Windows.Forms.ColumnHeader In lvList.Columns
                         If chHeader.Width > 0 Then
                             bdaryOutput(0, intCol) = chHeader.Text
                             blnDate = False
@@ -99,11 +99,11 @@ Partial Public Class DF
                             blnDoble = False
 
                             If chHeader.TextAlign = HorizontalAlignment.Right Then
-                                For intRow = 0 To dgvList.Items.Count - 1
+                                For intRow = 0 To lvList.Items.Count - 1
                                     ' A right-aligned column becomes a number candidate once one
                                     ' non-empty cell's fnFormatInteger result, as text, equals the
                                     ' cell text with commas removed.
-                                    If dgvList.Items(intRow).SubItems(chHeader.Index).Text.Length > 0 AndAlso fnFormatInteger(dgvList.Items(intRow).SubItems(chHeader.Index).Text).ToString = dgvList.Items(intRow).SubItems(chHeader.Index).Text.Replace(",", "") Then
+                                    If lvList.Items(intRow).SubItems(chHeader.Index).Text.Length > 0 AndAlso fnFormatInteger(lvList.Items(intRow).SubItems(chHeader.Index).Text).ToString = lvList.Items(intRow).SubItems(chHeader.Index).Text.Replace(",", "") Then
                                         blnNumber = True
                                         Exit For
                                     End If
@@ -113,33 +113,33 @@ Partial Public Class DF
                                 ' stays text. A cell whose zero-decimal fnFormatComma text differs
                                 ' from its own comma-free text makes the column two-decimal.
                                 If blnNumber Then
-                                    For intRow = 0 To dgvList.Items.Count - 1
-                                        If dgvList.Items(intRow).SubItems(chHeader.Index).Text.Length > 0 AndAlso fnFormatInteger(dgvList.Items(intRow).SubItems(chHeader.Index).Text).ToString <> dgvList.Items(intRow).SubItems(chHeader.Index).Text.Replace(",", "") Then
+                                    For intRow = 0 To lvList.Items.Count - 1
+                                        If lvList.Items(intRow).SubItems(chHeader.Index).Text.Length > 0 AndAlso fnFormatInteger(lvList.Items(intRow).SubItems(chHeader.Index).Text).ToString <> lvList.Items(intRow).SubItems(chHeader.Index).Text.Replace(",", "") Then
                                             blnNumber = False
                                             blnDoble = False
                                             Exit For
-                                        ElseIf dgvList.Items(intRow).SubItems(chHeader.Index).Text.Length > 0 AndAlso fnFormatComma(fnFormatInteger(dgvList.Items(intRow).SubItems(chHeader.Index).Text), 0, False, False).Replace(",", "") <> dgvList.Items(intRow).SubItems(chHeader.Index).Text.Replace(",", "") Then
+                                        ElseIf lvList.Items(intRow).SubItems(chHeader.Index).Text.Length > 0 AndAlso fnFormatComma(fnFormatInteger(lvList.Items(intRow).SubItems(chHeader.Index).Text), 0, False, False).Replace(",", "") <> lvList.Items(intRow).SubItems(chHeader.Index).Text.Replace(",", "") Then
                                             blnDoble = True
                                             Exit For
                                         End If
                                     Next
                                 End If
                             Else
-                                For intRow = 0 To dgvList.Items.Count - 1
-                                    If IsDate(dgvList.Items(intRow).SubItems(chHeader.Index).Text) Then
+                                For intRow = 0 To lvList.Items.Count - 1
+                                    If IsDate(lvList.Items(intRow).SubItems(chHeader.Index).Text) Then
                                         blnDate = True
                                         Exit For
                                     End If
                                 Next
 
                                 If blnDate Then
-                                    For intRow = 0 To dgvList.Items.Count - 1
-                                        If dgvList.Items(intRow).SubItems(chHeader.Index).Text.Length > 0 Then
+                                    For intRow = 0 To lvList.Items.Count - 1
+                                        If lvList.Items(intRow).SubItems(chHeader.Index).Text.Length > 0 Then
                                             ' A date column needs every non-empty cell to parse as
                                             ' a date and contain "." or "-"; a value like "12:30"
                                             ' parses as a date but has neither, so it keeps the
                                             ' column as text.
-                                            If IsDate(dgvList.Items(intRow).SubItems(chHeader.Index).Text) = False OrElse (InStr(dgvList.Items(intRow).SubItems(chHeader.Index).Text, ".") = 0 And InStr(dgvList.Items(intRow).SubItems(chHeader.Index).Text, "-") = 0) Then
+                                            If IsDate(lvList.Items(intRow).SubItems(chHeader.Index).Text) = False OrElse (InStr(lvList.Items(intRow).SubItems(chHeader.Index).Text, ".") = 0 And InStr(lvList.Items(intRow).SubItems(chHeader.Index).Text, "-") = 0) Then
                                                 blnDate = False
                                                 Exit For
                                             End If
@@ -169,30 +169,30 @@ Partial Public Class DF
                         End If
                     Next
 
-                    For intRow = 0 To dgvList.Items.Count - 1
+                    For intRow = 0 To lvList.Items.Count - 1
                         intCol = 0
-                        For Each chHeader As System.Windows.Forms.ColumnHeader In dgvList.Columns
+                        For Each chHeader As System.Windows.Forms.ColumnHeader In lvList.Columns
                             If chHeader.Width > 0 Then
-                                If dgvList.Items(intRow).SubItems(chHeader.Index).Text IsNot Nothing Then
+                                If lvList.Items(intRow).SubItems(chHeader.Index).Text IsNot Nothing Then
                                     ' Numeric text with a leading zero, such as "00123", gets an
                                     ' apostrophe prefix so Excel keeps it as text with its zeros;
                                     ' "0.5" and a lone "0" are written unchanged.
-                                    If dgvList.Items(intRow).SubItems(chHeader.Index).Text.Length > 1 AndAlso dgvList.Items(intRow).SubItems(chHeader.Index).Text.Substring(0, 1) = "0" AndAlso dgvList.Items(intRow).SubItems(chHeader.Index).Text.Substring(0, 2) <> "0." AndAlso IsNumeric(dgvList.Items(intRow).SubItems(chHeader.Index).Text) Then
-                                        bdaryOutput(intRow + 1, intCol) = "'" & dgvList.Items(intRow).SubItems(chHeader.Index).Text
-                                    ElseIf IsDate(dgvList.Items(intRow).SubItems(chHeader.Index).Text.Replace(".", "").Replace(",", "")) Then
-                                        If CDate(dgvList.Items(intRow).SubItems(chHeader.Index).Text).ToString("HH:mm:ss") = "00:00:00" Then
-                                            bdaryOutput(intRow + 1, intCol) = fnFormatDate(CDate(dgvList.Items(intRow).SubItems(chHeader.Index).Text))
+                                    If lvList.Items(intRow).SubItems(chHeader.Index).Text.Length > 1 AndAlso lvList.Items(intRow).SubItems(chHeader.Index).Text.Substring(0, 1) = "0" AndAlso lvList.Items(intRow).SubItems(chHeader.Index).Text.Substring(0, 2) <> "0." AndAlso IsNumeric(lvList.Items(intRow).SubItems(chHeader.Index).Text) Then
+                                        bdaryOutput(intRow + 1, intCol) = "'" & lvList.Items(intRow).SubItems(chHeader.Index).Text
+                                    ElseIf IsDate(lvList.Items(intRow).SubItems(chHeader.Index).Text.Replace(".", "").Replace(",", "")) Then
+                                        If CDate(lvList.Items(intRow).SubItems(chHeader.Index).Text).ToString("HH:mm:ss") = "00:00:00" Then
+                                            bdaryOutput(intRow + 1, intCol) = fnFormatDate(CDate(lvList.Items(intRow).SubItems(chHeader.Index).Text))
                                         Else
-                                            bdaryOutput(intRow + 1, intCol) = fnFormatDate(CDate(dgvList.Items(intRow).SubItems(chHeader.Index).Text), DateFormat.yyyyMMddHHmmss)
+                                            bdaryOutput(intRow + 1, intCol) = fnFormatDate(CDate(lvList.Items(intRow).SubItems(chHeader.Index).Text), DateFormat.yyyyMMddHHmmss)
                                         End If
                                     Else
                                         ' A cell is written as a number only when two-decimal
                                         ' fnFormatComma reproduces its exact text; otherwise the
                                         ' displayed string is written.
-                                        If fnFormatComma(fnFormatInteger(dgvList.Items(intRow).SubItems(chHeader.Index).Text), 2, False, False) = dgvList.Items(intRow).SubItems(chHeader.Index).Text Then
-                                            bdaryOutput(intRow + 1, intCol) = fnFormatInteger(dgvList.Items(intRow).SubItems(chHeader.Index).Text)
+                                        If fnFormatComma(fnFormatInteger(lvList.Items(intRow).SubItems(chHeader.Index).Text), 2, False, False) = lvList.Items(intRow).SubItems(chHeader.Index).Text Then
+                                            bdaryOutput(intRow + 1, intCol) = fnFormatInteger(lvList.Items(intRow).SubItems(chHeader.Index).Text)
                                         Else
-                                            bdaryOutput(intRow + 1, intCol) = dgvList.Items(intRow).SubItems(chHeader.Index).Text
+                                            bdaryOutput(intRow + 1, intCol) = lvList.Items(intRow).SubItems(chHeader.Index).Text
                                         End If
                                     End If
                                 End If
@@ -204,7 +204,7 @@ Partial Public Class DF
                     Next
 
                     '엑셀 내보내기
-                    rangeWork = sheetWork.Range(sheetWork.Cells(1 + intAdd, 1), sheetWork.Cells(dgvList.Items.Count + 1 + intAdd, intCol))
+                    rangeWork = sheetWork.Range(sheetWork.Cells(1 + intAdd, 1), sheetWork.Cells(lvList.Items.Count + 1 + intAdd, intCol))
                     ' Assigning the whole 2-D array writes every cell in one interop call instead
                     ' of one call per cell.
                     rangeWork.Value = bdaryOutput
@@ -215,7 +215,7 @@ Partial Public Class DF
 
                     '칼럼 수정
                     intCol = 1
-                    For Each chHeader As System.Windows.Forms.ColumnHeader In dgvList.Columns
+                    For Each chHeader As System.Windows.Forms.ColumnHeader In lvList.Columns
                         If chHeader.Width > 0 Then
                             ' Pixel width times 10/85, clamped to 10..254 to stay under Excel's
                             ' 255 limit; e.g. 170 px gives 20, 50 px gives 5.9 and becomes 10, and
@@ -234,11 +234,11 @@ Partial Public Class DF
                             ' and data rows.
                             Select Case strFormat(intCol - 1)
                                 Case "DATE"
-                                    sheetWork.Range(sheetWork.Cells(1 + intAdd, intCol), sheetWork.Cells(dgvList.Items.Count + 1 + intAdd, intCol)).NumberFormat = "yyyy""-""mm""-""dd;@"
+                                    sheetWork.Range(sheetWork.Cells(1 + intAdd, intCol), sheetWork.Cells(lvList.Items.Count + 1 + intAdd, intCol)).NumberFormat = "yyyy""-""mm""-""dd;@"
                                 Case "NUM"
-                                    sheetWork.Range(sheetWork.Cells(1 + intAdd, intCol), sheetWork.Cells(dgvList.Items.Count + 1 + intAdd, intCol)).NumberFormat = "#,##0"
+                                    sheetWork.Range(sheetWork.Cells(1 + intAdd, intCol), sheetWork.Cells(lvList.Items.Count + 1 + intAdd, intCol)).NumberFormat = "#,##0"
                                 Case "NUM2"
-                                    sheetWork.Range(sheetWork.Cells(1 + intAdd, intCol), sheetWork.Cells(dgvList.Items.Count + 1 + intAdd, intCol)).NumberFormat = "#,##0.00"
+                                    sheetWork.Range(sheetWork.Cells(1 + intAdd, intCol), sheetWork.Cells(lvList.Items.Count + 1 + intAdd, intCol)).NumberFormat = "#,##0.00"
                             End Select
 
                             intCol = intCol + 1
