@@ -583,10 +583,10 @@ Partial Public Class DF
     ''' <summary>
     ''' 엑셀 출력
     ''' </summary>
-    ''' <param name="dgvList">VistaList(DataGridView)</param>
+    ''' <param name="lvList">VistaList(ListView)</param>
     ''' <param name="strFileName">저장할 파일명</param>
-    Public Shared Function fnExcelOutputApp(ByVal dgvList As VistaList, ByVal strFileName As String) As Boolean
-        Return fnExcelOutputApp(dgvList, strFileName, True, "")
+    Public Shared Function fnExcelOutputApp(ByVal lvList As VistaList, ByVal strFileName As String) As Boolean
+        Return fnExcelOutputApp(lvList, strFileName, True, "")
     End Function
 
 #End Region
