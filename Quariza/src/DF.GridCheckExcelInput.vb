@@ -146,7 +146,7 @@ Partial Public Class DF
                                     dRow.Cells(item.fnText).Value = ""
                                 Else
                                     '공용 -> 전용으로
-                                    If fnGetNumber(dRow.Cells(item.fnText).Value.ToString, True).Length > 0 AndAlso fnGetNumber(CStr(dRow.Cells(item.fnText).Value), True).ToString.Substring(0, 1) <> "0" Then
+                                    If fnGetNumber(dRow.Cells(item.fnText).Value.ToString, True).Length > 0 AndAlso fnGetNumber(CStr(dRow.Cells(item.fnText).Value), True).Substring(0, 1) <> "0" Then
 
                                         ' A number not starting with "0" that is longer than 8
                                         ' characters gets "0" in front, e.g. "123456789" becomes
