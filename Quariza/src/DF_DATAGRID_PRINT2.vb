@@ -140,8 +140,8 @@ Public Class DF_DATAGRID_PRINT2
 
             If strTitleLeft.Length > 0 Or strTitleCenter.Length > 0 Or strTitleRight.Length > 0 Then
                 Dim intMaxCount = 1
-                intMaxCount = Math.Max(strTitleLeft.Split(Chr(13)).Length, strTitleCenter.Split(Chr(13)).Length)
-                intMaxCount = Math.Max(intMaxCount, strTitleRight.Split(Chr(13)).Length)
+                intMaxCount = Math.Max(strTitleLeft.Split(ControlChars.Cr).Length, strTitleCenter.Split(ControlChars.Cr).Length)
+                intMaxCount = Math.Max(intMaxCount, strTitleRight.Split(ControlChars.Cr).Length)
                 sngTmepTitleHeight += intMaxCount * 5
             End If
 
@@ -245,8 +245,8 @@ Public Class DF_DATAGRID_PRINT2
                         If strTitleUnder.Length > 0 Then sngPosY += 4 '제목 크기(높이 10 이면 2줄)
                         If strTitleLeft.Length > 0 Or strTitleCenter.Length > 0 Or strTitleRight.Length > 0 Then
                             Dim intMaxCount = 1
-                            intMaxCount = Math.Max(strTitleLeft.Split(Chr(13)).Length, strTitleCenter.Split(Chr(13)).Length)
-                            intMaxCount = Math.Max(intMaxCount, strTitleRight.Split(Chr(13)).Length)
+                            intMaxCount = Math.Max(strTitleLeft.Split(ControlChars.Cr).Length, strTitleCenter.Split(ControlChars.Cr).Length)
+                            intMaxCount = Math.Max(intMaxCount, strTitleRight.Split(ControlChars.Cr).Length)
                             sngPosY += intMaxCount * 5
                         End If
                     End If
@@ -549,8 +549,8 @@ Public Class DF_DATAGRID_PRINT2
 
                     If strTitleLeft.Length > 0 Or strTitleCenter.Length > 0 Or strTitleRight.Length > 0 Then
                         Dim intMaxCount = 1
-                        intMaxCount = Math.Max(strTitleLeft.Split(Chr(13)).Length, strTitleCenter.Split(Chr(13)).Length)
-                        intMaxCount = Math.Max(intMaxCount, strTitleRight.Split(Chr(13)).Length)
+                        intMaxCount = Math.Max(strTitleLeft.Split(ControlChars.Cr).Length, strTitleCenter.Split(ControlChars.Cr).Length)
+                        intMaxCount = Math.Max(intMaxCount, strTitleRight.Split(ControlChars.Cr).Length)
                         printRect = New RectangleF(XYPOS_X, sngPosY, sngTableWidth, intMaxCount * 5)             '제목 출력 RECTANGLE(면적)
                         ev.Graphics.DrawString(strTitleLeft, fnt_Header, Brushes.Black, printRect, strNear)      '제목 출력 '앉으로 좌측정렬
                         ev.Graphics.DrawString(strTitleCenter, fnt_Header, Brushes.Black, printRect, strCenter)   '제목 출력 '앉으로 중앙정렬
