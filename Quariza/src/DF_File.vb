@@ -336,22 +336,22 @@ Partial Public Class DF
                     ' A header already used as a column name gets "1" appended, then "2" or the
                     ' next free number. For example, three visible columns titled Qty become Qty,
                     ' Qty1 and Qty2.
-                    If InStr(tableInsertCommand.ToString(), "[" + TargetList.Columns(columnIndex).Text.Replace("'", "''").Replace(Chr(13) & Chr(10), "") + "]") = 0 Then
+                    If InStr(tableInsertCommand.ToString(), "[" + TargetList.Columns(columnIndex).Text.Replace("'", "''").Replace(ControlChars.CrLf, "") + "]") = 0 Then
                         ' Line breaks in a header are removed so that the bracketed name stays on
                         ' one line.
-                        tableCreateCommand.Append("[" + TargetList.Columns(columnIndex).Text.Replace("'", "''").Replace(Chr(13) & Chr(10), "") + "] text")
-                        tableInsertCommand.Append("[" + TargetList.Columns(columnIndex).Text.Replace("'", "''").Replace(Chr(13) & Chr(10), "") + "]")
+                        tableCreateCommand.Append("[" + TargetList.Columns(columnIndex).Text.Replace("'", "''").Replace(ControlChars.CrLf, "") + "] text")
+                        tableInsertCommand.Append("[" + TargetList.Columns(columnIndex).Text.Replace("'", "''").Replace(ControlChars.CrLf, "") + "]")
                     Else
-                        If InStr(tableInsertCommand.ToString(), "[" + TargetList.Columns(columnIndex).Text.Replace("'", "''").Replace(Chr(13) & Chr(10), "") + "1]") = 0 Then
-                            tableCreateCommand.Append("[" + TargetList.Columns(columnIndex).Text.Replace("'", "''").Replace(Chr(13) & Chr(10), "") + "1] text")
-                            tableInsertCommand.Append("[" + TargetList.Columns(columnIndex).Text.Replace("'", "''").Replace(Chr(13) & Chr(10), "") + "1]")
+                        If InStr(tableInsertCommand.ToString(), "[" + TargetList.Columns(columnIndex).Text.Replace("'", "''").Replace(ControlChars.CrLf, "") + "1]") = 0 Then
+                            tableCreateCommand.Append("[" + TargetList.Columns(columnIndex).Text.Replace("'", "''").Replace(ControlChars.CrLf, "") + "1] text")
+                            tableInsertCommand.Append("[" + TargetList.Columns(columnIndex).Text.Replace("'", "''").Replace(ControlChars.CrLf, "") + "1]")
                         Else
                             Dim intDupNo As Integer = 2
-                            While InStr(tableInsertCommand.ToString(), "[" + TargetList.Columns(columnIndex).Text.Replace("'", "''").Replace(Chr(13) & Chr(10), "") + intDupNo.ToString() + "]") > 0
+                            While InStr(tableInsertCommand.ToString(), "[" + TargetList.Columns(columnIndex).Text.Replace("'", "''").Replace(ControlChars.CrLf, "") + intDupNo.ToString() + "]") > 0
                                 intDupNo += 1
                             End While
-                            tableCreateCommand.Append("[" + TargetList.Columns(columnIndex).Text.Replace("'", "''").Replace(Chr(13) & Chr(10), "") + intDupNo.ToString() + "] text")
-                            tableInsertCommand.Append("[" + TargetList.Columns(columnIndex).Text.Replace("'", "''").Replace(Chr(13) & Chr(10), "") + intDupNo.ToString() + "]")
+                            tableCreateCommand.Append("[" + TargetList.Columns(columnIndex).Text.Replace("'", "''").Replace(ControlChars.CrLf, "") + intDupNo.ToString() + "] text")
+                            tableInsertCommand.Append("[" + TargetList.Columns(columnIndex).Text.Replace("'", "''").Replace(ControlChars.CrLf, "") + intDupNo.ToString() + "]")
                         End If
                     End If
                 End If
