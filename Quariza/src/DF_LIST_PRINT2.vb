@@ -630,13 +630,13 @@ Public Class DF_LIST_PRINT2
                         ' the nearest visible cell on its left, like a column span: cells "A",
                         ' Chr(0), Chr(0) print "A" across three columns. A row with fewer subitems
                         ' than columns stops at its last subitem.
-                        If lvList.CheckedItems(intLineCurrent).SubItems(intc).Text = Chr(0) Then
+                        If lvList.CheckedItems(intLineCurrent).SubItems(intc).Text = ControlChars.NullChar Then
                             Continue For
                         Else
                             sngPrintWidthPos = lvList.Columns(intc).Width
                             For iii = intc + 1 To lvList.Columns.Count - 1
                                 If lvList.CheckedItems(intLineCurrent).SubItems.Count - 1 < iii Then Exit For
-                                If lvList.CheckedItems(intLineCurrent).SubItems(iii).Text = Chr(0) Then
+                                If lvList.CheckedItems(intLineCurrent).SubItems(iii).Text = ControlChars.NullChar Then
                                     sngPrintWidthPos += lvList.Columns(iii).Width
                                 Else
                                     Exit For
@@ -662,13 +662,13 @@ Public Class DF_LIST_PRINT2
                         '全部列印
                         If lvList.Items(intLineCurrent).SubItems.Count - 1 < intc Then Exit For 'lvList有問題就離開
                         ' Same span rule as the checked-only branch above.
-                        If lvList.Items(intLineCurrent).SubItems(intc).Text = Chr(0) Then
+                        If lvList.Items(intLineCurrent).SubItems(intc).Text = ControlChars.NullChar Then
                             Continue For                    '表單內容隱藏
                         Else
                             sngPrintWidthPos = lvList.Columns(intc).Width
                             For iii = intc + 1 To lvList.Columns.Count - 1
                                 If lvList.Items(intLineCurrent).SubItems.Count - 1 < iii Then Exit For 'lvList有問題就離開
-                                If lvList.Items(intLineCurrent).SubItems(iii).Text = Chr(0) Then
+                                If lvList.Items(intLineCurrent).SubItems(iii).Text = ControlChars.NullChar Then
                                     sngPrintWidthPos += lvList.Columns(iii).Width
                                 Else
                                     Exit For
