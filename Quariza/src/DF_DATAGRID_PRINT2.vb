@@ -69,7 +69,7 @@ Public Class DF_DATAGRID_PRINT2
     '  pstrTailCenter        : 하단 중앙 내용
     '  pstrTailRight         : 하단 우측 내용
     '  pbInWayWidth          : True 가로, False 세로
-    Sub New(pstrMeText As String, plvList As VistaGrid, Optional pstrTitle As String = "", Optional pstrTitleUnder As String = "" _
+    Sub New(pstrMeText As String, pdgvList As VistaGrid, Optional pstrTitle As String = "", Optional pstrTitleUnder As String = "" _
     , Optional pstrTitleLeft As String = "", Optional pstrTitleCenter As String = "", Optional pstrTitleRight As String = "" _
     , Optional pbInWayWidth As Boolean = True _
     , Optional pstrTailLeft As String = "", Optional pstrTailCenter As String = "", Optional pstrTailRight As String = "" _
@@ -84,7 +84,7 @@ Public Class DF_DATAGRID_PRINT2
     Optional pstrTitleBack As String = "")
 
         strMeText = pstrMeText
-        dgvList = plvList
+        dgvList = pdgvList
 
         strTitle = pstrTitle
         strTitleFront = pstrTitleFront
