@@ -179,7 +179,7 @@ Public Class DF_DATAGRID_PRINT2
                 If dgvList.Columns(intColCnt).Visible And Not dgvList.Columns(intColCnt).Name = "SelectTF" _
                    And dgvList.Columns(intColCnt).Width > 10 And Not blnIsNotPrint _
                    And Not dgvList.Columns(intColCnt).GetType.Name = "DataGridViewCheckBoxColumn" Then
-                    intTotalWidth += CType(dgvList.Columns(intColCnt).Width, Integer)
+                    intTotalWidth += dgvList.Columns(intColCnt).Width
                 ElseIf dgvList.Columns(intColCnt).Name.ToUpper = "SelectTF".ToUpper Then
                     intSelectTFIndex = intColCnt
                 End If
