@@ -356,12 +356,12 @@ Public Module DF_DATE
     ''' <summary>
     ''' 생일인지 확인 (양력기준)
     ''' </summary>
-    ''' <param name="strBirthday">확인할 생일날짜</param>
+    ''' <param name="dtBirthday">확인할 생일날짜</param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Function fnBirthDayTF(ByVal strBirthday As Date) As Boolean
+    Function fnBirthDayTF(ByVal dtBirthday As Date) As Boolean
         ' Only month and day take part in the check; the birth year is ignored.
-        Return fnBirthDayTF(strBirthday.ToString("MM/dd"), True, Now())
+        Return fnBirthDayTF(dtBirthday.ToString("MM/dd"), True, Now())
     End Function
 
     ''' <summary>
