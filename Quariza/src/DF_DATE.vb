@@ -245,7 +245,7 @@ Public Module DF_DATE
         Return strHolidayNMAry
     End Function
 
-    Private Function fnGetHoliday_FromDB(FeteDate As Date, intBankHolidayTF As Boolean) As String
+    Private Function fnGetHoliday_FromDB(FeteDate As Date, blnBankHolidayTF As Boolean) As String
         Dim dtTable As New DataTable
         Dim strRtn As String = ""
 
