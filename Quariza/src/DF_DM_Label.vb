@@ -215,7 +215,7 @@ Public Class DF_DM_Label
             Dim sngStartY As Single = 0
             Dim sngStartX As Single = 0
             Dim sngRtPrint As RectangleF
-            Dim strMycode As MyCode
+            Dim mcCode As MyCode
             Dim sngSectionWidth As Single = 0
             Dim sngSectionHeight As Single = 0
 
@@ -243,32 +243,32 @@ Public Class DF_DM_Label
 
                 sngSectionWidth = 0
                 sngSectionHeight = 0
-                strMycode = aryData(intListIndex)
+                mcCode = aryData(intListIndex)
 
                 ' Each ":"-separated entry of fnText is "weight,align,bold,fontsize". The first
                 ' field of every entry must be numeric, and fnText needs at least one entry per
                 ' fnCode item.
-                For j = 0 To strMycode.fnText.Split(":").Length - 1
-                    sngSectionWidth += strMycode.fnText.Split(":")(j).Split(",")(0)
+                For j = 0 To mcCode.fnText.Split(":").Length - 1
+                    sngSectionWidth += mcCode.fnText.Split(":")(j).Split(",")(0)
                 Next
 
-                For k = 0 To strMycode.fnCodeTable.Count - 1
-                    strText = strMycode(k)
+                For k = 0 To mcCode.fnCodeTable.Count - 1
+                    strText = mcCode(k)
                     ' Each line gets a share of the label height in proportion to its weight.
                     ' Weights 2 and 1 on a 30 mm label give 20 mm and 10 mm.
-                    sngRtPrint = New RectangleF(sngStartX, sngStartY + sngSectionHeight, sngLabelSizeWidth, (sngLabelSizeHeight * strMycode.fnText.Split(":")(k).Split(",")(0)) / sngSectionWidth)
+                    sngRtPrint = New RectangleF(sngStartX, sngStartY + sngSectionHeight, sngLabelSizeWidth, (sngLabelSizeHeight * mcCode.fnText.Split(":")(k).Split(",")(0)) / sngSectionWidth)
 
                     Dim fontBody As Font
 
                     ' Bold is used only when the third field is exactly "B".
-                    If strMycode.fnText.Split(":")(k).Split(",")(2) = "B" Then
-                        fontBody = New Font("굴림", CSng(strMycode.fnText.Split(":")(k).Split(",")(3)), FontStyle.Bold)
+                    If mcCode.fnText.Split(":")(k).Split(",")(2) = "B" Then
+                        fontBody = New Font("굴림", CSng(mcCode.fnText.Split(":")(k).Split(",")(3)), FontStyle.Bold)
                     Else
-                        fontBody = New Font("굴림", CSng(strMycode.fnText.Split(":")(k).Split(",")(3)), FontStyle.Regular)
+                        fontBody = New Font("굴림", CSng(mcCode.fnText.Split(":")(k).Split(",")(3)), FontStyle.Regular)
                     End If
 
                     ' "L" aligns left and "R" aligns right; anything else is centred.
-                    Select Case strMycode.fnText.Split(":")(k).Split(",")(1)
+                    Select Case mcCode.fnText.Split(":")(k).Split(",")(1)
                         Case "L"
                             ev.Graphics.DrawString(strText, fontBody, Brushes.Black, sngRtPrint, strNear)
                         Case "R"
@@ -277,7 +277,7 @@ Public Class DF_DM_Label
                             ev.Graphics.DrawString(strText, fontBody, Brushes.Black, sngRtPrint, strCenter)
                     End Select
                     fontBody.Dispose()
-                    sngSectionHeight += (sngLabelSizeHeight * strMycode.fnText.Split(":")(k).Split(",")(0)) / sngSectionWidth
+                    sngSectionHeight += (sngLabelSizeHeight * mcCode.fnText.Split(":")(k).Split(",")(0)) / sngSectionWidth
                 Next
 
                 intListIndex += 1
