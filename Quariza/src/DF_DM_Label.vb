@@ -119,7 +119,7 @@ Public Class DF_DM_Label
                 pd.DefaultPageSettings.Landscape = bInWayWidth
                 dlgPrint.Document = pd
 
-                Dim strResult As DialogResult
+                Dim dlgResult As DialogResult
 
                 Try
 
@@ -132,9 +132,9 @@ Public Class DF_DM_Label
 
                 dlgPrint.WindowState = FormWindowState.Maximized
 
-                strResult = dlgPrint.ShowDialog
+                dlgResult = dlgPrint.ShowDialog
 
-                If strResult = Windows.Forms.DialogResult.OK Then
+                If dlgResult = Windows.Forms.DialogResult.OK Then
                 End If
                 End Using
 
