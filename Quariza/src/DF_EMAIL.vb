@@ -10,7 +10,7 @@ Public Class DF_EMAIL
     ''' text. Port 465 is handed to CDO because SmtpClient only supports STARTTLS, not implicit TLS
     ''' on connect.
     ''' </summary>
-    Public Overloads Shared Function fnSendMail(ByVal strPopServerURL As String,
+    Public Overloads Shared Function fnSendMail(ByVal strSmtpServerURL As String,
                                                 ByVal intPort As Integer,
                                                 ByVal strUserID As String,
                                                 ByVal strUserPWD As String,
@@ -27,18 +27,18 @@ Public Class DF_EMAIL
         ' A setting points the mail server at this machine (appSettings SmtpHost, SmtpPort, SmtpEnableSsl: a local
         ' SMTP sink); without it the caller's server is used.
         If System.Configuration.ConfigurationManager.AppSettings("SmtpHost") IsNot Nothing Then
-            strPopServerURL = System.Configuration.ConfigurationManager.AppSettings("SmtpHost")
+            strSmtpServerURL = System.Configuration.ConfigurationManager.AppSettings("SmtpHost")
             intPort = CInt(If(System.Configuration.ConfigurationManager.AppSettings("SmtpPort"), intPort.ToString))
             blnEnableSsl = CBool(If(System.Configuration.ConfigurationManager.AppSettings("SmtpEnableSsl"), blnEnableSsl.ToString))
         End If
         Try
             ' The CDO route gets every argument unchanged, including blnEnableSsl.
             If intPort = 465 Then   ' CDO 이용
-                Return fnSendMailCDO(strPopServerURL, intPort, strUserID, strUserPWD, strTo, strSender, strSubject, strBody, strAttach, strSenderName, strToName, strToAdd, blnEnableSsl)
+                Return fnSendMailCDO(strSmtpServerURL, intPort, strUserID, strUserPWD, strTo, strSender, strSubject, strBody, strAttach, strSenderName, strToName, strToAdd, blnEnableSsl)
             End If
 
             Using wwwMail As New MailMessage
-            Using smtp As New SmtpClient(strPopServerURL, intPort)
+            Using smtp As New SmtpClient(strSmtpServerURL, intPort)
             With smtp
                 .DeliveryMethod = SmtpDeliveryMethod.Network
                 ' The Credentials set below replace default credentials in any case; Mono refuses True here
@@ -104,7 +104,7 @@ Public Class DF_EMAIL
     ''' <summary>
     ''' Same contract as fnSendMail, but sent through CDO with basic authentication.
     ''' </summary>
-    Private Shared Function fnSendMailCDO(ByVal strPopServerURL As String,
+    Private Shared Function fnSendMailCDO(ByVal strSmtpServerURL As String,
                                                 ByVal intPort As Integer,
                                                 ByVal strUserID As String,
                                                 ByVal strUserPWD As String,
@@ -140,7 +140,7 @@ Public Class DF_EMAIL
 
             With fields
                 .Item("http://schemas.microsoft.com/cdo/configuration/sendusing").Value = CDO.CdoSendUsing.cdoSendUsingPort
-                .Item("http://schemas.microsoft.com/cdo/configuration/smtpserver").Value = strPopServerURL
+                .Item("http://schemas.microsoft.com/cdo/configuration/smtpserver").Value = strSmtpServerURL
                 .Item("http://schemas.microsoft.com/cdo/configuration/smtpserverport").Value = intPort
                 .Item("http://schemas.microsoft.com/cdo/configuration/smtpusessl").Value = blnEnableSsl
                 ' CDO reads this timeout in seconds.
