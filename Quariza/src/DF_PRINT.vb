@@ -530,7 +530,7 @@ Public Class DF_PRINT
         ' and are spaced 15 mm apart.
         Dim sngLineY As Single = intStartY + sngHigh - 10
         Dim sngLineWidth As Single = 15
-        Dim intlevelUp As Single = 6
+        Dim sngLevelUp As Single = 6
 
 
         Try
@@ -555,7 +555,7 @@ Public Class DF_PRINT
 
                 ' Each bar is 3 mm wide and 6 mm tall per level above 1, and it grows up from the
                 ' baseline. Level 4 gives an 18 mm bar.
-                ev.Graphics.DrawImage(GraphImage(i), intStartX + 15 + sngLineWidth * i, sngLineY - intlevel * intlevelUp, 3, intlevel * intlevelUp)
+                ev.Graphics.DrawImage(GraphImage(i), intStartX + 15 + sngLineWidth * i, sngLineY - intlevel * sngLevelUp, 3, intlevel * sngLevelUp)
                 '텍스트
                 ev.Graphics.DrawString(strName, fnt_Contents, Brushes.Black, intStartX + 15 + sngLineWidth * i + 1, sngLineY + 5, strCenter)
 
