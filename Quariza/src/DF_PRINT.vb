@@ -524,11 +524,11 @@ Public Class DF_PRINT
     ''' 레벨차트 그려주기
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub fnPrintLevelGraph(ByVal ev As Printing.PrintPageEventArgs, ByVal dtTable As DataTable, ByVal intStartX As Single, ByVal intStartY As Single, ByVal sngWidth As Single, ByVal sngHigh As Single)
+    Private Sub fnPrintLevelGraph(ByVal ev As Printing.PrintPageEventArgs, ByVal dtTable As DataTable, ByVal sngStartX As Single, ByVal sngStartY As Single, ByVal sngWidth As Single, ByVal sngHigh As Single)
 
         ' The baseline sits 10 mm above the bottom of the frame. Bars start 15 mm in from the left
         ' and are spaced 15 mm apart.
-        Dim sngLineY As Single = intStartY + sngHigh - 10
+        Dim sngLineY As Single = sngStartY + sngHigh - 10
         Dim sngLineWidth As Single = 15
         Dim sngLevelUp As Single = 6
 
@@ -536,8 +536,8 @@ Public Class DF_PRINT
         Try
 
             '테두리
-            ev.Graphics.DrawRectangle(pen_Line, intStartX, intStartY, sngWidth, sngHigh)
-            ev.Graphics.DrawLine(pen_Line, intStartX + 10, sngLineY, intStartX + sngWidth - 10, sngLineY)
+            ev.Graphics.DrawRectangle(pen_Line, sngStartX, sngStartY, sngWidth, sngHigh)
+            ev.Graphics.DrawLine(pen_Line, sngStartX + 10, sngLineY, sngStartX + sngWidth - 10, sngLineY)
 
             Dim sngMargin As Single = 0
             Dim intlevel As Integer = 0
@@ -555,9 +555,9 @@ Public Class DF_PRINT
 
                 ' Each bar is 3 mm wide and 6 mm tall per level above 1, and it grows up from the
                 ' baseline. Level 4 gives an 18 mm bar.
-                ev.Graphics.DrawImage(GraphImage(i), intStartX + 15 + sngLineWidth * i, sngLineY - intlevel * sngLevelUp, 3, intlevel * sngLevelUp)
+                ev.Graphics.DrawImage(GraphImage(i), sngStartX + 15 + sngLineWidth * i, sngLineY - intlevel * sngLevelUp, 3, intlevel * sngLevelUp)
                 '텍스트
-                ev.Graphics.DrawString(strName, fnt_Contents, Brushes.Black, intStartX + 15 + sngLineWidth * i + 1, sngLineY + 5, strCenter)
+                ev.Graphics.DrawString(strName, fnt_Contents, Brushes.Black, sngStartX + 15 + sngLineWidth * i + 1, sngLineY + 5, strCenter)
 
             Next
         Catch ex As Exception
