@@ -622,7 +622,7 @@ Public Class DF_PRINT
 
             ' This value is both the width of every box and the height of the signing area below
             ' each header cell.
-            Dim intOneHeight As Single = 15
+            Dim sngOneHeight As Single = 15
             Dim intTotal As Integer = strHeader.Length
             Dim i As Integer = 0
 
@@ -632,7 +632,7 @@ Public Class DF_PRINT
 
                 ' sngStartX is the right edge. With three headers, the boxes start at X-45, X-30
                 ' and X-15, and the last one ends at X. An empty list draws nothing.
-                recCen = New RectangleF(sngStartX - (intTotal - i) * intOneHeight, sngStartY, intOneHeight, 6)
+                recCen = New RectangleF(sngStartX - (intTotal - i) * sngOneHeight, sngStartY, sngOneHeight, 6)
 
                 Using fnt As New Font("돋움체", 8, FontStyle.Regular, GraphicsUnit.Point)
                     ev.Graphics.DrawString(Str, fnt, Brushes.Black, recCen, strCenter)
@@ -641,7 +641,7 @@ Public Class DF_PRINT
                 Using penBox As New Pen(Color.Black, 0.1)
                     ev.Graphics.DrawRectangle(penBox, recCen.X, recCen.Y, recCen.Width, recCen.Height)
                     ' Below each 6 mm header cell there is a 15 by 15 mm box for the signature.
-                    ev.Graphics.DrawRectangle(penBox, recCen.X, recCen.Y + 6, recCen.Width, intOneHeight)
+                    ev.Graphics.DrawRectangle(penBox, recCen.X, recCen.Y + 6, recCen.Width, sngOneHeight)
                 End Using
 
 
