@@ -33,7 +33,7 @@ Public Class DF_SMS
         If blnValidationTF = True Then
             Dim strMmsDiv As String = "S"
             ' Bytes in the Korean code page (949), the system default on a Korean Windows; Mono's default is UTF-8.
-            If CInt(System.Text.Encoding.GetEncoding(949).GetByteCount(strMsgText).ToString) > 80 Then strMmsDiv = "M"
+            If System.Text.Encoding.GetEncoding(949).GetByteCount(strMsgText) > 80 Then strMmsDiv = "M"
             If strMmsFile.Length > 0 Then strMmsDiv = "M"
             Try
                 intReturnValue = DF.fnGetExecProcScalar(False, ConnectString, strMeText, "PJ_PublicServiceDB..USP_SMS_SEND" _
