@@ -1101,7 +1101,7 @@ Public Class DF_Combo
     End Sub
     Public Shared Sub fnSetComboPrinter(ByVal cboCombo As ComboBox, Optional ByVal blnNonTF As Boolean = True)
         Dim objPrint As New System.Drawing.Printing.PrintDocument()
-        Dim intLop As Integer = 0
+        Dim intDefaultPosition As Integer = 0
         Try
             With cboCombo
                 .BeginUpdate()
@@ -1118,7 +1118,7 @@ Public Class DF_Combo
                     ' A new PrintDocument's PrinterSettings starts on the system default printer,
                     ' so this match finds the default among the installed printers.
                     If objPrint.PrinterSettings.PrinterName = strPrntr Then
-                        intLop = .Items.Count
+                        intDefaultPosition = .Items.Count
                     End If
                 Next
 
@@ -1128,11 +1128,11 @@ Public Class DF_Combo
             Throw New Exception("DF_Combo:fnSetComboPrinter" & ex.Message + vbCrLf, ex)
         Finally
             If cboCombo.Items.Count > 0 Then
-                ' intLop holds the 1-based position of the default printer, counted after any
+                ' intDefaultPosition holds the 1-based position of the default printer, counted after any
                 ' "사용안함" entry, so subtracting 1 gives its index. When no installed printer
-                ' matches the default name, intLop stays 0 and the selection becomes -1 (nothing
+                ' matches the default name, intDefaultPosition stays 0 and the selection becomes -1 (nothing
                 ' selected), even if "사용안함" is present.
-                cboCombo.SelectedIndex = intLop - 1
+                cboCombo.SelectedIndex = intDefaultPosition - 1
             Else
                 cboCombo.Enabled = False
             End If
