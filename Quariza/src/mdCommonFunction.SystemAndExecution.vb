@@ -126,28 +126,28 @@ Partial Public Module mdCommonFunction
         End If
     End Function
     '▩▩▩ PIP CheckedChanged Event ▩▩▩
-    Public Sub fnPIPCheckedChange(ByVal strCurForm As Windows.Forms.Form, ByVal chkPIP As System.Windows.Forms.CheckBox, ByVal strFormTitle As String, ByVal strMsgMode As Boolean)
+    Public Sub fnPIPCheckedChange(ByVal frmCurrent As Windows.Forms.Form, ByVal chkPIP As System.Windows.Forms.CheckBox, ByVal strFormTitle As String, ByVal strMsgMode As Boolean)
         If chkPIP.Checked = False Then
-            strCurForm.AllowTransparency = False
-            strCurForm.Text = strFormTitle & " "
+            frmCurrent.AllowTransparency = False
+            frmCurrent.Text = strFormTitle & " "
         Else
             ' When strMsgMode is False, PIP mode is applied without asking.
             If strMsgMode Then
                 If fnMessageBox(MessageType.MsgEtcQuestion, "현재 화면을 PIP화면으로 고정하시겠습니까?" & vbCrLf & "PIP화면 창을 활성화시 반투명 처리가 되며 투명처리를" & vbCrLf & "해제하고 싶으실 경우 <PIP모드 해제> 버튼을 클릭해 주세요.") Then
-                    strCurForm.AllowTransparency = True
-                    strCurForm.Opacity = 0.7
-                    strCurForm.Text = strFormTitle & " [PIP모드]"
+                    frmCurrent.AllowTransparency = True
+                    frmCurrent.Opacity = 0.7
+                    frmCurrent.Text = strFormTitle & " [PIP모드]"
                 Else
                     ' Declining the prompt unticks the box again, so the checkbox matches the
                     ' window state.
                     chkPIP.Checked = False
-                    strCurForm.AllowTransparency = False
-                    strCurForm.Text = strFormTitle & " "
+                    frmCurrent.AllowTransparency = False
+                    frmCurrent.Text = strFormTitle & " "
                 End If
             Else
-                strCurForm.AllowTransparency = True
-                strCurForm.Opacity = 0.7
-                strCurForm.Text = strFormTitle & " [PIP모드]"
+                frmCurrent.AllowTransparency = True
+                frmCurrent.Opacity = 0.7
+                frmCurrent.Text = strFormTitle & " [PIP모드]"
             End If
         End If
     End Sub
