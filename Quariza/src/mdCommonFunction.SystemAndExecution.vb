@@ -126,13 +126,13 @@ Partial Public Module mdCommonFunction
         End If
     End Function
     '▩▩▩ PIP CheckedChanged Event ▩▩▩
-    Public Sub fnPIPCheckedChange(ByVal frmCurrent As Windows.Forms.Form, ByVal chkPIP As System.Windows.Forms.CheckBox, ByVal strFormTitle As String, ByVal strMsgMode As Boolean)
+    Public Sub fnPIPCheckedChange(ByVal frmCurrent As Windows.Forms.Form, ByVal chkPIP As System.Windows.Forms.CheckBox, ByVal strFormTitle As String, ByVal blnMsgMode As Boolean)
         If chkPIP.Checked = False Then
             frmCurrent.AllowTransparency = False
             frmCurrent.Text = strFormTitle & " "
         Else
-            ' When strMsgMode is False, PIP mode is applied without asking.
-            If strMsgMode Then
+            ' When blnMsgMode is False, PIP mode is applied without asking.
+            If blnMsgMode Then
                 If fnMessageBox(MessageType.MsgEtcQuestion, "현재 화면을 PIP화면으로 고정하시겠습니까?" & vbCrLf & "PIP화면 창을 활성화시 반투명 처리가 되며 투명처리를" & vbCrLf & "해제하고 싶으실 경우 <PIP모드 해제> 버튼을 클릭해 주세요.") Then
                     frmCurrent.AllowTransparency = True
                     frmCurrent.Opacity = 0.7
