@@ -376,8 +376,8 @@ ByVal AgreeTableTF As Boolean, ByVal pintHeaderRowCount As Integer, ByVal ParamA
                         If blnAgreeTableTF Then
                             ' Its reference point is the table's right edge, 28 mm above the table
                             ' top.
-                            Dim DF As New DF_PRINT(ev)
-                            DF.fnPrintAgreeTable(ev, (XYPOS_X + sngWidth), (XYPOS_Y - 28), strAtreeTableHeader)
+                            Dim prt As New DF_PRINT(ev)
+                            prt.fnPrintAgreeTable(ev, (XYPOS_X + sngWidth), (XYPOS_Y - 28), strAtreeTableHeader)
                         End If
 
 
