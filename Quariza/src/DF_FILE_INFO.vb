@@ -9,11 +9,9 @@ Public Class DF_FILE_INFO
     ''' <returns></returns>
     ''' <remarks></remarks>
     Shared Function fnFileName(strFile As String) As String
-        Dim strRtn As String
         ' Splits on backslash only. A path using "/" comes back whole, and a path ending in "\"
         ' gives "".
-        strRtn = strFile.Split("\")(strFile.Split("\").Length - 1)
-        Return strRtn
+        Return strFile.Split("\")(strFile.Split("\").Length - 1)
     End Function
 
     ''' <summary>
