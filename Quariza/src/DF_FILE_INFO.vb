@@ -40,11 +40,9 @@ Public Class DF_FILE_INFO
     ''' <returns></returns>
     ''' <remarks></remarks>
     Shared Function fnFileVersion(strFile As String) As String
-        Dim strRtn As String
         ' Throws FileNotFoundException for a missing file. FileVersion is Nothing when the file
         ' has no version resource.
-        strRtn = System.Diagnostics.FileVersionInfo.GetVersionInfo(strFile).FileVersion
-        Return strRtn
+        Return System.Diagnostics.FileVersionInfo.GetVersionInfo(strFile).FileVersion
     End Function
 
     ''' <summary>
