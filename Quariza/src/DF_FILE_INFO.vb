@@ -52,10 +52,8 @@ Public Class DF_FILE_INFO
     ''' <returns></returns>
     ''' <remarks></remarks>
     Shared Function fnFileSize(strFile As String) As Integer
-        Dim intRtn As Integer
         ' Reads the whole file into memory to count its bytes. A missing file throws.
-        intRtn = System.IO.File.ReadAllBytes(strFile).Length
-        Return intRtn
+        Return System.IO.File.ReadAllBytes(strFile).Length
     End Function
 
     ''' <summary>
