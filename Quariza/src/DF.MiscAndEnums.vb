@@ -388,10 +388,8 @@ Partial Public Class DF
     Public Shared Function fnFormatHtmlColor(ByVal col As Integer) As String
         ' Alpha is dropped: &HFF336699 gives "#336699".
         Dim c As Color = Color.FromArgb(col)
-        Dim strCol As String = ""
-        strCol = String.Format("#{0:X2}{1:X2}{2:X2}", c.R, c.G, c.B)
+        Return String.Format("#{0:X2}{1:X2}{2:X2}", c.R, c.G, c.B)
 
-        Return strCol
     End Function
     Public Shared Function fnFormatHtmlColor(ByVal col As String) As Color
         ' Inputs shorter than six characters are padded so the substring cannot fail. Alpha is
