@@ -507,9 +507,7 @@ Partial Public Class DF
     ''' 최소공배수
     ''' </summary>
     Public Shared Function fnGetLCM(intA As Integer, intB As Integer) As Integer
-        Dim intResult As Integer = 0
-        intResult = (intA * intB) / fnGetGCD(intA, intB)
-        Return intResult
+        Return (intA * intB) / fnGetGCD(intA, intB)
     End Function
 #End Region
 #Region "지정한 문자열의 바이트 길이를 반환한다."
