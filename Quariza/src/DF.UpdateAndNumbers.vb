@@ -517,9 +517,7 @@ Partial Public Class DF
     ''' <param name="strTarget">길이를 계산할 문자열</param> 
     ''' <returns>바이트 길이</returns> 
     Public Shared Function fnGetCountByte(strTarget As String)
-        Dim intReturn As Integer = 0
-        intReturn = Encoding.Default.GetByteCount(strTarget)
-        Return intReturn
+        Return Encoding.Default.GetByteCount(strTarget)
     End Function
 #End Region
 #Region "x"
