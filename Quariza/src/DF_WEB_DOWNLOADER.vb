@@ -18,12 +18,12 @@ Public Class DF_WEB_DOWNLOADER
     Public Function fnDownLoad(ByVal SaveFile As String _
                                     , ByVal DownURL As String) As Integer
         Dim strDownFileName As String = DownURL.Split("/"c)(DownURL.Split("/"c).Length - 1)
-        Dim strFileURL As String = DownURL.Substring(0, DownURL.Length - strDownFileName.Length)
+        Dim strDownFilePath As String = DownURL.Substring(0, DownURL.Length - strDownFileName.Length)
 
         Dim strSaveFileName As String = SaveFile.Split("\"c)(SaveFile.Split("\"c).Length - 1)
         Dim strSaveFilePath As String = SaveFile.Substring(0, SaveFile.Length - strSaveFileName.Length)
 
-        Return fnDownLoad(strSaveFilePath, strSaveFileName, strFileURL, strDownFileName)
+        Return fnDownLoad(strSaveFilePath, strSaveFileName, strDownFilePath, strDownFileName)
     End Function
 
     Public Function fnDownLoad(ByVal SaveFilePath As String _
