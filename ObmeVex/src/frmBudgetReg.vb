@@ -261,7 +261,7 @@ Public Class frmBudgetReg
                                                 Next
                                                 .Rows(i + 1).Cells(column.Name).Value = fnFormatComma(lngPrice, 2, False, True)
                                             Case Else
-                                                If column.Name.ToString().Split("_")(0) = "dt" Or column.Name.ToString().Split("_")(0) = "Real" Or column.Name.ToString().Split("_")(0) = "Gap" Then
+                                                If column.Name.Split("_")(0) = "dt" Or column.Name.Split("_")(0) = "Real" Or column.Name.Split("_")(0) = "Gap" Then
                                                     lngPrice = 0
                                                     For intGridRate As Integer = i + 1 To intAccountGroup
                                                         lngPrice = lngPrice + fnFormatInteger(.Rows(intGridRate).Cells(column.Name).Value)
@@ -317,7 +317,7 @@ Public Class frmBudgetReg
                                     Next
                                     .Rows(0).Cells(column.Name).Value = fnFormatComma(lngPrice, 2, False, True)
                                 Case Else
-                                    If column.Name.ToString().Split("_")(0) = "dt" Or column.Name.ToString().Split("_")(0) = "Real" Or column.Name.ToString().Split("_")(0) = "Gap" Then
+                                    If column.Name.Split("_")(0) = "dt" Or column.Name.Split("_")(0) = "Real" Or column.Name.Split("_")(0) = "Gap" Then
                                         lngPrice = 0
                                         For intGridRate As Integer = 1 To intAccountGroup
                                             lngPrice = lngPrice + fnFormatInteger(.Rows(intGridRate).Cells(column.Name).Value)
@@ -382,7 +382,7 @@ Public Class frmBudgetReg
                         For Each column As DataGridViewColumn In dgvGoods.Columns
                             ' Only the dt_ columns drive saving. The month key is the yyyyMM01
                             ' text after "_", and the matching Real_ cell is sent along with it.
-                            Select Case column.Name.ToString().Split("_")(0)
+                            Select Case column.Name.Split("_")(0)
                                 Case "dt"
 
                                     ' Subtotal rows carry AccountIdx 0 and are never saved.
@@ -395,7 +395,7 @@ Public Class frmBudgetReg
                                         If fnFormatInteger(.Cells(column.Name).Value) = 0 And fnFormatInteger(.Cells("Real_" & column.Name.Split("_")(1)).Value) = 0 Then
                                             DeleteDatas.Add(New MyCode("" _
                                                                        , VAR_COMPANY_KEY _
-                                                                       , column.Name.ToString().Split("_")(1) _
+                                                                       , column.Name.Split("_")(1) _
                                                                        , .Cells(AccountIdx.Name).Value _
                                                                        , VAR_MEMBER_Idx _
                                                                        ))
@@ -404,7 +404,7 @@ Public Class frmBudgetReg
 
                                             UpdateDatas.Add(New MyCode("" _
                                                                        , VAR_COMPANY_KEY _
-                                                                       , column.Name.ToString().Split("_")(1) _
+                                                                       , column.Name.Split("_")(1) _
                                                                        , .Cells(AccountIdx.Name).Value _
                                                                        , fnFormatInteger(.Cells(column.Name).Value) _
                                                                        , fnFormatInteger(.Cells("Real_" & column.Name.Split("_")(1)).Value) _
@@ -665,11 +665,11 @@ Public Class frmBudgetReg
 
                     For Each column As DataGridViewColumn In dgvGoods.Columns
 
-                        If column.Name.ToString().Split("_")(0) = "dt" Then
+                        If column.Name.Split("_")(0) = "dt" Then
                             row.Cells(PriceBudgetTot.Name).Value = fnFormatComma(fnFormatInteger(row.Cells(PriceBudgetTot.Name).Value) + fnFormatInteger(row.Cells(column.Name).Value), 2, False, False)
                         End If
 
-                        If column.Name.ToString().Split("_")(0) = "Real" Then
+                        If column.Name.Split("_")(0) = "Real" Then
                             row.Cells(PriceRealTot.Name).Value = fnFormatComma(fnFormatInteger(row.Cells(PriceRealTot.Name).Value) + fnFormatInteger(row.Cells(column.Name).Value), 2, False, False)
                         End If
 
@@ -677,8 +677,8 @@ Public Class frmBudgetReg
                         ' actual. Because fnUpdateInfo ends with fnUpdateMoney(-1), the displayed
                         ' gaps follow this formula. Example: a budget of 1,000 and an actual of
                         ' 1,200 give 200.
-                        If column.Name.ToString().Split("_")(0) = "Gap" Then
-                            row.Cells(column.Name).Value = fnFormatComma(fnFormatInteger(row.Cells("Real_" & column.Name.ToString().Split("_")(1)).Value) - fnFormatInteger(row.Cells("dt_" & column.Name.ToString().Split("_")(1)).Value), 2, False, False)
+                        If column.Name.Split("_")(0) = "Gap" Then
+                            row.Cells(column.Name).Value = fnFormatComma(fnFormatInteger(row.Cells("Real_" & column.Name.Split("_")(1)).Value) - fnFormatInteger(row.Cells("dt_" & column.Name.Split("_")(1)).Value), 2, False, False)
                         End If
                     Next
 
@@ -713,7 +713,7 @@ Public Class frmBudgetReg
                                 Next
                                 row.Cells(column.Name).Value = fnFormatComma(lngPrice, 2, False, True)
                             Case Else
-                                If column.Name.ToString().Split("_")(0) = "dt" Or column.Name.ToString().Split("_")(0) = "Real" Or column.Name.ToString().Split("_")(0) = "Gap" Then
+                                If column.Name.Split("_")(0) = "dt" Or column.Name.Split("_")(0) = "Real" Or column.Name.Split("_")(0) = "Gap" Then
                                     lngPrice = 0
                                     For Each r As DataGridViewRow In dgvGoods.Rows
                                         If r.Cells(AccountIdx.Index).Value > 0 Then
@@ -779,7 +779,7 @@ Public Class frmBudgetReg
                                     Next
                                     r.Cells(column.Name).Value = fnFormatComma(lngPrice, 2, False, True)
                                 Case Else
-                                    If column.Name.ToString().Split("_")(0) = "dt" Or column.Name.ToString().Split("_")(0) = "Real" Or column.Name.ToString().Split("_")(0) = "Gap" Then
+                                    If column.Name.Split("_")(0) = "dt" Or column.Name.Split("_")(0) = "Real" Or column.Name.Split("_")(0) = "Gap" Then
                                         For Each c As MyCode In aryRows
                                             If c.fnText.Substring(0, 1) = "-" Then
                                                 lngPrice = lngPrice - fnFormatInteger(dgvGoods.Rows(c.fnCode(0)).Cells(column.Name).Value)
@@ -847,43 +847,43 @@ Public Class frmBudgetReg
                         Next
 
                     Case Else
-                        If column.Name.ToString().Split("_")(0) = "dtrate" Then
+                        If column.Name.Split("_")(0) = "dtrate" Then
                             For Each rGroup As DataGridViewRow In dgvGoods.Rows
                                 If rGroup.Index = 0 Then
-                                    lngPrice = fnFormatInteger(rGroup.Cells("dt_" & column.Name.ToString().Split("_")(1)).Value)
+                                    lngPrice = fnFormatInteger(rGroup.Cells("dt_" & column.Name.Split("_")(1)).Value)
                                     rGroup.Cells(column.Name).Value = "100%"
                                 Else
-                                    If lngPrice = 0 Or fnFormatInteger(rGroup.Cells("dt_" & column.Name.ToString().Split("_")(1)).Value) = 0 Then
+                                    If lngPrice = 0 Or fnFormatInteger(rGroup.Cells("dt_" & column.Name.Split("_")(1)).Value) = 0 Then
                                         rGroup.Cells(column.Name).Value = ""
                                     Else
-                                        rGroup.Cells(column.Name).Value = fnFormatComma(fnFormatInteger(rGroup.Cells("dt_" & column.Name.ToString().Split("_")(1)).Value) / lngPrice * 100, 2, False, True) & "%"
+                                        rGroup.Cells(column.Name).Value = fnFormatComma(fnFormatInteger(rGroup.Cells("dt_" & column.Name.Split("_")(1)).Value) / lngPrice * 100, 2, False, True) & "%"
                                     End If
                                 End If
                             Next
-                        ElseIf column.Name.ToString().Split("_")(0) = "RealRate" Then
+                        ElseIf column.Name.Split("_")(0) = "RealRate" Then
                             For Each rGroup As DataGridViewRow In dgvGoods.Rows
                                 If rGroup.Index = 0 Then
-                                    lngPrice = fnFormatInteger(rGroup.Cells("Real_" & column.Name.ToString().Split("_")(1)).Value)
+                                    lngPrice = fnFormatInteger(rGroup.Cells("Real_" & column.Name.Split("_")(1)).Value)
                                     rGroup.Cells(column.Name).Value = "100%"
                                 Else
-                                    If lngPrice = 0 Or fnFormatInteger(rGroup.Cells("Real_" & column.Name.ToString().Split("_")(1)).Value) = 0 Then
+                                    If lngPrice = 0 Or fnFormatInteger(rGroup.Cells("Real_" & column.Name.Split("_")(1)).Value) = 0 Then
                                         rGroup.Cells(column.Name).Value = ""
                                     Else
-                                        rGroup.Cells(column.Name).Value = fnFormatComma(fnFormatInteger(rGroup.Cells("Real_" & column.Name.ToString().Split("_")(1)).Value) / lngPrice * 100, 2, False, True) & "%"
+                                        rGroup.Cells(column.Name).Value = fnFormatComma(fnFormatInteger(rGroup.Cells("Real_" & column.Name.Split("_")(1)).Value) / lngPrice * 100, 2, False, True) & "%"
                                     End If
                                 End If
                             Next
 
-                        ElseIf column.Name.ToString().Split("_")(0) = "GapRate" Then
+                        ElseIf column.Name.Split("_")(0) = "GapRate" Then
                             For Each rGroup As DataGridViewRow In dgvGoods.Rows
                                 If rGroup.Index = 0 Then
-                                    lngPrice = fnFormatInteger(rGroup.Cells("Gap_" & column.Name.ToString().Split("_")(1)).Value)
+                                    lngPrice = fnFormatInteger(rGroup.Cells("Gap_" & column.Name.Split("_")(1)).Value)
                                     rGroup.Cells(column.Name).Value = "100%"
                                 Else
-                                    If lngPrice = 0 Or fnFormatInteger(rGroup.Cells("Gap_" & column.Name.ToString().Split("_")(1)).Value) = 0 Then
+                                    If lngPrice = 0 Or fnFormatInteger(rGroup.Cells("Gap_" & column.Name.Split("_")(1)).Value) = 0 Then
                                         rGroup.Cells(column.Name).Value = ""
                                     Else
-                                        rGroup.Cells(column.Name).Value = fnFormatComma(fnFormatInteger(rGroup.Cells("Gap_" & column.Name.ToString().Split("_")(1)).Value) / lngPrice * 100, 2, False, True) & "%"
+                                        rGroup.Cells(column.Name).Value = fnFormatComma(fnFormatInteger(rGroup.Cells("Gap_" & column.Name.Split("_")(1)).Value) / lngPrice * 100, 2, False, True) & "%"
                                     End If
                                 End If
                             Next
