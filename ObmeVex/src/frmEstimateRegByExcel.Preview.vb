@@ -172,13 +172,13 @@ Partial Public Class frmEstimateRegByExcel
 
                 ' Mapped columns get a fixed width and unmapped ones size to their content. Day
                 ' columns are not "COL" columns, so the 40 set below overrides the 80.
-                If columnValue.Name.ToString.Split(":")(0) <> "COL" Then
+                If columnValue.Name.Split(":")(0) <> "COL" Then
                     columnValue.Width = 80
 
                 Else
                     columnValue.AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells
                 End If
-                If columnValue.Name.ToString.Split("_")(0) = "day" Then
+                If columnValue.Name.Split("_")(0) = "day" Then
                     columnValue.Width = 40
                 End If
             Next
@@ -246,7 +246,7 @@ Partial Public Class frmEstimateRegByExcel
                 ' Only mapped columns inside the data block are shaded. Everything outside the
                 ' block is reset to white.
                 For inti = 0 To dgvExcel.Columns.Count - 1
-                    If dgvExcel.Columns(inti).Name.ToString.Split(":")(0) <> "COL" Then
+                    If dgvExcel.Columns(inti).Name.Split(":")(0) <> "COL" Then
                         For intj = 0 To dgvExcel.Rows.Count - 1
                             If dgvExcel.Rows(intj).IsNewRow = False Then
                                 If intj <= intHeaderRowFrom Or intj > intHeaderRowTo Then

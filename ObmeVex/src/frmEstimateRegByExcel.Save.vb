@@ -158,7 +158,7 @@ Partial Public Class frmEstimateRegByExcel
                     ' Only the text before the first underscore is compared. A name with no
                     ' underscore is compared whole, and day_XXX alone does not count as a date
                     ' column.
-                    If dgvExcel.Columns(intCol).Name.ToString.Split("_")(0) = "day" And dgvExcel.Columns(intCol).Name.ToString <> "day_XXX" Then
+                    If dgvExcel.Columns(intCol).Name.Split("_")(0) = "day" And dgvExcel.Columns(intCol).Name <> "day_XXX" Then
                         blnColumnTF = True
                         Exit For
                     End If
