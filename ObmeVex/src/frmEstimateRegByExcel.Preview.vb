@@ -50,7 +50,7 @@ Partial Public Class frmEstimateRegByExcel
             ' Row 0 of dgvColumn holds one mapping per field, in one of three forms. "a~b" gives
             ' day columns a to b, a single number maps one column, and "a,b" merges several
             ' columns.
-            For inti = 0 To CInt(dgvColumn.ColumnCount) - 1
+            For inti = 0 To dgvColumn.ColumnCount - 1
                 If dgvColumn.Rows(0).Cells(inti).Value Is Nothing Then dgvColumn.Rows(0).Cells(inti).Value = ""
                 columnFromTo = CStr(dgvColumn.Rows(0).Cells(inti).Value)
                 ' A range is only accepted when its start is not above its end. For example,
