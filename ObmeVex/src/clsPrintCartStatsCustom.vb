@@ -618,9 +618,9 @@ Public Class clsPrintCartStatsCustom
                             aryMakeText.Add(New MyCode("o|--|-------------", 1, strTemp1, "", strTemp1, "계좌" & vbCrLf & "번호", strTemp1, drMemberInfo("StoreBankAccountText").ToString))
                             If blnPrintPrePriceTF And blnBaseMemberInTF = False Then
 
-                                DF_PRINT.fnPrintTable(ev, aryMakeText, CType(XYPOS_X, Single), sngPosY + (intMakePageIndex * sngDanHeight), CType(A4_PRINT_WIDTH / 5 * 2, Single), 48, penMaker, True, True, True, 0, intPageCountAll, aryFile)
+                                DF_PRINT.fnPrintTable(ev, aryMakeText, XYPOS_X, sngPosY + (intMakePageIndex * sngDanHeight), CType(A4_PRINT_WIDTH / 5 * 2, Single), 48, penMaker, True, True, True, 0, intPageCountAll, aryFile)
                             Else
-                                DF_PRINT.fnPrintTable(ev, aryMakeText, CType(XYPOS_X, Single), sngPosY + (intMakePageIndex * sngDanHeight), CType(A4_PRINT_WIDTH / 2, Single), 48, penMaker, True, True, True, 0, intPageCountAll, aryFile)
+                                DF_PRINT.fnPrintTable(ev, aryMakeText, XYPOS_X, sngPosY + (intMakePageIndex * sngDanHeight), CType(A4_PRINT_WIDTH / 2, Single), 48, penMaker, True, True, True, 0, intPageCountAll, aryFile)
                             End If
                         Else
                             aryMakeText.Clear()
@@ -667,9 +667,9 @@ Public Class clsPrintCartStatsCustom
 
                             If blnPrintPrePriceTF And blnBaseMemberInTF = False Then
 
-                                DF_PRINT.fnPrintTable(ev, aryMakeText, CType(XYPOS_X, Single), sngPosY + (intMakePageIndex * sngDanHeight), CType(A4_PRINT_WIDTH / 5 * 2, Single), 48, penMaker, True, True, True, 0, intPageCountAll, aryFile)
+                                DF_PRINT.fnPrintTable(ev, aryMakeText, XYPOS_X, sngPosY + (intMakePageIndex * sngDanHeight), CType(A4_PRINT_WIDTH / 5 * 2, Single), 48, penMaker, True, True, True, 0, intPageCountAll, aryFile)
                             Else
-                                DF_PRINT.fnPrintTable(ev, aryMakeText, CType(XYPOS_X, Single), sngPosY + (intMakePageIndex * sngDanHeight), CType(A4_PRINT_WIDTH / 2, Single), 48, penMaker, True, True, True, 0, intPageCountAll, aryFile)
+                                DF_PRINT.fnPrintTable(ev, aryMakeText, XYPOS_X, sngPosY + (intMakePageIndex * sngDanHeight), CType(A4_PRINT_WIDTH / 2, Single), 48, penMaker, True, True, True, 0, intPageCountAll, aryFile)
                             End If
 
                         End If
@@ -792,8 +792,8 @@ Public Class clsPrintCartStatsCustom
                                 aryFile.Add(New MyCode("FillRectangle", intPageCountAll, New SolidBrush(brushEdge.Color), rect.X + 0.1, rect.Y + 0.1, rect.Width - 0.2, rect.Height - 0.2))
                                 ev.Graphics.DrawString(strText, fnt_Header, Brushes.Black, rect, strCenter)
                                 aryFile.Add(New MyCode("DrawString", intPageCountAll, strText, fnt_Header, Brushes.Black, rect, strCenter))
-                                ev.Graphics.DrawLine(penMaker, CType(rect.X + rect.Width, Single), CType(rect.Y, Single), CType(rect.X + rect.Width, Single), CType(rect.Y + rect.Height, Single))
-                                aryFile.Add(New MyCode("DrawLine", intPageCountAll, penMaker, CType(rect.X + rect.Width, Single), CType(rect.Y, Single), CType(rect.X + rect.Width, Single), CType(rect.Y + rect.Height, Single)))
+                                ev.Graphics.DrawLine(penMaker, rect.X + rect.Width, rect.Y, rect.X + rect.Width, rect.Y + rect.Height)
+                                aryFile.Add(New MyCode("DrawLine", intPageCountAll, penMaker, rect.X + rect.Width, rect.Y, rect.X + rect.Width, rect.Y + rect.Height))
                             Next
                         End If
 
@@ -930,8 +930,8 @@ Public Class clsPrintCartStatsCustom
                             End If
                             ev.Graphics.DrawString(strText, fnt, brushText, rect, strAlign)
                             aryFile.Add(New MyCode("DrawString", intPageCountAll, strText, fnt, brushText, rect, strAlign))
-                            ev.Graphics.DrawLine(penMaker, CType(rect.X + rect.Width, Single), CType(rect.Y, Single), CType(rect.X + rect.Width, Single), CType(rect.Y + rect.Height, Single))
-                            aryFile.Add(New MyCode("DrawLine", intPageCountAll, penMaker, CType(rect.X + rect.Width, Single), CType(rect.Y, Single), CType(rect.X + rect.Width, Single), CType(rect.Y + rect.Height, Single)))
+                            ev.Graphics.DrawLine(penMaker, rect.X + rect.Width, rect.Y, rect.X + rect.Width, rect.Y + rect.Height)
+                            aryFile.Add(New MyCode("DrawLine", intPageCountAll, penMaker, rect.X + rect.Width, rect.Y, rect.X + rect.Width, rect.Y + rect.Height))
                         Next
 
                         sngTempRowHigh += sngTempColumnWidth
@@ -944,11 +944,11 @@ Public Class clsPrintCartStatsCustom
                 For intMakePageIndex As Integer = 0 To intDualCount
 
                     If intMakePageIndex = 0 Then
-                        ev.Graphics.DrawLine(pen_Dot1, CType(XYPOS_X, Single), CType(sngPosY + (intMakePageIndex * sngDanHeight), Single), CType(XYPOS_X + sngTempRowHigh, Single), CType(sngPosY + (intMakePageIndex * sngDanHeight), Single))
-                        aryFile.Add(New MyCode("DrawLine", intPageCountAll, pen_Dot1, CType(XYPOS_X, Single), CType(sngPosY + (intMakePageIndex * sngDanHeight), Single), CType(XYPOS_X + sngTempRowHigh, Single), CType(sngPosY + (intMakePageIndex * sngDanHeight), Single)))
+                        ev.Graphics.DrawLine(pen_Dot1, XYPOS_X, sngPosY + (intMakePageIndex * sngDanHeight), XYPOS_X + sngTempRowHigh, sngPosY + (intMakePageIndex * sngDanHeight))
+                        aryFile.Add(New MyCode("DrawLine", intPageCountAll, pen_Dot1, XYPOS_X, sngPosY + (intMakePageIndex * sngDanHeight), XYPOS_X + sngTempRowHigh, sngPosY + (intMakePageIndex * sngDanHeight)))
                     Else
-                        ev.Graphics.DrawLine(pen_Dot2, CType(XYPOS_X, Single), CType(sngPosY + (intMakePageIndex * sngDanHeight), Single), CType(XYPOS_X + sngTempRowHigh, Single), CType(sngPosY + (intMakePageIndex * sngDanHeight), Single))
-                        aryFile.Add(New MyCode("DrawLine", intPageCountAll, pen_Dot2, CType(XYPOS_X, Single), CType(sngPosY + (intMakePageIndex * sngDanHeight), Single), CType(XYPOS_X + sngTempRowHigh, Single), CType(sngPosY + (intMakePageIndex * sngDanHeight), Single)))
+                        ev.Graphics.DrawLine(pen_Dot2, XYPOS_X, sngPosY + (intMakePageIndex * sngDanHeight), XYPOS_X + sngTempRowHigh, sngPosY + (intMakePageIndex * sngDanHeight))
+                        aryFile.Add(New MyCode("DrawLine", intPageCountAll, pen_Dot2, XYPOS_X, sngPosY + (intMakePageIndex * sngDanHeight), XYPOS_X + sngTempRowHigh, sngPosY + (intMakePageIndex * sngDanHeight)))
 
                     End If
                 Next
