@@ -624,7 +624,7 @@ Public Class clsPrintCartStatsCustom1
                                 ev.Graphics.DrawString(strText, fnt_Header, Brushes.Black, rect, strCenter)
                                 aryFile.Add(New MyCode("DrawString", {intPageCountAll, strText, fnt_Header, Brushes.Black, rect, strCenter}))
                                 '라인 긋기
-                                ev.Graphics.DrawLine(pen_Header1, CSng(rect.X + rect.Width), CSng(rect.Y), CSng(rect.X + rect.Width), CSng(rect.Y + rect.Height))
+                                ev.Graphics.DrawLine(pen_Header1, rect.X + rect.Width, rect.Y, rect.X + rect.Width, rect.Y + rect.Height)
                                 aryFile.Add(New MyCode("DrawLine", {intPageCountAll, pen_Header1, rect.X + rect.Width, rect.Y, rect.X + rect.Width, rect.Y + rect.Height}))
                             Next
                         End If
@@ -765,7 +765,7 @@ Public Class clsPrintCartStatsCustom1
                             aryFile.Add(New MyCode("DrawString", {intPageCountAll, strText, fnt, pbrush2, rect, strAlign}))
                             '라인 긋기
                             ev.Graphics.DrawLine(pen_Header1, rect.X + rect.Width, rect.Y, rect.X + rect.Width, rect.Y + rect.Height)
-                            aryFile.Add(New MyCode("DrawLine", {intPageCountAll, pen_Header1, CSng(rect.X + rect.Width), CSng(rect.Y), CSng(rect.X + rect.Width), CSng(rect.Y + rect.Height)}))
+                            aryFile.Add(New MyCode("DrawLine", {intPageCountAll, pen_Header1, rect.X + rect.Width, rect.Y, rect.X + rect.Width, rect.Y + rect.Height}))
                         Next
                         '다음열로 넘어갈 위치값 추가
                         sngPosX += sngWidth
@@ -778,10 +778,10 @@ Public Class clsPrintCartStatsCustom1
                 For i As Integer = 0 To intDualCount
                     If i = 0 Then
                         ev.Graphics.DrawLine(pen_Dot1, XYPOS_X, sngPosY + (i * sngDanHeight), XYPOS_X + sngPosX, sngPosY + (i * sngDanHeight))
-                        aryFile.Add(New MyCode("DrawLine", {intPageCountAll, pen_Dot1, CSng(XYPOS_X), CSng(sngPosY + (i * sngDanHeight)), CSng(XYPOS_X + sngPosX), CSng(sngPosY + (i * sngDanHeight))}))
+                        aryFile.Add(New MyCode("DrawLine", {intPageCountAll, pen_Dot1, XYPOS_X, sngPosY + (i * sngDanHeight), XYPOS_X + sngPosX, sngPosY + (i * sngDanHeight)}))
                     Else
                         ev.Graphics.DrawLine(pen_Dot2, XYPOS_X, sngPosY + (i * sngDanHeight), XYPOS_X + sngPosX, sngPosY + (i * sngDanHeight))
-                        aryFile.Add(New MyCode("DrawLine", {intPageCountAll, pen_Dot2, CSng(XYPOS_X), CSng(sngPosY + (i * sngDanHeight)), CSng(XYPOS_X + sngPosX), CSng(sngPosY + (i * sngDanHeight))}))
+                        aryFile.Add(New MyCode("DrawLine", {intPageCountAll, pen_Dot2, XYPOS_X, sngPosY + (i * sngDanHeight), XYPOS_X + sngPosX, sngPosY + (i * sngDanHeight)}))
                     End If
                 Next
                 ' Statement boundaries are found by comparing only the next row's member, store
@@ -1026,8 +1026,8 @@ Public Class clsPrintCartStatsCustom1
             ' The border runs from sngTmepTitleHeight down to the current Y. That is below the
             ' header block on a statement's first page and the table top on continuation pages,
             ' and it encloses the rows and subtotal.
-            ev.Graphics.DrawRectangle(penLine, XYPOS_X, CSng(sngTmepTitleHeight + (i * sngDanHeight)), CSng(A4_PRINT_WIDTH), CSng(sngPosY - sngTmepTitleHeight))
-            aryFile.Add(New MyCode("DrawRectangle", {intPageCountAll, penLine, XYPOS_X, CSng(sngTmepTitleHeight + (i * sngDanHeight)), A4_PRINT_WIDTH, CSng(sngPosY - sngTmepTitleHeight)}))
+            ev.Graphics.DrawRectangle(penLine, XYPOS_X, sngTmepTitleHeight + (i * sngDanHeight), CSng(A4_PRINT_WIDTH), sngPosY - sngTmepTitleHeight)
+            aryFile.Add(New MyCode("DrawRectangle", {intPageCountAll, penLine, XYPOS_X, sngTmepTitleHeight + (i * sngDanHeight), A4_PRINT_WIDTH, sngPosY - sngTmepTitleHeight}))
             '페이지 번호
             rect = New RectangleF(XYPOS_X, sngPosY + (i * sngDanHeight) + 2, A4_PRINT_WIDTH, 5)
             ' intPageCurrent is the page within the statement. It restarts at 1 for each statement
