@@ -178,8 +178,7 @@ Partial Public Class frmAttendReg
     ''' <returns>체크결과 문제없으면 TRUE 문제있으면 FALSE</returns>
     Private Function fnDataVelidateMember() As Boolean
 
-        Dim blnResult As Boolean = True
-        Return blnResult
+        Return True
     End Function
 
     Private Sub frmLoad_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
