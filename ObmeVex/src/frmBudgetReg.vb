@@ -479,9 +479,7 @@ Public Class frmBudgetReg
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function fnDataVelidateSave() As Boolean
-        Dim blnReturn As Boolean = True
-
-        Return blnReturn
+        Return True
     End Function
 
     Private Sub frmDoInputReg_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
