@@ -320,7 +320,7 @@ Public Class clsPrintCartStatsCustom
             ' Millimetres per list pixel. For example, 198 mm / 990 px = 0.2 mm per pixel.
             intListToA4Rate = A4_PRINT_WIDTH / intTotalWidth
         Catch ex As Exception
-            Throw New Exception("DF_LIST_PRINT2:InintPrint:2" & ex.Message & Chr(13) & Chr(10) & "", ex)
+            Throw New Exception("DF_LIST_PRINT2:InintPrint:2" & ex.Message & vbCrLf & "", ex)
         End Try
 
     End Sub
@@ -358,7 +358,7 @@ Public Class clsPrintCartStatsCustom
 
         Catch ex As Exception
 
-            Throw New Exception("DF_LIST_PRINT2:fnPrintDocument:0" & ex.Message & Chr(13) & Chr(10) & "", ex)
+            Throw New Exception("DF_LIST_PRINT2:fnPrintDocument:0" & ex.Message & vbCrLf & "", ex)
         Finally
             RemoveHandler pd.PrintPage, AddressOf pd_PrintPage_Deal
             If dlg IsNot Nothing Then dlg.Dispose()
