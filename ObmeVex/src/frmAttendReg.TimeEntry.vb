@@ -248,7 +248,7 @@ Partial Public Class frmAttendReg
                         ' selected and the clipboard holds one line with one field. For this
                         ' count, trailing line breaks and trailing tabs are ignored. With a single
                         ' selected cell, even a single value goes through the block branch below.
-                        If dgvList.SelectedCells.Count > 1 And Windows.Forms.Clipboard.GetText.TrimEnd().Split(Chr(13)).Length = 1 And Windows.Forms.Clipboard.GetText.TrimEnd(Chr(9)).Split(Chr(9)).Length = 1 Then
+                        If dgvList.SelectedCells.Count > 1 And Windows.Forms.Clipboard.GetText.TrimEnd().Split(ControlChars.Cr).Length = 1 And Windows.Forms.Clipboard.GetText.TrimEnd(ControlChars.Tab).Split(ControlChars.Tab).Length = 1 Then
                             For Each dgvCell As DataGridViewCell In dgvList.SelectedCells
                                 If Windows.Forms.Clipboard.GetText Is Nothing = False _
                                 AndAlso dgvList.Columns(dgvCell.ColumnIndex).Visible = True _
@@ -329,11 +329,11 @@ Partial Public Class frmAttendReg
                                 ' Lines are split on CR only. The LF of a CRLF stays at the front
                                 ' of the next line and is removed by Trim below. Blank lines write
                                 ' nothing but still move down one grid row.
-                                For Each strTargetRow As String In strTarget.Split(Chr(13))
+                                For Each strTargetRow As String In strTarget.Split(ControlChars.Cr)
                                     intTargetColumnIndex = intStartColumnIndex
                                     blnCopied = False
                                     If strTargetRow.Trim.Length > 0 Then
-                                        For Each strTargetColumn As String In strTargetRow.Split(Chr(9))
+                                        For Each strTargetColumn As String In strTargetRow.Split(ControlChars.Tab)
                                             With dgvList.Rows(intStartRowIndex)
                                                 If intTargetColumnIndex < dgvList.ColumnCount Then
                                                     If dgvList.Columns(intTargetColumnIndex).Visible = True AndAlso dgvList.Columns(intTargetColumnIndex).ReadOnly = False AndAlso
