@@ -579,11 +579,11 @@ Public Class clsPrintCartCustom
                         ' earlier parts are joined with four spaces and drawn left-aligned.
                         ' Example: "A<tab>B<tab>C" prints "A    B" on the left and "C" on the
                         ' right.
-                        If strKeyGroup.Split(Chr(9)).Length > 1 Then
-                            ev.Graphics.DrawString(strKeyGroup.Replace(vbTab & Quariza.DF.fnGetSplit(strKeyGroup, Chr(9), -1), "").Replace(vbTab, "    "), fnt_Header, Brushes.Black, rectBounds, strNear)
-                            aryFile.Add(New MyCode("DrawString", New Object() {intPageCountAll, strKeyGroup.Replace(vbTab & Quariza.DF.fnGetSplit(strKeyGroup, Chr(9), -1), "").Replace(vbTab, "    "), fnt_Header, Brushes.Black, rectBounds, strNear}))
-                            ev.Graphics.DrawString(Quariza.DF.fnGetSplit(strKeyGroup, Chr(9), -1), fnt_Header, Brushes.Black, rectBounds, strFar)
-                            aryFile.Add(New MyCode("DrawString", New Object() {intPageCountAll, Quariza.DF.fnGetSplit(strKeyGroup, Chr(9), -1), fnt_Header, Brushes.Black, rectBounds, strFar}))
+                        If strKeyGroup.Split(ControlChars.Tab).Length > 1 Then
+                            ev.Graphics.DrawString(strKeyGroup.Replace(vbTab & Quariza.DF.fnGetSplit(strKeyGroup, ControlChars.Tab, -1), "").Replace(vbTab, "    "), fnt_Header, Brushes.Black, rectBounds, strNear)
+                            aryFile.Add(New MyCode("DrawString", New Object() {intPageCountAll, strKeyGroup.Replace(vbTab & Quariza.DF.fnGetSplit(strKeyGroup, ControlChars.Tab, -1), "").Replace(vbTab, "    "), fnt_Header, Brushes.Black, rectBounds, strNear}))
+                            ev.Graphics.DrawString(Quariza.DF.fnGetSplit(strKeyGroup, ControlChars.Tab, -1), fnt_Header, Brushes.Black, rectBounds, strFar)
+                            aryFile.Add(New MyCode("DrawString", New Object() {intPageCountAll, Quariza.DF.fnGetSplit(strKeyGroup, ControlChars.Tab, -1), fnt_Header, Brushes.Black, rectBounds, strFar}))
                         Else
                             ev.Graphics.DrawString(strKeyGroup, fnt_Header, Brushes.Black, rectBounds, strNear)
                             aryFile.Add(New MyCode("DrawString", New Object() {intPageCountAll, strKeyGroup, fnt_Header, Brushes.Black, rectBounds, strNear}))
