@@ -1317,7 +1317,7 @@ Module mdCommonFunction
         Dim intCountStyle As Integer = 0
         Dim intPrintConut As Integer = 1
         Dim strResult As String = ""
-        Dim strRetion As String = ""
+        Dim strItemText As String = ""
         Dim blnDateTitle As Boolean = False
         Dim blnCountWayLastTF As Boolean = False
         Dim datDateCursor As Date = dtpDate.fnGetStartDate
@@ -1576,11 +1576,11 @@ Module mdCommonFunction
                 ' The first configured field is the item text of column 0, so intCountStyle skips
                 ' it when adding subitems. "NO" leaves that column empty.
                 If dtPrintConfigItem.Select("UseTF=1", "")(0)("FieldName") = "NO" Then
-                    strRetion = ""
+                    strItemText = ""
                 Else
-                    strRetion = drPrint(dtPrintConfigItem.Select("UseTF=1", "")(0)("FieldName")).ToString
+                    strItemText = drPrint(dtPrintConfigItem.Select("UseTF=1", "")(0)("FieldName")).ToString
                 End If
-                Dim lvItem As ListViewItem = lvCartList.Items.Add(strRetion, 0)
+                Dim lvItem As ListViewItem = lvCartList.Items.Add(strItemText, 0)
                 lvItem.Tag = New Quariza.MyCode("", drPrint)
                 For Each drConfig As DataRow In dtPrintConfigItem.Select("UseTF=1", "")
                     If intCountStyle > 0 Then
