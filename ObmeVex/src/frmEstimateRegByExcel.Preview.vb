@@ -16,7 +16,7 @@ Partial Public Class frmEstimateRegByExcel
     ''' </summary>
     Private Sub fnPreview(blnSaveTF As Boolean)
         Try
-            Dim columnHTAME As String
+            Dim columnName As String
             Dim columnKey As String
             Dim columnDate As String
             Dim columnFromTo As String
@@ -39,7 +39,7 @@ Partial Public Class frmEstimateRegByExcel
                 dgvExcel.Columns(inti).Name = "COL:" & inti + 1
                 dgvExcel.Columns(inti).Tag = ""
             Next
-            columnHTAME = ""
+            columnName = ""
             columnKey = ""
             columnDate = ""
             columnFromTo = ""
@@ -122,10 +122,10 @@ Partial Public Class frmEstimateRegByExcel
                         End If
                     Else
                         '>>>>>QW 2회이상 합치기  숫자,숫자 숫자,숫자.숫자
-                        columnHTAME = dgvColumn.Columns(inti).DataPropertyName
-                        If dgvExcel.Columns.Contains(columnHTAME) = False Then
+                        columnName = dgvColumn.Columns(inti).DataPropertyName
+                        If dgvExcel.Columns.Contains(columnName) = False Then
                             Dim neweditColumn As New DataGridViewTextBoxColumn
-                            neweditColumn.Name = columnHTAME
+                            neweditColumn.Name = columnName
                             neweditColumn.HeaderText = dgvColumn.Columns(inti).HeaderText
                             neweditColumn.Tag = "ADD"
                             dgvExcel.Columns.Add(neweditColumn)
@@ -152,7 +152,7 @@ Partial Public Class frmEstimateRegByExcel
                                 ' to one.
                                 columnDayValue = columnDayValue.Replace("  ", " ").Replace("  ", " ").Replace("  ", " ").Replace("  ", " ")
                                 columnDayValue = columnDayValue.Replace("  ", " ").Replace("  ", " ").Replace("  ", " ").Replace("  ", " ")
-                                rowValue.Cells(columnHTAME).Value = columnDayValue.Trim
+                                rowValue.Cells(columnName).Value = columnDayValue.Trim
                             End If
                         Next
                     End If
