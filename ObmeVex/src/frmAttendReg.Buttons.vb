@@ -69,15 +69,15 @@ Partial Public Class frmAttendReg
 
 
     Private Sub btnCopy_Click(sender As Object, e As EventArgs) Handles btnCopy.Click
-        Dim different As Boolean = False
+        Dim blnCopyPriceEtc As Boolean = False
 
         ' Yes also copies the extra allowance, No keeps each row's existing allowance, and Cancel
         ' changes nothing.
         Select Case MsgBox("기타수당도 함께 불러 오시겠습니까?", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question)
             Case MsgBoxResult.Yes
-                different = True
+                blnCopyPriceEtc = True
             Case MsgBoxResult.No
-                different = False
+                blnCopyPriceEtc = False
             Case MsgBoxResult.Cancel
                 Exit Sub
         End Select
@@ -102,7 +102,7 @@ Partial Public Class frmAttendReg
                     Row.Cells(TimeNight.Index).Value = dr("TimeNight")
                     Row.Cells(GoodsPriceShow.Index).Value = dr("GoodsPriceShow")
                     Row.Cells(GoodsPrice.Index).Value = dr("GoodsPrice")
-                    If different Then
+                    If blnCopyPriceEtc Then
                         Row.Cells(PriceEtc.Index).Value = dr("PriceEtc")
                     End If
                     ' Copied rows are ticked so they stand out from rows that got no previous-day
