@@ -573,8 +573,7 @@ Public Class frmGoodsSearch
                 Else
                     If File.Exists(".\Image\" & strKey & "." & strExt) Then
                         Using fs = New System.IO.FileStream(".\Image\" & strKey & "." & strExt, System.IO.FileMode.Open, System.IO.FileAccess.Read)
-                            Dim img = Image.FromStream(fs)
-                            imReturn = img
+                            imReturn = Image.FromStream(fs)
                         End Using
                     End If
                 End If
