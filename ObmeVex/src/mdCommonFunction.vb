@@ -607,7 +607,7 @@ Module mdCommonFunction
                 For Each clCode As Quariza.MyCode In aryList
                     ' Day keys are "yyyy-MM-dd", so the first seven characters give the month key
                     ' "yyyy-MM".
-                    strDateText = CType(clCode.fnText, String).Substring(0, 7)
+                    strDateText = clCode.fnText.Substring(0, 7)
                     If strDate = strDateText Or strDate.Length = 0 Then
                         If strDate.Length = 0 Then strDate = strDateText
                         For intSumInx As Integer = 0 To intSumIndex.Length - 1
@@ -687,7 +687,7 @@ Module mdCommonFunction
                             If Quariza.MyCode.fnCtype(lvList.Items(intR).Tag).fnCodeExists(strDateName) Then
                                 strDateText = CDate(Quariza.MyCode.fnCtype(lvList.Items(intR).Tag).fnCode(strDateName)).ToString("yyyy-MM")
                             Else
-                                strDateText = CType(Quariza.MyCode.fnCtype(lvList.Items(intR).Tag).fnText, String).Substring(0, 7)
+                                strDateText = Quariza.MyCode.fnCtype(lvList.Items(intR).Tag).fnText.Substring(0, 7)
                             End If
                             If clCode.fnText <> strDateText Then
                                 lvList.Items.Insert(intR, clCode.fnCode(0))
