@@ -74,7 +74,7 @@ Partial Public Class frmEstimateRegByExcel
                                     ' Shorter text such as a bare day is joined to the year and
                                     ' month picked in dtpTartgetMonth, using the piece fnGetSplit
                                     ' returns.
-                                    If columnDayValue.ToString.Length > 5 Then
+                                    If columnDayValue.Length > 5 Then
                                         If IsDate(columnDayValue) = True Then
                                             dayString = CDate(columnDayValue)
                                         End If
