@@ -46,11 +46,11 @@ Partial Public Class frmMemberAttendReg
         '获取硬件信息
         Try
             '获取:CPU详细信息
-            CPUType = CStr(Microsoft.Win32.Registry.LocalMachine.OpenSubKey("HARDWARE\DESCRIPTION\System\CentralProcessor\0").GetValue("ProcessorNameString", "")).ToString()
+            CPUType = CStr(Microsoft.Win32.Registry.LocalMachine.OpenSubKey("HARDWARE\DESCRIPTION\System\CentralProcessor\0").GetValue("ProcessorNameString", ""))
 
-            ComputerDomain = System.Windows.Forms.SystemInformation.ComputerName.Trim().ToString()
-            OSVersion = System.Environment.OSVersion.ToString().Trim().ToString()
-            MemoryType = System.Environment.WorkingSet.ToString().Trim().ToString()
+            ComputerDomain = System.Windows.Forms.SystemInformation.ComputerName.Trim()
+            OSVersion = System.Environment.OSVersion.ToString().Trim()
+            MemoryType = System.Environment.WorkingSet.ToString().Trim()
         Catch ex As Exception
             FUNC_REPORT.fnErrorReport(Me.Text, ex)
         End Try
