@@ -544,8 +544,8 @@ Public Class frmMenuManagerRegExcel
                                 End If
                                 ' The chosen entry is stored under its returned name, not under
                                 ' the typed text.
-                                If aryIdx.ContainsKey(strHeaderText & ":" & strValueCode.ToString.ToLower) = False Then
-                                    aryIdx.Add(strHeaderText & ":" & strValueCode.ToString.ToLower, strSetCode)
+                                If aryIdx.ContainsKey(strHeaderText & ":" & strValueCode.ToLower) = False Then
+                                    aryIdx.Add(strHeaderText & ":" & strValueCode.ToLower, strSetCode)
                                 End If
 
                             Case "B" '+주부식구분
@@ -562,8 +562,8 @@ Public Class frmMenuManagerRegExcel
                                 Else
                                     Return False
                                 End If
-                                If aryIdx.ContainsKey(strHeaderText & ":" & strValueCode.ToString.ToLower) = False Then
-                                    aryIdx.Add(strHeaderText & ":" & strValueCode.ToString.ToLower, strSetCode)
+                                If aryIdx.ContainsKey(strHeaderText & ":" & strValueCode.ToLower) = False Then
+                                    aryIdx.Add(strHeaderText & ":" & strValueCode.ToLower, strSetCode)
                                 End If
                             Case "C" '+메뉴명
                                 Dim frm As New frmSelectRecipe(strValue,
@@ -585,8 +585,8 @@ Public Class frmMenuManagerRegExcel
                                 Else
                                     Return False
                                 End If
-                                If aryIdx.ContainsKey(strHeaderText & ":" & strValueCode.ToString.ToLower + strOtherSearch) = False Then
-                                    aryIdx.Add(strHeaderText & ":" & strValueCode.ToString.ToLower + strOtherSearch, strSetCode)
+                                If aryIdx.ContainsKey(strHeaderText & ":" & strValueCode.ToLower + strOtherSearch) = False Then
+                                    aryIdx.Add(strHeaderText & ":" & strValueCode.ToLower + strOtherSearch, strSetCode)
                                 End If
 
                         End Select
