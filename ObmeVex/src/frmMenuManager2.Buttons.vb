@@ -43,11 +43,11 @@ Partial Public Class frmMenuManager2
     Private Sub btnParentDelete_Click(sender As Object, e As EventArgs) Handles btnParentDelete.Click
         '삭제
         If dgvList.CurrentCell Is Nothing = True Then
-            mdCommonFunction.fnMessageBox(11, "메뉴명을 선택하세요.")
+            mdCommonFunction.fnMessageBox(MessageType.MsgEtcExclamation, "메뉴명을 선택하세요.")
             Exit Sub
         End If
 
-        If mdCommonFunction.fnMessageBox(0, "") = False Then Exit Sub
+        If mdCommonFunction.fnMessageBox(MessageType.MsgQuestionDelete, "") = False Then Exit Sub
 
         Dim ir As DataRow
         Dim iDelCnt As Integer = 0
@@ -107,7 +107,7 @@ Partial Public Class frmMenuManager2
             ' This message appears whenever no saved line was deleted, including when nothing was
             ' ticked or only unsaved rows were removed.
             If iDelCnt = 0 Then
-                mdCommonFunction.fnMessageBox(11, "발주된 메뉴는 삭제할 수 없습니다.")
+                mdCommonFunction.fnMessageBox(MessageType.MsgEtcExclamation, "발주된 메뉴는 삭제할 수 없습니다.")
             Else
                 fnAddWorking(Me.Text, WorkingLogDiv.Delete, "삭제:" & iDelCnt)
 
@@ -152,7 +152,7 @@ Partial Public Class frmMenuManager2
         Dim fc As New frmMenuManagerRegExcel
 
         If fc.ShowDialog() = DialogResult.OK Then
-            If mdCommonFunction.fnMessageBox(12, "조회 하시겠습니까?") = True Then
+            If mdCommonFunction.fnMessageBox(MessageType.MsgEtcQuestion, "조회 하시겠습니까?") = True Then
                 fnUpdateListLeft()
             End If
         End If
