@@ -117,8 +117,7 @@ Public Class frmOrderExcelList
     End Sub
 
     Private Function fnSave() As Boolean
-        Dim blnReturn As Boolean = False
-        Return blnReturn
+        Return False
     End Function
     Private Function fnDataVelidate() As Boolean
         Dim blnReturn As Boolean = True
