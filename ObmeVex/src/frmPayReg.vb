@@ -94,8 +94,7 @@ Public Class frmPayReg
         End Try
     End Sub
     Private Function fnDataVelidateGoods() As Boolean
-        Dim blnReturn = True
-        Return blnReturn
+        Return True
     End Function
 
     ''' <summary>
