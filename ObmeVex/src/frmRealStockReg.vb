@@ -123,8 +123,7 @@ Public Class frmRealStockReg
     End Sub
 
     Private Function fnDataVelidateGoods() As Boolean
-        Dim blnSuccess As Boolean = True
-        Return blnSuccess
+        Return True
     End Function
 
     Private Sub frmLoad_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
