@@ -12,7 +12,7 @@ Partial Public Class frmMenuManager2
         Dim moneyTotSum As Single = 0
         Dim _dr As DataRow = Nothing
         Dim _sDate As Date = Now
-        Dim blnXXX As Boolean = False
+        Dim blnPastCloseTime As Boolean = False
         '-------------------------------------------------------------------
         Try
             ' Loads the server's current time and the company's ordering rules. If this fails, the
@@ -90,7 +90,7 @@ Partial Public Class frmMenuManager2
                 ' the order; it only switches the final confirmation text.
                 If fnGetCloseTime(CInt(myRow.Cells(OrderDDay.Index).Value), CInt(myRow.Cells(OrderDTime.Index).Value), CDate(myRow.Cells(DoDate.Index).Value), _sDate) < 0 Then
                     myRow.Cells(OrderAbleTF.Index).Value = False
-                    blnXXX = True
+                    blnPastCloseTime = True
                 Else
                     myRow.Cells(OrderAbleTF.Index).Value = True
                 End If
@@ -134,7 +134,7 @@ Partial Public Class frmMenuManager2
         End If
 
         ' The user still has to confirm the order. Declining returns False.
-        If blnXXX = True Then
+        If blnPastCloseTime = True Then
             If Not fnMessageBox(DF.MessageType.Confirm, "납품 가능일 이전의 상품이 있습니다. 계속하시겠습니까?" & vbCrLf & "발주후 담당자에게 연락하여 납품가능 여부를 확인해야 합니다.") Then Return False
         Else
             If Not fnMessageBox(DF.MessageType.Confirm, "발주 등록 하시겠습니까?" & vbCrLf & "발주후 발주등록과 입고내역에서 실제 내역을 확인하세요.") Then Return False
