@@ -20,11 +20,11 @@ Partial Public Class frmMenuManager2
 
         End If
 
-        Dim iInsName As Boolean = True
+        Dim blnInsert As Boolean = True
         Dim strWorkingDiv = "입고생성"
 
         If fnSaveOrder() = True Then
-            If iInsName = True Then
+            If blnInsert = True Then
                 Quariza.DF.fnShowMsg(DF.MessageList.INSERT_OK)
                 fnAddWorking(Me.Text, WorkingLogDiv.Insert, strWorkingDiv)
             Else
