@@ -270,7 +270,7 @@ Public Class frmPrintPreview
         '인쇄위치 픽셀 설정
         REM ===========================
         Dim sf As New System.Drawing.StringFormat()
-        Dim dbMn As MyCode
+        Dim mdcDrawCommand As MyCode
         Dim sngNS As Single = 5.9
 
         Try
@@ -308,8 +308,8 @@ Public Class frmPrintPreview
             ' page. If a page number comes back after another page, it produces a second file for
             ' it.
             Do While intForwardIndex < aryPrint.Count
-                dbMn = CType(aryPrint(intForwardIndex), MyCode)
-                If intPageNumber <> dbMn.fnCode(0) Then
+                mdcDrawCommand = CType(aryPrint(intForwardIndex), MyCode)
+                If intPageNumber <> mdcDrawCommand.fnCode(0) Then
                     REM ===========================
                     '파일로 만들기
                     REM ===========================
@@ -347,7 +347,7 @@ Public Class frmPrintPreview
                     imgResult.Dispose()
                     aryReturn.Add(strFileName)
 
-                    intPageNumber = dbMn.fnCode(0)
+                    intPageNumber = mdcDrawCommand.fnCode(0)
 
                     REM ===========================
                     '도형, 스트링 그리기
@@ -375,9 +375,9 @@ Public Class frmPrintPreview
                     REM ===========================
                     '도형, 스트링 그리기
                     REM ===========================
-                    Select Case dbMn.fnText
+                    Select Case mdcDrawCommand.fnText
                         Case "DrawString"
-                            rePrint = CType(dbMn.fnCode(4), RectangleF)
+                            rePrint = CType(mdcDrawCommand.fnCode(4), RectangleF)
                             ' Recorded coordinates are scaled by sngNS after the print offset is
                             ' added. For example, X 10 with a gap of 2 gives (10 + 2) * 5.9 = 70.8
                             ' px. Width and height are scaled without the gap.
@@ -385,41 +385,41 @@ Public Class frmPrintPreview
                             rePrint.Y = (rePrint.Y + sngPrintGapY) * sngNS
                             rePrint.Width = rePrint.Width * sngNS
                             rePrint.Height = rePrint.Height * sngNS
-                            fontOld = CType(dbMn.fnCode(2), Font)
+                            fontOld = CType(mdcDrawCommand.fnCode(2), Font)
                             ' Point sizes are enlarged by 1.87, and the result is rendered against
                             ' the 80 DPI set on the bitmap. Changing SetResolution rescales text
                             ' but not the pixel-based shapes. For example, 9 pt becomes 16.83 pt,
                             ' about 18.7 px at 80 DPI.
                             fontNew = New Font(fontOld.FontFamily, fontOld.Size * 1.87, fontOld.Style, GraphicsUnit.Point)
-                            gr.DrawString(dbMn.fnCode(1).ToString, fontNew, CType(dbMn.fnCode(3), Brush), rePrint, CType(dbMn.fnCode(5), StringFormat))
+                            gr.DrawString(mdcDrawCommand.fnCode(1).ToString, fontNew, CType(mdcDrawCommand.fnCode(3), Brush), rePrint, CType(mdcDrawCommand.fnCode(5), StringFormat))
                             fontNew.Dispose()
 
                         Case "DrawLine"
-                            p = CType(dbMn.fnCode(1), Pen)
+                            p = CType(mdcDrawCommand.fnCode(1), Pen)
                             ' The Pen is the object stored in the command list, so its width is
                             ' widened only for this call and divided back afterwards. Without the
                             ' restore, every export would multiply the recorded width by 5 again.
                             p.Width = p.Width * 5
-                            gr.DrawLine(p, CSng((dbMn.fnCode(2) + sngPrintGapX) * sngNS), CSng((dbMn.fnCode(3) + sngPrintGapY) * sngNS), CSng((dbMn.fnCode(4) + sngPrintGapX) * sngNS), CSng((dbMn.fnCode(5) + sngPrintGapY) * sngNS))
+                            gr.DrawLine(p, CSng((mdcDrawCommand.fnCode(2) + sngPrintGapX) * sngNS), CSng((mdcDrawCommand.fnCode(3) + sngPrintGapY) * sngNS), CSng((mdcDrawCommand.fnCode(4) + sngPrintGapX) * sngNS), CSng((mdcDrawCommand.fnCode(5) + sngPrintGapY) * sngNS))
                             p.Width = p.Width / 5
                         Case "FillRectangle"
                             ' Coordinates recorded as Double (e.g. a width / 5) fit both the Integer and the Single
                             ' overload with narrowing, which the late binder refuses; Single is what the page uses.
-                            gr.FillRectangle(dbMn.fnCode(1), CSng((dbMn.fnCode(2) + sngPrintGapX) * sngNS), CSng((dbMn.fnCode(3) + sngPrintGapY) * sngNS), CSng((dbMn.fnCode(4)) * sngNS), CSng((dbMn.fnCode(5)) * sngNS))
+                            gr.FillRectangle(mdcDrawCommand.fnCode(1), CSng((mdcDrawCommand.fnCode(2) + sngPrintGapX) * sngNS), CSng((mdcDrawCommand.fnCode(3) + sngPrintGapY) * sngNS), CSng((mdcDrawCommand.fnCode(4)) * sngNS), CSng((mdcDrawCommand.fnCode(5)) * sngNS))
                         Case "DrawRectangle"
-                            p = CType(dbMn.fnCode(1), Pen)
+                            p = CType(mdcDrawCommand.fnCode(1), Pen)
                             ' Same widen-then-restore as DrawLine. The Pen is shared with the
                             ' recorded commands, and the divide must follow the draw.
                             p.Width = p.Width * 5
-                            gr.DrawRectangle(dbMn.fnCode(1), CSng((dbMn.fnCode(2) + sngPrintGapX) * sngNS), CSng((dbMn.fnCode(3) + sngPrintGapY) * sngNS), CSng((dbMn.fnCode(4)) * sngNS), CSng((dbMn.fnCode(5)) * sngNS))
+                            gr.DrawRectangle(mdcDrawCommand.fnCode(1), CSng((mdcDrawCommand.fnCode(2) + sngPrintGapX) * sngNS), CSng((mdcDrawCommand.fnCode(3) + sngPrintGapY) * sngNS), CSng((mdcDrawCommand.fnCode(4)) * sngNS), CSng((mdcDrawCommand.fnCode(5)) * sngNS))
                             p.Width = p.Width / 5
                         Case "DrawImage"
-                            rePrint = CType(dbMn.fnCode(2), RectangleF)
+                            rePrint = CType(mdcDrawCommand.fnCode(2), RectangleF)
                             rePrint.X = (rePrint.X + sngPrintGapX) * sngNS
                             rePrint.Y = (rePrint.Y + sngPrintGapY) * sngNS
                             rePrint.Width = rePrint.Width * sngNS
                             rePrint.Height = rePrint.Height * sngNS
-                            gr.DrawImage(CType(dbMn.fnCode(1), Bitmap), rePrint)
+                            gr.DrawImage(CType(mdcDrawCommand.fnCode(1), Bitmap), rePrint)
                         Case Else
                             MsgBox("PrintError")
                     End Select
@@ -477,7 +477,7 @@ Public Class frmPrintPreview
         '인쇄위치 픽셀 설정
         REM ===========================
         Dim sf As New System.Drawing.StringFormat()
-        Dim dbMn As MyCode
+        Dim mdcDrawCommand As MyCode
         Dim sngNS As Single = 5.9
 
         Dim Document As New PdfSharp.Pdf.PdfDocument()
@@ -516,8 +516,8 @@ Public Class frmPrintPreview
             ' current PDF page, then adds the next A4 page. The triggering item is not consumed,
             ' so it is drawn on the new page on the next pass.
             Do While intForwardIndex < aryPrint.Count
-                dbMn = CType(aryPrint(intForwardIndex), MyCode)
-                If intPageNumber <> dbMn.fnCode(0) Then
+                mdcDrawCommand = CType(aryPrint(intForwardIndex), MyCode)
+                If intPageNumber <> mdcDrawCommand.fnCode(0) Then
                     REM ===========================
                     '파일로 만들기
                     REM ===========================
@@ -549,7 +549,7 @@ Public Class frmPrintPreview
                     cPage.Size = PdfSharp.PageSize.A4
 
                     gfx = PdfSharp.Drawing.XGraphics.FromPdfPage(cPage)
-                    intPageNumber = dbMn.fnCode(0)
+                    intPageNumber = mdcDrawCommand.fnCode(0)
 
                     REM ===========================
                     '도형, 스트링 그리기
@@ -577,39 +577,39 @@ Public Class frmPrintPreview
                     REM ===========================
                     '도형, 스트링 그리기
                     REM ===========================
-                    Select Case dbMn.fnText
+                    Select Case mdcDrawCommand.fnText
                         Case "DrawString"
-                            rePrint = CType(dbMn.fnCode(4), RectangleF)
+                            rePrint = CType(mdcDrawCommand.fnCode(4), RectangleF)
                             rePrint.X = (rePrint.X + sngPrintGapX) * sngNS
                             rePrint.Y = (rePrint.Y + sngPrintGapY) * sngNS
                             rePrint.Width = rePrint.Width * sngNS
                             rePrint.Height = rePrint.Height * sngNS
-                            fontOld = CType(dbMn.fnCode(2), Font)
+                            fontOld = CType(mdcDrawCommand.fnCode(2), Font)
                             fontNew = New Font(fontOld.FontFamily, fontOld.Size * 1.87, fontOld.Style, GraphicsUnit.Point)
-                            gr.DrawString(dbMn.fnCode(1).ToString, fontNew, CType(dbMn.fnCode(3), Brush), rePrint, CType(dbMn.fnCode(5), StringFormat))
+                            gr.DrawString(mdcDrawCommand.fnCode(1).ToString, fontNew, CType(mdcDrawCommand.fnCode(3), Brush), rePrint, CType(mdcDrawCommand.fnCode(5), StringFormat))
                             fontNew.Dispose()
 
                         Case "DrawLine"
-                            p = CType(dbMn.fnCode(1), Pen)
+                            p = CType(mdcDrawCommand.fnCode(1), Pen)
                             p.Width = p.Width * 5
-                            gr.DrawLine(p, CSng((dbMn.fnCode(2) + sngPrintGapX) * sngNS), CSng((dbMn.fnCode(3) + sngPrintGapY) * sngNS), CSng((dbMn.fnCode(4) + sngPrintGapX) * sngNS), CSng((dbMn.fnCode(5) + sngPrintGapY) * sngNS))
+                            gr.DrawLine(p, CSng((mdcDrawCommand.fnCode(2) + sngPrintGapX) * sngNS), CSng((mdcDrawCommand.fnCode(3) + sngPrintGapY) * sngNS), CSng((mdcDrawCommand.fnCode(4) + sngPrintGapX) * sngNS), CSng((mdcDrawCommand.fnCode(5) + sngPrintGapY) * sngNS))
                             p.Width = p.Width / 5
                         Case "FillRectangle"
                             ' Coordinates recorded as Double (e.g. a width / 5) fit both the Integer and the Single
                             ' overload with narrowing, which the late binder refuses; Single is what the page uses.
-                            gr.FillRectangle(dbMn.fnCode(1), CSng((dbMn.fnCode(2) + sngPrintGapX) * sngNS), CSng((dbMn.fnCode(3) + sngPrintGapY) * sngNS), CSng((dbMn.fnCode(4)) * sngNS), CSng((dbMn.fnCode(5)) * sngNS))
+                            gr.FillRectangle(mdcDrawCommand.fnCode(1), CSng((mdcDrawCommand.fnCode(2) + sngPrintGapX) * sngNS), CSng((mdcDrawCommand.fnCode(3) + sngPrintGapY) * sngNS), CSng((mdcDrawCommand.fnCode(4)) * sngNS), CSng((mdcDrawCommand.fnCode(5)) * sngNS))
                         Case "DrawRectangle"
-                            p = CType(dbMn.fnCode(1), Pen)
+                            p = CType(mdcDrawCommand.fnCode(1), Pen)
                             p.Width = p.Width * 5
-                            gr.DrawRectangle(dbMn.fnCode(1), CSng((dbMn.fnCode(2) + sngPrintGapX) * sngNS), CSng((dbMn.fnCode(3) + sngPrintGapY) * sngNS), CSng((dbMn.fnCode(4)) * sngNS), CSng((dbMn.fnCode(5)) * sngNS))
+                            gr.DrawRectangle(mdcDrawCommand.fnCode(1), CSng((mdcDrawCommand.fnCode(2) + sngPrintGapX) * sngNS), CSng((mdcDrawCommand.fnCode(3) + sngPrintGapY) * sngNS), CSng((mdcDrawCommand.fnCode(4)) * sngNS), CSng((mdcDrawCommand.fnCode(5)) * sngNS))
                             p.Width = p.Width / 5
                         Case "DrawImage"
-                            rePrint = CType(dbMn.fnCode(2), RectangleF)
+                            rePrint = CType(mdcDrawCommand.fnCode(2), RectangleF)
                             rePrint.X = (rePrint.X + sngPrintGapX) * sngNS
                             rePrint.Y = (rePrint.Y + sngPrintGapY) * sngNS
                             rePrint.Width = rePrint.Width * sngNS
                             rePrint.Height = rePrint.Height * sngNS
-                            gr.DrawImage(CType(dbMn.fnCode(1), Bitmap), rePrint)
+                            gr.DrawImage(CType(mdcDrawCommand.fnCode(1), Bitmap), rePrint)
                         Case Else
                             MsgBox("PrintError")
                     End Select
