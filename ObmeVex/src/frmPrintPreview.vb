@@ -271,7 +271,7 @@ Public Class frmPrintPreview
         REM ===========================
         Dim sf As New System.Drawing.StringFormat()
         Dim mdcDrawCommand As MyCode
-        Dim sngNS As Single = 5.9
+        Dim sngScale As Single = 5.9
 
         Try
             sf.Alignment = StringAlignment.Near
@@ -378,13 +378,13 @@ Public Class frmPrintPreview
                     Select Case mdcDrawCommand.fnText
                         Case "DrawString"
                             rePrint = CType(mdcDrawCommand.fnCode(4), RectangleF)
-                            ' Recorded coordinates are scaled by sngNS after the print offset is
+                            ' Recorded coordinates are scaled by sngScale after the print offset is
                             ' added. For example, X 10 with a gap of 2 gives (10 + 2) * 5.9 = 70.8
                             ' px. Width and height are scaled without the gap.
-                            rePrint.X = (rePrint.X + sngPrintGapX) * sngNS
-                            rePrint.Y = (rePrint.Y + sngPrintGapY) * sngNS
-                            rePrint.Width = rePrint.Width * sngNS
-                            rePrint.Height = rePrint.Height * sngNS
+                            rePrint.X = (rePrint.X + sngPrintGapX) * sngScale
+                            rePrint.Y = (rePrint.Y + sngPrintGapY) * sngScale
+                            rePrint.Width = rePrint.Width * sngScale
+                            rePrint.Height = rePrint.Height * sngScale
                             fontOld = CType(mdcDrawCommand.fnCode(2), Font)
                             ' Point sizes are enlarged by 1.87, and the result is rendered against
                             ' the 80 DPI set on the bitmap. Changing SetResolution rescales text
@@ -400,25 +400,25 @@ Public Class frmPrintPreview
                             ' widened only for this call and divided back afterwards. Without the
                             ' restore, every export would multiply the recorded width by 5 again.
                             p.Width = p.Width * 5
-                            gr.DrawLine(p, CSng((mdcDrawCommand.fnCode(2) + sngPrintGapX) * sngNS), CSng((mdcDrawCommand.fnCode(3) + sngPrintGapY) * sngNS), CSng((mdcDrawCommand.fnCode(4) + sngPrintGapX) * sngNS), CSng((mdcDrawCommand.fnCode(5) + sngPrintGapY) * sngNS))
+                            gr.DrawLine(p, CSng((mdcDrawCommand.fnCode(2) + sngPrintGapX) * sngScale), CSng((mdcDrawCommand.fnCode(3) + sngPrintGapY) * sngScale), CSng((mdcDrawCommand.fnCode(4) + sngPrintGapX) * sngScale), CSng((mdcDrawCommand.fnCode(5) + sngPrintGapY) * sngScale))
                             p.Width = p.Width / 5
                         Case "FillRectangle"
                             ' Coordinates recorded as Double (e.g. a width / 5) fit both the Integer and the Single
                             ' overload with narrowing, which the late binder refuses; Single is what the page uses.
-                            gr.FillRectangle(mdcDrawCommand.fnCode(1), CSng((mdcDrawCommand.fnCode(2) + sngPrintGapX) * sngNS), CSng((mdcDrawCommand.fnCode(3) + sngPrintGapY) * sngNS), CSng((mdcDrawCommand.fnCode(4)) * sngNS), CSng((mdcDrawCommand.fnCode(5)) * sngNS))
+                            gr.FillRectangle(mdcDrawCommand.fnCode(1), CSng((mdcDrawCommand.fnCode(2) + sngPrintGapX) * sngScale), CSng((mdcDrawCommand.fnCode(3) + sngPrintGapY) * sngScale), CSng((mdcDrawCommand.fnCode(4)) * sngScale), CSng((mdcDrawCommand.fnCode(5)) * sngScale))
                         Case "DrawRectangle"
                             p = CType(mdcDrawCommand.fnCode(1), Pen)
                             ' Same widen-then-restore as DrawLine. The Pen is shared with the
                             ' recorded commands, and the divide must follow the draw.
                             p.Width = p.Width * 5
-                            gr.DrawRectangle(mdcDrawCommand.fnCode(1), CSng((mdcDrawCommand.fnCode(2) + sngPrintGapX) * sngNS), CSng((mdcDrawCommand.fnCode(3) + sngPrintGapY) * sngNS), CSng((mdcDrawCommand.fnCode(4)) * sngNS), CSng((mdcDrawCommand.fnCode(5)) * sngNS))
+                            gr.DrawRectangle(mdcDrawCommand.fnCode(1), CSng((mdcDrawCommand.fnCode(2) + sngPrintGapX) * sngScale), CSng((mdcDrawCommand.fnCode(3) + sngPrintGapY) * sngScale), CSng((mdcDrawCommand.fnCode(4)) * sngScale), CSng((mdcDrawCommand.fnCode(5)) * sngScale))
                             p.Width = p.Width / 5
                         Case "DrawImage"
                             rePrint = CType(mdcDrawCommand.fnCode(2), RectangleF)
-                            rePrint.X = (rePrint.X + sngPrintGapX) * sngNS
-                            rePrint.Y = (rePrint.Y + sngPrintGapY) * sngNS
-                            rePrint.Width = rePrint.Width * sngNS
-                            rePrint.Height = rePrint.Height * sngNS
+                            rePrint.X = (rePrint.X + sngPrintGapX) * sngScale
+                            rePrint.Y = (rePrint.Y + sngPrintGapY) * sngScale
+                            rePrint.Width = rePrint.Width * sngScale
+                            rePrint.Height = rePrint.Height * sngScale
                             gr.DrawImage(CType(mdcDrawCommand.fnCode(1), Bitmap), rePrint)
                         Case Else
                             MsgBox("PrintError")
@@ -478,7 +478,7 @@ Public Class frmPrintPreview
         REM ===========================
         Dim sf As New System.Drawing.StringFormat()
         Dim mdcDrawCommand As MyCode
-        Dim sngNS As Single = 5.9
+        Dim sngScale As Single = 5.9
 
         Dim Document As New PdfSharp.Pdf.PdfDocument()
         Document.Info.Author = "SampleSoft"
@@ -580,10 +580,10 @@ Public Class frmPrintPreview
                     Select Case mdcDrawCommand.fnText
                         Case "DrawString"
                             rePrint = CType(mdcDrawCommand.fnCode(4), RectangleF)
-                            rePrint.X = (rePrint.X + sngPrintGapX) * sngNS
-                            rePrint.Y = (rePrint.Y + sngPrintGapY) * sngNS
-                            rePrint.Width = rePrint.Width * sngNS
-                            rePrint.Height = rePrint.Height * sngNS
+                            rePrint.X = (rePrint.X + sngPrintGapX) * sngScale
+                            rePrint.Y = (rePrint.Y + sngPrintGapY) * sngScale
+                            rePrint.Width = rePrint.Width * sngScale
+                            rePrint.Height = rePrint.Height * sngScale
                             fontOld = CType(mdcDrawCommand.fnCode(2), Font)
                             fontNew = New Font(fontOld.FontFamily, fontOld.Size * 1.87, fontOld.Style, GraphicsUnit.Point)
                             gr.DrawString(mdcDrawCommand.fnCode(1).ToString, fontNew, CType(mdcDrawCommand.fnCode(3), Brush), rePrint, CType(mdcDrawCommand.fnCode(5), StringFormat))
@@ -592,23 +592,23 @@ Public Class frmPrintPreview
                         Case "DrawLine"
                             p = CType(mdcDrawCommand.fnCode(1), Pen)
                             p.Width = p.Width * 5
-                            gr.DrawLine(p, CSng((mdcDrawCommand.fnCode(2) + sngPrintGapX) * sngNS), CSng((mdcDrawCommand.fnCode(3) + sngPrintGapY) * sngNS), CSng((mdcDrawCommand.fnCode(4) + sngPrintGapX) * sngNS), CSng((mdcDrawCommand.fnCode(5) + sngPrintGapY) * sngNS))
+                            gr.DrawLine(p, CSng((mdcDrawCommand.fnCode(2) + sngPrintGapX) * sngScale), CSng((mdcDrawCommand.fnCode(3) + sngPrintGapY) * sngScale), CSng((mdcDrawCommand.fnCode(4) + sngPrintGapX) * sngScale), CSng((mdcDrawCommand.fnCode(5) + sngPrintGapY) * sngScale))
                             p.Width = p.Width / 5
                         Case "FillRectangle"
                             ' Coordinates recorded as Double (e.g. a width / 5) fit both the Integer and the Single
                             ' overload with narrowing, which the late binder refuses; Single is what the page uses.
-                            gr.FillRectangle(mdcDrawCommand.fnCode(1), CSng((mdcDrawCommand.fnCode(2) + sngPrintGapX) * sngNS), CSng((mdcDrawCommand.fnCode(3) + sngPrintGapY) * sngNS), CSng((mdcDrawCommand.fnCode(4)) * sngNS), CSng((mdcDrawCommand.fnCode(5)) * sngNS))
+                            gr.FillRectangle(mdcDrawCommand.fnCode(1), CSng((mdcDrawCommand.fnCode(2) + sngPrintGapX) * sngScale), CSng((mdcDrawCommand.fnCode(3) + sngPrintGapY) * sngScale), CSng((mdcDrawCommand.fnCode(4)) * sngScale), CSng((mdcDrawCommand.fnCode(5)) * sngScale))
                         Case "DrawRectangle"
                             p = CType(mdcDrawCommand.fnCode(1), Pen)
                             p.Width = p.Width * 5
-                            gr.DrawRectangle(mdcDrawCommand.fnCode(1), CSng((mdcDrawCommand.fnCode(2) + sngPrintGapX) * sngNS), CSng((mdcDrawCommand.fnCode(3) + sngPrintGapY) * sngNS), CSng((mdcDrawCommand.fnCode(4)) * sngNS), CSng((mdcDrawCommand.fnCode(5)) * sngNS))
+                            gr.DrawRectangle(mdcDrawCommand.fnCode(1), CSng((mdcDrawCommand.fnCode(2) + sngPrintGapX) * sngScale), CSng((mdcDrawCommand.fnCode(3) + sngPrintGapY) * sngScale), CSng((mdcDrawCommand.fnCode(4)) * sngScale), CSng((mdcDrawCommand.fnCode(5)) * sngScale))
                             p.Width = p.Width / 5
                         Case "DrawImage"
                             rePrint = CType(mdcDrawCommand.fnCode(2), RectangleF)
-                            rePrint.X = (rePrint.X + sngPrintGapX) * sngNS
-                            rePrint.Y = (rePrint.Y + sngPrintGapY) * sngNS
-                            rePrint.Width = rePrint.Width * sngNS
-                            rePrint.Height = rePrint.Height * sngNS
+                            rePrint.X = (rePrint.X + sngPrintGapX) * sngScale
+                            rePrint.Y = (rePrint.Y + sngPrintGapY) * sngScale
+                            rePrint.Width = rePrint.Width * sngScale
+                            rePrint.Height = rePrint.Height * sngScale
                             gr.DrawImage(CType(mdcDrawCommand.fnCode(1), Bitmap), rePrint)
                         Case Else
                             MsgBox("PrintError")
