@@ -181,7 +181,7 @@ Public Class frmMainMDI
                 Me.Location = My.Settings.SET_MAINFORM_LOCATION
             End If
 
-            If My.Settings.SET_MAINFORM_WINDOW_STATUS = 2 Then
+            If My.Settings.SET_MAINFORM_WINDOW_STATUS = FormWindowState.Maximized Then
                 Me.WindowState = FormWindowState.Maximized
             Else
                 Me.WindowState = My.Settings.SET_MAINFORM_WINDOW_STATUS
