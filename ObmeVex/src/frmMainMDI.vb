@@ -431,9 +431,9 @@ Public Class frmMainMDI
                         If ActivechildForm.Disposing = False Then
                             ' Entries are keyed by form Name, so two open children with the same
                             ' Name share one entry, tagged with the first.
-                            If mnuMainOpenWindows.Items(ActivechildForm.Name.ToString) Is Nothing Then
+                            If mnuMainOpenWindows.Items(ActivechildForm.Name) Is Nothing Then
                                 menuItem = New System.Windows.Forms.ToolStripMenuItem
-                                menuItem.Name = ActivechildForm.Name.ToString
+                                menuItem.Name = ActivechildForm.Name
                                 menuItem.Tag = ActivechildForm
                                 menuItem.Text = ActivechildForm.Text
                                 menuItem.DoubleClickEnabled = True
@@ -444,8 +444,8 @@ Public Class frmMainMDI
                                 mnuMainOpenWindows.Items.Add(menuItem)
                             End If
                         Else
-                            If mnuMainOpenWindows.Items(ActivechildForm.Name.ToString) IsNot Nothing Then
-                                mnuMainOpenWindows.Items(ActivechildForm.Name.ToString).Dispose()
+                            If mnuMainOpenWindows.Items(ActivechildForm.Name) IsNot Nothing Then
+                                mnuMainOpenWindows.Items(ActivechildForm.Name).Dispose()
                             End If
                         End If
                     End If
