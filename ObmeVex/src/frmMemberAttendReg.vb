@@ -108,9 +108,7 @@ Partial Public Class frmMemberAttendReg
 
     End Function
     Private Function fnDataVelidate() As Boolean
-        Dim blnSuccess As Boolean = True
-
-        Return blnSuccess
+        Return True
     End Function
 
     Public Sub New(Optional ByVal AttendDiv As String = "A")
