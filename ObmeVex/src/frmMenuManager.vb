@@ -242,8 +242,8 @@ Public Class frmMenuManager
             ' fnSave still returns False.
             dataRow = mdCommonFunction.fnGetExecProcDataRow(Me.Text, "USP_Do_Menu_INSERT", objParamList)
 
-            Dim srtTemp = dataRow.Item("Idx")
-            If srtTemp > 0 Then
+            Dim objIdx = dataRow.Item("Idx")
+            If objIdx > 0 Then
                 ' Take the keys returned for the header so the detail and sell rows below refer to
                 ' it. After a first save the form's keys stop being 0.
                 intDateIdx = CInt(dataRow.Item("DateIdx"))
