@@ -738,9 +738,9 @@ Public Class frmMenuManager
             ' uses 20.
             If dgvMenu.Rows.Count > 0 Then sglRowHeigh = 160 / dgvMenu.Rows.Count
 
-            Dim itoolTemp As New DF_DATAGRID_PRINT2(Me.Text, dgvMenu, Me.Text, dtpSearchDoDate.fnGetStartDate.ToString("기준일 : yyyy년M월d일~") & dtpSearchDoDate.fnGetEndDate.ToString("yyyy년M월d일"), "", "", "", True, "", "", "출력일:" & Now.ToString("yyyy년 MM월 dd일"), sglRowHeigh, 7, True, "", 1, 0, "-1", "", "")
+            Dim gridPrint As New DF_DATAGRID_PRINT2(Me.Text, dgvMenu, Me.Text, dtpSearchDoDate.fnGetStartDate.ToString("기준일 : yyyy년M월d일~") & dtpSearchDoDate.fnGetEndDate.ToString("yyyy년M월d일"), "", "", "", True, "", "", "출력일:" & Now.ToString("yyyy년 MM월 dd일"), sglRowHeigh, 7, True, "", 1, 0, "-1", "", "")
 
-            itoolTemp.fnPrintDocument(True)
+            gridPrint.fnPrintDocument(True)
             FUNC_REPORT.fnAddWorking(Me.Text, FUNC_REPORT.WorkingLogDiv.Run, "리스트 출력")
 
         Catch ex As Exception
