@@ -477,7 +477,7 @@ Public Class frmMenuManagerRegExcel
             Else
                 ' The value is trimmed and lower-cased, and a matched cell is rewritten in that
                 ' lower-case form.
-                strValue = dgvRow.Cells(strHeaderText).Value.ToString.Trim.ToString.ToLower
+                strValue = dgvRow.Cells(strHeaderText).Value.ToString.Trim.ToLower
                 If aryIdx.ContainsKey(strHeaderText & ":" + strValue + strOtherSearch) Then
                     If dgvRow.DataGridView.Columns.Contains(strHeaderIdx) Then dgvRow.Cells(strHeaderIdx).Value = aryIdx(strHeaderText & ":" + strValue + strOtherSearch)
                     dgvRow.Cells(strHeaderText).Value = strValue
