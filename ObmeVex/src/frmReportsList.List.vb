@@ -9,7 +9,7 @@ Partial Public Class frmReportsList
         If blnFormLoadComplete = False Then Exit Sub
 
         Dim row As Integer = 0
-        Dim lgTotalMargin As Long = 0
+        Dim lgDayMargin As Long = 0
         Dim lgTotalSum As Long = 0
         Dim dtRowStart As DateTime = dtpSearchDoDate.fnGetStartDate()
 
@@ -121,16 +121,16 @@ Partial Public Class frmReportsList
                     dgvRowA.Cells(chAPriceEtc.Index).Value = DF.fnFormatComma(DF.fnFormatInteger(dgvRowA.Cells(chAPriceSell.Index).Value) / 100 * txtPriceEtcRate.fnMoneyValue, 0, False, True)
                     dgvRowA.Cells(chAPriceShare.Index).Value = DF.fnFormatComma(DF.fnFormatInteger(dgvRowA.Cells(chAPriceSell.Index).Value) / 100 * txtPriceShareRate.fnMoneyValue, 0, False, True)
 
-                    ' Despite its name, lgTotalMargin holds only this day's margin. For example,
+                    ' lgDayMargin holds only this day's margin. For example,
                     ' 500,000 - 300,000 - 15,000 - 10,000 = 175,000.
-                    lgTotalMargin = DF.fnFormatInteger(dgvRowA.Cells(chAPriceSell.Index).Value) - _
+                    lgDayMargin = DF.fnFormatInteger(dgvRowA.Cells(chAPriceSell.Index).Value) - _
                                     DF.fnFormatInteger(dgvRowA.Cells(chAPriceABC.Index).Value) - _
                                     DF.fnFormatInteger(dgvRowA.Cells(chAPriceEtc.Index).Value) - _
                                     DF.fnFormatInteger(dgvRowA.Cells(chAPriceShare.Index).Value)
 
-                    dgvRowA.Cells(chAPriceMargin.Index).Value = DF.fnFormatComma(lgTotalMargin, 2, False, True)
+                    dgvRowA.Cells(chAPriceMargin.Index).Value = DF.fnFormatComma(lgDayMargin, 2, False, True)
                     ' The running total follows the grid's row order, which is date order here.
-                    lgTotalSum += lgTotalMargin
+                    lgTotalSum += lgDayMargin
                     dgvRowA.Cells(chAPriceSum.Index).Value = DF.fnFormatComma(lgTotalSum, 0, False, False)
 
                     ' Rates are only filled when sales are above zero, which avoids dividing by
