@@ -49,7 +49,7 @@ Partial Public Class frmMenuManager2
 
         If mdCommonFunction.fnMessageBox(MessageType.MsgQuestionDelete, "") = False Then Exit Sub
 
-        Dim ir As DataRow
+        Dim drResult As DataRow
         Dim iDelCnt As Integer = 0
         Dim iDelCnt_menuno As String = ""
 
@@ -70,7 +70,7 @@ Partial Public Class frmMenuManager2
                         ' A saved recipe line is checked first and deletes only that recipe entry.
                         ' A row with only DetailIdx deletes the whole menu detail.
                         If .Cells(RecipeDetailIdx.Index).Value > 0 Then
-                            ir = fnGetExecProcDataRow(Text, "USP_Do_Menu_DetailRecipe_DELETE",
+                            drResult = fnGetExecProcDataRow(Text, "USP_Do_Menu_DetailRecipe_DELETE",
                                                       New SqlParameter("@CompanyKey", mdGlobalVars.VAR_COMPANY_KEY),
                                                       New SqlParameter("@DateIdx", .Cells(DateIdx.Index).Value),
                                                       New SqlParameter("@MenuIdx", .Cells(MenuIdx.Index).Value),
@@ -80,19 +80,19 @@ Partial Public Class frmMenuManager2
                             ' The row leaves the grid and counts as deleted only when the
                             ' procedure returns an Idx above zero. Otherwise it stays visible and
                             ' uncounted.
-                            If ir("Idx") > 0 Then
+                            If drResult("Idx") > 0 Then
                                 iDelCnt += 1
 
                                 dgvList.Rows.RemoveAt(i)
                             End If
                         ElseIf .Cells(DetailIdx.Index).Value > 0 Then
-                            ir = fnGetExecProcDataRow(Text, "USP_Do_Menu_Detail_DELETE",
+                            drResult = fnGetExecProcDataRow(Text, "USP_Do_Menu_Detail_DELETE",
                                                       New SqlParameter("@CompanyKey", mdGlobalVars.VAR_COMPANY_KEY),
                                                       New SqlParameter("@DateIdx", .Cells(DateIdx.Index).Value),
                                                       New SqlParameter("@MenuIdx", .Cells(MenuIdx.Index).Value),
                                                       New SqlParameter("@DetailIdx", .Cells(DetailIdx.Index).Value))
 
-                            If ir("Idx") > 0 Then
+                            If drResult("Idx") > 0 Then
                                 iDelCnt += 1
 
                                 dgvList.Rows.RemoveAt(i)
