@@ -135,7 +135,7 @@ Public Class frmMoneyInput
                         End Select
 
                         ' Rows with OrderNumber 0 show blank amounts and stay out of the label
-                        ' totals. They still move the running balance at 1172.
+                        ' totals. They still move the running balance below.
                         If dr("OrderNumber") = 0 Then
                             .Cells(chrGoodsCount.Index).Value = ""
                             .Cells(chrGoodsPriceShow.Index).Value = ""
@@ -230,8 +230,8 @@ Public Class frmMoneyInput
             lblText5.Text = "잔액:" & DF.fnFormatComma(dblTotalPrice, 2, False, False) & "원"
 
 
-            ' The day list is built from the whole result table, not from the rows filtered at
-            ' 1092. Rows with zero pay, zero price and GoodsIdx of 2 or less still appear here.
+            ' The day list is built from the whole result table, not from the rows filtered
+            ' above. Rows with zero pay, zero price and GoodsIdx of 2 or less still appear here.
             fnUpdateListDetailDay(lvDetailDay, dtDataTable)
 
 
