@@ -877,7 +877,7 @@ Public Class frmMenuManagerRegExcel
             If intLineStart >= 0 Then
                 ' Each entry is "FieldCode:alias,alias". Aliases are compared with header cells
                 ' after symbols and all spaces are removed.
-                Dim strSymples() As String = {
+                Dim strHeaderAliases() As String = {
                          "TimeDIvName:시간구분,중식,석식",
                          "FoodDIvName:주부식구분",
                          "DoDate:일자,급식일,날짜",
@@ -890,12 +890,12 @@ Public Class frmMenuManagerRegExcel
                          "ServingCount:예상인원",
                          "GoodsPriceOrg:예상단가"
                     }
-                For j As Integer = 0 To strSymples.Count - 1
+                For j As Integer = 0 To strHeaderAliases.Count - 1
                     For Each DRow As DataGridViewRow In dgvColumn.Rows
-                        If DRow.Cells("ColName").Value = strSymples(j).Split(":")(0) Then
+                        If DRow.Cells("ColName").Value = strHeaderAliases(j).Split(":")(0) Then
                             ' A field whose alias is not found gets "", which clears any position
                             ' it had.
-                            DRow.Cells("ExcelColumn").Value = fnAutoColumnTextCount(intLineStart, strSymples(j))
+                            DRow.Cells("ExcelColumn").Value = fnAutoColumnTextCount(intLineStart, strHeaderAliases(j))
                         End If
                     Next
                 Next
