@@ -51,7 +51,7 @@ Public Class frmZalsanixBankView
     Private Sub btnCopyNumber_Click(sender As Object, e As EventArgs) Handles btnCopyNumber.Click
         ' Hyphens are dropped so only digits are copied. If no row was loaded the label is empty,
         ' and Clipboard.SetText throws on an empty string.
-        Clipboard.SetText(Me.txtBankNumber.Text.Replace("-", "").ToString)
+        Clipboard.SetText(Me.txtBankNumber.Text.Replace("-", ""))
         '클립보드에 문자열을 복사하는 부분
 
         MsgBox("계좌번호가 복사되었습니다.", MsgBoxStyle.Information)
