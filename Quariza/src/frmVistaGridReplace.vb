@@ -80,10 +80,10 @@ Public Class frmVistaGridReplace
                             If rdoDiv_Front.Checked = True Then
                                 rowData.Cells(rowSize.Cells(ColumnName.Index).Value.ToString).Value = _
                                     txtAdd.Text & _
-                                    CType(rowData.Cells(rowSize.Cells(ColumnName.Index).Value.ToString).Value.ToString, String)
+                                    rowData.Cells(rowSize.Cells(ColumnName.Index).Value.ToString).Value.ToString
                             Else
                                 rowData.Cells(rowSize.Cells(ColumnName.Index).Value.ToString).Value = _
-                                    CType(rowData.Cells(rowSize.Cells(ColumnName.Index).Value.ToString).Value.ToString, String) & _
+                                    rowData.Cells(rowSize.Cells(ColumnName.Index).Value.ToString).Value.ToString & _
                                     txtAdd.Text
                             End If
                         Else
