@@ -903,7 +903,7 @@ Public Class VistaGrid
 
         ' Matches any check-box column by type name, not only the check column, and tracking is
         ' keyed by row index alone.
-        If Columns(e.ColumnIndex).GetType().Name.ToString = "DataGridViewCheckBoxColumn" Then
+        If Columns(e.ColumnIndex).GetType().Name = "DataGridViewCheckBoxColumn" Then
             ' The count before the change is kept, so the event fires only when the count actually
             ' changes.
             intCheckedCount = fnCheckedCount()
