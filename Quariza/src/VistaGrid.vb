@@ -1236,8 +1236,8 @@ Public Class VistaGrid
                 For Each sItem As String In ItemString.Split("|"c)
                     If sItem.Split(","c).Length >= 3 Then
                         If Me.Columns.Count > CInt(sItem.Split(","c)(0)) Then
-                            If Not htColumnWidth.Contains(sItem.Split(","c)(0).ToString) Then
-                                htColumnWidth.Add(sItem.Split(","c)(0).ToString, New MyCode(sItem.Split(","c)(0), {sItem.Split(","c)(1), sItem.Split(","c)(2)}))
+                            If Not htColumnWidth.Contains(sItem.Split(","c)(0)) Then
+                                htColumnWidth.Add(sItem.Split(","c)(0), New MyCode(sItem.Split(","c)(0), {sItem.Split(","c)(1), sItem.Split(","c)(2)}))
                                 intColumnCount = intColumnCount + 1
                             End If
                         End If
