@@ -813,8 +813,8 @@ Public Class VistaList
                     If str.Split(","c).Length >= 3 Then
                         'col 숫자와  size값 비교
                         If Me.Columns.Count > CInt(str.Split(","c)(0)) Then
-                            If htColumnWidth.Contains(str.Split(","c)(0).ToString) = False Then
-                                htColumnWidth.Add(str.Split(","c)(0).ToString, New MyCode(str.Split(","c)(0), str.Split(","c)(1), str.Split(","c)(2)))
+                            If htColumnWidth.Contains(str.Split(","c)(0)) = False Then
+                                htColumnWidth.Add(str.Split(","c)(0), New MyCode(str.Split(","c)(0), str.Split(","c)(1), str.Split(","c)(2)))
                                 i += 1
                             End If
                         End If
