@@ -206,7 +206,7 @@ Public Class PriviNixPhoneValue
     End Sub
 
     Private Sub txtPhone_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPhone.KeyPress
-        If (e.KeyChar = Chr(13)) Then
+        If (e.KeyChar = ControlChars.Cr) Then
             RaiseEvent evKeyEnter(Me, e)
         End If
 
@@ -223,7 +223,7 @@ Public Class PriviNixPhoneValue
 
         ' Backspace, 127, Ctrl+C and Ctrl+V pass through. Pasted text is not filtered here, so
         ' only typed digits and "-" are restricted.
-        If (e.KeyChar = Chr(8)) Or (e.KeyChar = Chr(127)) Or (Asc(e.KeyChar) = 3) Or (Asc(e.KeyChar) = 22) Then
+        If (e.KeyChar = ControlChars.Back) Or (e.KeyChar = Chr(127)) Or (Asc(e.KeyChar) = 3) Or (Asc(e.KeyChar) = 22) Then
             '백스페이스 또는 Delete키
 
         ElseIf (Char.IsDigit(e.KeyChar) = True) Then
