@@ -21,7 +21,7 @@ Public Class PriviNixCalendarDay
     Public Event evItemDoubleClick(ByVal sender As Object, ByVal ItemDiv As String, ByVal ItemIdx As Integer)
 
 
-    Private Sub ucCalendarCell_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub PriviNixCalendarDay_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' fnInitControl blanks the day text and clears the items, so anything set before the
         ' control first loads is lost.
         fnInitControl()
