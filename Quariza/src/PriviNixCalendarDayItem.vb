@@ -40,7 +40,7 @@ Partial Public Class PriviNixCalendarDayItem
     End Property
 
 
-    Private Sub ucCalendarCellItem_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub PriviNixCalendarDayItem_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.lblItemImage.ImageIndex = intItemImage
 
         SetItemName()
