@@ -116,7 +116,7 @@ Public Class frmVistaGridReplace
         End Try
 
     End Sub
-    Private Sub frmVistaListSearch_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmVistaGridReplace_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Keeps the dialog above the grid's form while the user edits.
         Me.TopMost = True
