@@ -173,12 +173,12 @@ Public Class frmVistaGridSearch
     End Sub
 
 
-    Private Sub frmVistaListSearch_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmVistaGridSearch_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Keeps the dialog above the grid's form while the user works in the grid.
         Me.TopMost = True
     End Sub
 
-    Private Sub frmVistaListSearch_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmVistaGridSearch_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         lvTarget.frmFind = Nothing
     End Sub
 
