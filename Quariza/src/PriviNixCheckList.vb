@@ -37,7 +37,7 @@ Public Class PriviNixCheckList
             intWidth = Me.lblTemp.Width
             objSelectedCb.Width = intWidth + 20
         End If
-        AddHandler objSelectedCb.KeyDown, AddressOf txtPhone_KeyDown
+        AddHandler objSelectedCb.KeyDown, AddressOf pnContents_KeyDown
         AddHandler objSelectedCb.CheckedChanged, AddressOf rdo_CheckedChanged
         AddHandler objSelectedCb.MouseClick, AddressOf rdo_MouseClick
         Me.pnContents.Controls.Add(objSelectedCb)
@@ -97,7 +97,7 @@ Public Class PriviNixCheckList
             blnEnterToTabTF = value
         End Set
     End Property
-    Private Sub txtPhone_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles pnContents.KeyDown
+    Private Sub pnContents_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles pnContents.KeyDown
         If blnEnterToTabTF Then
             ' Enter becomes Tab only when fnSetEnterToTabTF is on. The same handler serves the
             ' panel and every checkbox.
