@@ -37,7 +37,7 @@ Public Class PriviNixRadioList
             rdoItem.Width = intWidth + 20
         End If
 
-        AddHandler rdoItem.KeyDown, AddressOf txtPhone_KeyDown
+        AddHandler rdoItem.KeyDown, AddressOf pnContents_KeyDown
         AddHandler rdoItem.CheckedChanged, AddressOf rdo_CheckedChanged
         AddHandler rdoItem.MouseClick, AddressOf rdo_MouseClick
         Me.pnContents.Controls.Add(rdoItem)
@@ -143,7 +143,7 @@ Public Class PriviNixRadioList
     ''' Shared by the panel and every added radio. Unlike the phone box, there is no AcceptsReturn
     ''' check.
     ''' </summary>
-    Private Sub txtPhone_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles pnContents.KeyDown
+    Private Sub pnContents_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles pnContents.KeyDown
         If blnEnterToTabTF = True Then
             If e.KeyData = Keys.Enter Then
                 SendKeys.Send("{TAB}")
