@@ -49,28 +49,28 @@ Public Class PriviNixCheckList
     End Property
 
     Public Sub fnSetInit(ByVal blnCheckTF As Boolean)
-        Dim objFrm As CheckBox
+        Dim chkItem As CheckBox
         ' Every control in pnContents is expected to be a CheckBox, as fnAddCheckBox adds only
         ' those.
-        For Each objFrm In Me.pnContents.Controls
-            objFrm.Checked = blnCheckTF
+        For Each chkItem In Me.pnContents.Controls
+            chkItem.Checked = blnCheckTF
         Next
     End Sub
     Public Sub fnSetCheck(ByVal strCode0 As String, ByVal ParamArray strCodeEtc() As String)
-        Dim objFrm As CheckBox
+        Dim chkItem As CheckBox
         Dim blnFind As Boolean = False
-        For Each objFrm In Me.pnContents.Controls
+        For Each chkItem In Me.pnContents.Controls
             blnFind = False
             ' Only the first checkbox whose tag matches is checked. The first code is compared as
             ' text, and each extra code is compared against the tag's next code in order.
-            If MyCode.fnCtype(objFrm.Tag)(0).ToString = strCode0.ToString Then
+            If MyCode.fnCtype(chkItem.Tag)(0).ToString = strCode0.ToString Then
                 blnFind = True
                 For i As Integer = 0 To strCodeEtc.Length - 1
-                    If MyCode.fnCtype(objFrm.Tag).fnCodeTable.Count < i + 1 Then
+                    If MyCode.fnCtype(chkItem.Tag).fnCodeTable.Count < i + 1 Then
                         blnFind = False
                         Exit For
                     Else
-                        If MyCode.fnCtype(objFrm.Tag)(i + 1) <> strCodeEtc(i) Then
+                        If MyCode.fnCtype(chkItem.Tag)(i + 1) <> strCodeEtc(i) Then
                             blnFind = False
                             Exit For
                         End If
@@ -78,7 +78,7 @@ Public Class PriviNixCheckList
                 Next
             End If
             If blnFind = True Then
-                objFrm.Checked = True
+                chkItem.Checked = True
                 Exit For
             End If
         Next
