@@ -106,7 +106,7 @@ Public Class frmVistaGridFilter
     ''' <summary>
     ''' Losing focus closes the form like a drop-down, and any unsaved checks are dropped.
     ''' </summary>
-    Private Sub frmVistaListFilter_Deactivate(sender As Object, e As System.EventArgs) Handles Me.Deactivate
+    Private Sub frmVistaGridFilter_Deactivate(sender As Object, e As System.EventArgs) Handles Me.Deactivate
         Me.Close()
     End Sub
     Private Sub btnCancel_Click(sender As System.Object, e As System.EventArgs) Handles btnCancel.Click
@@ -164,7 +164,7 @@ Public Class frmVistaGridFilter
         Me.Close()
     End Sub
 
-    Private Sub frmVistaListFilter_Load(sender As Object, e As System.EventArgs) Handles Me.Load
+    Private Sub frmVistaGridFilter_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         fnUpdateList()
     End Sub
 
