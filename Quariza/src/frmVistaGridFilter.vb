@@ -1,5 +1,5 @@
 Public Class frmVistaGridFilter
-    Dim lvTarget As VistaGrid
+    Dim dgvTarget As VistaGrid
     Dim intColumnIndex As Integer
     Dim dtColumnData As DataTable
     Dim blnFormLoadedTF As Boolean = False
@@ -97,7 +97,7 @@ Public Class frmVistaGridFilter
         InitializeComponent()
 
         ' InitializeComponent() 호출 뒤에 초기화 코드를 추가하세요.
-        lvTarget = Tartget
+        dgvTarget = Tartget
         intColumnIndex = ColumnIndex
         dtColumnData = ColumnData
     End Sub
@@ -134,17 +134,17 @@ Public Class frmVistaGridFilter
                 dtColumnData.Rows.Find(PrimaryKey)("ViewTF") = Item.Checked
             End If
         Next
-        lvTarget.fnSetFilter(intColumnIndex)
+        dgvTarget.fnSetFilter(intColumnIndex)
         Me.Close()
     End Sub
 
     Private Sub btnOrderDownToUp_Click(sender As System.Object, e As System.EventArgs) Handles btnOrderDownToUp.Click
-        lvTarget.fnSortByColumnIndex(intColumnIndex, False, True)
+        dgvTarget.fnSortByColumnIndex(intColumnIndex, False, True)
         Me.Close()
     End Sub
 
     Private Sub btnOrderUpToDown_Click(sender As System.Object, e As System.EventArgs) Handles btnOrderUpToDown.Click
-        lvTarget.fnSortByColumnIndex(intColumnIndex, False, False)
+        dgvTarget.fnSortByColumnIndex(intColumnIndex, False, False)
         Me.Close()
     End Sub
 
@@ -160,7 +160,7 @@ Public Class frmVistaGridFilter
                 dtColumnData.Rows.Find(PrimaryKey)("ViewTF") = True
             End If
         Next
-        lvTarget.fnSetFilter(-1)
+        dgvTarget.fnSetFilter(-1)
         Me.Close()
     End Sub
 
