@@ -2,7 +2,7 @@
 ''' 그리드 검색 클래스
 ''' </summary>
 Public Class frmVistaGridSearch
-    Dim lvTarget As VistaGrid
+    Dim dgvTarget As VistaGrid
 
     Public Sub New(ByVal lvList As VistaGrid)
 
@@ -10,7 +10,7 @@ Public Class frmVistaGridSearch
         InitializeComponent()
 
         ' InitializeComponent() 호출 뒤에 초기화 코드를 추가하십시오.
-        lvTarget = lvList
+        dgvTarget = lvList
     End Sub
 
     Private Sub fnFind_Search(ByVal intStep As Integer)
@@ -23,32 +23,32 @@ Public Class frmVistaGridSearch
 
         Try
 
-            If lvTarget.SelectionMode = DataGridViewSelectionMode.CellSelect Then
+            If dgvTarget.SelectionMode = DataGridViewSelectionMode.CellSelect Then
 
                 If intStep > 0 Then
 
-                    If lvTarget.SelectedCells.Count > 0 Then
-                        intRowStart = lvTarget.SelectedCells(0).RowIndex
+                    If dgvTarget.SelectedCells.Count > 0 Then
+                        intRowStart = dgvTarget.SelectedCells(0).RowIndex
                         ' If the selected cell is in the last column, the start equals
                         ' Columns.Count. The inner loop then runs zero times and the search moves
                         ' on to the next row.
-                        intColumnStart = lvTarget.SelectedCells(0).ColumnIndex + 1
+                        intColumnStart = dgvTarget.SelectedCells(0).ColumnIndex + 1
                     Else
                         intRowStart = 0
                         intColumnStart = 0
                     End If
 
-                    intRowEnd = lvTarget.Rows.Count - 1
-                    intColumnEnd = lvTarget.Columns.Count - 1
+                    intRowEnd = dgvTarget.Rows.Count - 1
+                    intColumnEnd = dgvTarget.Columns.Count - 1
 
                 Else
 
-                    If lvTarget.SelectedCells.Count > 0 Then
-                        intRowStart = lvTarget.SelectedCells(0).RowIndex
-                        intColumnStart = lvTarget.SelectedCells(0).ColumnIndex - 1
+                    If dgvTarget.SelectedCells.Count > 0 Then
+                        intRowStart = dgvTarget.SelectedCells(0).RowIndex
+                        intColumnStart = dgvTarget.SelectedCells(0).ColumnIndex - 1
                     Else
-                        intRowStart = lvTarget.Rows.Count - 1
-                        intColumnStart = lvTarget.Columns.Count - 1
+                        intRowStart = dgvTarget.Rows.Count - 1
+                        intColumnStart = dgvTarget.Columns.Count - 1
                     End If
 
                     intRowEnd = 0
@@ -58,22 +58,22 @@ Public Class frmVistaGridSearch
 
             Else
 
-                intColumnStart = If(intStep > 0, 0, lvTarget.Columns.Count - 1)
-                intColumnEnd = If(intStep > 0, lvTarget.Columns.Count - 1, 0)
+                intColumnStart = If(intStep > 0, 0, dgvTarget.Columns.Count - 1)
+                intColumnEnd = If(intStep > 0, dgvTarget.Columns.Count - 1, 0)
 
                 If intStep > 0 Then
-                    If lvTarget.SelectedRows.Count > 0 Then
-                        intRowStart = lvTarget.SelectedRows(0).Index + 1
+                    If dgvTarget.SelectedRows.Count > 0 Then
+                        intRowStart = dgvTarget.SelectedRows(0).Index + 1
                     Else
                         intRowStart = 0
                     End If
-                    intRowEnd = lvTarget.Rows.Count - 1
+                    intRowEnd = dgvTarget.Rows.Count - 1
                 Else
 
-                    If lvTarget.SelectedRows.Count > 0 Then
-                        intRowStart = lvTarget.SelectedRows(0).Index - 1
+                    If dgvTarget.SelectedRows.Count > 0 Then
+                        intRowStart = dgvTarget.SelectedRows(0).Index - 1
                     Else
-                        intRowStart = lvTarget.Rows.Count - 1
+                        intRowStart = dgvTarget.Rows.Count - 1
                     End If
 
                     intRowEnd = 0
@@ -83,7 +83,7 @@ Public Class frmVistaGridSearch
 
             ' Clearing the selection first also lets the wrap-around call below start from the
             ' first or last cell, because that call then sees no selected cells.
-            For Each objCell As DataGridViewCell In lvTarget.SelectedCells
+            For Each objCell As DataGridViewCell In dgvTarget.SelectedCells
                 objCell.Selected = False
             Next
 
@@ -92,15 +92,15 @@ Public Class frmVistaGridSearch
             ' and the wrap prompt appears.
             For intRow As Integer = intRowStart To intRowEnd Step intStep
 
-                If lvTarget.Rows(intRow).Visible Then
+                If dgvTarget.Rows(intRow).Visible Then
 
                     For intCol As Integer = intColumnStart To intColumnEnd Step intStep
 
                         ' Hidden columns and columns 10 pixels wide or narrower are never
                         ' searched.
-                        If lvTarget.Columns(intCol).Visible AndAlso lvTarget.Columns(intCol).Width > 10 Then
+                        If dgvTarget.Columns(intCol).Visible AndAlso dgvTarget.Columns(intCol).Width > 10 Then
 
-                            With lvTarget
+                            With dgvTarget
 
                                 With .Rows(intRow).Cells(intCol)
 
@@ -131,10 +131,10 @@ Public Class frmVistaGridSearch
                     ' all columns in the search direction.
                     If intStep > 0 Then
                         intColumnStart = 0
-                        intColumnEnd = lvTarget.Columns.Count - 1
+                        intColumnEnd = dgvTarget.Columns.Count - 1
 
                     Else
-                        intColumnStart = lvTarget.Columns.Count - 1
+                        intColumnStart = dgvTarget.Columns.Count - 1
                         intColumnEnd = 0
 
                     End If
@@ -149,7 +149,7 @@ Public Class frmVistaGridSearch
 
             If blnFound Then
 
-                Call DF.fnGridViewCellSelect(lvTarget, intResColIndex, intRowStart)
+                Call DF.fnGridViewCellSelect(dgvTarget, intResColIndex, intRowStart)
 
             Else
                 If intStep > 0 Then
@@ -179,7 +179,7 @@ Public Class frmVistaGridSearch
     End Sub
 
     Private Sub frmVistaGridSearch_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        lvTarget.frmFind = Nothing
+        dgvTarget.frmFind = Nothing
     End Sub
 
     Private Sub btnNext_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNext.Click
@@ -216,6 +216,6 @@ Public Class frmVistaGridSearch
     ''' </summary>
     Public Sub fnFormClose()
         Me.Close()
-        lvTarget.frmFind = Nothing
+        dgvTarget.frmFind = Nothing
     End Sub
 End Class
