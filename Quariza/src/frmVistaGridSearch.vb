@@ -4,13 +4,13 @@
 Public Class frmVistaGridSearch
     Dim dgvTarget As VistaGrid
 
-    Public Sub New(ByVal lvList As VistaGrid)
+    Public Sub New(ByVal dgvList As VistaGrid)
 
         ' 이 호출은 디자이너에 필요합니다.
         InitializeComponent()
 
         ' InitializeComponent() 호출 뒤에 초기화 코드를 추가하십시오.
-        dgvTarget = lvList
+        dgvTarget = dgvList
     End Sub
 
     Private Sub fnFind_Search(ByVal intStep As Integer)
