@@ -2,10 +2,10 @@ Public Class frmVistaGridReplace
     Dim dgvTarget As VistaGrid
     Dim blnChangeTF As Boolean = False
 
-    Public Sub New(ByVal lvList As VistaGrid)
+    Public Sub New(ByVal dgvList As VistaGrid)
 
         InitializeComponent()
-        dgvTarget = lvList
+        dgvTarget = dgvList
 
     End Sub
 
