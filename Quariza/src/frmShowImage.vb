@@ -9,11 +9,11 @@ Public Class frmShowImage
     ''' <summary>
     ''' Image
     ''' </summary>
-    ''' <param name="imgFilePath"></param>
+    ''' <param name="imgPicture"></param>
     ''' <remarks></remarks>
-    Public Sub New(ByVal imgFilePath As Image)
+    Public Sub New(ByVal imgPicture As Image)
         InitializeComponent()
-        picPartImage1.Image = imgFilePath
+        picPartImage1.Image = imgPicture
     End Sub
 
     Private Sub mnuCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCopy.Click
