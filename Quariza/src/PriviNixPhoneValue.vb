@@ -94,8 +94,8 @@ Public Class PriviNixPhoneValue
         Get
             Return txtPhone.ReadOnly
         End Get
-        Set(ByVal strValue As Boolean)
-            txtPhone.ReadOnly = strValue
+        Set(ByVal blnValue As Boolean)
+            txtPhone.ReadOnly = blnValue
         End Set
     End Property
     Public Property fnNumberType() As InputType
