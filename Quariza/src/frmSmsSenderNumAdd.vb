@@ -38,7 +38,7 @@ Public Class frmSmsSenderNumAdd
     Dim intRemaindTime As Integer = 180
 
 
-    Private Sub frmMobileAuth_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmSmsSenderNumAdd_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If intSenderKey > 0 Then
             update_info()
         End If
