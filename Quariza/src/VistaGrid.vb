@@ -804,7 +804,7 @@ Public Class VistaGrid
 
         For Each MyItem As MyCode In arySortedColumn
             ' 이전에 소팅 되어진 칼럼이 다시 소팅 대상이 된경우 메뉴를 Order를 변경.
-            If (MyItem(0) = CInt(SortedColumn.Index)) Then
+            If (MyItem(0) = SortedColumn.Index) Then
                 MyItem(1) = SortOrder
                 bDup = True
             End If
@@ -817,7 +817,7 @@ Public Class VistaGrid
             ' the second Reverse restores newest-first order. Example: [C,B,A,Z] plus D becomes
             ' [Z,A,B,C,D], then [A,B,C,D], then [D,C,B,A].
             arySortedColumn.Reverse()
-            arySortedColumn.Add(New MyCode("", {CInt(SortedColumn.Index), SortOrder}))
+            arySortedColumn.Add(New MyCode("", {SortedColumn.Index, SortOrder}))
 
             If (4 < arySortedColumn.Count) Then ' 역순. 즉, 첫번째 소팅 구분기준이 최 우선.
                 arySortedColumn.RemoveAt(0)
