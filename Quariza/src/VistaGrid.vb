@@ -325,14 +325,14 @@ Public Class VistaGrid
         Set(value As Integer)
             ' Out-of-range values are ignored.
             If value >= 0 And value < Rows.Count Then
-                Dim blnTrue As Boolean = MultiSelect
+                Dim blnMultiSelect As Boolean = MultiSelect
                 ' MultiSelect is off while the row is selected so that only this row ends up
                 ' selected. The caller's setting is restored afterwards.
                 MultiSelect = False
                 Rows(value).Selected = True
                 ' Column 0 must be visible: the grid refuses a current cell in a hidden column.
                 CurrentCell = Item(0, value)
-                MultiSelect = blnTrue
+                MultiSelect = blnMultiSelect
             End If
         End Set
     End Property
