@@ -310,8 +310,8 @@ Public Class frmUploadFile
     Public Sub pgbComplite()
         fnTCP_ReceiveString("", "")
     End Sub
-    Public Sub pgbRefreshCall(ByVal sender As Integer)
-        fnTCP_ReceiveString("", sender.ToString)
+    Public Sub pgbRefreshCall(ByVal intPercent As Integer)
+        fnTCP_ReceiveString("", intPercent.ToString)
     End Sub
     Private Sub fnTCP_ReceiveString(ByVal strLogDiv As String, ByVal strMessage As String)
 
