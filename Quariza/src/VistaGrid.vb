@@ -965,7 +965,7 @@ Public Class VistaGrid
 
     Protected Overrides Sub OnPreviewKeyDown(e As System.Windows.Forms.PreviewKeyDownEventArgs)
         MyBase.OnPreviewKeyDown(e)
-        If e.KeyValue = 229 Then Me.BeginEdit(True)
+        If e.KeyValue = Keys.ProcessKey Then Me.BeginEdit(True)
     End Sub
     '	DESCRIPTION:	칼럼클릭 시 선택된 Row 배경색 변환
     Protected Overrides Sub OnColumnHeaderMouseClick(ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
