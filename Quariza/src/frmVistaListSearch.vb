@@ -45,7 +45,7 @@ Public Class frmVistaListSearch
                 intLooptStopNum = 0
             End If
 
-            Dim lstColumnIdx As ListViewItem.ListViewSubItem
+            Dim lviSubItem As ListViewItem.ListViewSubItem
 
             ' Clearing the selection means a failed search leaves nothing selected. The repeat
             ' below therefore starts from the first or last row.
@@ -59,16 +59,16 @@ Public Class frmVistaListSearch
                 ' Every row needs one subitem per column. A shorter row throws and ends in the
                 ' Catch.
                 For intColumnIndex As Integer = 0 To lvTarget.Columns.Count - 1
-                    lstColumnIdx = lvTarget.Items(intIndex).SubItems(intColumnIndex)
+                    lviSubItem = lvTarget.Items(intIndex).SubItems(intColumnIndex)
 
                     ' InStr is case-sensitive here. An empty keyword returns 1, so it matches
                     ' every row.
-                    If InStr(lstColumnIdx.Text, txtKeyword.Text) > 0 Then
+                    If InStr(lviSubItem.Text, txtKeyword.Text) > 0 Then
                         intListSelectIdx = intIndex
                         boolFind = True
                         Exit For
                     End If
-                    lstColumnIdx = Nothing
+                    lviSubItem = Nothing
                 Next
                 If boolFind Then Exit For
             Next
@@ -96,18 +96,18 @@ Public Class frmVistaListSearch
     End Sub
     Private Sub fnFind_Filter()
         Dim boolFind As Boolean = False
-        Dim lstColumnIdx As ListViewItem.ListViewSubItem
+        Dim lviSubItem As ListViewItem.ListViewSubItem
         Try
             ' Going from the end means RemoveAt never shifts a row that has not been checked yet.
             For intIndex As Integer = lvTarget.Items.Count - 1 To 0 Step -1
                 boolFind = False
                 For intColumnIndex As Integer = 0 To lvTarget.Columns.Count - 1
-                    lstColumnIdx = lvTarget.Items(intIndex).SubItems(intColumnIndex)
-                    If InStr(lstColumnIdx.Text, txtKeyword.Text) > 0 Then
+                    lviSubItem = lvTarget.Items(intIndex).SubItems(intColumnIndex)
+                    If InStr(lviSubItem.Text, txtKeyword.Text) > 0 Then
                         boolFind = True
                         Exit For
                     End If
-                    lstColumnIdx = Nothing
+                    lviSubItem = Nothing
                 Next
                 If boolFind = False Then
                     lvTarget.Items.RemoveAt(intIndex)
