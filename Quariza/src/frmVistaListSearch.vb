@@ -49,8 +49,8 @@ Public Class frmVistaListSearch
 
             ' Clearing the selection means a failed search leaves nothing selected. The repeat
             ' below therefore starts from the first or last row.
-            For Each items As ListViewItem In lvTarget.Items
-                items.Selected = False
+            For Each lvItem As ListViewItem In lvTarget.Items
+                lvItem.Selected = False
             Next
 
             ' When the selected row is the last one, the start is past the stop, so the loop runs
