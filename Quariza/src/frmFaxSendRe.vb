@@ -56,7 +56,7 @@ Public Class frmFaxSendRe
         ShowIcon = True
     End Sub
 
-    Private Sub frmFaxSend_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmFaxSendRe_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         Try
             ' The default reservation is tomorrow at the current time. The pickers stay disabled
