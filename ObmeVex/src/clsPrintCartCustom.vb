@@ -20,7 +20,7 @@ Public Class clsPrintCartCustom
     Private A4_PRINT_HEIGHT As Single = 0
 
     Private bInWayWidth As Boolean = False
-    Private intListToA4Rate As Single = 1.0#
+    Private sngListToA4Rate As Single = 1.0#
     Private sngDanHeight As Single = 0
     Private sngItemHigh As Single = 7.0#
     Private sngItemHighHeader As Single = 6.0#
@@ -248,7 +248,7 @@ Public Class clsPrintCartCustom
             ' Converts list column widths into millimetres inside one print column. Example: 200
             ' mm portrait width, Dan 2 and a total list width of 800 give 200/2/800 = 0.125. A
             ' column 160 wide then prints 20 mm wide.
-            intListToA4Rate = A4_PRINT_WIDTH / drPrintCartInfo("Dan") / intTotalWidth
+            sngListToA4Rate = A4_PRINT_WIDTH / drPrintCartInfo("Dan") / intTotalWidth
 
             ' The start date begins late and the end date early, so the first row replaces both.
             ' With no rows they stay as they are, and the range form is used.
@@ -633,7 +633,7 @@ Public Class clsPrintCartCustom
                     ' nothing to intTotalWidth, so hidden columns take no space.
                     For i As Integer = 0 To lvDetail.Columns.Count - 1 '필드결과만큼 루프
                         If lvDetail.Columns(i).Width > 0 Then
-                            sngPosX = lvDetail.Columns(i).Width * intListToA4Rate
+                            sngPosX = lvDetail.Columns(i).Width * sngListToA4Rate
                             strText = lvDetail.Columns(i).Text
 
                             strAlign = strCenter
@@ -678,7 +678,7 @@ Public Class clsPrintCartCustom
                 End If
                 For i As Integer = 0 To lvDetail.Columns.Count - 1 '필드결과만큼 루프
                     If lvDetail.Columns(i).Width > 0 Then
-                        sngPosX = lvDetail.Columns(i).Width * intListToA4Rate
+                        sngPosX = lvDetail.Columns(i).Width * sngListToA4Rate
 
                         If intDataRowIndex < lvDetail.Items.Count Then
                             ' A column tagged "NO" prints the running number within the group

@@ -12,7 +12,7 @@ Public Class clsPrintCartStatsCustom
     ''' <summary>
     ''' Millimetres per list pixel, set in InintPrint.
     ''' </summary>
-    Private intListToA4Rate As Single = 1
+    Private sngListToA4Rate As Single = 1
 
     ''' <summary>
     ''' When True and the member is the recipient, a balance column takes the rightmost fifth of the
@@ -318,7 +318,7 @@ Public Class clsPrintCartStatsCustom
             Next
 
             ' Millimetres per list pixel. For example, 198 mm / 990 px = 0.2 mm per pixel.
-            intListToA4Rate = A4_PRINT_WIDTH / intTotalWidth
+            sngListToA4Rate = A4_PRINT_WIDTH / intTotalWidth
         Catch ex As Exception
             Throw New Exception("DF_LIST_PRINT2:InintPrint:2" & ex.Message & vbCrLf & "", ex)
         End Try
@@ -770,7 +770,7 @@ Public Class clsPrintCartStatsCustom
                     For intColumn As Integer = 0 To lvDetail.Columns.Count - 1
                         ' List pixels are scaled to millimetres. Zero-width columns are skipped
                         ' and do not move the running x offset kept in sngTempRowHigh.
-                        sngTempColumnWidth = lvDetail.Columns(intColumn).Width * intListToA4Rate
+                        sngTempColumnWidth = lvDetail.Columns(intColumn).Width * sngListToA4Rate
                         strText = lvDetail.Columns(intColumn).Text
                         If sngTempColumnWidth > 0 Then
                             For intMakePageIndex As Integer = 0 To intDualCount
@@ -822,7 +822,7 @@ Public Class clsPrintCartStatsCustom
                 End If
                 Dim strColumnTag As String = ""
                 For intColumn As Integer = 0 To lvDetail.Columns.Count - 1
-                    sngTempColumnWidth = lvDetail.Columns(intColumn).Width * intListToA4Rate
+                    sngTempColumnWidth = lvDetail.Columns(intColumn).Width * sngListToA4Rate
                     If intDataRowIndex < lvDetail.Items.Count And Not blnMakeLastLine Then
                         strColumnTag = lvDetail.Columns(intColumn).Tag.ToString
 
@@ -1131,7 +1131,7 @@ Public Class clsPrintCartStatsCustom
             ' The line counter is advanced first so the marker row continues the row shading.
             intLineCurrent += 1
             For intColumn As Integer = 0 To lvDetail.Columns.Count - 1
-                sngTempColumnWidth = lvDetail.Columns(intColumn).Width * intListToA4Rate
+                sngTempColumnWidth = lvDetail.Columns(intColumn).Width * sngListToA4Rate
                 Dim strColumnTag As String = lvDetail.Columns(intColumn).Tag.ToString
                 Select Case strColumnTag
                     Case "GoodsName"

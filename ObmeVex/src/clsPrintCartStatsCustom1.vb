@@ -11,7 +11,7 @@ Public Class clsPrintCartStatsCustom1
     Const A4_SIDE_SHORT As Integer = 210
     Dim A4_PRINT_WIDTH As Integer = 0 : Dim A4_PRINT_HEIGHT As Single = 0
     Dim bInWayWidth As Boolean = False      '가로출력여부
-    Dim intListToA4Rate As Single = 1       '리스트 단 용지 비율
+    Dim sngListToA4Rate As Single = 1       '리스트 단 용지 비율
     Dim blnPrintPrePriceTF As Boolean = True
     Dim sngItemHigh As Single = 7, sngItemHighHeader As Single = 6    '항목의 높이
     Dim lvDetail As VistaList               '출력할 데이터리스트
@@ -260,7 +260,7 @@ Public Class clsPrintCartStatsCustom1
                 intTotalWidth += lvDetail.Columns(i).Width
             Next
             'A4용지로 계산된 리스트뷰 사이즈
-            intListToA4Rate = A4_PRINT_WIDTH / intTotalWidth
+            sngListToA4Rate = A4_PRINT_WIDTH / intTotalWidth
         Catch ex As Exception
             Throw New Exception("DF_LIST_PRINT2:InintPrint:2" & ex.Message & vbCrLf & "", ex)
         End Try
@@ -602,7 +602,7 @@ Public Class clsPrintCartStatsCustom1
                     For i As Integer = 0 To lvDetail.Columns.Count - 1
                         ' Zero-width columns are skipped and do not move X, so hidden list columns
                         ' are left out of the print.
-                        sngWidth = lvDetail.Columns(i).Width * intListToA4Rate
+                        sngWidth = lvDetail.Columns(i).Width * sngListToA4Rate
                         strText = lvDetail.Columns(i).Text
                         If sngWidth > 0 Then
                             For j As Integer = 0 To intDualCount
@@ -656,7 +656,7 @@ Public Class clsPrintCartStatsCustom1
                     intGoodsCount += 1
                 End If
                 For i As Integer = 0 To lvDetail.Columns.Count - 1
-                    sngWidth = lvDetail.Columns(i).Width * intListToA4Rate
+                    sngWidth = lvDetail.Columns(i).Width * sngListToA4Rate
                     If intDataRowIndex < lvDetail.Items.Count And blnPagingNext = False Then
                         ' Every column needs a non-Nothing Tag. Its ToString is matched against
                         ' "NO" and "GoodsName".
@@ -915,7 +915,7 @@ Public Class clsPrintCartStatsCustom1
             ' an odd line it is tinted light blue or green.
             intLineCurrent += 1
             For i As Integer = 0 To lvDetail.Columns.Count - 1
-                sngWidth = lvDetail.Columns(i).Width * intListToA4Rate
+                sngWidth = lvDetail.Columns(i).Width * sngListToA4Rate
                 '물품명 열에 여백 표시
                 Select Case lvDetail.Columns(i).Tag.ToString
                     Case "GoodsName"

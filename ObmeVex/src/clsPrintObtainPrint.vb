@@ -18,7 +18,7 @@ Public Class clsPrintObtainPrint
     Private A4_PRINT_WIDTH As Integer = 0
     Private A4_PRINT_HEIGHT As Single = 0
     Private bInWayWidth As Boolean = False
-    Private intListToA4Rate As Single = 1.0
+    Private sngListToA4Rate As Single = 1.0
     Private sngItemHigh As Single = 7
     Private sngItemHighHeader As Single = 6
     Private strDocTitle As String = ""
@@ -166,7 +166,7 @@ Public Class clsPrintObtainPrint
             ' This converts list column widths to millimetres. Columns totalling 1000 give 200 /
             ' 1000 = 0.2, so a 100-wide column prints 20 mm wide. intTotalWidth leaves out the
             ' extra lvDetailAll column.
-            intListToA4Rate = A4_PRINT_WIDTH / intTotalWidth
+            sngListToA4Rate = A4_PRINT_WIDTH / intTotalWidth
         Catch ex As Exception
             Throw New Exception("DF_LIST_PRINT2:InintPrint:2" & ex.Message & vbNewLine, ex)
         End Try
@@ -581,7 +581,7 @@ Public Class clsPrintObtainPrint
                     sngItemWidth = 0
                     sngPositionX = 0
                     For intC As Int32 = 0 To lvDetail.Columns.Count - 1
-                        sngItemWidth = lvDetail.Columns(intC).Width * intListToA4Rate
+                        sngItemWidth = lvDetail.Columns(intC).Width * sngListToA4Rate
                         strText = lvDetail.Columns(intC).Text
                         Dim rtObjSetX As New RectangleF(XYPOS_X + sngPositionX, sngPosY, sngItemWidth, sngItemHighHeader)
                         ' Zero-width columns are neither drawn nor move the x position, so a
@@ -610,7 +610,7 @@ Public Class clsPrintObtainPrint
                 ' after it. 6 mm is the minimum.
                 sngItemHigh = 6
                 For intC As Int32 = 0 To lvDetail.Columns.Count - 1
-                    sngItemWidth = lvDetail.Columns(intC).Width * intListToA4Rate
+                    sngItemWidth = lvDetail.Columns(intC).Width * sngListToA4Rate
 
                     If sngItemWidth > 0 Then
                         If intDataRowIndex < lvDetail.Items.Count Then
@@ -632,7 +632,7 @@ Public Class clsPrintObtainPrint
                     sngItemHigh = sngItemHigh
                 End If
                 For intC As Int32 = 0 To lvDetail.Columns.Count - 1
-                    sngItemWidth = lvDetail.Columns(intC).Width * intListToA4Rate
+                    sngItemWidth = lvDetail.Columns(intC).Width * sngListToA4Rate
                     If intDataRowIndex < lvDetail.Items.Count Then
                         strText = fnFormatEnterRestore(lvDetail.Items(intDataRowIndex).SubItems(intC).Text)
                         ' Column 0, the row number, is always centred. Other columns follow the

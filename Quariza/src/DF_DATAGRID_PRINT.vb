@@ -6,7 +6,7 @@ Public Class DF_DATAGRID_PRINT
     Const A4_SIDE_LONG = 257
     Const A4_SIDE_SHORT = 190
 
-    Private intListToA4Rate As Single = 1
+    Private sngListToA4Rate As Single = 1
 
     Private strTitle As String = ""         '제목
     Private strTargetDate As String = ""    '대상날짜
@@ -202,7 +202,7 @@ ByVal AgreeTableTF As Boolean, ByVal pintHeaderRowCount As Integer, ByVal ParamA
                 ' Millimetres per grid pixel, so the visible columns together fill the printable
                 ' width; e.g. 1028 px of visible columns in landscape give 257 / 1028 = 0.25 mm
                 ' per pixel.
-                intListToA4Rate = A4_SIDE_LONG / intTotalWidth
+                sngListToA4Rate = A4_SIDE_LONG / intTotalWidth
 
                 XYPOS_X = 20
                 XYPOS_Y = 25
@@ -213,7 +213,7 @@ ByVal AgreeTableTF As Boolean, ByVal pintHeaderRowCount As Integer, ByVal ParamA
                 sngWidth = A4_SIDE_LONG
 
             Else
-                intListToA4Rate = A4_SIDE_SHORT / intTotalWidth
+                sngListToA4Rate = A4_SIDE_SHORT / intTotalWidth
 
                 XYPOS_X = 10
                 XYPOS_Y = 35
@@ -395,7 +395,7 @@ ByVal AgreeTableTF As Boolean, ByVal pintHeaderRowCount As Integer, ByVal ParamA
 
                         If dgvList.Columns(i).Visible Then
 
-                            sngTemp = dgvList.Columns(i).Width * intListToA4Rate
+                            sngTemp = dgvList.Columns(i).Width * sngListToA4Rate
 
                             Select Case dgvList.Columns(i).CellType.Name
                                 Case "DataGridViewTextBoxCell"
@@ -516,7 +516,7 @@ ByVal AgreeTableTF As Boolean, ByVal pintHeaderRowCount As Integer, ByVal ParamA
                         Dim StrPrevGroup As String = ""
                         For j As Integer = 0 To dgvList.Columns.Count - 1
 
-                            sngTemp = dgvList.Columns(j).Width * intListToA4Rate
+                            sngTemp = dgvList.Columns(j).Width * sngListToA4Rate
                             strText = dgvList.Columns(j).HeaderText
 
 
@@ -542,7 +542,7 @@ ByVal AgreeTableTF As Boolean, ByVal pintHeaderRowCount As Integer, ByVal ParamA
                                             ' stops at the first column with another prefix.
                                             For k As Integer = j + 1 To dgvList.Columns.Count - 1
                                                 If StrPrevGroup = dgvList.Columns(k).HeaderText.Split("_")(0) Then
-                                                    sngTempWidthSum += dgvList.Columns(k).Width * intListToA4Rate
+                                                    sngTempWidthSum += dgvList.Columns(k).Width * sngListToA4Rate
                                                 Else
                                                     Exit For
                                                 End If

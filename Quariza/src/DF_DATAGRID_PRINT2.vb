@@ -38,7 +38,7 @@ Public Class DF_DATAGRID_PRINT2
 
     Private Const A4_SIDE_LONG As Integer = 267
     Private Const A4_SIDE_SHORT As Integer = 190
-    Private intListToA4Rate As Single
+    Private sngListToA4Rate As Single
     Private intPageCount As Integer
     Private intPageCurrent As Integer
     Private intLineAll As Integer
@@ -210,7 +210,7 @@ Public Class DF_DATAGRID_PRINT2
             If blnWayWidth Then
                 ' Scale from grid pixels to mm. If printable columns total 890 px in landscape,
                 ' 267 / 890 = 0.3, so a 100 px column prints 30 mm wide.
-                intListToA4Rate = A4_SIDE_LONG / intTotalWidth
+                sngListToA4Rate = A4_SIDE_LONG / intTotalWidth
                 ' HardMargin is in hundredths of an inch; * 0.254 gives mm. The page origin
                 ' already sits at the hard margin, so it is subtracted. A margin of 25 gives 6.35
                 ' mm and X = 15 - 6.35 = 8.65.
@@ -221,7 +221,7 @@ Public Class DF_DATAGRID_PRINT2
                 sngEndHeight = A4_SIDE_SHORT - sngItemHigh
                 sngTableWidth = A4_SIDE_LONG
             Else
-                intListToA4Rate = A4_SIDE_SHORT / intTotalWidth
+                sngListToA4Rate = A4_SIDE_SHORT / intTotalWidth
                 XYPOS_X = 10 - pd.DefaultPageSettings.HardMarginX * 0.254
                 XYPOS_Y = 15 - pd.DefaultPageSettings.HardMarginY * 0.254
                 XYPOS_CENTER = 95 + XYPOS_X
@@ -597,7 +597,7 @@ Public Class DF_DATAGRID_PRINT2
                             Next
 
                             If intDisptePosition >= 0 Then
-                                sngItemWidth = dgvList.Columns(intDisptePosition).Width * intListToA4Rate
+                                sngItemWidth = dgvList.Columns(intDisptePosition).Width * sngListToA4Rate
 
                                 strText = dgvList.Columns(intDisptePosition).HeaderText
                                 intheaderSplitCount = strText.Split("_"c).Length
@@ -611,7 +611,7 @@ Public Class DF_DATAGRID_PRINT2
                                         If dgvList.Columns(j).HeaderText.Split("_"c).Length <= intHeaderRow OrElse strTmpHeader <> dgvList.Columns(j).HeaderText.Split("_"c)(intHeaderRow) Then
                                             Exit For
                                         End If
-                                        sngEndWidth += dgvList.Columns(j).Width * intListToA4Rate
+                                        sngEndWidth += dgvList.Columns(j).Width * sngListToA4Rate
                                         intDispteHeader += 1
                                         intA4Right += 1
                                     Next
@@ -688,7 +688,7 @@ Public Class DF_DATAGRID_PRINT2
                             Next
 
                             ' Pixel widths are summed first and then converted to mm once.
-                            sngItemWidth = sngItemWidth * intListToA4Rate
+                            sngItemWidth = sngItemWidth * sngListToA4Rate
 
                             If dgvList.Rows(intLineCurrent).Cells(intDisptePosition).Value Is Nothing Or dgvList.Rows(intLineCurrent).Cells(intDisptePosition).Value Is DBNull.Value Then
                                 strText = ""

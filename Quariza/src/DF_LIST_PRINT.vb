@@ -20,7 +20,7 @@ Public Class DF_LIST_PRINT
     ''' Millimetres per list view pixel. Example: columns totalling 514 px in landscape give 257 /
     ''' 514 = 0.5, so a 100 px column prints 50 mm wide.
     ''' </summary>
-    Private intListToA4Rate As Single = 1         '인쇄 Rate
+    Private sngListToA4Rate As Single = 1         '인쇄 Rate
     Private strTitle As String = ""
     Private strTargetDate As String = ""
     Private strPrintDate As String = ""
@@ -226,7 +226,7 @@ Public Class DF_LIST_PRINT
 
             If bWayWidth Then                             '반듯이
                 '인쇄Rate 계산
-                intListToA4Rate = A4_SIDE_LONG / intTotalWidth
+                sngListToA4Rate = A4_SIDE_LONG / intTotalWidth
 
                 XYPOS_X = 20                              '출력의 시작x좌표
                 XYPOS_Y = 25                              '출력의 시작y좌표
@@ -240,7 +240,7 @@ Public Class DF_LIST_PRINT
 
             Else                                             '종
                 '인쇄Rate 계산
-                intListToA4Rate = A4_SIDE_SHORT / intTotalWidth
+                sngListToA4Rate = A4_SIDE_SHORT / intTotalWidth
 
                 XYPOS_X = 10          '출력의 시작x좌표
                 XYPOS_Y = 35
@@ -423,7 +423,7 @@ Public Class DF_LIST_PRINT
 
                     ' Despite the name, sngXpos holds the cell width in millimetres. The running x
                     ' offset is sngPricewidth.
-                    sngXpos = lvList.Columns(i).Width * intListToA4Rate
+                    sngXpos = lvList.Columns(i).Width * sngListToA4Rate
                     ' Every item needs a subitem for each column, or indexing SubItems(i) throws.
                     strText = fnFormatEnterRestore(lvList.Items(currNo).SubItems(i).Text)
 
@@ -514,7 +514,7 @@ Public Class DF_LIST_PRINT
                     '머리부분의 1줄씩 출력
                     For i As Integer = 0 To lvList.Columns.Count - 1
 
-                        sngXpos = lvList.Columns(i).Width * intListToA4Rate
+                        sngXpos = lvList.Columns(i).Width * sngListToA4Rate
 
                         Dim rectangle As New System.Drawing.RectangleF(((XYPOS_X) + (sngPricewidth)), ((XYPOS_Y) + 0.5), sngXpos, sngItemHeightHearder)
 

@@ -42,7 +42,7 @@ Public Class DF_LIST_PRINT2
     Private sngPrintGapX As Single = 0          '列印起始位置-X
     Private sngPrintGapY As Single = 0          '列印起始位置-Y
     Private intHeaderRowCount As Integer = 1        '標題行數
-    Private intListToA4Rate As Single               '對照比例
+    Private sngListToA4Rate As Single               '對照比例
     Private intPageCount As Integer                 '頁數總計
     Private intPageCurrent As Integer               '列印頁數
     Private intLineAll As Integer                   '總列數
@@ -149,7 +149,7 @@ Public Class DF_LIST_PRINT2
                 ' This is millimetres per ListView pixel. Columns totalling 890 px in landscape
                 ' give 267 / 890 = 0.3, so a 100 px column prints 30 mm wide. Every column is
                 ' scaled by this one ratio, so the table fills sngTableWidth.
-                intListToA4Rate = A4_SIDE_LONG / intTotalWidth
+                sngListToA4Rate = A4_SIDE_LONG / intTotalWidth
                 XYPOS_X = 15
                 XYPOS_Y = 10
                 ' This is the horizontal centre of the table: half of 267 is 133.5.
@@ -165,7 +165,7 @@ Public Class DF_LIST_PRINT2
                     intPageCount = Int(((lvList.Items.Count * sngItemHigh) + sngTmepTitleHeight) / (A4_SIDE_SHORT - sngItemHighHeader)) + 1 '計算頁數
                 End If
             Else
-                intListToA4Rate = A4_SIDE_SHORT / intTotalWidth
+                sngListToA4Rate = A4_SIDE_SHORT / intTotalWidth
                 XYPOS_X = 10
                 XYPOS_Y = 15
                 XYPOS_CENTER = 95 + XYPOS_X
@@ -512,7 +512,7 @@ Public Class DF_LIST_PRINT2
                     For i = 0 To lvList.Columns.Count - 1
                         ' This is the millimetre width of the column; sngPrintHighPos is the
                         ' running X offset along the row.
-                        sngPrintWidthPos = lvList.Columns(i).Width * intListToA4Rate
+                        sngPrintWidthPos = lvList.Columns(i).Width * sngListToA4Rate
                         strText = lvList.Columns(i).Text                    '取得文字
                         If intHeaderRowCount > 1 Then                       '多行標題
                             ' For multi-level headers, the text before the first "_" is the group
@@ -532,7 +532,7 @@ Public Class DF_LIST_PRINT2
                                     ' first column with a different prefix.
                                     For ii = i + 1 To lvList.Columns.Count - 1 '開始測試後面的欄位是否相同
                                         If strOldHead = lvList.Columns(ii).Text.Split("_")(0) Then
-                                            sngWidthAll_b += lvList.Columns(ii).Width * intListToA4Rate
+                                            sngWidthAll_b += lvList.Columns(ii).Width * sngListToA4Rate
                                         Else
                                             Exit For
                                         End If
@@ -642,7 +642,7 @@ Public Class DF_LIST_PRINT2
                                     Exit For
                                 End If
                             Next
-                            sngPrintWidthPos = sngPrintWidthPos * intListToA4Rate
+                            sngPrintWidthPos = sngPrintWidthPos * sngListToA4Rate
                         End If
                         strText = DF.fnFormatEnterRestore(lvList.CheckedItems(intLineCurrent).SubItems(intc).Text)
                         '確認字體
@@ -674,7 +674,7 @@ Public Class DF_LIST_PRINT2
                                     Exit For
                                 End If
                             Next
-                            sngPrintWidthPos = sngPrintWidthPos * intListToA4Rate
+                            sngPrintWidthPos = sngPrintWidthPos * sngListToA4Rate
                         End If
                         strText = DF.fnFormatEnterRestore(lvList.Items(intLineCurrent).SubItems(intc).Text)
                         '確認字體

@@ -6,7 +6,7 @@ Public Class DF_PRINT_TAXPAPER
     Private Const A4_SIDE_SHORT As Integer = 190 '가로
 
     'Print Area
-    Private intListToA4Rate As Single = 1.0 '추출List전체를 A4로 나누는 비율
+    Private sngListToA4Rate As Single = 1.0 '추출List전체를 A4로 나누는 비율
     Private blnGapTF As Boolean = False
     Private sngPrintGapX As Single = 0 'frmPrinterOption에서 인쇄영역 조정후 사용할것
     Private sngPrintGapY As Single = 0 'frmPrinterOption에서 인쇄영역 조정후 사용할것
