@@ -100,7 +100,7 @@ Public Class frmAccountNameSearch
         End Try
     End Sub
 
-    Private Sub frmGoodsSearch3_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub frmAccountNameSearch_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         Try
             If dgvList.Rows.Count > 0 Then
                 dgvList.Focus()
@@ -187,7 +187,7 @@ Public Class frmAccountNameSearch
         Return intAccountIdx
     End Function
 
-    Private Sub frmGoodsSearch2_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmAccountNameSearch_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.Control Then
             If e.KeyCode = Keys.A Then txtKeyword.Focus()
             ' Ctrl+S goes through the same validation as the OK button.
