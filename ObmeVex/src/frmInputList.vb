@@ -153,7 +153,7 @@ Public Class frmInputList
 
 #Region "폼 활성화 "
 
-    Private Sub frmGoodsSearch3_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+    Private Sub frmInputList_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         Try
 
 
@@ -267,7 +267,7 @@ Public Class frmInputList
         Return strCode
     End Function
 
-    Private Sub frmGoodsSearch2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmInputList_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.Control = True Then
 
             Select Case e.KeyCode
