@@ -412,7 +412,7 @@ Public Class frmGoodsSearch
             Call fnErrorReport(Text, ex)
         End Try
     End Sub
-    Private Sub frmGoodsSearch3_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Activated
+    Private Sub frmGoodsSearch_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Activated
         Try
             If dgvGoods.Rows.Count > 0 Then
                 dgvGoods.Focus()
@@ -427,7 +427,7 @@ Public Class frmGoodsSearch
         End Try
     End Sub
     ' 폼종료
-    Private Sub frmGoodsSearch2_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub frmGoodsSearch_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
         Dim strFormInfo As String = ""
 
         Select Case Me.WindowState
@@ -909,7 +909,7 @@ Public Class frmGoodsSearch
     End Function
 
     '--------------------------------외부 정보 리턴 부분--------------------------------
-    Private Sub frmGoodsSearch2_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmGoodsSearch_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview sends these keys to the form first. Ctrl+A jumps to the name box and Ctrl+S
         ' confirms as OK does.
         If e.Control Then
