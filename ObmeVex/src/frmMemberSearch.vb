@@ -108,7 +108,7 @@ Public Class frmMemberSearch
         ' Enter selects the current row again once focus leaves the keyword box.
         AcceptButton = btnSelect
     End Sub
-    Private Sub frmGoodsSearch3_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmMemberSearch_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.Control Then
             Select Case e.KeyCode
                 Case Keys.A
