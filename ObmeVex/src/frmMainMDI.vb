@@ -638,7 +638,7 @@ Public Class frmMainMDI
 
 #Region "Form Control"
     '이 방법을 사용하려면 반드시 SingleInstance를 False로 설정해야 합니다.
-    Private Sub frmTestMdiForAlert_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmMainMDI_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         blnAct = True
         If blnChargePayTF Then
             fnUpdateAllForm(UpdateFlage.Sms)
@@ -669,7 +669,7 @@ Public Class frmMainMDI
         End If
     End Sub
 
-    Private Sub frmTestMdiForAlert_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
+    Private Sub frmMainMDI_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
         blnAct = False
     End Sub
 
