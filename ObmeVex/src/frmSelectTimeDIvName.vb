@@ -156,7 +156,7 @@ Public Class frmSelectTimeDIvName
     ''' Runs on every activation, including after the settings dialog closes. An empty list, as in
     ''' check mode before a search, switches to new entry.
     ''' </summary>
-    Private Sub frmSelectRecipe_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+    Private Sub frmSelectTimeDIvName_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
 
         If dgvList.Rows.Count > 0 Then
             dgvList.Focus()
