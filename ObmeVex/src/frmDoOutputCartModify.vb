@@ -69,7 +69,7 @@ Public Class frmDoOutputCartModify
     ''' Loads company order settings before the line itself. If this fails, the error is reported
     ''' and loading continues with whatever values the flags already held.
     ''' </summary>
-    Private Sub frmDoObtainDetailSpecModify_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmDoOutputCartModify_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
             Dim dtRmTmp As DataRow
             dtRmTmp = fnGetExecProcDataRow(Me.Text, "USP_Company_SELECT_FOR_OrderCloseTime",
