@@ -333,7 +333,7 @@ Public Class frmMoneyInput
         End Try
     End Sub
 
-    Private Sub frmDoOutputReg_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmMoneyInput_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Saving is skipped when loading did not finish, so the stored options are not
         ' overwritten.
         If blnFormLoadComplete = False Then
