@@ -1033,7 +1033,7 @@ Public Class frmPrintPreview
         Dim strCfg As String = ""
 
         ' The settings are stored in the order auto-close, email target, zoom. This order must
-        ' match indexes 0, 1 and 2 read back in frmPrint_Load.
+        ' match indexes 0, 1 and 2 read back in frmPrintPreview_Load.
         strCfg = CStr(chkAutoClose.Checked) & ","
         strCfg &= DF.fnGetRadioValue(rdoEmail) & ","
         strCfg &= DF.fnComboData(cboZoom, 0) & ","
@@ -1066,7 +1066,7 @@ Public Class frmPrintPreview
     'Input :
     'Output: 
     REM ===========================
-    Private Sub frmPrint_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPrintPreview_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
         REM ===========================
