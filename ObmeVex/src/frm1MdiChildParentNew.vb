@@ -10,7 +10,7 @@ Public Class frm1MdiChildParentNew
         If Me.DesignMode = True Then Exit Sub
     End Sub
 
-    Private Sub frm1MdiChildeParent_Load(sender As Object, e As System.EventArgs) Handles Me.Load
+    Private Sub frm1MdiChildParentNew_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         If Me.DesignMode = True Then Exit Sub
         Try
             Me.WindowState = FormWindowState.Maximized
@@ -24,7 +24,7 @@ Public Class frm1MdiChildParentNew
         End Try
     End Sub
 
-    Private Sub frm0MdiChild_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frm1MdiChildParentNew_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
 
         Catch ex As Exception
@@ -48,7 +48,7 @@ Public Class frm1MdiChildParentNew
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub frm1MdiChildeParent_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frm1MdiChildParentNew_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
         ' Only Ctrl+W closes the form; plain W and other Ctrl keys pass through unchanged.
         If e.Control = True Then
             If e.KeyCode = Keys.W Then

@@ -16,7 +16,7 @@ Public Class frm1ShowDialogParent
     ''' </summary>
     Dim XmlFileName As String = System.Windows.Forms.Application.StartupPath & "\" & "XML" & "\" & "FormSize.xml"
 
-    Private Sub frm1MdiChildeParent_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frm1ShowDialogParent_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' The designer also runs this Load when it shows derived forms, so runtime-only work
         ' belongs after this return.
@@ -26,7 +26,7 @@ Public Class frm1ShowDialogParent
 
     End Sub
 
-    Private Sub frm0MdiChild_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frm1ShowDialogParent_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
 
     End Sub

@@ -1,6 +1,6 @@
 Public Class frm0ParentsMdiChildNew
 
-    Private Sub frm1MdiChildeParent_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frm0ParentsMdiChildNew_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If Me.DesignMode Then Return
         Try
 
@@ -38,7 +38,7 @@ Public Class frm0ParentsMdiChildNew
     Dim XmlFileName As String = Application.StartupPath & "\XML\FormSize.xml"
 
 
-    Private Sub frm0MdiChild_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub frm0ParentsMdiChildNew_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Try
 
             ' Saving only happens when the file already exists; it is read again here so other
