@@ -482,7 +482,7 @@ Public Class frmBudgetReg
         Return True
     End Function
 
-    Private Sub frmDoInputReg_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmBudgetReg_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
         If blnFormLoadComplete = False Then Exit Sub
 

@@ -54,7 +54,7 @@ Partial Public Class frmDoOutputCart
         Return rtnValPre & rtnVal
     End Function
 
-    Private Sub frmDoInputReg_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmDoOutputCart_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If Not blnFormLoadComplete Then Exit Sub
     End Sub
 

@@ -764,7 +764,7 @@ Public Class frmEstimateReg
 
     End Sub
 
-    Private Sub frmDoInputReg_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmEstimateReg_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         If blnFormLoadComplete = False Then Exit Sub
         ' Yes saves through the button. The settings below are written even when closing is

@@ -154,7 +154,7 @@ Partial Public Class frmEstimateReg2
 
 
 
-    Private Sub frmDoInputReg_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmEstimateReg2_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Skipped until loading has restored the splitter, so a form closed mid-load does not
         ' store an unrestored position.
         If blnFormLoadComplete = False Then Exit Sub

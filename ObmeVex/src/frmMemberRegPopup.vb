@@ -195,7 +195,7 @@ Public Class frmMemberRegPopup
     End Sub
 #End Region
 
-    Private Sub frmDoInputReg_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub frmMemberRegPopup_FormClosing(sender As System.Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         If blnFormLoadComplete = False Then Exit Sub
     End Sub
 

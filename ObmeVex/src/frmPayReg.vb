@@ -114,7 +114,7 @@ Public Class frmPayReg
         End Try
     End Sub
 
-    Private Sub frmDoInputReg_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmPayReg_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If blnFormLoadComplete = False Then Exit Sub
         If blnModifyTF = True And btnParentSave.Enabled = True Then
             ' MsgBoxStyle.OkCancel (1) Or AbortRetryIgnore (2) gives 3, which is the YesNoCancel

@@ -205,7 +205,7 @@ Public Class frmPayment
 
     End Sub
 
-    Private Sub frmDoInputReg_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmPayment_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' A form closed before loading finished does not overwrite the saved config.
         If blnFormLoadComplete = False Then Exit Sub
         Dim strFormCfg As String = ""

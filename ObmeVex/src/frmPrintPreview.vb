@@ -1025,7 +1025,7 @@ Public Class frmPrintPreview
     'Input :
     'Output: 
     REM ===========================
-    Private Sub frmDoInputReg_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub frmPrintPreview_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' Skips saving when the form closes before Load finished, so defaults never overwrite
         ' stored settings.
         If blnFormLoadComplete = False Then Exit Sub

@@ -151,7 +151,7 @@ Public Class frmRealStockReg
         End Try
     End Sub
 
-    Private Sub frmDoInputReg_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub frmRealStockReg_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         If Me.blnFormLoadComplete = False Then Exit Sub
         ' Prompts only when there are edits and saving is enabled. Cancel keeps the form open.
         If Me.blnModifyTF = True And Me.btnParentSave.Enabled = True Then

@@ -439,7 +439,7 @@ Public Class frmReportsCloseReg
         blnFormLoadComplete = True
         fnUpdateInfo()
     End Sub
-    Private Sub frmDoInputReg_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmReportsCloseReg_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' This is skipped when Load did not finish, so unapplied defaults do not overwrite the
         ' saved config.
         If blnFormLoadComplete = False Then Exit Sub

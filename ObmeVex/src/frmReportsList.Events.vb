@@ -60,7 +60,7 @@ Partial Public Class frmReportsList
             fnErrorReport(Me.Text, ex)
         End Try
     End Sub
-    Private Sub frmDoInputReg_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmReportsList_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' If the form closes before load finished, nothing is saved, so stored config and splitter
         ' are not overwritten with unloaded values.
         If blnFormLoadComplete = False Then Exit Sub
