@@ -828,12 +828,12 @@ Public Class frmMainMDI
         fnAddUniqueForm(Me, frmReportsList, "", False)
     End Sub
     '메뉴관리
-    Private Sub mnuOutputReg_Click(sender As Object, e As EventArgs) Handles mnuMenuReg.Click
+    Private Sub mnuMenuReg_Click(sender As Object, e As EventArgs) Handles mnuMenuReg.Click
         Dim frmMenuManager2 As New frmMenuManager2
         fnAddUniqueForm(Me, frmMenuManager2, "", False)
     End Sub
     '입고내역
-    Private Sub mnuLabelPrint_Click(sender As Object, e As EventArgs) Handles mnuOutputCart.Click
+    Private Sub mnuOutputCart_Click(sender As Object, e As EventArgs) Handles mnuOutputCart.Click
         sbCallOutputCart()
     End Sub
 
@@ -844,7 +844,7 @@ Public Class frmMainMDI
     End Sub
 
     '발주등록
-    Private Sub mnuBidDataList_Click(sender As Object, e As EventArgs) Handles mnuEstimateReg.Click
+    Private Sub mnuEstimateReg_Click(sender As Object, e As EventArgs) Handles mnuEstimateReg.Click
         ' "A" opens frmEstimateReg; any other value, including empty, opens frmEstimateReg2.
         If My.Settings.SET_EstimateDiv = "A" Then
             Dim frmEstimateReg As New frmEstimateReg
@@ -856,7 +856,7 @@ Public Class frmMainMDI
     End Sub
 
     '커뮤니티 (쪽지함: mnuNoteMsgList and the board's own button)
-    Private Sub mnuCfgLabelPrint_Click(sender As Object, e As EventArgs) Handles mnuCommunityList.Click
+    Private Sub mnuCommunityList_Click(sender As Object, e As EventArgs) Handles mnuCommunityList.Click
         Try
             Dim newForm As New frmCommunityList
             fnAddUniqueForm(Me, newForm, "", False)
