@@ -28,8 +28,9 @@ Partial Public Class DF
 
         End Try
         ErrPointName = ""
+        Dim excelApp As Microsoft.Office.Interop.Excel.Application = Nothing
         Try
-            Dim excelApp As New Microsoft.Office.Interop.Excel.Application
+            excelApp = New Microsoft.Office.Interop.Excel.Application
 
             Dim sheet As Microsoft.Office.Interop.Excel.Worksheet
             Dim wb As Microsoft.Office.Interop.Excel.Workbook = excelApp.Workbooks.Open(strFileName)
@@ -105,8 +106,13 @@ Partial Public Class DF
             excelApp = Nothing
             ErrPointName = "G"
         Catch ex As Exception
-            ' Any failure returns Nothing, never a partly filled DataSet.
+            ' Any failure returns Nothing, never a partly filled DataSet. Excel is quit without
+            ' saving, which closes the workbook, so no hidden Excel stays running.
             fnRtn = Nothing
+            If excelApp IsNot Nothing Then
+                excelApp.DisplayAlerts = False
+                excelApp.Quit()
+            End If
         Finally
             ' This forces a collection so that released Excel COM wrappers can be finalized.
             GC.Collect()
@@ -134,8 +140,9 @@ Partial Public Class DF
 
         End Try
         ErrPointName = ""
+        Dim excelApp As Microsoft.Office.Interop.Excel.Application = Nothing
         Try
-            Dim excelApp As New Microsoft.Office.Interop.Excel.Application
+            excelApp = New Microsoft.Office.Interop.Excel.Application
 
             Dim sheet As Microsoft.Office.Interop.Excel.Worksheet
             Dim wb As Microsoft.Office.Interop.Excel.Workbook = excelApp.Workbooks.Open(strFileName)
@@ -164,8 +171,13 @@ Partial Public Class DF
             excelApp = Nothing
             ErrPointName = "G"
         Catch ex As Exception
-            ' Any failure returns Nothing rather than a partial list.
+            ' Any failure returns Nothing rather than a partial list. Excel is quit without
+            ' saving, which closes the workbook, so no hidden Excel stays running.
             fnRtn = Nothing
+            If excelApp IsNot Nothing Then
+                excelApp.DisplayAlerts = False
+                excelApp.Quit()
+            End If
         Finally
             GC.Collect()
         End Try
