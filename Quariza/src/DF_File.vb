@@ -82,8 +82,8 @@ Partial Public Class DF
 
         ' The overload's defaults apply here: an existing file is deleted, the Jet .xls connection
         ' is used, and the file is opened afterwards. The name passed is the dialog path when one
-        ' was chosen, and it is cleaned again there.
-        Return fnExcelOutput(ds, strFileName, blnDirectTF)
+        ' was chosen, written there as it is, without a second dialog.
+        Return fnExcelOutput(ds, strFileName, True)
     End Function
     ''' <summary>
     ''' DataSet를 엑셀로 내보내기
@@ -458,7 +458,7 @@ Partial Public Class DF
         Dim fnReturn As Boolean = True
         Dim dlgSave As New SaveFileDialog
 
-        strFileName = fnRemoveChar(strFileName, "_", "\/:;*?""<>|[]")
+        If Not blnDirectTF Then strFileName = fnRemoveChar(strFileName, "_", "\/:;*?""<>|[]")
 
         If strFileName.Length = 0 Then
             dlgSave.FileName = Now.ToString("yyyyMMddHHmm") + ".xls"
