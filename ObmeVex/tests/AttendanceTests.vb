@@ -149,6 +149,22 @@ Public Class AttendanceTests
     End Sub
 
     <Fact>
+    Public Sub OneValuePastedIntoSeveralHourCellsSetsEachAndItsPay()
+        Dim frm = SheetWithNewStaff("붙임", #2026-06-01#, #2026-06-02#, 10000)
+        Dim dgv = Find(Of DataGridView)(frm, "dgvList")
+        Find(Of CheckBox)(frm, "chkAllDateTF").Checked = True
+        dgv.ClearSelection()
+        For Each strDate In {"2026-06-01", "2026-06-02"}
+            RowOf(dgv, strDate).Cells("TimeBasic").Selected = True
+        Next
+        Clipboard.SetText("6")
+        GetType(frmAttendReg).GetMethod("dgvList_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, New Object() {dgv, New KeyEventArgs(Keys.Control Or Keys.V)})
+        ' 6 basic hours at 10,000 on each day.
+        Assert.Equal({"6:60,000", "6:60,000"}, {"2026-06-01", "2026-06-02"}.Select(Function(d) CStr(RowOf(dgv, d).Cells("TimeBasic").Value) & ":" & CStr(RowOf(dgv, d).Cells("GoodsPrice").Value)).ToArray())
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub TwoSavedDaysDeletedOneAfterTheOther()
         Dim frm = SheetWithNewStaff("삭제", #2026-05-04#, #2026-05-05#, 10000)
         Dim dgv = Find(Of DataGridView)(frm, "dgvList")
