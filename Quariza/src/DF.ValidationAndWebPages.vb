@@ -189,7 +189,7 @@ Partial Public Class DF
         Try
             '실명 체크--------------------------------------------------------------------------------
             UserJumin = UserJumin.Replace("-", "")
-            strRequestURL = "http://www.namecheck-service.example/Service/ClientNameCheck.asp?" &
+            strRequestURL = "https://www.namecheck-service.example/Service/ClientNameCheck.asp?" &
                         "Name=" & fnEncodingChageURLto(UserName) & "&" &
                         "Jumin=" & UserJumin
             ds.ReadXml(strRequestURL)
