@@ -53,7 +53,7 @@ Partial Public Class DF
                 If ps.Length > 0 Then
                     ps(0).Kill()
                     ps(0).WaitForExit(5000)
-                    Do Until ps(0).HasExited And intLoop >= 5
+                    Do Until ps(0).HasExited Or intLoop >= 5
                         System.Threading.Thread.Sleep(500)
                         intLoop += 1
                     Loop
@@ -293,7 +293,7 @@ Partial Public Class DF
                 If ps.Length > 0 Then
                     ps(0).Kill()
                     ps(0).WaitForExit(5000)
-                    Do Until ps(0).HasExited And intLoop >= 5
+                    Do Until ps(0).HasExited Or intLoop >= 5
                         System.Threading.Thread.Sleep(500)
                         intLoop += 1
                     Loop
