@@ -58,10 +58,10 @@ Public Class SessionStartTests
         Directory.Delete(strRoot, True)
     End Sub
 
-    ''' <summary>The program's XML on the test's server: maintenance flag and the version of ObmeVex.exe.</summary>
-    Private Sub Serve(blnServerStatus As Boolean, strVersion As String)
+    ''' <summary>The program's XML on the test's server: maintenance flag and the version of one file (ObmeVex.exe unless named).</summary>
+    Private Sub Serve(blnServerStatus As Boolean, strVersion As String, Optional strObjectName As String = "ObmeVex.exe")
         File.WriteAllText(Path.Combine(strWeb, "ObmeVex.xml"), "<UpdateInfo><ServerConfig><ServerStatus>" & blnServerStatus.ToString.ToLower & "</ServerStatus><SetIp>127.0.0.1</SetIp><SetPort>14330</SetPort></ServerConfig>" &
-            "<UpdateList><EnableTF>true</EnableTF><ObjectName>ObmeVex.exe</ObjectName><ObjectType>exe</ObjectType><ObjectSize>1</ObjectSize><Location></Location><Version>" & strVersion & "</Version><MakeDate>2026-12-01</MakeDate></UpdateList></UpdateInfo>")
+            "<UpdateList><EnableTF>true</EnableTF><ObjectName>" & strObjectName & "</ObjectName><ObjectType>" & Path.GetExtension(strObjectName).TrimStart("."c) & "</ObjectType><ObjectSize>1</ObjectSize><Location></Location><Version>" & strVersion & "</Version><MakeDate>2026-12-01</MakeDate></UpdateList></UpdateInfo>")
     End Sub
 
     ''' <summary>
@@ -133,7 +133,8 @@ Public Class SessionStartTests
 
     <Fact>
     Public Sub UpdateCheckStartsTheUpdaterWhenTheServerHasANewerVersion()
-        Serve(True, "9.0.0.0")
+        ' Newtonsoft.Json.dll beside the program is file version 13.0.3.27908; 13.0.10.0 is newer part by part.
+        Serve(True, "13.0.10.0", "Newtonsoft.Json.dll")
         StartProgram()
         Assert.True(psProgram.WaitForExit(120000), "the program did not end after handing over")
         Dim strArgs As String = Path.Combine(strRoot, "updater.txt")

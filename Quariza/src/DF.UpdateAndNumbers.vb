@@ -151,7 +151,7 @@ Partial Public Class DF
                                         vsV = FileVersionInfo.GetVersionInfo(fi.FullName).FileVersion
                                         If vsV Is Nothing Then vsV = "1.0"
                                         LastWriteTime = fi.LastWriteTime
-                                        If objectVersion > vsV And (objectType.ToLower = "exe" Or objectType.ToLower = "dll") Then
+                                        If (objectType.ToLower = "exe" Or objectType.ToLower = "dll") AndAlso New Version(objectVersion) > New Version(vsV) Then
                                             blnUpdate = True
                                         Else
                                             If Not IsDate(objectMakeDate) Then objectMakeDate = objectMakeDate.Replace("오후", "").Replace("오전", "").Replace("AM", "").Replace("PM", "")
@@ -242,7 +242,7 @@ Partial Public Class DF
                                 vsV = FileVersionInfo.GetVersionInfo(fi.FullName).FileVersion
                                 If vsV Is Nothing Then vsV = "1.0"
                                 LastWriteTime = fi.LastWriteTime
-                                If objectVersion > vsV And (objectType.ToLower = "exe" Or objectType.ToLower = "dll") Then
+                                If (objectType.ToLower = "exe" Or objectType.ToLower = "dll") AndAlso New Version(objectVersion) > New Version(vsV) Then
                                     blnReturn = True
                                 Else
                                     If Not IsDate(objectMakeDate) Then objectMakeDate = objectMakeDate.Replace("오후", "").Replace("오전", "").Replace("AM", "").Replace("PM", "")
@@ -338,7 +338,7 @@ Partial Public Class DF
                                     End If
                                     vsV = FileVersionInfo.GetVersionInfo(fi.FullName).FileVersion
                                     LastWriteTime = fi.LastWriteTime
-                                    If objectVersion > vsV And (objectType = "exe" Or objectType = "dll") Or objectMakeDate > LastWriteTime And objectType <> "exe" And objectType <> "dll" Then
+                                    If (objectType = "exe" Or objectType = "dll") AndAlso New Version(objectVersion) > New Version(vsV) Or objectMakeDate > LastWriteTime And objectType <> "exe" And objectType <> "dll" Then
                                         blnUpdate = True
                                         Exit For
                                     End If
