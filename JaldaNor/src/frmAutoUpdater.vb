@@ -108,7 +108,7 @@ Public Class frmAutoUpdater
         If objectType = "exe" Or objectType = "dll" Then
             Dim strFileVersion As String = FileVersionInfo.GetVersionInfo(fi.FullName).FileVersion
             If strFileVersion Is Nothing Then strFileVersion = "1.0"
-            Return objectVersion > strFileVersion
+            Return New Version(objectVersion) > New Version(strFileVersion)
         End If
         If Not IsDate(objectMakeDate) Then objectMakeDate = objectMakeDate.Replace("오후", "").Replace("오전", "").Replace("AM", "").Replace("PM", "")
         Return objectMakeDate > fi.LastWriteTime

@@ -84,6 +84,18 @@ Public Class AutoUpdaterTests
     End Sub
 
     <Fact>
+    Public Sub DownloadsADllWhoseServerVersionIsNewerPartByPart()
+        ' The installed xunit.core.dll of this build is file version 2.9.3; the server's 2.10.0 is newer.
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "xunit.core.dll"), Path.Combine(strInstall, "xunit.core.dll"))
+        Assert.Equal("2.9.3", FileVersionInfo.GetVersionInfo(Path.Combine(strInstall, "xunit.core.dll")).FileVersion)
+        File.WriteAllText(Path.Combine(strWeb, "xunit.core.dll"), "server")
+        File.WriteAllText(Path.Combine(strWeb, "Kitchen.xml"), "<UpdateInfo><ServerConfig><ServerStatus>true</ServerStatus></ServerConfig>" &
+            "<UpdateList><EnableTF>true</EnableTF><ObjectName>xunit.core.dll</ObjectName><ObjectType>dll</ObjectType><ObjectSize>6</ObjectSize><Location></Location><Version>2.10.0</Version><MakeDate></MakeDate></UpdateList></UpdateInfo>")
+        Assert.Equal("started -login", RunUpdater("Kitchen Kitchen.exe -login"))
+        Assert.Equal("server", File.ReadAllText(Path.Combine(strInstall, "xunit.core.dll")))
+    End Sub
+
+    <Fact>
     Public Sub WithoutArgumentsRestoresTheInstalledProgramFromTheList()
         Assert.Equal("started", RunUpdater(""))
         Assert.Equal("server", File.ReadAllText(Path.Combine(strInstall, "Newer.txt")))
