@@ -581,10 +581,10 @@ Partial Public Class DF
                                 strMok = strMok & "조"
                                 blnAddUnit = False
                             Case 9
-                                strMok = strMok & "억"
+                                If Not strMok.EndsWith("조") Then strMok = strMok & "억"
                                 blnAddUnit = False
                             Case 5
-                                strMok = strMok & "만"
+                                If Not strMok.EndsWith("조") And Not strMok.EndsWith("억") Then strMok = strMok & "만"
                                 blnAddUnit = False
                         End Select
                     End If

@@ -26,4 +26,11 @@ Public Class FormattingTests
         Assert.Equal("010-1234-5678", DF.fnFormatPhoneNumber("010.1234.5678"))
     End Sub
 
+    <Fact>
+    Public Sub AmountInKoreanWordsNamesNoUnitForAnEmptyGroup()
+        ' The obtain print's total line writes the amount in words through this.
+        Assert.Equal("일억오천", DF.fnFormatNumtoKor(100005000))
+        Assert.Equal("일억이천삼백사십오만육천칠백팔십구", DF.fnFormatNumtoKor(123456789))
+    End Sub
+
 End Class
