@@ -318,7 +318,7 @@ Public Class MyCode
             ' The first match wins. With no match the current selection stays unchanged.
             For intIndex = 0 To cboTarget.Items.Count - 1
                 mcCode = MyCode.fnCtype(cboTarget.Items(intIndex))
-                If blnIsNumeric And IsNumeric(mcCode.fnCodeTable) Then
+                If blnIsNumeric And IsNumeric(If(strColumnName.Length = 0, mcCode(0), mcCode(strColumnName))) Then
                     If strColumnName.Length = 0 Then
                         If CType(mcCode(0), Integer) = CType(strKey, Integer) Then
                             cboTarget.SelectedIndex = intIndex

@@ -33,4 +33,13 @@ Public Class FormattingTests
         Assert.Equal("일억이천삼백사십오만육천칠백팔십구", DF.fnFormatNumtoKor(123456789))
     End Sub
 
+    <Fact>
+    Public Sub NumericKeyPicksTheComboItemWithTheSameNumber()
+        ' A code read back as a number ("2") finds the item stored as "02".
+        Dim cbo As New ComboBox
+        cbo.Items.AddRange({New MyCode("전체", "00"), New MyCode("1반", "01"), New MyCode("2반", "02")})
+        MyCode.fnSetComboValue(cbo, "2")
+        Assert.Equal(2, cbo.SelectedIndex)
+    End Sub
+
 End Class
