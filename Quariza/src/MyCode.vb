@@ -65,7 +65,7 @@ Public Class MyCode
     ''' fnCodeAdd("x") stores "2" and returns 3. In DataRow mode it returns 0.
     ''' </summary>
     Public Function fnCodeAdd(ByVal ParamArray pa() As Object) As Integer
-        Dim intCount As Integer = aryItem.Count
+        Dim intCount As Integer = If(blnDataRowTF, 0, aryItem.Count)
         Dim obCode As Object
         If blnDataRowTF Then
         Else

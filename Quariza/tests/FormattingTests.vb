@@ -42,4 +42,12 @@ Public Class FormattingTests
         Assert.Equal(2, cbo.SelectedIndex)
     End Sub
 
+    <Fact>
+    Public Sub CodeAddedToAnItemOfAQueryRowIsRefusedWithZero()
+        ' List tags made from a query row (the SMS recipients) keep their codes in the row.
+        Dim dt As New DataTable
+        dt.Columns.Add("Mobile")
+        Assert.Equal(0, New MyCode("김영희", dt.Rows.Add("01012345679")).fnCodeAdd("x"))
+    End Sub
+
 End Class
