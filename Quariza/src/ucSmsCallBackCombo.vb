@@ -30,8 +30,9 @@ Public Class ucSmsCallBackCombo
         fnSetComboCallBack(cboCallBack)
     End Sub
     Public Function fnGetSenderCount() As Integer
-        ' This returns 0 when only the "미등록" placeholder is present and -1 when the list is empty.
-        Return cboCallBack.Items.Count() - 1
+        ' This returns 0 when only the "미등록" placeholder (code "") is present or the list is empty.
+        If cboCallBack.Items.Count = 1 AndAlso MyCode.fnCtype(cboCallBack.Items(0))(0).ToString.Length = 0 Then Return 0
+        Return cboCallBack.Items.Count()
     End Function
     Private Sub fnSetComboCallBack(ByVal cboTarget As System.Windows.Forms.ComboBox)
         Dim listSenderInfo As DataTable

@@ -193,6 +193,15 @@ Public Class SmsDialogTests
     End Sub
 
     <Fact>
+    Public Sub SenderComboCountsEveryRegisteredNumber()
+        AddSenderNumber("0212345678")
+        Dim ucSender As New ucSmsCallBackCombo
+        ucSender.fnSetCompanyKey(ConnectionString, strCompanyKey, ProgramCode, "demo", "테스트급식", 1)
+
+        Assert.Equal(1, ucSender.fnGetSenderCount)
+    End Sub
+
+    <Fact>
     Public Sub MoreReleaseNotesReadOnPastTheFirstTen()
         Dim strProgram = "NOTES" & Guid.NewGuid().ToString("N").Substring(0, 8)
         For i = 1 To 11
