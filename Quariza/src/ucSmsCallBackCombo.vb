@@ -92,11 +92,11 @@ Public Class ucSmsCallBackCombo
         End Get
         Set(ByVal value As String)
 
-            ' If the value is not found, the first item is selected. On an empty list, setting
-            ' index 0 throws.
+            ' If the value is not found, the first item is selected. An empty list stays
+            ' without a selection.
             fnSetComboIdx(cboCallBack, value, 0)
 
-            If cboCallBack.SelectedIndex < 0 Then
+            If cboCallBack.SelectedIndex < 0 And cboCallBack.Items.Count > 0 Then
                 cboCallBack.SelectedIndex = 0
             End If
 

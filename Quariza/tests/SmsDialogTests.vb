@@ -202,6 +202,14 @@ Public Class SmsDialogTests
     End Sub
 
     <Fact>
+    Public Sub SenderNumberSetBeforeTheCompanyKeyLeavesTheComboEmpty()
+        Dim ucSender As New ucSmsCallBackCombo
+        ucSender.Text = "0212345678"
+
+        Assert.Equal("", ucSender.Text)
+    End Sub
+
+    <Fact>
     Public Sub MoreReleaseNotesReadOnPastTheFirstTen()
         Dim strProgram = "NOTES" & Guid.NewGuid().ToString("N").Substring(0, 8)
         For i = 1 To 11
