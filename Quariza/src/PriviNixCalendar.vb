@@ -510,9 +510,9 @@ Public Class PriviNixCalendar
         If Not ucCalCellDay Is Nothing Then
             If ucCalCellDay.fnGetDay > 0 Then
                 ucSelectedDay = ucCalCellDay
-                ' Only the day number comes from the cell. Year and month stay those of the shown
-                ' month, even for cells of the adjacent months. evDateChange is not raised here.
-                dtCurrDate = New Date(dtCurrDate.Year, dtCurrDate.Month, ucCalCellDay.fnGetDay)  ' 선택된 날짜로 변경
+                ' The cell's own date is taken, so a cell of an adjacent month selects that
+                ' month's day. evDateChange is not raised here.
+                dtCurrDate = ucCalCellDay.fnGetDate  ' 선택된 날짜로 변경
                 ucCalCellDay.fnSetSelectedDay()
 
                 ' The event carries the cell as sender and the cell's own date.

@@ -179,6 +179,20 @@ Public Class GridPrintUploadTests
     End Class
 
     <Fact>
+    Public Sub CalendarDayOfThePreviousMonthClickedIsTheSelectedDate()
+        Using frmHost As New Form With {.Size = New Size(800, 600)}
+            Dim calMonth As New Quariza.PriviNixCalendar With {.Dock = DockStyle.Fill}
+            frmHost.Controls.Add(calMonth)
+            frmHost.Show()
+            ' February 2023 starts on a Wednesday: its first row shows 29, 30 and 31 January.
+            calMonth.fnSetDate = New Date(2023, 2, 15)
+            Dim lblDay = calMonth.Controls.Find("lblDays", True).Single(Function(l) CType(l.Parent.Parent, Quariza.PriviNixCalendarDay).fnGetDate = New Date(2023, 1, 31))
+            GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lblDay, {EventArgs.Empty})
+            Assert.Equal(New Date(2023, 1, 31), calMonth.fnSetDate)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ColumnLayoutSavedInItsDialogIsRestoredOnTheNextLoad()
         ' ObmeVex's fnListSizeLoad: the layout of the company, user and member keys for this form and grid.
         Dim strConnection As String = VARS_DBCONNECT.ConnectionStringFood()
