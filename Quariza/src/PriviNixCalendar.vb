@@ -359,7 +359,7 @@ Public Class PriviNixCalendar
 
             strHoliday = DF_DATE.fnGetHoliday_FromDB_Month(dtCurrDate.Year, dtCurrDate.Month)
 
-            dayi = Weekday(New Date(dtCurrDate.Year, dtCurrDate.Month, 1), FirstDayOfWeek.Sunday)
+            dayi = 1 - intStartOffset
             ' Entries are applied in order, one cell per entry, starting at cell dayi. An empty
             ' entry still moves on to the next cell. The loop stops after cell 42 (k), so any
             ' further entries are ignored.
@@ -375,7 +375,7 @@ Public Class PriviNixCalendar
                         Case Else
                             sColor = Color.Black
                     End Select
-                    ucCalendarDay(dayi).fnSetDay(dtCurrDate, dtCurrDate.Day, strHolidayText.Substring(1), sColor)
+                    ucCalendarDay(dayi).fnSetDay(ucCalendarDay(dayi).fnGetDate, ucCalendarDay(dayi).fnGetDay, strHolidayText.Substring(1), sColor)
                 End If
 
                 intStartOffset = intStartOffset + 1
