@@ -102,7 +102,7 @@ Public Class VistaGrid
                                         End If
                                     End If
                                 Next
-                            Case Format.NUM_INT
+                            Case Format.STR_TEL_Hide
                                 For Each dgvRow As DataGridViewRow In Me.Rows
                                     If Not dgvRow.IsNewRow Then
                                         If Not dgvRow.Cells(dgvColumn.Name).Value Is Nothing AndAlso Not dgvRow.Cells(dgvColumn.Name).Value Is DBNull.Value Then
@@ -1882,7 +1882,7 @@ Public Class VistaGrid
         NUM_INT = 19
         NUM_INTPOINT = 20
         STR_TEL = 18
-        STR_TEL_Hide = 19
+        STR_TEL_Hide = 21
         ' Names the other parts use for a column shown as it is.
         NONE = Nomal
         _TEXT = Nomal

@@ -193,6 +193,25 @@ Public Class GridPrintUploadTests
     End Sub
 
     <Fact>
+    Public Sub IntegerColumnKeepsItsNumbersAndHiddenPhoneColumnItsMask()
+        Using frmHost As New Form
+            Dim dgv As New UserGrid With {.AutoGenerateColumns = False}
+            frmHost.Controls.Add(dgv)
+            dgv.fnSetColumnSizeSaveXMLTF = False
+            dgv.fnColumnsAddTextBox("Qty", "수량", 80, pTextFormat:=Quariza.VistaGrid.Format.NUM_INT)
+            dgv.fnColumnsAddTextBox("Mobile", "휴대폰", 100, pTextFormat:=Quariza.VistaGrid.Format.STR_TEL_Hide)
+            Dim dt As New DataTable
+            dt.Columns.Add("Qty", GetType(Integer))
+            dt.Columns.Add("Mobile")
+            dt.Rows.Add(1234567, "01012345678")
+            dgv.DataSource = dt
+            frmHost.Show()
+            Assert.Equal("1,234,567", dgv.Rows(0).Cells("Qty").FormattedValue)
+            Assert.Equal("010-****-5678", dgv.Rows(0).Cells("Mobile").Value)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ColumnLayoutSavedInItsDialogIsRestoredOnTheNextLoad()
         ' ObmeVex's fnListSizeLoad: the layout of the company, user and member keys for this form and grid.
         Dim strConnection As String = VARS_DBCONNECT.ConnectionStringFood()
