@@ -1692,7 +1692,7 @@ Public Class VistaGrid
 
 
             Select Case pTextFormat
-                Case Format.DATE_yyyyMMddHHmmss
+                Case Format.NUM_Money
                     .DefaultCellStyle.Format = "C0"
                 Case Format.NUM_INT
                     .DefaultCellStyle.Format = "N0"
@@ -1873,7 +1873,7 @@ Public Class VistaGrid
         DATE_mmss = 12
         DATE_yyMMddHHmm = 13
         DATE_yyyyMMddHHmm = 14 '보여줄땐 12 문자로 포장할땐 13이 유리하다. 
-        DATE_yyyyMMddHHmmss = 17
+        DATE_yyyyMMddHHmmss = 22
 
         DATE_yyyyMMdd_dw = 15 '자리가부족...이땐 15만 사용하자
         DATE_MMdd_dw = 16

@@ -193,21 +193,24 @@ Public Class GridPrintUploadTests
     End Sub
 
     <Fact>
-    Public Sub IntegerColumnKeepsItsNumbersAndHiddenPhoneColumnItsMask()
+    Public Sub BoundColumnsAreEachShownInTheirOwnFormat()
         Using frmHost As New Form
             Dim dgv As New UserGrid With {.AutoGenerateColumns = False}
             frmHost.Controls.Add(dgv)
             dgv.fnSetColumnSizeSaveXMLTF = False
             dgv.fnColumnsAddTextBox("Qty", "수량", 80, pTextFormat:=Quariza.VistaGrid.Format.NUM_INT)
             dgv.fnColumnsAddTextBox("Mobile", "휴대폰", 100, pTextFormat:=Quariza.VistaGrid.Format.STR_TEL_Hide)
+            dgv.fnColumnsAddTextBox("RegDate", "등록일시", 140, pTextFormat:=Quariza.VistaGrid.Format.DATE_yyyyMMddHHmmss)
             Dim dt As New DataTable
             dt.Columns.Add("Qty", GetType(Integer))
             dt.Columns.Add("Mobile")
-            dt.Rows.Add(1234567, "01012345678")
+            dt.Columns.Add("RegDate", GetType(Date))
+            dt.Rows.Add(1234567, "01012345678", New Date(2024, 3, 5, 14, 30, 15))
             dgv.DataSource = dt
             frmHost.Show()
             Assert.Equal("1,234,567", dgv.Rows(0).Cells("Qty").FormattedValue)
             Assert.Equal("010-****-5678", dgv.Rows(0).Cells("Mobile").Value)
+            Assert.Equal(New Date(2024, 3, 5, 14, 30, 15).ToString, dgv.Rows(0).Cells("RegDate").FormattedValue)
         End Using
     End Sub
 
