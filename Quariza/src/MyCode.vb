@@ -320,12 +320,12 @@ Public Class MyCode
                 mcCode = MyCode.fnCtype(cboTarget.Items(intIndex))
                 If blnIsNumeric And IsNumeric(If(strColumnName.Length = 0, mcCode(0), mcCode(strColumnName))) Then
                     If strColumnName.Length = 0 Then
-                        If CType(mcCode(0), Integer) = CType(strKey, Integer) Then
+                        If CType(mcCode(0), Decimal) = CType(strKey, Decimal) Then
                             cboTarget.SelectedIndex = intIndex
                             Exit For
                         End If
                     Else
-                        If CType(mcCode(strColumnName), Integer) = CType(strKey, Integer) Then
+                        If CType(mcCode(strColumnName), Decimal) = CType(strKey, Decimal) Then
                             cboTarget.SelectedIndex = intIndex
                             Exit For
                         End If

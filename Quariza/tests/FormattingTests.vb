@@ -40,6 +40,10 @@ Public Class FormattingTests
         cbo.Items.AddRange({New MyCode("전체", "00"), New MyCode("1반", "01"), New MyCode("2반", "02")})
         MyCode.fnSetComboValue(cbo, "2")
         Assert.Equal(2, cbo.SelectedIndex)
+        ' A code past Integer's range (a business number) is compared as a number too.
+        cbo.Items.Add(New MyCode("본사", "3123456789"))
+        MyCode.fnSetComboValue(cbo, "3123456789")
+        Assert.Equal(3, cbo.SelectedIndex)
     End Sub
 
     <Fact>
