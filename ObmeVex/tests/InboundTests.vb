@@ -303,10 +303,15 @@ Public Class InboundTests
         Return strPdf
     End Function
 
-    ''' <summary>The pages a print preview rendered, as its control holds them.</summary>
+    ''' <summary>The pages a print preview rendered, as its control holds them once it first paints (late on a busy machine).</summary>
     Friend Shared Function PreviewPages(frm As Form) As Printing.PreviewPageInfo()
         Dim ppc = AllControls(frm).OfType(Of PrintPreviewControl).First
         Dim fld = GetType(PrintPreviewControl).GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).First(Function(x) x.FieldType Is GetType(Printing.PreviewPageInfo()))
+        Dim dtUntil = Now.AddSeconds(20)
+        Do While fld.GetValue(ppc) Is Nothing AndAlso Now < dtUntil
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Loop
         Return DirectCast(fld.GetValue(ppc), Printing.PreviewPageInfo())
     End Function
 
