@@ -60,6 +60,7 @@ Partial Public Class DF
                         Next
 
                         '행단위로
+                        emptyRowCount = 0
                         For rowIndex = 0 To r.Rows.Count - 1
                             ErrPointName = rowIndex & "_A"
                             row = fnRtn.Tables(sheet.Name).NewRow
@@ -84,8 +85,7 @@ Partial Public Class DF
                             fnRtn.Tables(sheet.Name).Rows.Add(row)
                             ErrPointName = rowIndex & "_C"
                             ' A row counts as empty when none of its cells has text. The counter
-                            ' is only reset by a non-empty row, so trailing empty rows of one
-                            ' sheet carry over into the next sheet.
+                            ' is reset by a non-empty row and at the start of each sheet.
                             If strRowText.Length = 0 Then emptyRowCount = emptyRowCount + 1 Else emptyRowCount = 0
                             ' On the 201st empty row in a row, reading of this sheet stops. The
                             ' empty rows already added stay in the table.

@@ -441,4 +441,27 @@ Public Class GridPrintUploadTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub WorkbookSheetAfterOneEndingInEmptyRowsIsReadWhole()
+        ' A workbook import: the first sheet ends with 150 empty rows, the second starts with 60 before its data.
+        Dim book As New NPOI.XSSF.UserModel.XSSFWorkbook()
+        Dim sheet1 = book.CreateSheet("첫장")
+        sheet1.CreateRow(0).CreateCell(0).SetCellValue("햇양파")
+        For intRow As Integer = 1 To 150
+            sheet1.CreateRow(intRow).CreateCell(0)
+        Next
+        Dim sheet2 = book.CreateSheet("둘째장")
+        For intRow As Integer = 0 To 59
+            sheet2.CreateRow(intRow).CreateCell(0)
+        Next
+        sheet2.CreateRow(60).CreateCell(0).SetCellValue("깐마늘")
+        Dim strFile As String = Path.Combine(Path.GetTempPath(), "Book_" & Guid.NewGuid.ToString("N") & ".xlsx")
+        Using stream As New FileStream(strFile, FileMode.Create)
+            book.Write(stream)
+        End Using
+        Dim ds As DataSet = DF.fnExcelInputApp(strFile)
+        File.Delete(strFile)
+        Assert.Contains("깐마늘", ds.Tables("둘째장").Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString))
+    End Sub
+
 End Class
