@@ -204,19 +204,19 @@ Partial Public Class DF
     End Sub
     ''' <param name="TargetList">Output할 ListView Object</param>
     ''' <param name="FileName">자동으로 만들어지는 저장파일명에 추가될 문자열</param>
-    Public Overloads Shared Sub fnExcelOutput(ByVal TargetList As ListView, ByVal FileName As String)
-        fnExcelOutput(TargetList, "", FileName, enExcelOutput.All, False)
-    End Sub
+    Public Overloads Shared Function fnExcelOutput(ByVal TargetList As ListView, ByVal FileName As String) As Boolean
+        Return fnExcelOutput(TargetList, "", FileName, enExcelOutput.All, False)
+    End Function
     Public Overloads Shared Sub fnExcelOutput(ByVal TargetList As ListView, ByVal strExcept As String, ByVal FileName As String)
         fnExcelOutput(TargetList, strExcept, FileName, enExcelOutput.All, False)
     End Sub
     ''' <param name="TargetList">Output할 ListView Object</param>
     ''' <param name="strExcept">Output 제외할 Column Caption(ex:**순위,**등락)</param>
     ''' <param name="FileName">자동으로 만들어지는 저장파일명에 추가될 문자열</param>
-    Public Overloads Shared Sub fnExcelOutput(ByVal TargetList As ListView, ByVal strExcept As String, ByVal FileName As String,
+    Public Overloads Shared Function fnExcelOutput(ByVal TargetList As ListView, ByVal strExcept As String, ByVal FileName As String,
                                               ByVal OutputTarget As enExcelOutput, ByVal ZeroWidthExceptTF As Boolean,
                                               Optional ByVal blnDoubleHeaderTF As Boolean = False,
-                                              Optional ByVal strTitle As String = "", Optional ByVal strTitleSub As String = "")
+                                              Optional ByVal strTitle As String = "", Optional ByVal strTitleSub As String = "") As Boolean
         Dim Success As Boolean = False
         Try
             Dim dlgSave As New SaveFileDialog
@@ -343,7 +343,8 @@ Partial Public Class DF
                 MsgBox("엑셀 프로그램을 실행할 수 없습니다.", MsgBoxStyle.Exclamation)
             End Try
         End If
-    End Sub
+        Return Success
+    End Function
 
     Private Shared Function fnReturnExcelRowData(ByVal TarLvItem As ListViewItem, ByVal TargetList As ListView,
                                                  ByVal strExcept As String, ByVal ZeroWidthExceptTF As Boolean) As Byte()
@@ -447,7 +448,7 @@ Partial Public Class DF
         End Try
 
         ' strFileName becomes part of the suggested save name, not a path.
-        fnExcelOutput(lvList, strFileName)
+        Return fnExcelOutput(lvList, strFileName)
 
     End Function
 #End Region

@@ -442,6 +442,30 @@ Public Class GridPrintUploadTests
     End Sub
 
     <Fact>
+    Public Sub GridSavedByTheExcelButtonReportsTheSave()
+        ' A screen's 엑셀 button: the grid goes to the file named in the save window (no program opens it here).
+        Dim strFile As String = Path.Combine(Path.GetTempPath(), "Grid_" & Guid.NewGuid.ToString("N") & ".csv")
+        Using frmHost As New Form
+            Dim dgv As UserGrid = fnGoodsGrid(frmHost)
+            dgv.DataSource = fnGoods(2)
+            frmHost.Show()
+            Using New DialogAnswerer(Function(frm)
+                                         If frm.Modal AndAlso frm.GetType().Name = "MessageBoxForm" Then Return Sub() frm.DialogResult = DialogResult.OK
+                                         Dim cboName As ComboBox = frm.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                         If cboName Is Nothing OrElse frm.AcceptButton Is Nothing Then Return Nothing
+                                         Return Sub()
+                                                    cboName.Text = strFile
+                                                    DirectCast(frm.AcceptButton, Button).PerformClick()
+                                                End Sub
+                                     End Function)
+                Assert.True(DF.fnExcelOutput(dgv, "품목"))
+            End Using
+        End Using
+        Assert.Contains("""무""", System.Text.Encoding.GetEncoding(949).GetString(File.ReadAllBytes(strFile)))
+        File.Delete(strFile)
+    End Sub
+
+    <Fact>
     Public Sub WorkbookSheetAfterOneEndingInEmptyRowsIsReadWhole()
         ' A workbook import: the first sheet ends with 150 empty rows, the second starts with 60 before its data.
         Dim book As New NPOI.XSSF.UserModel.XSSFWorkbook()
