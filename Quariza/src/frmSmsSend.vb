@@ -26,6 +26,10 @@ Public Class frmSmsSend
     ''' Full path of the attached image. Empty means no attachment.
     ''' </summary>
     Private strMmsFileName As String = ""
+    ''' <summary>
+    ''' Server file name of the image uploaded for the current send.
+    ''' </summary>
+    Private strMmsUploadName As String = ""
 
     Private intDelayCount As Integer = 0
     Private intDelayMinute As Integer = 0
@@ -427,9 +431,10 @@ Public Class frmSmsSend
                     pbUpload.Visible = True
 
                     Dim arrMyCode As New ArrayList
-                    ' The remote path depends only on the program code and company key, so each
-                    ' company has a single image path and each upload replaces the previous one.
-                    arrMyCode.Add(New MyCode(strMmsFileName, New Object() {"Service\" & strProgramCode & "\mms\" & strCompanyKey & ".jpg", False}))
+                    ' The remote name is the company key and the upload's time, so each send has an
+                    ' image of its own and an upload never replaces the image of a reserved MMS.
+                    strMmsUploadName = strCompanyKey & "_" & Now.ToString("yyyyMMddHHmmssfff") & ".jpg"
+                    arrMyCode.Add(New MyCode(strMmsFileName, New Object() {"Service\" & strProgramCode & "\mms\" & strMmsUploadName, False}))
 
                     '이미지 업로드.
                     Dim frmUpload As New frmUploadFile(arrMyCode, ftpHostNameVitamin, ftpUserNameVitamin, ftpPasswordVitamin, ftpPortVitamin, "", "A")
@@ -507,10 +512,9 @@ Public Class frmSmsSend
                 Dim strMacroValue As String = ""
 
                 If Me.strMmsFileName.Length > 0 Then
-                    ' This local name is the remote file name, which must match the CompanyKey.jpg
-                    ' name used by the upload in btnOk_Click. It shadows the field, hence Me.
-                    ' above.
-                    strMmsFileName = strCompanyKey & ".jpg"
+                    ' This local name is the remote file name given to the upload in btnOk_Click.
+                    ' It shadows the field, hence Me. above.
+                    strMmsFileName = strMmsUploadName
                 End If
 
                 '1. SMS 발송.(단건)

@@ -83,14 +83,14 @@ Public Class SmsDialogTests
 
     ' Answers the modal windows that open next (MsgBox, question, dialog), one answer each in order, and notes
     ' which kind of window each was. A modal window that is hidden or already has its result (one left closing by an
-    ' earlier test) is not one of them.
+    ' earlier test) is not one of them, nor the upload dialog, which closes itself.
     Private Sub Answer(ParamArray results() As DialogResult)
         Dim queResults As New Queue(Of DialogResult)(results)
         Dim frmLast As Form = Nothing
         Dim tmrWatch As New Timer With {.Interval = 150}
         AddHandler tmrWatch.Tick, Sub()
                                       For Each frm As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                          If frm.Modal AndAlso frm.Visible AndAlso frm.DialogResult = DialogResult.None AndAlso frm IsNot frmLast Then
+                                          If frm.Modal AndAlso frm.Visible AndAlso frm.DialogResult = DialogResult.None AndAlso frm IsNot frmLast AndAlso TypeOf frm IsNot frmUploadFile Then
                                               frmLast = frm
                                               lstAnswered.Add(frm.GetType().Name)
                                               frm.DialogResult = queResults.Dequeue()
@@ -146,6 +146,34 @@ Public Class SmsDialogTests
         Assert.Equal({"010-5555-6666", "010-1234-5679"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r("Phone").ToString))
         Assert.All(dt.Rows.Cast(Of DataRow), Sub(r) Assert.Equal("0212345678", r("Sender")))
         Assert.Equal(1000 - 2 * 20, Balance())
+    End Sub
+
+    <Fact>
+    Public Sub ReservedMmsKeepsItsPictureWhenAnotherMmsIsSentBeforeIt()
+        SetCompany("홍길동", 1000, Today.AddMonths(1))
+        AddSenderNumber("0212345678")
+        Dim lstPictures As New List(Of Byte())
+        For Each blnReserve In {True, False}
+            Dim strPicture = IO.Path.GetTempFileName()
+            Using bmp As New Bitmap(8, 8)
+                Graphics.FromImage(bmp).Clear(If(blnReserve, Color.Red, Color.Blue))
+                bmp.Save(strPicture, Imaging.ImageFormat.Jpeg)
+            End Using
+            lstPictures.Add(IO.File.ReadAllBytes(strPicture))
+            ' The picture as btnAttachImage keeps it, the reservation at its default (tomorrow), then the count sent.
+            Dim frm = OpenSmsSend(Recipients("김영희", "01012345679"), "사진 안내")
+            GetType(frmSmsSend).GetField("strMmsFileName", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(frm, strPicture)
+            Find(Of CheckBox)(frm, "chkReserveTF").Checked = blnReserve
+            Answer(DialogResult.OK)
+            frm.btnOk.PerformClick()
+            Assert.Equal(DialogResult.OK, frm.DialogResult)
+        Next
+
+        Dim strReserved = Queued(Today.AddDays(1)).Rows(0)("file1").ToString
+        ' The MMS picture FTP stand-in (app.config MmsFtpHost/MmsFtpPort, the code's FTP user).
+        Using wc As New Net.WebClient With {.Credentials = New Net.NetworkCredential("FTP_USER_NAME", "FTP_PASSWORD")}
+            Assert.Equal(lstPictures(0), wc.DownloadData("ftp://127.0.0.1:14322/Service/" & ProgramCode & "/mms/" & strReserved))
+        End Using
     End Sub
 
     <Fact>
