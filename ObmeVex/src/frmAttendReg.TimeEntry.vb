@@ -193,11 +193,13 @@ Partial Public Class frmAttendReg
                         If fltTimeTerm > 8 Then fltTimeOT = fltTimeTerm - 8
                         .Cells(Me.TimeOT.Index).Value = fnFormatComma(fltTimeOT, 1, False, False)
                         '야간
+                        ' Night hours are the worked hours before 06:00 of the row's date and those
+                        ' from 22:00 to 06:00 of the next day.
                         dtStartBasic = CDate(dtTargetDate.ToString("yyyy-MM-dd") & " 06:00")
-                        tsDateTerm = dtStartBasic.Subtract(dtStartTime)
+                        tsDateTerm = If(dtEndTime < dtStartBasic, dtEndTime, dtStartBasic).Subtract(dtStartTime)
                         If tsDateTerm.TotalHours > 0 Then fltTimeNight = fltTimeNight + tsDateTerm.TotalHours
                         dtStartBasic = CDate(dtTargetDate.ToString("yyyy-MM-dd") & " 22:00")
-                        tsDateTerm = dtEndTime.Subtract(dtStartBasic)
+                        tsDateTerm = If(dtEndTime < dtStartBasic.AddHours(8), dtEndTime, dtStartBasic.AddHours(8)).Subtract(If(dtStartTime > dtStartBasic, dtStartTime, dtStartBasic))
                         If tsDateTerm.TotalHours > 0 Then fltTimeNight = fltTimeNight + tsDateTerm.TotalHours
                         fltTimeTerm = fnFormatInteger(fnFormatComma(fltTimeNight, 1, False, False))
                         .Cells(Me.TimeNight.Index).Value = fnFormatComma(fltTimeTerm, 1, False, False)

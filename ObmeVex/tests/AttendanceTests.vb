@@ -149,6 +149,17 @@ Public Class AttendanceTests
     End Sub
 
     <Fact>
+    Public Sub NightShiftCountsNightHoursFromItsStartToSix()
+        Dim frm = SheetWithNewStaff("새벽", #2026-04-08#, #2026-04-08#, 10000)
+        Dim dgv = Find(Of DataGridView)(frm, "dgvList")
+        Edit(frm, RowOf(dgv, "2026-04-08"), "StartTime", "23")
+        Edit(frm, RowOf(dgv, "2026-04-08"), "EndTime", "7")
+        ' 23 to 7 is 8 hours, 7 basic after the break, 7 of them at night (23 to 6).
+        Assert.Equal({"8", "7", "7"}, {"TimeTerm", "TimeBasic", "TimeNight"}.Select(Function(c) CStr(RowOf(dgv, "2026-04-08").Cells(c).Value)).ToArray())
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub OneValuePastedIntoSeveralHourCellsSetsEachAndItsPay()
         Dim frm = SheetWithNewStaff("붙임", #2026-06-01#, #2026-06-02#, 10000)
         Dim dgv = Find(Of DataGridView)(frm, "dgvList")
