@@ -160,12 +160,14 @@ Partial Public Class frmAttendReg
                 Dim fltTimeNight As Single = 0
                 Dim fltTimeOT As Single = 0
                 ' The absence code "결근" leaves every hour cell as it is. Any other code fails the
-                ' date test below and lands in the Else branch, which clears the end time.
+                ' date test below and lands in the Else branch, which clears the end time and the
+                ' hours worked out from the times.
                 If .Cells(Me.StartTime.Index).Value.ToString = "결근" Then
                     '현장부담으로 금액은 유지
                 Else
                     ' Both cells must hold text that parses as a time on the row's date. Otherwise
-                    ' the end time is cleared.
+                    ' the end time is cleared, and so are the hours, once worked out from the times
+                    ' (TimeTerm holds a span); hours typed by hand on a row without times stay.
                     If .Cells(Me.StartTime.Index).Value.ToString.Length > 0 AndAlso .Cells(Me.EndTime.Index).Value.ToString.Length > 0 AndAlso
                     IsDate(dtTargetDate.ToString("yyyy-MM-dd") & " " & .Cells(Me.StartTime.Index).Value) AndAlso IsDate(dtTargetDate.ToString("yyyy-MM-dd") & " " & .Cells(Me.EndTime.Index).Value) Then
 
@@ -205,6 +207,12 @@ Partial Public Class frmAttendReg
                         .Cells(Me.TimeNight.Index).Value = fnFormatComma(fltTimeTerm, 1, False, False)
                     Else
                         .Cells(Me.EndTime.Index).Value = ""
+                        If .Cells(Me.TimeTerm.Index).Value.ToString.Length > 0 Then
+                            .Cells(Me.TimeTerm.Index).Value = ""
+                            .Cells(Me.TimeBasic.Index).Value = ""
+                            .Cells(Me.TimeOT.Index).Value = ""
+                            .Cells(Me.TimeNight.Index).Value = ""
+                        End If
                     End If
                 End If
             End With
@@ -452,10 +460,10 @@ Partial Public Class frmAttendReg
                                         '******************************************************************
                                         '해당동일계산
                                         fnEndUpdateStartTime(dgvList.Rows(dgvCell.RowIndex), dtDoDate, "")
-                                        ' Clearing a start time also empties the end time, because
-                                        ' fnEndUpdateTime then finds the start empty and takes its
-                                        ' Else branch. Pasting an absence code other than "결근"
-                                        ' does the same.
+                                        ' Clearing a start time also empties the end time and the
+                                        ' hours worked out from the times, because fnEndUpdateTime
+                                        ' then finds the start empty and takes its Else branch.
+                                        ' Pasting an absence code other than "결근" does the same.
                                         fnEndUpdateTime(dgvList.Rows(dgvCell.RowIndex), dtDoDate)
                                         blnDataChaged = True
                                     Case Me.EndTime.Index

@@ -160,6 +160,17 @@ Public Class AttendanceTests
     End Sub
 
     <Fact>
+    Public Sub StartTimeClearedTakesTheDaysHoursAndPayAway()
+        Dim frm = SheetWithNewStaff("지움", #2026-04-09#, #2026-04-09#, 10000)
+        Dim dgv = Find(Of DataGridView)(frm, "dgvList")
+        Edit(frm, RowOf(dgv, "2026-04-09"), "StartTime", "9")
+        Edit(frm, RowOf(dgv, "2026-04-09"), "EndTime", "18")
+        Edit(frm, RowOf(dgv, "2026-04-09"), "StartTime", "")
+        Assert.Equal({"", "", "", ""}, {"EndTime", "TimeTerm", "TimeBasic", "GoodsPrice"}.Select(Function(c) CStr(RowOf(dgv, "2026-04-09").Cells(c).Value)).ToArray())
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub OneValuePastedIntoSeveralHourCellsSetsEachAndItsPay()
         Dim frm = SheetWithNewStaff("붙임", #2026-06-01#, #2026-06-02#, 10000)
         Dim dgv = Find(Of DataGridView)(frm, "dgvList")
