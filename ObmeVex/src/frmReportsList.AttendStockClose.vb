@@ -366,7 +366,9 @@ Partial Public Class frmReportsList
                 Case "C"
                     strOrderBy = "CompanyNickName,TimeDIvName,TargetName,DoDate"
                 Case "D"
-                    strOrderBy = "TargetName,TimeDIvName,CompanyNickName,DoDate"
+                    ' This grid has no target-name column, so D subtotals by TimeDIvName below
+                    ' and sorts by it first; the target name orders the rows within it.
+                    strOrderBy = "TimeDIvName,TargetName,CompanyNickName,DoDate"
                 Case "E"
                     strOrderBy = "CompanyNickName,TimeDIvName,TargetName,DoDate"
             End Select
