@@ -276,7 +276,7 @@ Partial Public Class frmAttendReg
                                     '해당동일계산
                                     dtDoDate = dgvList.Rows(dgvCell.RowIndex).Cells(Me.DoDate.Index).Value
                                     Select Case dgvCell.ColumnIndex
-                                        Case Me.DefaultPriceOrg.Index, Me.GoodsPriceShow.Index, Me.PriceEtc.Index
+                                        Case Me.DefaultPriceOrg.Index, Me.GoodsPriceShow.Index, Me.PriceEtc.Index, Me.PriceCar.Index
                                             '주간
                                             blnDataChaged = True
                                             dgvCell.Value = strValue
@@ -358,7 +358,7 @@ Partial Public Class frmAttendReg
                                                         arySelectRows.Clear()
                                                         arySelectRows.Add(intStartRowIndex)
                                                         Select Case intTargetColumnIndex
-                                                            Case Me.DefaultPriceOrg.Index, Me.GoodsPriceShow.Index, Me.PriceEtc.Index
+                                                            Case Me.DefaultPriceOrg.Index, Me.GoodsPriceShow.Index, Me.PriceEtc.Index, Me.PriceCar.Index
                                                                 '주간
                                                                 blnDataChaged = True
                                                                 .Cells(intTargetColumnIndex).Value = strValue
@@ -442,7 +442,7 @@ Partial Public Class frmAttendReg
                                 '해당동일계산
                                 dtDoDate = dgvList.Rows(dgvCell.RowIndex).Cells(Me.DoDate.Index).Value
                                 Select Case dgvCell.ColumnIndex
-                                    Case Me.DefaultPriceOrg.Index, Me.GoodsPriceShow.Index, Me.PriceEtc.Index
+                                    Case Me.DefaultPriceOrg.Index, Me.GoodsPriceShow.Index, Me.PriceEtc.Index, Me.PriceCar.Index
                                         blnDataChaged = True
                                         '주간
                                         If dgvList.Rows(dgvCell.RowIndex).Cells(Me.PayDiv.Index).Value = "A" _

@@ -171,6 +171,21 @@ Public Class AttendanceTests
     End Sub
 
     <Fact>
+    Public Sub FarePastedIntoTheSheetIsAddedToThePay()
+        Dim frm = SheetWithNewStaff("교통", #2026-06-03#, #2026-06-03#, 10000)
+        Dim dgv = Find(Of DataGridView)(frm, "dgvList")
+        Edit(frm, RowOf(dgv, "2026-06-03"), "StartTime", "9")
+        Edit(frm, RowOf(dgv, "2026-06-03"), "EndTime", "18")
+        dgv.ClearSelection()
+        RowOf(dgv, "2026-06-03").Cells("PriceCar").Selected = True
+        Clipboard.SetText("5000")
+        GetType(frmAttendReg).GetMethod("dgvList_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, New Object() {dgv, New KeyEventArgs(Keys.Control Or Keys.V)})
+        ' 8 basic hours at 10,000 and the fare of 5,000.
+        Assert.Equal("85,000", RowOf(dgv, "2026-06-03").Cells("GoodsPrice").Value)
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub OneValuePastedIntoSeveralHourCellsSetsEachAndItsPay()
         Dim frm = SheetWithNewStaff("붙임", #2026-06-01#, #2026-06-02#, 10000)
         Dim dgv = Find(Of DataGridView)(frm, "dgvList")
