@@ -145,17 +145,10 @@ Public Class AttendanceTests
         Find(Of Button)(frm, "btnParentSave").PerformClick()
         Find(Of Button)(frm, "btnParentRefresh").PerformClick()
         Assert.Equal("8", RowOf(dgv, "2026-04-06").Cells("TimeTerm").Value)
-        frm.Close()
-    End Sub
-
-    <Fact>
-    Public Sub NightShiftCountsNightHoursFromItsStartToSix()
-        Dim frm = SheetWithNewStaff("새벽", #2026-04-08#, #2026-04-08#, 10000)
-        Dim dgv = Find(Of DataGridView)(frm, "dgvList")
-        Edit(frm, RowOf(dgv, "2026-04-08"), "StartTime", "23")
-        Edit(frm, RowOf(dgv, "2026-04-08"), "EndTime", "7")
+        Edit(frm, RowOf(dgv, "2026-04-06"), "StartTime", "23")
+        Edit(frm, RowOf(dgv, "2026-04-06"), "EndTime", "7")
         ' 23 to 7 is 8 hours, 7 basic after the break, 7 of them at night (23 to 6).
-        Assert.Equal({"8", "7", "7"}, {"TimeTerm", "TimeBasic", "TimeNight"}.Select(Function(c) CStr(RowOf(dgv, "2026-04-08").Cells(c).Value)).ToArray())
+        Assert.Equal({"8", "7", "7"}, {"TimeTerm", "TimeBasic", "TimeNight"}.Select(Function(c) CStr(RowOf(dgv, "2026-04-06").Cells(c).Value)).ToArray())
         frm.Close()
     End Sub
 
